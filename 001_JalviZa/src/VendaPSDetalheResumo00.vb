@@ -1,0 +1,26 @@
+''' <summary>
+''' Plain data holder: nothing here keeps totals consistent with unit prices and quantity, so
+''' callers must compute them.
+''' </summary>
+Public Class VendaPSDetalheResumo00
+    Public Property Codigo_Item As String
+    Public Property Nome_Prod As String
+    Public Property CodigoProduto As String
+    Public Property Preco_Unitario_Com_imposto As Double
+    Public Property Preco_Unitario_descontado_sem_IVA As Double
+    Public Property Preco_Unitario_nao_descontado_sem_IVA As Double
+    Public Property Qtd As Integer
+    Public Property Imposto_Unitario As Double
+    Public Property Imposto_total As Double
+    Public Property Total_com_imposto As Double
+    Public Property Total_descontado_sem_imposto As Double
+    Public Property Total_nao_descontado_sem_imposto As Double
+    Public Property Desconto_comercial As Double
+    Public Property Desconto_Financeiro As Double
+    Public Property ValorAdiantado As Double
+
+    ''' <summary>
+    ''' Left unset, this holds Date.MinValue (1 January 0001), not Nothing.
+    ''' </summary>
+    Public Property DataRegisto As Date
+End Class

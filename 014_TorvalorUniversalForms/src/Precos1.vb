@@ -1,0 +1,23 @@
+Imports System.Data.OleDb
+Public Class Precos1
+    '//USADO NO FOCO DE PREÇOS PARA PASSAGEM DE DADOS RAPIDA POR MEIO DE ESTÁTICAS
+    Public Shared Function ACTUALIZAR_DOUBLE_DO_MOMENTO(ByVal St50 As String, ByVal Valor50 As Double) As Boolean
+        Dim Conexao As New OleDb.OleDbConnection
+        Dim Comando As New OleDb.OleDbCommand
+        Conexao.ConnectionString = St50
+        Conexao.Open()
+        Dim strSql As String = "UPDATE VeriaveisDoMomento SET DoubleDoMomento = '" & Valor50 & "'"
+        Comando.CommandText = strSql
+        Comando.CommandType = CommandType.Text
+        Comando.Connection = Conexao
+        Dim leitorDeDados As OleDbDataReader = Comando.ExecuteReader
+        Dim NumeroDeRegistosAlterados As Integer = leitorDeDados.RecordsAffected
+        Conexao.Close()
+        If NumeroDeRegistosAlterados = 1 Then
+            Return True
+        Else
+            Return True
+        End If
+    End Function
+
+End Class

@@ -1,0 +1,5 @@
+Partial Class SalesScreen
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents rodapeConexao As ToolStripStatusLabel
+End Class
