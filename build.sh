@@ -1,0 +1,27 @@
+#!/usr/bin/env bash
+# Builds the parts that compile and, with "test", runs the tests under a display.
+#   bash build.sh          build
+#   bash build.sh test     build, then run tests/ (prints "N passed, N failed" last)
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build tests/Tests.vbproj -nologo -v q -clp:ErrorsOnly
+[ "${1:-}" = "test" ] || exit 0
+RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+OUT="$(mktemp -d)"
+set +e
+if [ -n "${DISPLAY:-}" ]; then
+  mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+else
+  xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+fi
+rc=$?
+set -e
+python3 - "$OUT/r.xml" <<'PY'
+import sys, xml.etree.ElementTree as ET
+try:
+    a = ET.parse(sys.argv[1]).getroot().find('assembly')
+    print('%s passed, %s failed' % (a.get('passed'), int(a.get('failed')) + int(a.get('errors') or 0)))
+except Exception as e:
+    print('0 passed, 1 failed'); sys.exit(1)
+PY
+exit $rc

@@ -1,0 +1,12 @@
+Imports Xunit
+
+' 003 Validar: the NIF checks that the company and client forms rest on.
+Public Class ValidarTests
+    <Fact>
+    Public Sub NifPessoalEEmpresarial()
+        Assert.True(Eldatix.Validar.Num_ContribuintePessoal("123456789AB123"))
+        Assert.False(Eldatix.Validar.Num_ContribuintePessoal("123456789ab123"))
+        Assert.True(Eldatix.Validar.Num_ContribuinteEmpresarial("5417000123"))
+        Assert.False(Eldatix.Validar.Num_ContribuinteEmpresarial("5417"))
+    End Sub
+End Class
