@@ -7,6 +7,22 @@ Public Class DadosDoCliente
     Public Property CodigoPais As String
     Public Property CodigoProvincia As String
     Public Property CodigoMunicipio As String
+    Public Property CodigoCliente As String
+    Public Property TelefoneCliente As String
+
+    ''' <summary>
+    ''' An empty client, filled by the caller or from JSON (the counter's client lookup).
+    ''' </summary>
+    Public Sub New()
+    End Sub
+
+    Public Shared Function CONVERTER_DE_JSON_PARA_CLASSE(Json50 As String) As DadosDoCliente
+        Try
+            Return If(Newtonsoft.Json.JsonConvert.DeserializeObject(Of DadosDoCliente)(If(Json50, "")), New DadosDoCliente)
+        Catch ex As Exception
+            Return New DadosDoCliente
+        End Try
+    End Function
 
     Public Sub New(St50 As String, IdCliente50 As String)
         Dim Con50 As New OleDbConnection
