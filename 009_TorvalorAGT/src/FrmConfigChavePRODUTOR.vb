@@ -1,4 +1,4 @@
-Imports Torvalor.ACCESS.GestorDepreferencias
+Imports Torvalor.JalviZa.ProcuradorDePreferencias
 Imports Eldatix
 
 Public Class FrmConfigChavePRODUTOR

@@ -48,6 +48,19 @@ Partial Public Class SalesScreen
 
     End Sub
 
+    ''' <summary>
+    ''' Starts the sale on the server and keeps its code in rodapeCodigoVenda. Without the API the
+    ''' sale code set by the caller stays.
+    ''' </summary>
+    Private Async Sub INICIALIZAR_VENDA()
+        If Me.rodapeConexao.Text = "API" Then
+            Dim json1 As String = JsonConvert.SerializeObject(New Dictionary(Of String, String) From {
+                {"CodigoCliente", Me.rodapeCodigoCliente.Text}, {"Username", Me.rodapeUsername.Text}, {"CodigoTipoDocumento", Me.rodapeCodigoTipoDocumento.Text}})
+            Dim Resp As Resposta = Resposta.CONVERTER_RESPOSTA_DE_JSON_PARA_CLASSE(Await EnviarDadosAsync("http://localhost:8080/inicializarvenda", json1))
+            If Resp.Resposta = "Sucesso" Then Me.rodapeCodigoVenda.Text = Resp.Codigo
+        End If
+    End Sub
+
     Private Async Sub LISTAR_TODOS_PRODUTOS()
 
         Dim rodapeConexao As String = Me.rodapeConexao.Text
