@@ -154,7 +154,7 @@ Public Class ConverterFE
 
             ' lineNo is 1-based, so the first invoice is line "1".
             Dim contador1 As Integer = Int(contador) + 1
-            Dim documentDate As String = ConverterLocal.FORMATAR_DATA_AAAA_MM_DD(Elemento2.documentDate)
+            Dim documentDate As String = Converter.FORMATAR_DATA_AAAA_MM_DD(Elemento2.documentDate)
             Dim cabecalho1 = "{" & vbCrLf
             Dim lineNo1 = """lineNo"": " & """" & contador1 & """," & vbCrLf
             Dim sourceDocumentID = """sourceDocumentID"": {" & vbCrLf '  ENTRE O VARIOS {
@@ -317,7 +317,7 @@ Public Class ConverterFE
 
         Dim Doc1 As New Documento
         Doc1 = UmDocumento50
-        Dim documentDateTOSTR1 As String = TorvalorConverter.FORMATAR_DATA_AAAA_MM_DD(Doc1.documentDate)
+        Dim documentDateTOSTR1 As String = Converter.FORMATAR_DATA_AAAA_MM_DD(Doc1.documentDate)
         ' MONTAR AS linhas do JSON #########
         Dim manaura As String = ""
         Dim melanie As String = ""

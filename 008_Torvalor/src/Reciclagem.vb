@@ -11,7 +11,7 @@ Public Class Reciclagem
     ''' names go into the SQL text as given, and only the value is a parameter. tb08Gastos is
     ''' refused whatever its case.
     ''' </summary>
-    Public Shared Function RESTAURAR(ByVal Tabela50 As String, ByVal Nome_Campo_Chave50 As String, ByVal Valor_Campo_Chave50 As String) As Boolean
+    Public Shared Function RESTAURAR(ByVal String_de_Conexao80 As String, ByVal Tabela50 As String, ByVal Nome_Campo_Chave50 As String, ByVal Valor_Campo_Chave50 As String) As Boolean
 
         'Impedir a reciclagem de registos de Tesouraria
         If UCase(Tabela50) <> UCase("tb08Gastos") Then
@@ -74,7 +74,7 @@ Public Class Reciclagem
     ''' Lists the key and one extra field of rows with Excluido = True, in provider order since
     ''' there is no ORDER BY. The key must stay first to match the reads below.
     ''' </summary>
-    Public Shared Function LISTAR_DADOS(ByVal Tabela50 As String, ByVal Nome_Campo_Chave50 As String, ByVal Campo_Adiciona50 As String) As List(Of Reciclagem)
+    Public Shared Function LISTAR_DADOS(ByVal String_de_Conexao80 As String, ByVal Tabela50 As String, ByVal Nome_Campo_Chave50 As String, ByVal Campo_Adiciona50 As String) As List(Of Reciclagem)
 
 
         ' DECLARA E INICIALIZA AS VARIAVEIS

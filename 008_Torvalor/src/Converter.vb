@@ -4,14 +4,14 @@ Imports Torvalor
 ''' Static formatting and lookup helpers. Dates are zero-padded. Amounts use a comma decimal for the
 ''' customer and a dot decimal for the tax authority.
 ''' </summary>
-Public Class ConverterLocal
+Public Module Converter
     ''' <summary>
     ''' Recebe uma data e devolve no 
     ''' </summary>
     ''' YYYY-MM-DD
     ''' <param name="Data50"></param>
     ''' <returns></returns>
-    Public Shared Function FORMATAR_DATA_AAAA_MM_DD(Data50 As Date) As String
+    Public Function FORMATAR_DATA_AAAA_MM_DD(Data50 As Date) As String
         Dim ANO As String = Data50.Year
         Dim MES As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Month, 2)
         Dim DIA As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Day, 2)
@@ -19,10 +19,10 @@ Public Class ConverterLocal
         Return (Resultado)
 
     End Function
-    Public Shared Function FORMATAR_MINUTO_EM_NUMERO_DE_HORAS_TEXTOxxxx(Minutos50 As Integer) As String
+    Public Function FORMATAR_MINUTO_EM_NUMERO_DE_HORAS_TEXTOxxxx(Minutos50 As Integer) As String
         Return Nothing
     End Function
-    Public Shared Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR1(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
+    Public Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR1(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
         '105.90 Eura , 11.25 % de percentagem de IVA
         'Modelo de dados = BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(1000,10)   2º Metodo de chamada
         'Com imposto = 1000
@@ -46,7 +46,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Valor_Boleano50"></param>
     ''' <returns></returns>
-    Public Shared Function BOLEANO_para_PORTUGUES(Valor_Boleano50 As String) As String
+    Public Function BOLEANO_para_PORTUGUES(Valor_Boleano50 As String) As String
 
         ' The String parameter is converted to Boolean before the test. "True" and "False" work,
         ' and so do numeric text values ("0" is false). Other text throws InvalidCastException.
@@ -64,7 +64,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Valor_Em_Portugues50"></param>
     ''' <returns></returns>
-    Public Shared Function PORTUGUES_para_BOLEANO(Valor_Em_Portugues50 As String) As Boolean
+    Public Function PORTUGUES_para_BOLEANO(Valor_Em_Portugues50 As String) As Boolean
 
 
         ' The comparison ignores case, so "sim" and "SIM" are both True. Everything else is False,
@@ -82,7 +82,7 @@ Public Class ConverterLocal
     ''' Pads with leading zeros and never truncates. For example, 7 with length 2 gives "07", and
     ''' 123 with length 2 stays "123".
     ''' </summary>
-    Public Shared Function Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero50 As Integer, Comprimento50 As Integer) As String
+    Public Function Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero50 As Integer, Comprimento50 As Integer) As String
 
         Dim resultado As String = Numero50.ToString
         While resultado.Length < Comprimento50
@@ -95,11 +95,11 @@ Public Class ConverterLocal
     ''' Rounds through the text that FormatNumber produces, and the implicit conversion turns it
     ''' back into a Double. The default is 4 decimals.
     ''' </summary>
-    Public Shared Function DEFINIR_PRECISAO_DECIMAL(Numero_Decimal50 As Double, Optional CasasDecimais50 As Integer = 4) As Double
+    Public Function DEFINIR_PRECISAO_DECIMAL(Numero_Decimal50 As Double, Optional CasasDecimais50 As Integer = 4) As Double
         Return (FormatNumber(Numero_Decimal50, CasasDecimais50))
     End Function
 
-    Public Shared Function BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME(nOME_DO_pAIS50 As String) As String
+    Public Function BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME(nOME_DO_pAIS50 As String) As String
         Dim Resultado As String = "AO"
         ' The check ignores case, and either the name or the code is accepted. Any unknown country
         ' falls back to "AO". The United States maps to the three-letter "USA".
@@ -114,7 +114,7 @@ Public Class ConverterLocal
         End If
         Return (Resultado)
     End Function
-    Public Shared Function BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(Codigo_ISO50 As String) As String
+    Public Function BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(Codigo_ISO50 As String) As String
         Dim Resultado As String = "Angola"
         ' Either a code or a name is accepted. Anything unrecognised falls back to "Angola".
         If UCase(Codigo_ISO50) = "ANGOLA" Or UCase(Codigo_ISO50) = "AO" Then
@@ -132,7 +132,7 @@ Public Class ConverterLocal
     ''' 1 to 26 give A to Z, and 27 to 30 give two-letter codes starting with A. Any other number is
     ''' returned as its digits, so the initial value is never returned.
     ''' </summary>
-    Public Shared Function DE_NUMERO_PARA_LETRA(Numero50 As Integer) As String
+    Public Function DE_NUMERO_PARA_LETRA(Numero50 As Integer) As String
         Dim Resultado As String = "Angola"
         If Numero50 = 1 Then
             Resultado = "A"
@@ -207,17 +207,17 @@ Public Class ConverterLocal
     ''' <param name="Data_Fim50"></param>
     ''' <param name="Data_do_documento50"></param>
     ''' <returns></returns>
-    Public Shared Function BUSCAR_O_MES_EM_QUE_SE_PRODUZIU_ESTE_DOCUMENTO(Data_Inicio50 As Date, Data_Fim50 As Date, Data_do_documento50 As String) As Integer
+    Public Function BUSCAR_O_MES_EM_QUE_SE_PRODUZIU_ESTE_DOCUMENTO(Data_Inicio50 As Date, Data_Fim50 As Date, Data_do_documento50 As String) As Integer
 
         Return (1)
     End Function
 
-    Public Shared Function ESTA_EMPRESA_ADERIU_AO_IVA() As Integer
+    Public Function ESTA_EMPRESA_ADERIU_AO_IVA() As Integer
 
         Return (0)
     End Function
 
-    Public Shared Function BUSCAR_CODIGO_DO_TIPO_DE_IMPOSTO() As String
+    Public Function BUSCAR_CODIGO_DO_TIPO_DE_IMPOSTO() As String
 
         Dim CodigoTipoDeImposto As String = "IVA"
         Return (CodigoTipoDeImposto)
@@ -227,7 +227,7 @@ Public Class ConverterLocal
     ''' Picks the characters at positions 0, 10, 20 and 30. Signature50 must have at least 31
     ''' characters, or Substring throws ArgumentOutOfRangeException.
     ''' </summary>
-    Public Shared Function Assinatura_para_4_digitos(Signature50 As String) As String
+    Public Function Assinatura_para_4_digitos(Signature50 As String) As String
 
         Dim Letra1 As String
         Letra1 = Signature50.Substring(0, 1)
@@ -246,7 +246,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Codigo50"></param>
     ''' <returns></returns>
-    Public Shared Function DE_CODIGO_PARA_NOME_DO_TIPO_DE_DOCUMENTO(Codigo50 As String)
+    Public Function DE_CODIGO_PARA_NOME_DO_TIPO_DE_DOCUMENTO(Codigo50 As String)
         ' The match is case-sensitive, so "ft" and unknown codes both print "OUTRO DOC".
         Dim NomeImprimirDoDocumento As String = "----"
         If Codigo50 = "FT" Then
@@ -267,7 +267,7 @@ Public Class ConverterLocal
     ''' This variant has no range checks and no offset. Values are only zero-padded, so an hour of
     ''' 25 prints as "25".
     ''' </summary>
-    Public Shared Function COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(Data50 As Date, Hora50 As Integer, Minuto50 As Integer, Segundo50 As Integer) As String
+    Public Function COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(Data50 As Date, Hora50 As Integer, Minuto50 As Integer, Segundo50 As Integer) As String
         Dim Ano As String = Data50.Year
         Dim Mes As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Month, 2)
         Dim Dia As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Day, 2)
@@ -288,7 +288,7 @@ Public Class ConverterLocal
     ''' offset is fixed and does not follow the machine's time zone. For example, hour 9, minute 7
     ''' and second 0 give "T09:07:00+01:00".
     ''' </summary>
-    Public Shared Function COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(Data50 As Date, Hora50 As Integer, Minuto50 As Integer, Segundo50 As Integer) As String
+    Public Function COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(Data50 As Date, Hora50 As Integer, Minuto50 As Integer, Segundo50 As Integer) As String
 
         ' Validação de parâmetros de tempo
         If Hora50 < 0 OrElse Hora50 > 23 Then
@@ -321,7 +321,7 @@ Public Class ConverterLocal
     ''' Unlike the other full formats, this one puts the day first and leaves out the seconds,
     ''' giving "DD-MM-YYYYThh:mm".
     ''' </summary>
-    Public Shared Function COLOCATR_ESTA_DATA_EM_TEMPO_SEM_SEGUNDO(DataHora50 As Date) As String
+    Public Function COLOCATR_ESTA_DATA_EM_TEMPO_SEM_SEGUNDO(DataHora50 As Date) As String
         Dim Ano As String = DataHora50.Year
         Dim Mes As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(DataHora50.Month, 2)
         Dim Dia As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(DataHora50.Day, 2)
@@ -335,7 +335,7 @@ Public Class ConverterLocal
     End Function
 
 
-    Public Shared Function FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Data50 As Date) As String
+    Public Function FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Data50 As Date) As String
 
         Dim ANO As String = Data50.Year
         Dim MES As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Month, 2)
@@ -349,7 +349,7 @@ Public Class ConverterLocal
     ''' Left and Right turn the Date into text in the current culture. The slices assume the first
     ''' 10 characters hold the date and the last 8 hold the time.
     ''' </summary>
-    Public Shared Function DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(dATAcOMPLETAsaft50 As Date) As String
+    Public Function DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(dATAcOMPLETAsaft50 As Date) As String
 
         'converte a parte da data
         Dim DataNoFormatoCLiente As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Left(dATAcOMPLETAsaft50, 10))
@@ -368,7 +368,7 @@ Public Class ConverterLocal
     ''' <param name="Numero_Decimal50"></param>
     ''' <returns></returns>
     ''' 
-    Public Shared Function COLOCAR_NO_FORMATO_CLIENTE(Numero_Decimal50 As Double, Mostrar_Moeda50 As Boolean, ApelidoDaMoeda50 As String, Optional CasasDecimais50 As Integer = 4) As String
+    Public Function COLOCAR_NO_FORMATO_CLIENTE(Numero_Decimal50 As Double, Mostrar_Moeda50 As Boolean, ApelidoDaMoeda50 As String, Optional CasasDecimais50 As Integer = 4) As String
         ' Determina o número de casas decimais (padrão = 4, máximo = 4)
         Dim MaximoCasasDecimais50 = 4
         ' Only 1 to 3 lower the cap. A value of 0, a negative value or anything above 3 leaves the
@@ -433,7 +433,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Numero_Decimal50">Número a ser convertido</param>
     ''' <returns>String no formato da Constante</returns>
-    Public Shared Function COLOCAR_NO_FORMATO_AGT(Numero_Decimal50 As Double) As String
+    Public Function COLOCAR_NO_FORMATO_AGT(Numero_Decimal50 As Double) As String
         ' Define o formato com 2 decimais, usando ponto como separador decimal
         ' InvariantCulture garante que o ponto será usado como separador decimal
         ' independentemente da cultura do sistema
@@ -447,7 +447,7 @@ Public Class ConverterLocal
     ''' <param name="Valor50">Valor total incluindo imposto</param>
     ''' <param name="Taxa_do_Imposto50">Taxa do imposto em percentual</param>
     ''' <returns>Valor do imposto</returns>
-    Public Shared Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
+    Public Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
 
         Dim ValorComIVA As Double = Valor50
         ' The same extraction as the method above. For example, 1140 at 14 percent gives 1000 net
@@ -466,7 +466,7 @@ Public Class ConverterLocal
     ''' <param name="Valor50">Valor sobre o qual calcular o imposto do Produto</param>
     ''' <param name="Taxa_do_Imposto50">Taxa do imposto em percentual</param>
     ''' <returns>Valor do imposto</returns>
-    Public Shared Function CALCULAR_IMPOSTO_DE_CONSUMO(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
+    Public Function CALCULAR_IMPOSTO_DE_CONSUMO(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
         ' Returns only the tax on top of the value, not the total. For example, 200 at 14 percent
         ' gives 28.
         Dim ValorCom_IVA = Valor50 * (Taxa_do_Imposto50 / 100)
@@ -479,7 +479,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Data50">Data para identificar o dia da semana</param>
     ''' <returns>Nome do dia da semana</returns>
-    Public Shared Function DATA_APARA_NOME_DO_DIA_DE_SEMANA(Data50 As Date) As String
+    Public Function DATA_APARA_NOME_DO_DIA_DE_SEMANA(Data50 As Date) As String
         Select Case Data50.DayOfWeek
 
             Case DayOfWeek.Sunday : Return "Domingo"
@@ -500,7 +500,7 @@ Public Class ConverterLocal
     ''' <param name="Valor50">Valor total com imposto incluido</param>
     ''' <param name="Taxa_do_Imposto50">Taxa do imposto em percentual</param>
     ''' <returns>Preço Sem os Impostos</returns>
-    Public Shared Function BUSCAR_PRECO_SEM_IMPOSTO_INCLUIDO_NESTE_VALOR(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
+    Public Function BUSCAR_PRECO_SEM_IMPOSTO_INCLUIDO_NESTE_VALOR(Valor50 As Double, Taxa_do_Imposto50 As Double) As Double
 
         Dim ValorComIVA As Double = Valor50
 
@@ -519,7 +519,7 @@ Public Class ConverterLocal
     ''' </summary>
     ''' <param name="Numero50">Número a ser convertido</param>
     ''' <returns>Letra correspondente</returns>
-    Public Shared Function NUMERO_PARA_LETRA(Numero50 As Integer) As String
+    Public Function NUMERO_PARA_LETRA(Numero50 As Integer) As String
         ' Numbers outside 1 to 26 give "-". Unlike DE_NUMERO_PARA_LETRA, there are no two-letter
         ' codes.
         Dim Resultado As String = "-"
@@ -555,7 +555,7 @@ Public Class ConverterLocal
     End Function
 
 
-    Public Shared Function LETRA_PARA_NUMERO(Letra50 As String) As String
+    Public Function LETRA_PARA_NUMERO(Letra50 As String) As String
 
         Dim Resultado As Integer = 0
 
@@ -597,4 +597,32 @@ Public Class ConverterLocal
     End Function
 
 
-End Class
+    ''' <summary>
+    ''' O mesmo formato que COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE, sem o fuso horário: YYYY-MM-DDThh:mm:ss
+    ''' </summary>
+    Public Function COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Data50 As Date, Hora50 As Integer, Minuto50 As Integer, Segundo50 As Integer) As String
+        Return Left(COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(Data50, Hora50, Minuto50, Segundo50), 19)
+    End Function
+
+    ''' <summary>
+    ''' Data e hora de um registo: DD-MM-AAAA hh:mm:ss
+    ''' </summary>
+    Public Function FORMATAR_DATA_HORA_DD_MM_AAAA_SEPARADOR_TRACO(DataHora50 As Date) As String
+        Return FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataHora50) & " " & DataHora50.ToString("HH:mm:ss")
+    End Function
+
+    ''' <summary>
+    ''' Data e hora da factura A4: DD-MM-AAAA hh:mm:ss
+    ''' </summary>
+    Public Function DATA_NO_FORMATO_DE_FACTURA_GRANDE(DataHora50 As Date) As String
+        Return FORMATAR_DATA_HORA_DD_MM_AAAA_SEPARADOR_TRACO(DataHora50)
+    End Function
+
+    ''' <summary>
+    ''' Data e hora do talão: DD-MM-AAAA hh:mm
+    ''' </summary>
+    Public Function DATA_NO_FORMATO_DE_FACTURA_PEQUENA(DataHora50 As Date) As String
+        Return FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataHora50) & " " & DataHora50.ToString("HH:mm")
+    End Function
+
+End Module
