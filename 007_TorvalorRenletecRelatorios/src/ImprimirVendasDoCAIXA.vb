@@ -137,7 +137,7 @@ Teste:
             nnn50.CodigoVenda = Rst3(0)
             nnn50.NomeCliente = Rst3(1)
             nnn50.ValoreVendaSemImposto = Rst3(2)
-            nnn50.DataRegisto = JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(CDate(Rst3(3)))
+            nnn50.DataRegisto = Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(CDate(Rst3(3)))
             nnn50.NomeDeusuario = Rst3(4)
             nnn50.ValorPagoPrazo = Rst3(5)
             nnn50.ValorPagoCaixa = Rst3(6)
@@ -157,12 +157,12 @@ Teste:
             ' Total with tax is the net value plus IVA, so 1000 + 140 gives 1140.
             nnn50.ValoreVendaComImposto = nnn50.ValoreVendaSemImposto + nnn50.ValorIVA
 
-            nnn50.ValoreVendaSemImpostoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValoreVendaSemImposto, False, "AOA", 4)
-            nnn50.ValoreVendaComImpostoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValoreVendaComImposto, False, "AOA", 4)
-            nnn50.ValorPagoCaixaTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoCaixa, False, "AOA", 4)
-            nnn50.ValorPagoBancoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoBanco, False, "AOA", 4)
-            nnn50.ValorPagoPrazoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoPrazo, False, "AOA", 4)
-            nnn50.ValorLiquidoDaVendaTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorLiquidoDaVenda, False, "AOA", 4)
+            nnn50.ValoreVendaSemImpostoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValoreVendaSemImposto, False, "AOA", 4)
+            nnn50.ValoreVendaComImpostoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValoreVendaComImposto, False, "AOA", 4)
+            nnn50.ValorPagoCaixaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoCaixa, False, "AOA", 4)
+            nnn50.ValorPagoBancoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoBanco, False, "AOA", 4)
+            nnn50.ValorPagoPrazoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoPrazo, False, "AOA", 4)
+            nnn50.ValorLiquidoDaVendaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorLiquidoDaVenda, False, "AOA", 4)
             nnn50.DataHoraVenda = nnn50.DataRegisto
             nnn50.NomeTipoDocumento = nnn50.CodigoTipoDocumento
             If FoiEfectivadaPP = True Then
