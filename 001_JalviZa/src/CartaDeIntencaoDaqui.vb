@@ -53,12 +53,12 @@ Public Class CartaDeIntencaoDaqui
             Pagina.Open()
 
             ' Definindo fontes
-            Dim fontTitulo As New Font(Font.FontFamily.TIMES_ROMAN, 14, Font.BOLD)
-            Dim fontNormal As New Font(Font.FontFamily.TIMES_ROMAN, 11, Font.NORMAL, BaseColor.BLACK)
-            Dim fontTitulo11 As New Font(Font.FontFamily.TIMES_ROMAN, 11, Font.NORMAL)
-            Dim fontNegrito As New Font(Font.FontFamily.TIMES_ROMAN, 11, Font.BOLD)
-            Dim fontRodape As New Font(Font.FontFamily.TIMES_ROMAN, 9, Font.ITALIC, BaseColor.GRAY)
-            Dim fontDesc As New Font(Font.FontFamily.TIMES_ROMAN, 10, Font.BOLD)
+            Dim fontTitulo As New Font(Font.TIMES_ROMAN, 14, Font.BOLD)
+            Dim fontNormal As New Font(Font.TIMES_ROMAN, 11, Font.NORMAL, BaseColor.BLACK)
+            Dim fontTitulo11 As New Font(Font.TIMES_ROMAN, 11, Font.NORMAL)
+            Dim fontNegrito As New Font(Font.TIMES_ROMAN, 11, Font.BOLD)
+            Dim fontRodape As New Font(Font.TIMES_ROMAN, 9, Font.ITALIC, BaseColor.GRAY)
+            Dim fontDesc As New Font(Font.TIMES_ROMAN, 10, Font.BOLD)
 
             ' ==================== CABEÇALHO COM LOGOTIPO ====================
 
@@ -323,7 +323,7 @@ End Class
 Public Class PaginacaoEvent
     Inherits PdfPageEventHelper
 
-    Private fonteRodape As New Font(Font.FontFamily.HELVETICA, 9, Font.ITALIC, BaseColor.GRAY)
+    Private fonteRodape As New Font(Font.HELVETICA, 9, Font.ITALIC, BaseColor.GRAY)
     Private NomeDaEmpresa80 As String = "EXEMPLAR - SOLUÇÕES TECNOLÓGICAS"
     Private EnderecoDaEmpresa80 As String = "Uíge, Rua Exemplo, 001"
     Private NifDaEmpresa80 As String = "5000000000"
@@ -336,7 +336,7 @@ Public Class PaginacaoEvent
     Public Class c
         Inherits PdfPageEventHelper
 
-        Private fonteRodape As New Font(Font.FontFamily.HELVETICA, 9, Font.ITALIC, BaseColor.GRAY)
+        Private fonteRodape As New Font(Font.HELVETICA, 9, Font.ITALIC, BaseColor.GRAY)
 
         ' Variável para armazenar o total de páginas
         Private totalPaginas As Integer = 0
