@@ -24,4 +24,12 @@ Public Class Programador
     Public Shared Property TituloDoMessageBoxPadrao As String = Nome_do_Aplicativo & "/" & "Notificacao"
     Public Shared Property TituloDoMessageBoxValidacao As String = Nome_do_Aplicativo & "/" & "Notificacao"
 
+    ''' <summary>
+    ''' A versão instalada do aplicativo, que A_VERSAO_ESTA_EM_DIA compara com a preferência
+    ''' JALNEVAN_Versao.
+    ''' </summary>
+    Public Shared Function VERSAO_DO_CLICKONCE() As String
+        Return VersaoDoAplicativoTEXTO
+    End Function
+
 End Class
