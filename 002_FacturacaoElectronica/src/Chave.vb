@@ -112,5 +112,13 @@ Public Class Chave
                 CodigoTipoFacturacao80 = "SARE"
             End If
         End If
+        ' The setting AGT_URL_BASE (an environment variable), when set, keeps each path and puts
+        ' it on that base URL, such as a local stand-in; unset, the hosts above stay.
+        Dim UrlBase As String = Environment.GetEnvironmentVariable("AGT_URL_BASE")
+        If Not String.IsNullOrEmpty(UrlBase) Then
+            For Each Campo In GetType(Chave).GetFields()
+                If Campo.Name.StartsWith("Caminho_") Then Campo.SetValue(Me, UrlBase.TrimEnd("/"c) & New Uri(CStr(Campo.GetValue(Me))).AbsolutePath)
+            Next
+        End If
     End Sub
 End Class

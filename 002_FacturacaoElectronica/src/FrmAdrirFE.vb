@@ -1,6 +1,5 @@
 Imports System.Data.OleDb
 Imports System.Security.Cryptography.Pkcs
-Imports Eldatix
 Imports Torvalor
 Imports Torvalor.JalviZa
 
@@ -37,8 +36,8 @@ Public Class FrmAdrirFE
                 Dim PuBKey As String = TempuB
                 ' The fixed sample text is signed with the private key and checked with the public
                 ' key. A match shows that the two keys belong together.
-                Dim ASSINATURA = AssinaturaDigitalSHA256.ASSINAR_TEXTO_RSA_SHA256_NOVO(Dados, PrivKey)
-                Dim IsVerified = AssinaturaDigitalSHA256.VERIFICAR_ASSINATURA_RSA_SHA256_NOVO(Dados, ASSINATURA, PuBKey)
+                Dim ASSINATURA = AssinaturaDigitalSHA256_27.ASSINAR_TEXTO_RSA_SHA256_NOVO(Dados, PrivKey)
+                Dim IsVerified = AssinaturaDigitalSHA256_27.VERIFICAR_ASSINATURA_RSA_SHA256_NOVO(Dados, ASSINATURA, PuBKey)
                 If IsVerified Then
                     Me.Label1.Text = "AS CHAVES FORAM VERIFICADAS!"
                     Me.Label1.ForeColor = Color.Green

@@ -5,7 +5,7 @@ Public Class GeralFE2
     Public Property ListaDeImpostos As List(Of Tax)
     Public Property ListaDeRetencoes As List(Of WithholdingTax)
     Public Property ListaDeFormasDePagamento As List(Of SourceDocument)
-    Public Property ListaDeProdutos As List(Of Line)
+    Public Property ListaDeProdutos As List(Of LinhaDoDocumentoFE)
 
     Public Sub New(St50 As String, CodigoVenda50 As String, IdTipo80 As String)
         ' These locals shadow the public properties of the same names, and the lists are copied to
@@ -13,7 +13,7 @@ Public Class GeralFE2
         Dim ListaDeImpostos As New List(Of Tax)
         Dim ListaDeRetencoes As New List(Of WithholdingTax)
         Dim ListaDeFormasDePagamento As New List(Of SourceDocument)
-        Dim ListaDeProdutos As New List(Of Line)
+        Dim ListaDeProdutos As New List(Of LinhaDoDocumentoFE)
 
         ' The types AR, RC and RG are receipts and read paid documents; every other type is
         ' treated as a sale and reads its line items.
@@ -85,7 +85,7 @@ Public Class GeralFE2
                     Dim ValorDaRetencao As String = ValorUnitarioRetencao * Quantidade
 
                     'Informação para o ficheiro Json:
-                    Dim L As New Line
+                    Dim L As New LinhaDoDocumentoFE
                     ' Exactly one of credit and debit should be positive. Otherwise the user is
                     ' warned once per line and both values are written anyway, so the loop never
                     ' stops.

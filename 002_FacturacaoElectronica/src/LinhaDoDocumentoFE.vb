@@ -18,7 +18,8 @@ Public Class LinhaDoDocumentoFE
     Public Property reference As String
     Public Property referenceItemLineNo As Integer
     Public Property reason As String
-    Public Property taxes As List(Of TaxaDoProduto)
+    Public Property referenceInfo As ReferenceInfo
+    Public Property taxes As List(Of Tax)
     Public Property taxesNSON As Object
     Public Property Jalnevan_TaxaImposto As Double
     Public Property settlementAmount As Double

@@ -44,7 +44,7 @@ Public Class ModoPgmtoConverter11
 
     End Function
 
-    Public Shared Function DE_GRID_PARA_XML_E_TOTAL(Tabela As DataGridView) As Torvalor.FormaDePgmtDaFacturaresumo
+    Public Shared Function DE_GRID_PARA_XML_E_TOTAL(Tabela As DataGridView) As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         Dim doc_das_formas As New XmlDocument
         doc_das_formas.LoadXml("<FormasdePagamento></FormasdePagamento>")
 
@@ -83,7 +83,7 @@ Public Class ModoPgmtoConverter11
         Next
 
         Dim txt50 = doc_das_formas.InnerXml
-        Dim TTT As New Torvalor.FormaDePgmtDaFacturaresumo
+        Dim TTT As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         TTT.Texto = txt50
         TTT.Valor_Caixa = Vvv
         TTT.Valor_Banco = Vb
@@ -98,7 +98,7 @@ Public Class ModoPgmtoConverter11
     ''' For a zero or negative value the text is "Vazio"; its 5 characters fall under the
     ''' 14-character threshold, so the readers below return nothing for it.
     ''' </summary>
-    Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(Nome_da_Forma50 As String, Codigo_da_Forma50 As String, Conta50 As String, Valor50 As Double) As Torvalor.FormaDePgmtDaFacturaresumo
+    Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(Nome_da_Forma50 As String, Codigo_da_Forma50 As String, Conta50 As String, Valor50 As Double) As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
 
         Dim txt50
 
@@ -118,7 +118,7 @@ Public Class ModoPgmtoConverter11
                     Vp = Valor50
             End Select
 
-            Dim TTT As New Torvalor.FormaDePgmtDaFacturaresumo
+            Dim TTT As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
             TTT.Texto = txt50
             TTT.Valor_Caixa = Vvv
             TTT.Valor_Banco = Vb
@@ -126,7 +126,7 @@ Public Class ModoPgmtoConverter11
             TTT.Valor_Total = Valor50
             Return TTT
         Else
-            Dim TTT As New Torvalor.FormaDePgmtDaFacturaresumo
+            Dim TTT As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
             TTT.Texto = "Vazio"
             TTT.Valor_Caixa = 0
             TTT.Valor_Banco = 0
@@ -138,10 +138,10 @@ Public Class ModoPgmtoConverter11
 
     End Function
 
-    Public Shared Function DE_TEXTO_PARA_LISTA(Forma_em_Texto0 As String) As List(Of Torvalor.ModoPgmtoConverter)
+    Public Shared Function DE_TEXTO_PARA_LISTA(Forma_em_Texto0 As String) As List(Of Torvalor.JalviZa.ModoPgmtoConverter)
 
 
-        Dim lista As New List(Of Torvalor.ModoPgmtoConverter)
+        Dim lista As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
         ' Text of 14 characters or less is treated as holding no payments and never reaches
         ' LoadXml; a Nothing argument throws here.
         If Forma_em_Texto0.Length > 14 Then
@@ -151,7 +151,7 @@ Public Class ModoPgmtoConverter11
             Dim nomeLista As XmlNodeList = doc_das_formas.SelectNodes("/FormasdePagamento/Forma")
             ''For cada nó do NomeLista ... O nó é um objeto que ja contém seu filho Nome e a filha Valor
             For Each no As XmlNode In nomeLista
-                Dim fP As New Torvalor.ModoPgmtoConverter
+                Dim fP As New Torvalor.JalviZa.ModoPgmtoConverter
                 ' Each Forma needs Codigo, Nome and Valor children, or InnerText is read from
                 ' Nothing and throws.
                 fP.CodigoAGT = no("Codigo").InnerText
@@ -174,7 +174,7 @@ Public Class ModoPgmtoConverter11
     ''' </summary>
     Public Shared Function DE_TEXTO_JALNEVAN_PARA_TEXTO_XML_AGT(Forma_em_Texto0 As String, Data_do_Pagamento50 As Date)
 
-        Dim lista As New List(Of Torvalor.ModoPgmtoConverter)
+        Dim lista As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
         Dim texto_formas_AGT = ""
 
         Dim Data_Formatada = Torvalor.Converter.FORMATAR_DATA_AAAA_MM_DD(Data_do_Pagamento50)

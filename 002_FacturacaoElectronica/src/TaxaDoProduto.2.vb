@@ -1,10 +1,9 @@
-Public Class TaxaDoProduto
+Partial Public Class TaxaDoProduto
 
     Public Property taxType_Codigo_Categoria_do_Imposto As String
     Public Property taxCountryRegion_Codigo_Pais_do_Imposto As String
     Public Property taxCode_Codigo_do_Imposto As String
     Public Property taxPercentage_Percentagem_do_Imposto As Double
-    Public Property taxAmount As String
     Public Property taxContribution_Valor_do_Imposto As String
     Public Property taxExemptionCod_Codigo_Motivo_de_Isencao As String
     ''' <summary>

@@ -1,4 +1,4 @@
-Public Class TaxaDoProduto
+Partial Public Class TaxaDoProduto
 
     Public Property taxType As String
     Public Property taxCode As String
