@@ -12,7 +12,7 @@ Namespace Global.System.Data.OleDb
         Public Property CommandText As String
         Public Property CommandType As CommandType = CommandType.Text
         Public Property Connection As OleDbConnection
-        Public Property Transaction As OleDbTransaction
+        Private ReadOnly Transacao As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
@@ -21,7 +21,7 @@ Namespace Global.System.Data.OleDb
         Public Sub New(cmdText As String, connection As OleDbConnection, Optional transaction As OleDbTransaction = Nothing)
             CommandText = cmdText
             Me.Connection = connection
-            Me.Transaction = transaction
+            Transacao = transaction
         End Sub
 
         ''' <summary>Also runs INSERT, UPDATE and DELETE; the reader's RecordsAffected tells how many rows changed.</summary>
@@ -42,7 +42,7 @@ Namespace Global.System.Data.OleDb
             If Connection Is Nothing OrElse Connection.State <> ConnectionState.Open Then Throw New InvalidOperationException("The command needs an open connection.")
             Dim valores As New List(Of Object)
             Dim comando = New SqliteCommand(SqlDoAccess.Traduzir(CommandText, Connection.Ligacao, Parameters, valores), Connection.Ligacao)
-            If Transaction IsNot Nothing Then comando.Transaction = Transaction.Interna
+            If Transacao IsNot Nothing Then comando.Transaction = Transacao.Interna
             For Each valor In valores
                 comando.Parameters.Add(New SqliteParameter With {.Value = valor})
             Next
@@ -63,14 +63,13 @@ Namespace Global.System.Data.OleDb
         Inherits List(Of OleDbParameter)
 
         Public Function AddWithValue(parameterName As String, value As Object) As OleDbParameter
-            Return Add(New OleDbParameter With {.ParameterName = parameterName, .Value = value})
+            Dim parametro As New OleDbParameter With {.ParameterName = parameterName, .Value = value}
+            MyBase.Add(parametro)
+            Return parametro
         End Function
 
         Public Overloads Function Add(parameterName As String, oleDbType As OleDbType) As OleDbParameter
-            Return Add(New OleDbParameter With {.ParameterName = parameterName, .OleDbType = oleDbType})
-        End Function
-
-        Public Overloads Function Add(parametro As OleDbParameter) As OleDbParameter
+            Dim parametro As New OleDbParameter With {.ParameterName = parameterName, .OleDbType = oleDbType}
             MyBase.Add(parametro)
             Return parametro
         End Function

@@ -109,7 +109,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Friend Class OleDbTransaction
-        Implements IDisposable
         Friend ReadOnly Interna As SqliteTransaction
 
         Friend Sub New(interna As SqliteTransaction)
@@ -122,10 +121,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Rollback()
             Interna.Rollback()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Interna.Dispose()
         End Sub
     End Class
 

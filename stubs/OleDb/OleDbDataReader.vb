@@ -5,7 +5,6 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Friend Class OleDbDataReader
-        Implements IDisposable
 
         Private ReadOnly Leitor As SqliteDataReader
         Private ReadOnly Consulta As Boolean
@@ -68,10 +67,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             Leitor.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Leitor.Dispose()
         End Sub
     End Class
 End Namespace

@@ -1,0 +1,3 @@
+-- The administrator of the company that a new checkout starts with (the user and password that
+-- FrmAUTENTICACAO fills in when run from a debug build), added to a database made from jalnevan.sql.
+INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES ('', 'admin', '123', 'Administrador', '', 0, 'Normal', datetime('now', 'localtime'), 4, datetime('now', 'localtime'), '', '', 'admin', '', 'Vazio', 0);
