@@ -1,0 +1,65 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' Issue 8: every form and user control of the parts these tests reference is created, shown and
+' closed without an exception (their resources and fonts load). The parts are found by reflection
+' over the built assemblies beside the tests; a part the tests don't reference is not there.
+Public Class FormsTests
+    Private Shared ReadOnly Partes As String() = {"Eldatix", "Torvalor", "TorvalorJalviZa", "TorvalorACCESS", "FacturacaoElectronica",
+        "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
+        "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
+
+    Private Shared Function Ecras() As IEnumerable(Of Type)
+        Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
+        Return From parte In Partes
+               From ficheiro In {Path.Combine(pasta, parte & ".dll"), Path.Combine(pasta, parte & ".exe")}
+               Where File.Exists(ficheiro)
+               From tipo In Assembly.LoadFrom(ficheiro).GetTypes()
+               Where (GetType(Form).IsAssignableFrom(tipo) OrElse GetType(UserControl).IsAssignableFrom(tipo)) AndAlso
+                     Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
+               Select tipo
+    End Function
+
+    <Fact>
+    Public Sub CadaEcraAbreEFecha()
+        Dim falhas As New List(Of String)
+        Dim erroNoCiclo As Exception = Nothing
+        Dim apanhar As Threading.ThreadExceptionEventHandler = Sub(s, e) erroNoCiclo = e.Exception
+        AddHandler Application.ThreadException, apanhar
+        ' A dialog that a screen opens while it loads is closed, so that its modal loop returns.
+        Dim abertas As New HashSet(Of Form)
+        Using vigia As New Timer With {.Interval = 300}
+            AddHandler vigia.Tick, Sub()
+                                       For Each outra In Application.OpenForms.Cast(Of Form).Where(Function(f) Not abertas.Contains(f)).ToList()
+                                           outra.Close()
+                                       Next
+                                   End Sub
+            vigia.Start()
+            For Each tipo In Ecras()
+                erroNoCiclo = Nothing
+                Try
+                    Using ecra = CType(Activator.CreateInstance(tipo), Control)
+                        Dim janela = TryCast(ecra, Form)
+                        If janela Is Nothing Then
+                            janela = New Form()
+                            janela.Controls.Add(ecra)
+                        End If
+                        abertas.Add(janela)
+                        janela.Show()
+                        Application.DoEvents()
+                        janela.Close()
+                        abertas.Remove(janela)
+                        janela.Dispose()
+                    End Using
+                Catch ex As Exception
+                    erroNoCiclo = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
+                End Try
+                If erroNoCiclo IsNot Nothing Then falhas.Add(tipo.FullName & ": " & erroNoCiclo.GetType().Name & " " & erroNoCiclo.Message)
+            Next
+        End Using
+        RemoveHandler Application.ThreadException, apanhar
+        Assert.True(falhas.Count = 0, String.Join(Environment.NewLine, falhas))
+    End Sub
+End Class
