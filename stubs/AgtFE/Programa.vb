@@ -24,6 +24,7 @@ Module Programa
         Next
         Dim Servidor As New HttpListener
         Servidor.Prefixes.Add("http://127.0.0.1:" & Porta & "/")
+        Servidor.Prefixes.Add("http://localhost:" & Porta & "/")
         Servidor.Start()
         Console.WriteLine("AgtFE em http://127.0.0.1:" & Porta & "/sigt/")
         While True
