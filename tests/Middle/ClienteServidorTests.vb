@@ -6,7 +6,9 @@ Imports Torvalor.ClienteServidor
 Imports Xunit
 
 ' 016: the counter (SalesScreen) asks the program's HTTP server for its lists in JSON, and the
-' server answers from the database through CriaJson, as FrmMonitorFACTURACAO does.
+' server answers from the database through CriaJson, as FrmMonitorFACTURACAO does. Mono's Windows
+' Forms wants one thread at a time, so the tests that show screens share one collection.
+<Collection("Ecras")>
 Public Class ClienteServidorTests
     Private Const Dados As String =
         "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Contribuinte, Telefone1, Endereco, TipoDeContabilidade, Excluido) VALUES ('C01', 'Ana', '5417000001', '923000001', 'Rua 1', 'G', 0);" & vbLf &
