@@ -1,0 +1,37 @@
+Imports System.Reflection
+Imports Torvalor.JalviZa
+Imports Xunit
+
+' 009: the last step of the e-invoicing join wizard (FrmAdrirFE) keeps the company's key pair and
+' marks the company as joined.
+<Collection("Ecras")>
+Public Class AderirFETests
+    <Fact>
+    Public Sub GravarGuardaAsChavesEAdere()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(
+            "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', 'Vazio'), ('ClientePubFE', 'Vazio');" & vbLf &
+            "INSERT INTO tbConfVariveisBoleanas (Nome, Valor) VALUES ('AderiuNaFE', 0);" & vbLf &
+            "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao) VALUES ('FR', 'ANTIGA');")
+        Dim Par = BaseDeTeste.NOVO_PAR_DE_CHAVES()
+        Dim Privada = BaseDeTeste.EM_PEM(Par.Private)
+        Dim Tela As New Torvalor.AGT.FrmAdrirFE
+        Tela.rodapeConexao.Text = St
+        ' The message that the save shows is closed, so that its modal loop returns.
+        Using Vigia As New Timer With {.Interval = 200}
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Tela).ToList()
+                                           Outra.Close()
+                                       Next
+                                   End Sub
+            Vigia.Start()
+            Tela.Show()
+            Tela.Controls.Find("textoChavePrivada", True)(0).Text = Privada
+            Tela.Controls.Find("textoChavePublica", True)(0).Text = BaseDeTeste.EM_PEM(Par.Public)
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Tela.Controls.Find("botaoGravar", True)(0), {EventArgs.Empty})
+        End Using
+
+        Assert.True(Tela.IsDisposed)
+        Assert.Equal(Privada, CStr(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(St, "ClientePrivFE")))
+        Assert.True(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(St, "AderiuNaFE"))
+    End Sub
+End Class
