@@ -148,6 +148,7 @@ Public Class FrmMoedas
         End If
     End Sub
     Private Sub botaoSair_Click(sender As Object, e As EventArgs) Handles botaoSair.Click
+        Me.Close()
     End Sub
     Private Sub botaoEditar_Click(sender As Object, e As EventArgs) Handles botaoEditar.Click
         EDITAR()
