@@ -1,12 +1,11 @@
 ' Stand-in for the ADOX COM library (Microsoft ADO Extensions), which Mono cannot load.
-' Only the member that 012 Ficheiro.vb calls: Catalog.Create, which creates the database file
-' named in Data Source through the OleDb stand-in.
+' Only the member that 012 Ficheiro.vb calls: Catalog.Create, which creates the empty database
+' file named in Data Source (an empty file is an empty SQLite database for the OleDb stand-in).
 Namespace Global.ADOX
     Friend Class Catalog
         Public Sub Create(ConnectionString As String)
-            Using Ligacao As New System.Data.OleDb.OleDbConnection(ConnectionString)
-                Ligacao.Open()
-            End Using
+            Dim Ficheiro = System.Text.RegularExpressions.Regex.Match(ConnectionString, "Data Source=([^;]*)").Groups(1).Value
+            System.IO.File.Create(Ficheiro).Dispose()
         End Sub
     End Class
 End Namespace
