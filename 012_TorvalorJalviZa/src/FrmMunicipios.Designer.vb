@@ -70,7 +70,7 @@ Partial Class FrmMunicipios
     Friend WithEvents botaoGravar As Button
     Friend WithEvents botaoCancelar As Button
     Friend WithEvents rodape As StatusStrip
-    Friend WithEvents rodapeStringDeConexao As ToolStripStatusLabel
-    Friend WithEvents rodapeCodigoProvinciaEmGestao As ToolStripStatusLabel
+    Public WithEvents rodapeStringDeConexao As ToolStripStatusLabel
+    Public WithEvents rodapeCodigoProvinciaEmGestao As ToolStripStatusLabel
     Friend WithEvents rodapeCodigoMunicipio As ToolStripStatusLabel
 End Class
