@@ -146,8 +146,20 @@ Public Class FrmEnviaDocumentoNaFE
     Private Sub selectorMostrarEnviado_CheckedChanged(sender As Object, e As EventArgs) Handles selectorMostrarEnviado.CheckedChanged
         LISTAR_TODAS_VENDAS()
     End Sub
+    ''' <summary>
+    ''' Sends at most 20 documents that have not gone to the portal, each in its own request as the
+    ''' single "Enviar" does, and keeps each reply against its sale.
+    ''' </summary>
     Private Sub IR_PARA_ENVIAR_TODOS_ATE_20()
-
+        Dim Chaveprivada80 As String = MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE
+        Dim Chaveprivada80DoCliente As String = MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE
+        For Each Venda In VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Where(Function(V) V.AccaoNecessaaria = "ENVIAR").Take(20)
+            Dim listadasVendas As New List(Of String) From {Venda.CodigoVendaAGT}
+            Dim StringJson As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa, listadasVendas, Chaveprivada80, Chaveprivada80DoCliente, False, Navegacao.EstamosEmModoDiagnostico)
+            Dim StringfromResposeEnvio As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(StringJson, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
+            VendasAGT.ACTUALIZAR_REQUISICAO_COM_JSON28(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, StringfromResposeEnvio, False)
+        Next
+        LISTAR_TODAS_VENDAS()
     End Sub
     Private Sub botaorecarregar_Click(sender As Object, e As EventArgs) Handles botaorecarregar.Click
         LISTAR_TODAS_VENDAS()

@@ -1,5 +1,5 @@
 Imports Torvalor.ACCESS
-Imports Torvalor.AGT.FicheiroAGT
+Imports FacturacaoElectronica.FicheiroAGT
 Imports Eldatix.Validar
 
 Public Class FrmRequisitoDaFE

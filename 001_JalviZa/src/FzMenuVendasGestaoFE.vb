@@ -256,8 +256,14 @@ Public Class FzMenuVendasGestaoFE
             VER_DETALHES_DO_ESTADO_DO_DOCUMENTO(IdVenda80, jsonError)
         End If
     End Sub
+    ''' <summary>
+    ''' Sends, one by one through ENVIAR_FACTURA, every document that has not gone to the portal.
+    ''' </summary>
     Private Sub ENVIAR_FACTURAS()
-
+        For Each Venda In VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Where(Function(V) V.AccaoNecessaaria = "ENVIAR")
+            ENVIAR_FACTURA(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, False)
+        Next
+        Call LISTAR_TODAS_VENDAS()
     End Sub
     ''' <summary>
     ''' Resends the selected document only when it was already sent and is in state I. Other states
