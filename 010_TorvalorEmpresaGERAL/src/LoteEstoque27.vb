@@ -156,7 +156,7 @@ Public Class LoteEstoque27
         Dim ListaDeCampos1 As String = "L.Existencia, L.Historico, L.DataRegistoDiario, L.LotePadrao, L.CodigoFornecedor, L.NomeLote,"
         Dim ListaDeCampos2 As String = "L.DataCompra, L.PrecoCompraTotal, L.CustoAdicionalTotal, L.CustoAdicionalUnitario,"
         Dim ListaDeCampos3 As String = "L.NumeroDaFactura, L.CustosGeraisTotal, L.CustosDeArmazemTotal, L.UsuarioMesmo"
-        Dim ListaDeCampos4 As String = "tb03LoteProdutos as L, tb03DetalheLoteadoDoItemDeVendaas K"
+        Dim ListaDeCampos4 As String = "tb03LoteProdutos as L, tb03DetalheLoteadoDoItemDeVenda K"
         ' The join condition comes after the single "?", so the one parameter still binds the
         ' product code.
         Dim ListaDeCampos5 As String = " AND L.CodigoLote = K.CodigoLote"
