@@ -121,7 +121,7 @@ Public Class ImprimirExtratoCLIENTE
 
             Dim Extrato10 As New ImprimirExtratoCLIENTE
 
-            Extrato10.NumeroOrdem = Torvalor.JalviZa.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(NumeroOrdem, 3)
+            Extrato10.NumeroOrdem = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(NumeroOrdem, 3)
 
 
             ' The reader indexes below must match the column order in Sql_P10. Adding or moving a
@@ -141,7 +141,7 @@ Public Class ImprimirExtratoCLIENTE
 
             ' CDate parses the stored text with the current culture, so the stored date format
             ' must suit it.
-            Extrato10.DataRegisto = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(CDate(DataRegistoTemp))
+            Extrato10.DataRegisto = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(CDate(DataRegistoTemp))
             Extrato10.DataHoraRegisto = DR10(7)
 
             Extrato10.NomeDeUsuario = DR10(8)
@@ -150,7 +150,7 @@ Public Class ImprimirExtratoCLIENTE
             Extrato10.SaldoFinal = CDbl(DR10(10))
             Extrato10.CodigoDocumento = CStr(DR10(11))
 
-            Extrato10.ValorDoMovimentoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorDoMovimento, False, "AOA", 4)
+            Extrato10.ValorDoMovimentoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorDoMovimento, False, "AOA", 4)
 
             ' This replaces the code read from the row with the one from the customer lookup. The
             ' two are equal, given the WHERE clause.
@@ -193,12 +193,12 @@ Public Class ImprimirExtratoCLIENTE
                 Extrato10.CorDoSaldoInicial = "Red"
             End If
 
-            Extrato10.ValorDebitoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorDebito, False, "AOA", 4)
-            Extrato10.ValorCreditoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorCredito, False, "AOA", 4)
+            Extrato10.ValorDebitoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorDebito, False, "AOA", 4)
+            Extrato10.ValorCreditoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.ValorCredito, False, "AOA", 4)
 
-            Extrato10.SaldoDoMovimentoTexto = SinalTexto + Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoDoMovimento, False, "AOA", 4)
-            Extrato10.SaldoInicialTexto = SinalTexto3 + Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoInicial, False, "AOA", 4)
-            Extrato10.SaldoFinalTexto = SinalTexto2 + Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoFinal, False, "AOA", 4)
+            Extrato10.SaldoDoMovimentoTexto = SinalTexto + Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoDoMovimento, False, "AOA", 4)
+            Extrato10.SaldoInicialTexto = SinalTexto3 + Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoInicial, False, "AOA", 4)
+            Extrato10.SaldoFinalTexto = SinalTexto2 + Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.SaldoFinal, False, "AOA", 4)
 
 
             Extrato10.DescricaoContabil = Extrato10.DescricaoCompleta
@@ -210,9 +210,9 @@ Public Class ImprimirExtratoCLIENTE
             ' A one-day period prints a single date; otherwise the start and end dates are joined
             ' by " à ".
             If DataInicio50 = DataFim50 Then
-                PeriodoDoTexto = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataInicio50)
+                PeriodoDoTexto = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataInicio50)
             Else
-                PeriodoDoTexto = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataInicio50) + " à " + Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataFim50)
+                PeriodoDoTexto = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataInicio50) + " à " + Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataFim50)
             End If
 
             Extrato10.PeriodoDoExtrato = PeriodoDoTexto
@@ -240,11 +240,11 @@ Public Class ImprimirExtratoCLIENTE
             Extrato10.GlobalSaldoFinal = GlobalSaldoFinal10
             Extrato10.GlobalSaldoAnterior = GlobalSaldoAnterior10
 
-            Extrato10.GlobalSaldoAnteriorTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoAnterior, True, "AOA", 4)
-            Extrato10.GlobalDebitoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalDebito, True, "AOA", 4)
-            Extrato10.GlobalCreditoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalCredito, True, "AOA", 4)
-            Extrato10.GlobalSaldoDoPeriodoTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoDoPeriodo, True, "AOA", 4)
-            Extrato10.GlobalSaldoFinalTexto = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoFinal, True, "AOA", 4)
+            Extrato10.GlobalSaldoAnteriorTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoAnterior, True, "AOA", 4)
+            Extrato10.GlobalDebitoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalDebito, True, "AOA", 4)
+            Extrato10.GlobalCreditoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalCredito, True, "AOA", 4)
+            Extrato10.GlobalSaldoDoPeriodoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoDoPeriodo, True, "AOA", 4)
+            Extrato10.GlobalSaldoFinalTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Extrato10.GlobalSaldoFinal, True, "AOA", 4)
 
 
             If Extrato10.GlobalSaldoDoPeriodo > 0.0 Then
@@ -296,7 +296,7 @@ Public Class ImprimirExtratoCLIENTE
 
             Extrato10.NomeEmpresa = UCase(Empresa.Designacao)
             Extrato10.TituloDoRelatorio = "EXTRATO DE CLIENTE"
-            Dim Dia As String = Torvalor.JalviZa.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
+            Dim Dia As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
             Dim Mes20 As String = Torvalor.JalviZa.Soldevan.BUSCAR_NOME_APARTIR_DO_NUMERO(Now.Month)
 
             Extrato10.DataAssinatura = UCase(Empresa.Provincia) + ", AOS " + Dia + " DE " + Mes20 + " DE " + CStr(Now.Year)

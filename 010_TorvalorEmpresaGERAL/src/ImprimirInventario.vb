@@ -89,7 +89,7 @@ Public Class ImprimirInventario
             ' unbroken when unchanged items are hidden.
             Contador90 += 1
             Dim ProdutoNoInventario As New ImprimirInventario(StringDeConexao)
-            ProdutoNoInventario.Numeracao = Torvalor.JalviZa.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador90, 3)
+            ProdutoNoInventario.Numeracao = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador90, 3)
             ProdutoNoInventario.CodigoInventario = Linha.Item(0)
             ProdutoNoInventario.CodigoProduto = Linha.Item(1)
             ProdutoNoInventario.CodigoItemDoInventario = Linha.Item(2)

@@ -35,7 +35,7 @@ Public Class Inventario
     ''' "INV24/..." for a 2024 date.
     ''' </summary>
     Public Function ADICIONAR23(DataRegisto50 As Date, Descricao50 As String, Historico50 As String, Username50 As String) As String
-        Dim NumeroOrdem As Integer = BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03Inventarios", "Numeracao")
+        Dim NumeroOrdem As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03Inventarios", "Numeracao")
         Dim NumeroOrdemComElementoZero = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(NumeroOrdem, 2) 'CRIAR MÁSCARA NO VALOR md ZEROS
         Dim Estado As String = "N"
         Dim casado As Boolean = False

@@ -563,7 +563,7 @@ Public Class LoteEstoque27
     Public Shared Function ACTUALIZAR_ESTATISTICA23(St50 As String, CodigoProduto50 As String) As Boolean
         Dim Existencia_actual As Integer = LoteEstoque27.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(St50, CodigoProduto50)
         Dim Data_expiracao As Date = LoteEstoque27.BUSCAR_DATA_EXPIRACAO_DO_LOTE_MAIS_ANTIGO(St50, CodigoProduto50)
-        Dim ResultadoAbaixoDescrito As Boolean = Produto27.ACTUALIZAR_DATA_DE_EXPIRACAO_E_STOCK(St50, CodigoProduto50, Data_expiracao, Existencia_actual)
+        Dim ResultadoAbaixoDescrito As Boolean = ProdutoLixoLixoLixo.ACTUALIZAR_DATA_DE_EXPIRACAO_E_STOCK(St50, CodigoProduto50, Data_expiracao, Existencia_actual)
         If ResultadoAbaixoDescrito = True Then
             Return True
         Else : Return False

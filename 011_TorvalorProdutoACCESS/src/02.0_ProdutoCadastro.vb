@@ -108,9 +108,9 @@ Public Class ProdutoCadastro
         ' The sentinel "NOVO", in any case, means insert. Any other code updates the row with that
         ' CodigoProduto.
         If UCase(Produto50.CodigoProduto) = "NOVO" Then
-            Dim Numeracao As Integer = Global.Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(StPrincipal50, "tb03Produtos", "Numeracao")
+            Dim Numeracao As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(StPrincipal50, "tb03Produtos", "Numeracao")
             ' The new code is "AAM" followed by Numeracao rendered at the length 7 requested here.
-            Dim NumeroComoTexto As String = Eldatix.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 7)
+            Dim NumeroComoTexto As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 7)
             Dim NovoCodigo As String = "AAM" & NumeroComoTexto
             ' An empty value, "VAZIO" or "NOVO" counts as no barcode, so the new product code is
             ' used instead. The manual code below follows the same rule.

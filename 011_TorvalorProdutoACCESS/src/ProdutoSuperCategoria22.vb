@@ -27,7 +27,7 @@ Public Class ProdutoSuperCategoria22
 
         ' The same number is stored in Numeracao and used to build the text code, so the two
         ' columns stay paired for each row.
-        Dim Codigo_de_produto As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03SuperCategoriaProdutos", "Numeracao")
+        Dim Codigo_de_produto As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03SuperCategoriaProdutos", "Numeracao")
         ' This is a plain "0" prefix, not padding to a fixed width. For example, 7 gives "07" and
         ' 123 gives "0123".
         Dim CODIGO_TIPO_SERVICO As String = "0" & Codigo_de_produto

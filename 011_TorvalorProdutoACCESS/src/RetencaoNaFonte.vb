@@ -161,11 +161,11 @@ Public Class RetencaoNaFonte
     Public Shared Function ADICIONAR(St50 As String, Designacao50 As String, Taxa50 As Integer) As String
 
         ' ID
-        Dim Numeracao As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb100TiposDeRetencoes", "Numeracao")
+        Dim Numeracao As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb100TiposDeRetencoes", "Numeracao")
         Dim CodigoNumerico As String
         ' The new code is "IPU" plus the numbering at length 2. If the helper returns "12", the
         ' code is IPU12.
-        CodigoNumerico = Eldatix.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 2)
+        CodigoNumerico = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 2)
 
         Dim ID As String = "IPU" & CodigoNumerico
 
@@ -557,7 +557,7 @@ Public Class RetencaoNaFonte
         cn.Close()
 
         ' The rate is shown with a "%" suffix and 4 passed as the last formatting argument.
-        Dim ConvertToPercentageValue As String = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(Taxa, True, "%", 4)
+        Dim ConvertToPercentageValue As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(Taxa, True, "%", 4)
         Rodape50.Text = codigo
         LegendaTaxaRetencao50.Text = ConvertToPercentageValue
     End Sub

@@ -1,6 +1,6 @@
 Public Class F02MicroCategoriaN3
     Private Sub LISTAR_SUPER_CATEGORIAS()
-        Dim _super_categoria_ As New Torvalor.Empresas.Lojas.ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
+        Dim _super_categoria_ As New ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
         Dim lista_de_super_categorias_ As New List(Of String)
         lista_de_super_categorias_ = _super_categoria_.LISTAR_NOME_DE_SUPER_CATEGORIA()
 
@@ -12,7 +12,7 @@ Public Class F02MicroCategoriaN3
 
     Private Sub LISTAR_todas_CATEGORIAS()
 
-        Dim _categoria_ As New Torvalor.Empresas.Lojas.CategoriaProdutos22(rodapeStringDeConexao.Text)
+        Dim _categoria_ As New CategoriaProdutos22(rodapeStringDeConexao.Text)
         Dim lista_de_categorias_ As New List(Of String)
         lista_de_categorias_ = _categoria_.LISTAR_NOME_DE_CATEGORIA()
 
@@ -24,7 +24,7 @@ Public Class F02MicroCategoriaN3
 
     Private Sub LISTAR_CATEGORIAS_desta_super_categoria(Codigo_Super_Categoria50 As String)
 
-        Dim _categoria_ As New Torvalor.Empresas.Lojas.CategoriaProdutos22(rodapeStringDeConexao.Text)
+        Dim _categoria_ As New CategoriaProdutos22(rodapeStringDeConexao.Text)
         Dim lista_de_categorias_ As New List(Of String)
         lista_de_categorias_ = _categoria_.LISTAR_NOMES_DE_CATEGORIAS_DESTA_SUPER_CATEGORIA(Codigo_Super_Categoria50)
 
@@ -47,8 +47,8 @@ Public Class F02MicroCategoriaN3
     Private Sub BUSCAR_E_ESCREVER_UMA_CATEGORIA()
         If rodapeCodigoMicroCategoria.Text <> "Novo" Then
 
-            Dim _microcategoriaPARAESCREVER_ As New Empresas.Lojas.ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
-            Dim _microcategoriaPARAPROCURAR_ As New Empresas.Lojas.ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
+            Dim _microcategoriaPARAESCREVER_ As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
+            Dim _microcategoriaPARAPROCURAR_ As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
 
             _microcategoriaPARAPROCURAR_ = _microcategoriaPARAESCREVER_.Busca_uma_Categoria_por_codigo(rodapeCodigoMicroCategoria.Text)
 
@@ -87,7 +87,7 @@ Public Class F02MicroCategoriaN3
                 ' one run on each keystroke may be stale.
                 If EXISTE_DUPLICIDADE() = False Then
 
-                    Dim _gestor_categorias_ As New Empresas.Lojas.ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
+                    Dim _gestor_categorias_ As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
                     Dim copy_Codigo_Categoria_ As String = rodapeCodigoCategoria.Text
                     If textoDesignacao.Text <> "" And textoDesignacao.Text <> " " Then
                         If rodapeCodigoMicroCategoria.Text <> "Novo" Then
@@ -163,8 +163,8 @@ Public Class F02MicroCategoriaN3
     ''' category list. In edit mode it then overwrites these with the stored record.
     ''' </summary>
     Private Sub CONTROLO_GERAL()
-        Dim _categoria_sem_super_categoria_ As New Empresas.Lojas.ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
-        Dim _SUPER_categoria_PARA_ESCREVER_ As New Empresas.Lojas.ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
+        Dim _categoria_sem_super_categoria_ As New ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
+        Dim _SUPER_categoria_PARA_ESCREVER_ As New ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
 
         _SUPER_categoria_PARA_ESCREVER_ = _categoria_sem_super_categoria_.Busca_uma_Categoria("0")
         comboSuperCategoria.Text = _SUPER_categoria_PARA_ESCREVER_.Designacao
@@ -211,7 +211,7 @@ Public Class F02MicroCategoriaN3
     ''' micro category code is passed along with the name.
     ''' </summary>
     Private Function EXISTE_DUPLICIDADE() As Boolean
-        Dim _categoriaN3_ As New Empresas.Lojas.ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
+        Dim _categoriaN3_ As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
         Dim copy_designacao_ As String = textoDesignacao.Text
         Dim copy_Codigo_micro_Categoria_ As String = rodapeCodigoMicroCategoria.Text
         Dim associado_a_uma_categoria_ As Boolean
@@ -264,7 +264,7 @@ Public Class F02MicroCategoriaN3
     ''' category. The code is looked up by display name, so names must map to one code.
     ''' </summary>
     Private Sub comboSuperCategoria_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles comboSuperCategoria.SelectedIndexChanged
-        Dim _super_categoria_ As New Torvalor.Empresas.Lojas.ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
+        Dim _super_categoria_ As New ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
         Dim super_CODIGO_de_Categoria_ As String
         ComboCategorias.Items.Clear()
 
@@ -279,7 +279,7 @@ Public Class F02MicroCategoriaN3
     ''' </summary>
     Private Sub ComboCategorias_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboCategorias.SelectedIndexChanged
 
-        Dim _categoria_n2_ As New Torvalor.Empresas.Lojas.CategoriaProdutos22(rodapeStringDeConexao.Text)
+        Dim _categoria_n2_ As New CategoriaProdutos22(rodapeStringDeConexao.Text)
         Dim CODIGO_de_Categoria_N2 As String
 
         CODIGO_de_Categoria_N2 = _categoria_n2_.BUSCAR_CODIGO_DE_CATEGORIA(ComboCategorias.Text)

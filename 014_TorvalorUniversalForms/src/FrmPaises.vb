@@ -305,7 +305,7 @@ Public Class FrmPaises
     Private Sub IR_PARA_PROVINCIAS_DESTE_PAIS()
         If Me.Tabela.SelectedRows.Count = 1 Then
             Dim CodigoGeral As String = Me.Tabela.SelectedRows(0).Cells(1).Value
-            Dim Provincias As New FrmProvincias
+            Dim Provincias As New FrmProvincias19
             ' FrmProvincias receives the connection and country ID through its status labels.
             ' These must be set before ShowDialog.
             Provincias.rodapeStringDeConexao.Text = Me.rodapeStringDeConexao.Text

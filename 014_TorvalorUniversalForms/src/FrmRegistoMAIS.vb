@@ -122,7 +122,7 @@ Public Class FrmRegistoMAIS
         Dim NifDoCliente As String = rodapeNifDoCliente.Text
 
 
-        Dim resultado As String = LicencaControladorACC.ACTUALIZAR_SERIAL_DE_UM_MODULO(StringDeConexao1, CodigoModulo10, Username20, SerialActualEncriptado80, TempoUltimaChave10, ChavePublica50)
+        Dim resultado As String = LicencaControladorACC.ACTUALIZAR_SERIAL_DE_UM_MODULO(StringDeConexao1, CodigoModulo10, Username20, SerialActualEncriptado80, TempoUltimaChave10, ChavePublica50, Username20)
 
         ' The String result is converted to Boolean, so it must be "True" or "False"; any other
         ' text throws InvalidCastException.

@@ -19,7 +19,7 @@ Public Class ModulosDoSoftware
         Dim Str_SQL As String
         Dim Numeracao As Integer
 
-        Numeracao = Torvalor.UniversalForms.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_Conexao50, "Tb00Modulos", "Numeracao")
+        Numeracao = Buscas.BUSCAR_NOVA_NUMERACAO(String_de_Conexao50, "Tb00Modulos", "Numeracao")
 
         Dim Conexao_X As New OleDbConnection()
         Dim CommandX As New OleDbCommand()

@@ -17,6 +17,27 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("smtp.hostinger.com")> _
+        Public ReadOnly Property ServidorDeEmails() As String
+            Get
+                Return CType(Me("ServidorDeEmails"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("465")> _
+        Public ReadOnly Property PortaServidorEmail() As Integer
+            Get
+                Return CType(Me("PortaServidorEmail"), Integer)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("geral@empresa.example")> _
+        Public ReadOnly Property EmailPadrao() As String
+            Get
+                Return CType(Me("EmailPadrao"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

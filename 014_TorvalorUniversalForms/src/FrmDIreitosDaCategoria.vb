@@ -1,0 +1,86 @@
+''' <summary>
+''' Edits the rights of one profile (rodapeCodigoCategoria): the left list holds the rights of the
+''' chosen module that the profile lacks, the right list the rights it has. Double-click or the
+''' arrow buttons move one right, the double arrows all of them.
+''' </summary>
+Public Class FrmDIreitosDaCategoria
+    Inherits Form
+
+    Public rodapeStringDeConexao As New ToolStripStatusLabel("Vazio")
+    Public rodapeCodigoCategoria As New ToolStripStatusLabel("Vazio")
+    Public rodapeEmTeste As New ToolStripStatusLabel("Vazio")
+    Friend WithEvents comboModulo As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents ListBox1 As New ListBox With {.Dock = DockStyle.Left, .Width = 300}
+    Friend WithEvents ListBox2 As New ListBox With {.Dock = DockStyle.Right, .Width = 300}
+    Friend WithEvents botaoAdicionarUmRegisto As New Button With {.Text = ">", .Dock = DockStyle.Top}
+    Friend WithEvents botaoAdicionarTodosRegistos As New Button With {.Text = ">>", .Dock = DockStyle.Top}
+    Friend WithEvents botaoExcluirUmRegisto As New Button With {.Text = "<", .Dock = DockStyle.Top}
+    Friend WithEvents botaoExcluirTodosRegistos As New Button With {.Text = "<<", .Dock = DockStyle.Top}
+    Private ReadOnly rodape As New StatusStrip
+
+    Public Sub New()
+        Text = "Privilégios da categoria"
+        Size = New Size(720, 460)
+        StartPosition = FormStartPosition.CenterParent
+        Dim Botoes As New Panel With {.Dock = DockStyle.Fill}
+        Botoes.Controls.AddRange(New Control() {botaoExcluirTodosRegistos, botaoExcluirUmRegisto, botaoAdicionarTodosRegistos, botaoAdicionarUmRegisto})
+        rodape.Items.AddRange(New ToolStripItem() {rodapeStringDeConexao, rodapeCodigoCategoria, rodapeEmTeste})
+        Controls.AddRange(New Control() {Botoes, ListBox1, ListBox2, comboModulo, rodape})
+    End Sub
+
+    Private Function CODIGO_DO_MODULO() As String
+        If comboModulo.Text = "" Or UCase(comboModulo.Text) = "TODOS" Then Return "Todos"
+        Return ModulosDoSoftware.BUSCAR_CODIGO_POR_DESIGNACAO1(rodapeStringDeConexao.Text, comboModulo.Text)
+    End Function
+
+    Private Sub CARREGAR_DIREITOS()
+        Dim DireitosDaCategoria As List(Of String) = Torvalor.UniversalForms.DireitosDaCategoria.LISTAR_TODOS_NOMES_DESTE_USUARIO(rodapeStringDeConexao.Text, rodapeCodigoCategoria.Text)
+        ListBox1.Items.Clear()
+        For Each Nome As String In Direitos.LISTAR_TODOS_NOMES(rodapeStringDeConexao.Text, CODIGO_DO_MODULO())
+            If Not DireitosDaCategoria.Contains(Nome) Then ListBox1.Items.Add(Nome)
+        Next
+        ListBox2.Items.Clear()
+        ListBox2.Items.AddRange(DireitosDaCategoria.ToArray)
+    End Sub
+
+    Private Sub FrmDIreitosDaCategoria_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        rodape.Visible = UCase(rodapeEmTeste.Text) = "TRUE"
+        comboModulo.Items.Add("Todos")
+        comboModulo.Items.AddRange(ModulosDoSoftware.LISTAR_TODOS_NOMES(rodapeStringDeConexao.Text).ToArray)
+        comboModulo.SelectedIndex = 0
+    End Sub
+
+    Private Sub comboModulo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboModulo.SelectedIndexChanged
+        CARREGAR_DIREITOS()
+    End Sub
+
+    Private Sub ADICIONAR_UM_PRIVILEGIO() Handles botaoAdicionarUmRegisto.Click, ListBox1.DoubleClick
+        If ListBox1.SelectedItem Is Nothing Then
+            MessageBox.Show("Por favor, seleccione um privilégio!", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+        Dim CodigoDireito As String = Direitos.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, ListBox1.SelectedItem.ToString)
+        DireitosDaCategoria.ADICIONAR23(rodapeStringDeConexao.Text, CodigoDireito, rodapeCodigoCategoria.Text)
+        CARREGAR_DIREITOS()
+    End Sub
+
+    Private Sub botaoAdicionarTodosRegistos_Click(sender As Object, e As EventArgs) Handles botaoAdicionarTodosRegistos.Click
+        DireitosDaCategoria.ADICIONAR_TODOS(rodapeStringDeConexao.Text, rodapeCodigoCategoria.Text)
+        CARREGAR_DIREITOS()
+    End Sub
+
+    Private Sub EXCLUIR_UM_PRIVILEGIO() Handles botaoExcluirUmRegisto.Click, ListBox2.DoubleClick
+        If ListBox2.SelectedItem Is Nothing Then
+            MessageBox.Show("Por favor, seleccione um privilégio!", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+        Dim CodigoDireito As String = Direitos.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, ListBox2.SelectedItem.ToString)
+        DireitosDaCategoria.EXCLUIR_PRIVILEGIO_DO_USUARIO(rodapeStringDeConexao.Text, CodigoDireito, rodapeCodigoCategoria.Text)
+        CARREGAR_DIREITOS()
+    End Sub
+
+    Private Sub botaoExcluirTodosRegistos_Click(sender As Object, e As EventArgs) Handles botaoExcluirTodosRegistos.Click
+        DireitosDaCategoria.EXCLUIR_PRIVILEGIO_DO_USUARIO(rodapeStringDeConexao.Text, "Todos", rodapeCodigoCategoria.Text)
+        CARREGAR_DIREITOS()
+    End Sub
+End Class
