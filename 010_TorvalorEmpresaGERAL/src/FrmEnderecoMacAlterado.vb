@@ -5,9 +5,10 @@ Public Class FrmEnderecoMacAlterado
     End Sub
 
     ''' <summary>
-    ''' Closing this warning by any route ends the whole application.
+    ''' Closing this warning by any route ends the whole application. Mono raises FormClosing again
+    ''' from inside Application.Exit, so that second call is not passed on.
     ''' </summary>
     Private Sub FrmEnderecoMacAlterado_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 End Class
