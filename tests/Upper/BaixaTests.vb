@@ -1,0 +1,30 @@
+Imports Torvalor.EmpresaGERAL
+Imports Xunit
+
+' 010: a write-off takes the quantity out of the product's batches, oldest first under FIFO,
+' records each reduction as a write-off, and updates the product's stock.
+Public Class BaixaTests
+    Private Const Produto As String =
+        "INSERT INTO tb03Produtos (CodigoProduto, Designacao, MetodoCusteio, EstoqueActual) VALUES ('P01', 'Caderno', 'FIFO', 12);" & vbLf &
+        "INSERT INTO tb03LoteProdutos (Numeracao, CodigoLote, CodigoProduto, PrecoCompraUnitario, CustoAdicionalUnitario, QuantidadeInicial, Existencia, DataRegistoDiario, DataCompra, DataExpiracao, LotePadrao, NomeLote) VALUES " &
+        "(1, 'Lt01', 'P01', 50, 0, 4, 4, '2026-01-05 00:00:00', '2026-01-05 00:00:00', '2028-01-01 00:00:00', 'Não', 'Lote 1'), " &
+        "(2, 'Lt02', 'P01', 60, 0, 8, 8, '2026-02-05 00:00:00', '2026-02-05 00:00:00', '2028-06-01 00:00:00', 'Não', 'Lote 2');"
+
+    <Fact>
+    Public Sub ABaixaTiraDosLotesMaisAntigosPrimeiro()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto)
+        Using Ecra As New FrmDarBaixa
+            Ecra.rodapeIdProduto.Text = "P01"
+            Ecra.rodapeExistencia.Text = "12"
+            Ecra.rodapeCaminho.Text = St
+            Ecra.Show()
+            Ecra.Controls.Find("textoQuantidade", True).Single().Text = "6"
+            Ecra.Controls.Find("textoMotivo", True).Single().Text = "Caixa molhada"
+            Ecras.CLICAR(Ecra, "botaoNovo")
+        End Using
+
+        Assert.Equal("Lt01|0" & vbLf & "Lt02|6", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
+        Assert.Equal("Lt01|4|1" & vbLf & "Lt02|2|1", Ecras.LER(St, "SELECT CodigoLote, CAST(Descontado AS INT), EhBaixa FROM tb03LoteHistorico ORDER BY CodigoLote"))
+        Assert.Equal("6", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
+    End Sub
+End Class

@@ -1,0 +1,38 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' Windows Forms screens are driven from one thread at a time: run the test classes one after another.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+' Helpers of the tests of parts 010, 014 and 011: a screen driven as a user drives it, and reads of
+' the test database.
+Public Module Ecras
+    ''' <summary>
+    ''' Clicks the named control of the screen; the message boxes that the click opens are closed
+    ''' as soon as they show, so that their modal loops return.
+    ''' </summary>
+    Public Sub CLICAR(Ecra As Form, NomeDoControlo As String)
+        Dim Abertas As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
+        Using Vigia As New Timer With {.Interval = 100}
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) Not Abertas.Contains(f)).ToList()
+                                           Dialogo.Close()
+                                       Next
+                                   End Sub
+            Vigia.Start()
+            Dim Controlo = Ecra.Controls.Find(NomeDoControlo, True).Single()
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Controlo, {EventArgs.Empty})
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' What sqlite3 prints for the query on the test database: one line a row, columns split by "|".
+    ''' </summary>
+    Public Function LER(St50 As String, Sql50 As String) As String
+        Dim Ficheiro = Text.RegularExpressions.Regex.Match(St50, "Data Source='([^']*)'").Groups(1).Value
+        Dim Processo = Process.Start(New ProcessStartInfo("sqlite3", """" & Ficheiro & """ """ & Sql50 & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Saida = Processo.StandardOutput.ReadToEnd()
+        Processo.WaitForExit()
+        Return Saida.Trim()
+    End Function
+End Module
