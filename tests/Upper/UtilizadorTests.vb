@@ -1,0 +1,20 @@
+Imports Torvalor.UniversalForms
+Imports Xunit
+
+' 014: saving a new user (FrmUtilizadores "Gravar") stores the user under the chosen profile and
+' gives the user every right of that profile.
+Public Class UtilizadorTests
+    Private Const Perfil As String =
+        "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Numeracao) VALUES ('02', 'Caixa', 2);" & vbLf &
+        "INSERT INTO Tb00Direitos (CodigoDireito, Designacao, CodigoModulo, Numeracao) VALUES ('D1', 'Vender', 'VD', 1), ('D2', 'Anular venda', 'VD', 2), ('D3', 'Gerir utilizadores', 'AD', 3);" & vbLf &
+        "INSERT INTO Tb00DireitosDaCategoria (Numeracao, CodigoTipoUtilizador, CodigoDireito, CodigoDireitoDaCategoria) VALUES (1, '02', 'D1', '01'), (2, '02', 'D2', '02');"
+
+    <Fact>
+    Public Sub NovoUtilizadorFicaComOsDireitosDoPerfil()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Perfil)
+        Assert.True(Utilizador.ADICIONAR(St, "02", "ana", "Segredo1", "Ana Silva", "F", "ana@empresa.example", "923000000", "Ana", "Sra."))
+
+        Assert.Equal("02|Ana Silva|Segredo1", Ecras.LER(St, "SELECT CodigoTipoUtilizador, NomeCompleto, PalavraPasse FROM Tb00Utilizadores WHERE NomeDeUsuario = 'ana'"))
+        Assert.Equal("D1|Vender" & vbLf & "D2|Anular venda", Ecras.LER(St, "SELECT CodigoDireito, Designacao FROM Tb00DireitosDoUsuario WHERE NomeDeUsuario = 'ana' ORDER BY CodigoDireito"))
+    End Sub
+End Class
