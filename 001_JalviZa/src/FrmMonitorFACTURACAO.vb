@@ -437,12 +437,12 @@ Public Class FrmMonitorFACTURACAO
         Dim ReduzirStock As Boolean = True
         Dim SalvarAlterações As Boolean = True
         Dim UsernameLogado16 As String = Navegacao.UsernameLogado
-        Dim ITEMDEtALHESLOTEAMENTO As New List(Of ItemDetalhe)
+        Dim ITEMDEtALHESLOTEAMENTO As New List(Of Torvalor.EmpresaGERAL.ItemDetalhe)
         Dim CMVDestaVenda As Double = 0
         ITEMDEtALHESLOTEAMENTO = _Estoq.REDUZIR_PRODUTOS_NO_STOCK(Navegacao.BUSCAR_STRING_DE_CONEXAO(), TipoItem, IdTipoDoc50, ObjLIVRE.CodigoProduto, CInt(ObjLIVRE.Quantidade), UsernameLogado16, TipoDeRetirada, SalvarAlterações, ReduzirStock)
 
 
-        Dim _CMVcalculado As New LoteamentoCALC(ITEMDEtALHESLOTEAMENTO)
+        Dim _CMVcalculado As New Torvalor.EmpresaGERAL.LoteamentoCALC(ITEMDEtALHESLOTEAMENTO)
         CMVDestaVenda = _CMVcalculado.CMV
         Dim ErroAdicionarArtigov As String = "Vazio"
 
@@ -467,7 +467,7 @@ Public Class FrmMonitorFACTURACAO
     End Function
 
     Private Sub PREPARAR_AMBIENTE()
-        Dim IP As String = Eldatix.Hardware.OBTER_IP_LOCAL()
+        Dim IP As String = Torvalor.JalviZa.Hardware.OBTER_IP_LOCAL()
 
         legendaEnderecoIP.Text = IP
     End Sub

@@ -505,7 +505,7 @@ Public Class FrmPainelCONTROLO
 
         ' Aderir opens the producer-key form. Key management below opens a different form with
         ' rodapeEhNovaAdesao set.
-        Dim painel As New FacturacaoElectronica.FrmConfigChavePRODUTOR
+        Dim painel As New Torvalor.AGT.FrmConfigChavePRODUTOR
         painel.rodapeConexao.Text = BUSCAR_STRING_DE_CONEXAO()
         painel.legendaCaminhoDaLogo.Text = CaminhoCompletoLogoAGT80
         painel.ShowDialog()

@@ -1,5 +1,6 @@
 Imports Torvalor.ACCESS
 Imports FacturacaoElectronica.FicheiroAGT
+Imports Torvalor.JalviZa.Ficheiro
 Imports Eldatix.Validar
 
 Public Class FrmRequisitoDaFE
@@ -18,12 +19,12 @@ Public Class FrmRequisitoDaFE
         listaDeErros.Items.Clear()
 
         'Requisito1: Chave Privada da Aplicação
-        Dim tttt As String = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE")
+        Dim tttt As String = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE")
         Dim EstaNoFormatoPEM1 As Boolean = ESTA_NO_FORMATO_PEM(tttt)
 
 
         'Requisito2: Chave Privada da Empresa
-        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE"))
+        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "ClientePrivFE"))
 
         'Requisito3: Logo da AGT
         Dim tem_logo_da_agt = VERIFICAR_SE_UM_FICHEIRO_EXISTE(CaminhoCompletoLogoAGT80)
@@ -74,10 +75,10 @@ Public Class FrmRequisitoDaFE
     End Sub
 
     Private Sub botaoActualizarChavesDoProdutor_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles botaoActualizarChavesDoProdutor.LinkClicked
-        ' Saves the text of the hidden boxes, which is set from the form's resources. Requirements
-        ' 1 and 2 read back "MinhaFE".
-        Torvalor.GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
-        Torvalor.GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
+        ' Saves the text of the hidden boxes, which is set from the form's resources. Requirement
+        ' 1 reads back "MinhaFE".
+        ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
+        ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
 
         ' Checks again so the saved keys are validated at once.
         LISTAR_REQUISITOS()
