@@ -23,18 +23,23 @@ Namespace Global.System.Data.OleDb
 
         Default Public ReadOnly Property Item(i As Integer) As Object
             Get
+                If Not NaLinha Then Throw New InvalidOperationException("No data exists for the row/column.")
                 Return Leitor.GetValue(i)
             End Get
         End Property
 
         Default Public ReadOnly Property Item(nome As String) As Object
             Get
+                If Not NaLinha Then Throw New InvalidOperationException("No data exists for the row/column.")
                 Return Leitor.GetValue(Leitor.GetOrdinal(nome))
             End Get
         End Property
 
+        Private NaLinha As Boolean
+
         Public Function Read() As Boolean
-            Return Leitor.Read()
+            NaLinha = Leitor.Read()
+            Return NaLinha
         End Function
 
         Public Function GetValue(i As Integer) As Object
