@@ -4,12 +4,23 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ' Issue 8: every form and user control of the parts these tests reference is created, shown and
-' closed without an exception (their resources and fonts load). The parts are found by reflection
-' over the built assemblies beside the tests; a part the tests don't reference is not there.
+' closed without an exception (their resources and fonts load), on a database made from the shipped
+' schema. The parts are found by reflection over the built assemblies beside the tests; a part the
+' tests don't reference is not there.
 Public Class FormsTests
     Private Shared ReadOnly Partes As String() = {"Eldatix", "Torvalor", "TorvalorJalviZa", "TorvalorACCESS", "FacturacaoElectronica",
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
         "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
+
+    ' What the program's callers hand a screen in its hidden footer labels before it loads, beside the
+    ' connection, and the rows that it then reads.
+    Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
+        {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
+        {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}}}
+    Private Const Registos = "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
+        "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, " &
+        "TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES " &
+        "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);"
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -24,6 +35,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub CadaEcraAbreEFecha()
+        Dim conexao = CRIAR_BASE_DE_DADOS(Registos)
         Dim falhas As New List(Of String)
         Dim erroNoCiclo As Exception = Nothing
         Dim apanhar As Threading.ThreadExceptionEventHandler = Sub(s, e) erroNoCiclo = e.Exception
@@ -41,6 +53,12 @@ Public Class FormsTests
                 erroNoCiclo = Nothing
                 Try
                     Using ecra = CType(Activator.CreateInstance(tipo), Control)
+                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao}
+                        If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
+                        For i = 0 To rotulos.Count - 1 Step 2
+                            Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                            If rotulo IsNot Nothing Then rotulo.PropertyType.GetProperty("Text").SetValue(rotulo.GetValue(ecra), rotulos(i + 1))
+                        Next
                         Dim janela = TryCast(ecra, Form)
                         If janela Is Nothing Then
                             janela = New Form()
