@@ -1,0 +1,52 @@
+Imports System.Globalization
+Imports System.Threading
+Imports Xunit
+
+' The data jobs, through the program's own data classes, on databases made from the shipped schemas
+' and opened through the OleDb stand-in, in the culture the program was written for.
+Public Class BaseDeDadosTests
+    Implements IDisposable
+
+    Private ReadOnly Anterior As CultureInfo = CulturaDoPrograma()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = Anterior
+    End Sub
+
+    ' 012 MultiEmpresa: a company written with today's date as dd/MM/yyyy text and "True" in the SQL,
+    ' numbered after the company that agconfig ships with, and read back by the company list.
+    <Fact>
+    Public Sub EmpresaGravadaELidaComADataDeHoje()
+        Dim conexao = NovaBase("agconfig.sql")
+        Assert.True(Torvalor.JalviZa.MultiEmpresa.GRAVAR_REGISTO(conexao, False, "NOVO", "Loja do Bairro", "5417000123"))
+        Dim loja = Torvalor.JalviZa.MultiEmpresa.LISTAR(conexao).Single(Function(e) e.NomeEmpresa = "Loja do Bairro")
+        Assert.Equal("AAM02", loja.CodigoEmpresa)
+        Assert.Equal("5417000123", loja.CaminhoWindows)
+        Assert.Equal(Date.Today, loja.DataRegisto)
+        Assert.True(loja.EstaActivada)
+        Assert.False(loja.EhPadrao)
+        Assert.Equal(Date.Today.ToString("yyyy-MM-dd") & " 00:00:00", Executar(conexao, "SELECT CAST(DataRegisto AS TEXT) FROM tbEmpresas WHERE NIF = ?", "5417000123"))
+    End Sub
+
+    ' 008 TabelaDoBanco fills a column with a default value written with a decimal comma: it is kept as
+    ' a number. (Read beside the program: the program's reader shows a message box when it fails.)
+    <Fact>
+    Public Sub ValorComVirgulaGuardadoComoNumero()
+        Dim conexao = NovaBase("jalnevan.sql")
+        Executar(conexao, "INSERT INTO tb00PreferenciasGerais (Nome, Valor) VALUES (?, ?)", "MargemDeLucro", 0)
+        Assert.True(Torvalor.TabelaDoBanco.ACTUALIZAR_UM_ATRIBUTO(conexao, "tb00PreferenciasGerais", "Valor", "D", CStr(1234.5)))
+        Assert.Equal(1234.5, Executar(conexao, "SELECT Valor FROM tb00PreferenciasGerais WHERE Nome = ?", "MargemDeLucro"))
+    End Sub
+
+    ' 012 ProcuradorDePreferencias: the reading leaves its reader open, the UPDATE binds value and name
+    ' by position, and its result is whether RecordsAffected counted a row.
+    <Fact>
+    Public Sub PreferenciaActualizadaComOLeitorAberto()
+        Dim conexao = NovaBase("jalnevan.sql")
+        Executar(conexao, "INSERT INTO tb00PreferenciasGerais (Nome, Valor) VALUES (?, ?)", "TaxaDeCambio", 1.5)
+        Assert.Equal(1.5, Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_DOUBLE(conexao, "TaxaDeCambio"))
+        Assert.True(Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_double(conexao, "TaxaDeCambio", 2.25))
+        Assert.False(Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_double(conexao, "NaoExiste", 3))
+        Assert.Equal(2.25, Executar(conexao, "SELECT Valor FROM tb00PreferenciasGerais WHERE Nome = ?", "TaxaDeCambio"))
+    End Sub
+End Class
