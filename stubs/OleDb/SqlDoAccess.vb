@@ -97,6 +97,7 @@ Namespace Global.System.Data.OleDb
             End Select
             If TypeOf valor Is Boolean Then Return If(CBool(valor), 1, 0)
             If TypeOf valor Is Date Then Return CDate(valor).ToString(FormatoData, CultureInfo.InvariantCulture)
+            If TypeOf valor Is Decimal Then Return CDbl(valor)
             Return valor
         End Function
 
