@@ -17,7 +17,7 @@ Public Class BaseDeDadosTests
     ' numbered after the company that agconfig ships with, and read back by the company list.
     <Fact>
     Public Sub EmpresaGravadaELidaComADataDeHoje()
-        Dim conexao = NovaBase("agconfig.sql")
+        Dim conexao = CRIAR_BASE_DE_DADOS("", "agconfig.sql")
         Assert.True(Torvalor.JalviZa.MultiEmpresa.GRAVAR_REGISTO(conexao, False, "NOVO", "Loja do Bairro", "5417000123"))
         Dim loja = Torvalor.JalviZa.MultiEmpresa.LISTAR(conexao).Single(Function(e) e.NomeEmpresa = "Loja do Bairro")
         Assert.Equal("AAM02", loja.CodigoEmpresa)
@@ -32,7 +32,7 @@ Public Class BaseDeDadosTests
     ' a number. (Read beside the program: the program's reader shows a message box when it fails.)
     <Fact>
     Public Sub ValorComVirgulaGuardadoComoNumero()
-        Dim conexao = NovaBase("jalnevan.sql")
+        Dim conexao = CRIAR_BASE_DE_DADOS("")
         Executar(conexao, "INSERT INTO tb00PreferenciasGerais (Nome, Valor) VALUES (?, ?)", "MargemDeLucro", 0)
         Assert.True(Torvalor.TabelaDoBanco.ACTUALIZAR_UM_ATRIBUTO(conexao, "tb00PreferenciasGerais", "Valor", "D", CStr(1234.5)))
         Assert.Equal(1234.5, Executar(conexao, "SELECT Valor FROM tb00PreferenciasGerais WHERE Nome = ?", "MargemDeLucro"))
@@ -42,7 +42,7 @@ Public Class BaseDeDadosTests
     ' by position, and its result is whether RecordsAffected counted a row.
     <Fact>
     Public Sub PreferenciaActualizadaComOLeitorAberto()
-        Dim conexao = NovaBase("jalnevan.sql")
+        Dim conexao = CRIAR_BASE_DE_DADOS("")
         Executar(conexao, "INSERT INTO tb00PreferenciasGerais (Nome, Valor) VALUES (?, ?)", "TaxaDeCambio", 1.5)
         Assert.Equal(1.5, Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_DOUBLE(conexao, "TaxaDeCambio"))
         Assert.True(Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_double(conexao, "TaxaDeCambio", 2.25))
