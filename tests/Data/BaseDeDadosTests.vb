@@ -49,4 +49,21 @@ Public Class BaseDeDadosTests
         Assert.False(Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_double(conexao, "NaoExiste", 3))
         Assert.Equal(2.25, Executar(conexao, "SELECT Valor FROM tb00PreferenciasGerais WHERE Nome = ?", "TaxaDeCambio"))
     End Sub
+
+    ' 007 ImprimirVendasDoCAIXA: the sales of a period, chosen with Access #MM/dd/yyyy# dates made from
+    ' the dd/MM/yyyy dates that the report screen gives.
+    <Fact>
+    Public Sub VendasDoPeriodo()
+        Dim conexao = CRIAR_BASE_DE_DADOS("")
+        Executar(conexao, "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                 "Loja", "5417000123", "Luanda", "Gerente", "Rua 1", "loja@example.com", "", "923000000", "", "Luanda", "", "")
+        Executar(conexao, "INSERT INTO Tb00Utilizadores (NomeDeUsuario, NomeCompleto, Genero, EmailDoUsuario, TelefoneDoUsuario) VALUES (?, ?, ?, ?, ?)", "admin", "Administrador", "M", "", "")
+        For Each venda In {({"Antes", "2024-02-29 00:00:00"}), ({"Primeiro dia", "2024-03-01 00:00:00"}), ({"Ultimo dia", "2024-03-31 00:00:00"}), ({"Depois", "2024-04-01 00:00:00"})}
+            Executar(conexao, "INSERT INTO tb03VendasMercadoria (CodigoVenda, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco, DescontoComercial, DescontoFinanceiro, ImpostoDeConsumo, EstadoDoDocumento, ValorAdiantado, TipoDeEmissao, CodigoDoDocumentoNoSaft) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+                     venda(0), venda(0), 1000, venda(1), "admin", 0, 1140, 0, 0, 0, 140, "N", 0, "FT", "FT " & venda(0))
+        Next
+        Dim lista = Torvalor.RenletecRelatorios.ImprimirVendasDoCAIXA.CRIAR_LISTA(conexao, "FT", "admin", "01/03/2024", "31/03/2024", "", "Todos")
+        Assert.Equal({"Ultimo dia", "Primeiro dia"}, lista.Select(Function(l) l.NomeCliente))
+        Assert.Equal("31-03-2024", lista(0).DataRegisto)
+    End Sub
 End Class
