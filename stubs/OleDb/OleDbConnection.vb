@@ -27,7 +27,8 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             Dim m = Regex.Match(If(ConnectionString, ""), "Data Source\s*=\s*(?:'([^']*)'|""([^""]*)""|([^;]*))", RegexOptions.IgnoreCase)
             Dim ficheiro = (m.Groups(1).Value & m.Groups(2).Value & m.Groups(3).Value).Trim()
-            If ficheiro = "" OrElse Not File.Exists(ficheiro) Then Throw New FileNotFoundException("Could not find file '" & ficheiro & "'.", ficheiro)
+            If ficheiro = "" Then Throw New InvalidOperationException("The ConnectionString property has not been initialized.")
+            If Not File.Exists(ficheiro) Then Throw New FileNotFoundException("Could not find file '" & ficheiro & "'.", ficheiro)
             Ligacao = LigacaoPartilhada(Path.GetFullPath(ficheiro))
             _State = ConnectionState.Open
         End Sub
