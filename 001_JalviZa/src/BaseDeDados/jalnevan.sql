@@ -62,7 +62,7 @@ CREATE TABLE tb03VendasMercadoria (AcordosXML TEXT, AgtCodigoRequisicaoNaFE TEXT
 CREATE TABLE tb05Diario (AnoFiscal INT, DataRegistoDiario DATETIME, Designacao TEXT, Username TEXT, UsernameTurnoUmAbertura TEXT, UsernameTurnoUmFecho TEXT, UsuarioMesmo TEXT);
 CREATE TABLE tb05DiarioAdjunto (DataRegistoDiario DATETIME);
 CREATE TABLE tb07CategoriaServicos (CodigoCategoriaServico TEXT, Designacao TEXT);
-CREATE TABLE tb08KilapiDado (CodigoCliente TEXT, CodigoDocumentoAGT TEXT, CodigoFornecedor TEXT, CodigoKilapiDado TEXT, CodigoVendaOuPS TEXT, ValorResidual DOUBLE);
+CREATE TABLE tb08KilapiDado (CodigoCliente TEXT, CodigoDocumentoAGT TEXT, CodigoFornecedor TEXT, CodigoKilapiDado TEXT, CodigoVendaOuPS TEXT, ValorKilapi DOUBLE, ValorResidual DOUBLE);
 CREATE TABLE tb08KilapiDadoPgmto (CodigoCaeNata TEXT, CodigoCliente TEXT, CodigoDocumentoAGT TEXT, CodigoKilapiDado TEXT, CodigoKilapiDadoPgmto TEXT, CodigoReciboAGT TEXT, CodigoReciboSige TEXT, CodigoVendaOuPS TEXT, DataRegistoDiario DATETIME, DescontoDaPrestacao DOUBLE, MotivoDaAnulacao TEXT, NumeroDaPrestacao INT, RegistoAnulado YESNO DEFAULT 0, UsernameRecebe TEXT, ValorDaPrestacao DOUBLE);
 CREATE TABLE tb08KilapiRecebido (AnoEconomico INT, Anulado YESNO DEFAULT 0, CodigoCaixaIndividual TEXT, Codigocategoria TEXT, CodigoDocumentoAGT TEXT, CodigoFornecedor TEXT, CodigoKilapiRecebido TEXT, CodigoVendaOuPS TEXT, DataRegistoDiario DATETIME, Historico TEXT, MotivoDaAnulacao TEXT, Numeracao INT, NumeroDaPrestacao INT, PrazoEmDias INT, TaxaJuros DOUBLE, Username TEXT, UsuarioMesmo TEXT, ValorKilapi DOUBLE, ValorResidual DOUBLE);
 CREATE TABLE tb100ActEncoAGT (CodigoDaActividadeEconomica TEXT, Designacao TEXT, Excluido YESNO DEFAULT 0);
