@@ -8,13 +8,14 @@ Imports Org.BouncyCastle.Security
 ' and RSA key pairs in PEM.
 Public Module BaseDeTeste
     ''' <summary>
-    ''' Runs the schema and then Dados50 through sqlite3 and returns the OleDb connection string.
+    ''' Runs the schema (jalnevan's unless another is named) and then Dados50 through sqlite3 and
+    ''' returns the OleDb connection string.
     ''' </summary>
-    Public Function CRIAR_BASE_DE_DADOS(Dados50 As String) As String
+    Public Function CRIAR_BASE_DE_DADOS(Dados50 As String, Optional Esquema50 As String = "jalnevan.sql") As String
         Dim Pasta = Path.Combine(Path.GetTempPath, Path.GetRandomFileName)
         Directory.CreateDirectory(Pasta)
-        Dim Ficheiro = Path.Combine(Pasta, "jalnevan.accdb")
-        Dim Esquema = File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "jalnevan.sql"))
+        Dim Ficheiro = Path.Combine(Pasta, Path.ChangeExtension(Esquema50, "accdb"))
+        Dim Esquema = File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), Esquema50))
         Dim Processo = Process.Start(New ProcessStartInfo("sqlite3", """" & Ficheiro & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
         Processo.StandardInput.Write(Esquema & vbLf & Dados50)
         Processo.StandardInput.Close()
