@@ -123,7 +123,7 @@ Public Class MeuRecibo
 
         ' The payment table comes from the QuadroDePagamentosJSON column, not from
         ' FormasDePagamento.
-        Dim Pagamentos As New FacturaPagamentos(QuadroDePagamentosJSON)
+        Dim Pagamentos As New FacturaPagamentosDepreciado(QuadroDePagamentosJSON)
 
         QuadroFormaPagamentoNumero = Pagamentos.Numeracao
         QuadroFormaPagamentoCodigo = Pagamentos.CodigoFormaPagamento
@@ -137,7 +137,7 @@ Public Class MeuRecibo
         FacturaInfoGeralTitulos = ""
         FacturaInfoGeralValores = ""
         ' DataRegistoDiario is passed as both date arguments.
-        FacturaInfoGeralTudo    = AjudaRelatorio.CRIAR_INFORMACAO_GERAL(DataRegistoDiario, DataRegistoDiario, "AOA", Empresa50.NomeFuncionario)
+        FacturaInfoGeralTudo    = AjudaRelatorio.CRIAR_INFORMACAO_GERAL(TipoDeEmissao, DataRegistoDiario, DataRegistoDiario, "AOA", Empresa50.NomeFuncionario, "Vazio")
 
         ' This runs after the first connection is closed and opens its own connection.
         Lista_de_Itens = LISTAR_FACTURAS_DESTE_RECIBO(St50, CodigoRecibo50)

@@ -258,7 +258,7 @@ Public Class MinhaVenda
         Me.QuadroIvaValores = QuadroDeIVA.ValorIva
 
         'Parte que vai abrir o quadro das formas de pagamento
-        Dim QuadroFormasDePagamento As New FacturaPagamentos(QuadroDePagamentosJSON)
+        Dim QuadroFormasDePagamento As New FacturaPagamentosDepreciado(QuadroDePagamentosJSON)
 
         Me.QuadroFormaPagamentoNumero = QuadroFormasDePagamento.Numeracao
         Me.QuadroFormaPagamentoCodigo = QuadroFormasDePagamento.CodigoFormaPagamento
@@ -327,7 +327,7 @@ Public Class MinhaVenda
         ' FacturaInfoGeralTudo.
         Me.FacturaInfoGeralTitulos = ""
         Me.FacturaInfoGeralValores = ""
-        Me.FacturaInfoGeralTudo = AjudaRelatorio.CRIAR_INFORMACAO_GERAL(DataDeRegistoOriginal, DataMaximaParaPagarAPrestacao, "AOA", Empresa50.NomeFuncionario)
+        Me.FacturaInfoGeralTudo = AjudaRelatorio.CRIAR_INFORMACAO_GERAL(Me.TipoDeEmissao, DataDeRegistoOriginal, DataMaximaParaPagarAPrestacao, "AOA", Empresa50.NomeFuncionario, Me.AgtCodigoRequisicaoNaFE)
 
         'Parte para juntar as duas observações 
         Me.ObservacaTotal = ""
