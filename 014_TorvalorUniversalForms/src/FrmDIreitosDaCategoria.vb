@@ -54,12 +54,20 @@ Public Class FrmDIreitosDaCategoria
         CARREGAR_DIREITOS()
     End Sub
 
-    Private Sub ADICIONAR_UM_PRIVILEGIO() Handles botaoAdicionarUmRegisto.Click, ListBox1.DoubleClick
-        If ListBox1.SelectedItem Is Nothing Then
+    ''' <summary>
+    ''' The code of the right selected in the list, or Nothing after asking for a selection.
+    ''' </summary>
+    Private Function CODIGO_DO_SELECCIONADO(Lista50 As ListBox) As String
+        If Lista50.SelectedItem Is Nothing Then
             MessageBox.Show("Por favor, seleccione um privilégio!", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return
+            Return Nothing
         End If
-        Dim CodigoDireito As String = Direitos.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, ListBox1.SelectedItem.ToString)
+        Return Direitos.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, Lista50.SelectedItem.ToString)
+    End Function
+
+    Private Sub ADICIONAR_UM_PRIVILEGIO() Handles botaoAdicionarUmRegisto.Click, ListBox1.DoubleClick
+        Dim CodigoDireito As String = CODIGO_DO_SELECCIONADO(ListBox1)
+        If CodigoDireito Is Nothing Then Return
         DireitosDaCategoria.ADICIONAR23(rodapeStringDeConexao.Text, CodigoDireito, rodapeCodigoCategoria.Text)
         CARREGAR_DIREITOS()
     End Sub
@@ -70,11 +78,8 @@ Public Class FrmDIreitosDaCategoria
     End Sub
 
     Private Sub EXCLUIR_UM_PRIVILEGIO() Handles botaoExcluirUmRegisto.Click, ListBox2.DoubleClick
-        If ListBox2.SelectedItem Is Nothing Then
-            MessageBox.Show("Por favor, seleccione um privilégio!", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Return
-        End If
-        Dim CodigoDireito As String = Direitos.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, ListBox2.SelectedItem.ToString)
+        Dim CodigoDireito As String = CODIGO_DO_SELECCIONADO(ListBox2)
+        If CodigoDireito Is Nothing Then Return
         DireitosDaCategoria.EXCLUIR_PRIVILEGIO_DO_USUARIO(rodapeStringDeConexao.Text, CodigoDireito, rodapeCodigoCategoria.Text)
         CARREGAR_DIREITOS()
     End Sub
