@@ -17,7 +17,7 @@ Public Class ColunasUpDate
         Dim MeuCommando As New OleDb.OleDbCommand
         MinhaConexao.ConnectionString = StConecaoLocalDaRAIZ50
         MinhaConexao.Open()
-        MeuCommando.CommandText = "SELECT CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados, TipoDeDadosDetalhe, LetraTipoDados, VersaoDoAplicativo, ValorPadrao, JaExiste FROM AtributosADD"
+        MeuCommando.CommandText = "SELECT CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados, TipoDeDadosDetalhe, LetraTipoDados, VersaoDoAplicativo, ValorPadrao FROM AtributosADD"
         MeuCommando.CommandType = CommandType.Text
         MeuCommando.Connection = MinhaConexao
         Dim Dr As OleDb.OleDbDataReader = MeuCommando.ExecuteReader()
@@ -32,7 +32,6 @@ Public Class ColunasUpDate
             Coluna.LetraTipoDeDados = Dr(5) & ""
             Coluna.VersaoDoAplicativo = CInt(Val(Dr(6) & ""))
             Coluna.ValorPadrao = Dr(7) & ""
-            Coluna.ExisteJa = CBool(Dr(8))
             xLista.Add(Coluna)
         Loop
         MinhaConexao.Close()
