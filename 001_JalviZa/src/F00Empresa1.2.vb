@@ -540,8 +540,7 @@ Partial Public Class F00Empresa1
         Dim SistemaContabilistico As String = Me.textoSistemaContabilistico.Text
         Dim CodigoDaMoeda As String = Me.textoCodigoDaMoeda.Text
         ' The CAE code is not typed by the user. It is read back from the status label, which the
-        ' load path fills from the stored constants. If that label is not filled, an empty code is
-        ' saved.
+        ' load path and the choice of an activity fill.
         Dim CodigoCAE As String = Me.rodapeCodigoCAE.Text
         ' The regime is saved as the combo text, not as the 0 to 2 code used for the products.
         Dim RegimeDoIva As String = Me.comboRegime.Text

@@ -82,7 +82,7 @@ Public Class F00EmpresaLogoTipoSimplifica
             PictureBox1.Load(nomeDaFoto)
 
             ' Saves whatever PictureBox1 currently holds, so the Load above must come first.
-            Dim minhaValidacao80 = Torvalor.JalviZa.Fotografia.SALVAR_UMA_IMAGEM_PNG_A_PARTIR_DE_UM_PICTURBOX(PictureBox1, Navegacao.Pasta_de_Fotos_da_Empresa, "Logo")
+            Torvalor.JalviZa.Fotografia.SALVAR_UMA_IMAGEM_PNG_A_PARTIR_DE_UM_PICTURBOX(PictureBox1, Navegacao.Pasta_de_Fotos_da_Empresa, "Logo")
 
             ' Re-reads the stored logo path to refresh the preview, the button and the status
             ' text.

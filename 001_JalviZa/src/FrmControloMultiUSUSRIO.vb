@@ -30,13 +30,13 @@ Public Class FrmControloMultiUSUSRIO
     End Sub
 
     Private Sub LISTAR_EMPRESAS()
-        Dim lista As New List(Of Firma)
-        lista = Firma.Listar()
+        Dim lista As New List(Of MultiEmpresa)
+        lista = MultiEmpresa.LISTAR(Navegacao.BUSCAR_STRING_DE_CONEXAO_multi_empresas())
         tabelaPRODUTOS.Rows.Clear()
         Dim n As Integer = 0
 
 
-        For Each linha As Firma In lista
+        For Each linha As MultiEmpresa In lista
             n = n + 1
 
             Dim codigoEmpresa As String = linha.CodigoEmpresa

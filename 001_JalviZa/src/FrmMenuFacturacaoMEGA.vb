@@ -27,7 +27,7 @@ Public Class FrmMenuFacturacaoMEGA
 
         ' Re-read from the preferences on every load, so a change shows up the next time the menu
         ' opens.
-        EstamosNaFE = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(BUSCAR_STRING_DE_CONEXAO(), "AderiuNaFE")
+        EstamosNaFE = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO(), "AderiuNaFE")
 
         If EstamosNaFE Then
             Label1.Text = "A Facturação electrónica está activa!"

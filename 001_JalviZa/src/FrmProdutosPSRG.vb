@@ -183,7 +183,7 @@ Public Class FrmProdutosPSRG
 
     Private Sub IR_PARA_ADICIONAR_CATEGORIA()
         Dim stringDeconexao As String = rodapeStringDeConexaoPrincipal.Text
-        Dim Nivel As Integer = Torvalor.ACCESS.GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(stringDeconexao, "VENDA_NiveisDeCategorias")
+        Dim Nivel As Integer = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(stringDeconexao, "VENDA_NiveisDeCategorias")
         ' Stores "Vazio" as the current name before the category form opens. After it closes, a
         ' name other than "Vazio" means a category was just registered.
         Dim ResultadoDoTeste As Boolean = Torvalor.ACCESS.Salvar.SALVAR_DADOS_DO_MOMENTO(stringDeconexao, "Vazio", "Vazio")

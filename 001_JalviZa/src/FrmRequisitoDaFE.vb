@@ -18,12 +18,12 @@ Public Class FrmRequisitoDaFE
         listaDeErros.Items.Clear()
 
         'Requisito1: Chave Privada da Aplicação
-        Dim tttt As String = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE")
+        Dim tttt As String = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE")
         Dim EstaNoFormatoPEM1 As Boolean = ESTA_NO_FORMATO_PEM(tttt)
 
 
         'Requisito2: Chave Privada da Empresa
-        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE"))
+        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE"))
 
         'Requisito3: Logo da AGT
         Dim tem_logo_da_agt = VERIFICAR_SE_UM_FICHEIRO_EXISTE(CaminhoCompletoLogoAGT80)
@@ -76,8 +76,8 @@ Public Class FrmRequisitoDaFE
     Private Sub botaoActualizarChavesDoProdutor_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles botaoActualizarChavesDoProdutor.LinkClicked
         ' Saves the text of the hidden boxes, which is set from the form's resources. Requirements
         ' 1 and 2 read back "MinhaFE".
-        Torvalor.GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
-        Torvalor.GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
 
         ' Checks again so the saved keys are validated at once.
         LISTAR_REQUISITOS()

@@ -62,7 +62,7 @@ Public Class FrmSeleccionaCliVenda
                 ' The calling screen gets the choice through agora, which is set only when the
                 ' save succeeded.
                 If JaActualizouCliente = True Then
-                    agora.Codigo_do_momento = CODIGO_DE_CLIENTE
+                    Navegacao.Codigo_do_momento = CODIGO_DE_CLIENTE
                     agora.Nome_do_momento = NOME_DE_CLIENTE
 
                     Me.Close()

@@ -244,17 +244,17 @@ Public Class FrmTelaVenda
 
     End Sub
     ''' <summary>
-    ''' The current customer code is put in agora.Codigo_do_momento before the dialog opens, and
+    ''' The current customer code is put in Navegacao.Codigo_do_momento before the dialog opens, and
     ''' whatever it holds afterwards is loaded. The basket is then rebuilt, because the retention
     ''' rule depends on the customer's accounting type.
     ''' </summary>
     Private Sub IR_PARA_BUSCAR_CLIENTE()
-        agora.Codigo_do_momento = rodapeCodigoCliente.Text
+        Navegacao.Codigo_do_momento = rodapeCodigoCliente.Text
         Dim frm As New FrmSeleccionaCliVenda
         frm.rodapeCodigovenda.Text = rodapeCodigoVenda.Text
         frm.rodapeCodigoTipoDocumento.Text = rodapeCodigoTipoDocumento.Text
         frm.ShowDialog()
-        BUSCAR_E_ESCREVER_UM_CLIENTE(agora.Codigo_do_momento)
+        BUSCAR_E_ESCREVER_UM_CLIENTE(Navegacao.Codigo_do_momento)
         LISTAR_TODOS_PRODUTO_NO_CEXTo()
     End Sub
 

@@ -1,9 +1,9 @@
 Module Inicializacao
     Public dalbenia As Conector
-    Public NomeDoServidor77 As String = "Localhost"
-    Public NomeDoBanco77 As String = "kkkkkk"
-    Public NomeDeutilizador77 As String = "root"
-    Public SenhaDoUtilizador77 As String = ""
+    Public NomeDoServidor77 As String = My.Settings.ServidorMySqlLicencas
+    Public NomeDoBanco77 As String = My.Settings.BancoMySqlLicencas
+    Public NomeDeutilizador77 As String = My.Settings.UtilizadorMySqlLicencas
+    Public SenhaDoUtilizador77 As String = My.Settings.SenhaMySqlLicencas
 
     Public NomeDoUtilizadorActual As String = "kkkkkk"
 
@@ -23,7 +23,7 @@ Module Inicializacao
     ''' is built, or the module defaults above are used.
     ''' </summary>
     Public Sub InicializaConexaoMySQL1(EstamosEmDebug50 As Boolean)
-        ' True selects the local database and account. False selects the remote host.
+        ' True selects the local database and account. False selects the licence server of the settings.
         ' NomeDoServidor is set separately from NomeDoServidor77 in each branch.
         If EstamosEmDebug50 Then
             NomeDoServidor77 = "Localhost"
@@ -33,10 +33,10 @@ Module Inicializacao
             NomeDoServidor = "localhost"
 
         Else
-            NomeDoServidor77 = "203.0.113.10"
-            NomeDoBanco77 = "bd_principal"
-            NomeDeutilizador77 = "utilizador_remoto"
-            SenhaDoUtilizador77 = "<SENHA_DO_BANCO>"
+            NomeDoServidor77 = My.Settings.ServidorMySqlLicencas
+            NomeDoBanco77 = My.Settings.BancoMySqlLicencas
+            NomeDeutilizador77 = My.Settings.UtilizadorMySqlLicencas
+            SenhaDoUtilizador77 = My.Settings.SenhaMySqlLicencas
             NomeDoServidor = "exemplo.example"
         End If
     End Sub

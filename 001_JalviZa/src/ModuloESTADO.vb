@@ -3,9 +3,9 @@ Imports Torvalor.F_ACCESS.F04Recurso
 Module ModuloESTADO
     Public Sub CONTROLAR_CONFIGURACAO_DA_EMPRESA()
         'ABRIR AS EMPRESA'S
-        Dim Procurador As New Torvalor.ProcuradorDePreferencias
+        Dim Procurador As New Torvalor.JalviZa.ProcuradorDePreferencias
         ' When this preference is True the setup is skipped; otherwise every dialog below runs.
-        Dim Valor_Configurado As Boolean = Torvalor.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(Navegacao.BUSCAR_STRING_DE_CONEXAO, "GERAL_EmpresaJaFoiConfigurada")
+        Dim Valor_Configurado As Boolean = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(Navegacao.BUSCAR_STRING_DE_CONEXAO, "GERAL_EmpresaJaFoiConfigurada")
         If Valor_Configurado = True Then
             Exit Sub
         End If

@@ -162,8 +162,8 @@ Module Navegacao
     ''' </summary>
     Public Function CARREGAR_VARIAVEIS_COM_LOGIN2(EstamosEmTestes50 As Boolean, Username50 As String, CaminhoWindows50 As String) As Boolean
         'Carregar primeiro os dados do funcionário logado.
-        Dim TotodaInfo = New UtilizadorLogado
-        TotodaInfo = UtilizadorLogado.BUSCAR_UM_UTILIZADOR(Username50)
+        Dim TotodaInfo = New Torvalor.JalviZa.Utilizador
+        TotodaInfo = Torvalor.JalviZa.Utilizador.BUSCAR_UM_UTILIZADOR(BUSCAR_STRING_DE_CONEXAO(), Username50)
         UsernameLogado = TotodaInfo.NomeDeUsuario
         NomeFuncionarioLogado = TotodaInfo.NomeCompleto
         GeneroFuncionarioLogado = TotodaInfo.Genero
@@ -232,7 +232,7 @@ Module Navegacao
         EstadoDaCaixaEN = Meuchao.EstaAbertoEN
         EstadoDaMinhaCaixaPT = Meuchao.EstaAbertoPT
         CaixaAbertaa = Meuchao.EstaAbertoEN
-        EstamosNaFE = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(Navegacao.BUSCAR_STRING_DE_CONEXAO(), "AderiuNaFE")
+        EstamosNaFE = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(Navegacao.BUSCAR_STRING_DE_CONEXAO(), "AderiuNaFE")
         ' EstamosEmTeste and EstamosNaFE must be assigned before Chave is built, because the new
         ' Chave receives both values.
         EstamosEmTeste = EstamosEmTestes50
@@ -246,7 +246,7 @@ Module Navegacao
     ''' </summary>
     Public Function NOS_ESTAMOS_EM_TESTES() As Boolean
         Dim EstamosEmDebug As Boolean = Application.StartupPath.EndsWith("Debug")
-        Dim EstamosEmTesting As Boolean = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(BUSCAR_STRING_DE_CONEXAO, "JALNEVAN_WeAreTesting")
+        Dim EstamosEmTesting As Boolean = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO, "JALNEVAN_WeAreTesting")
         Dim Resultado As Boolean = EstamosEmDebug Or EstamosEmTesting
         Return Resultado
     End Function

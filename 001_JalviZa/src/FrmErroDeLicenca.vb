@@ -1,0 +1,16 @@
+Namespace Global.Torvalor.EmpresaGERAL
+    ''' <summary>
+    ''' Shown by the sales menus when the module's licence time is out of range. Closing it by any
+    ''' route ends the whole application.
+    ''' </summary>
+    Public Class FrmErroDeLicenca
+
+        Private Sub botaoSair_Click(sender As Object, e As EventArgs) Handles botaoSair.Click
+            Application.Exit()
+        End Sub
+
+        Private Sub FrmErroDeLicenca_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+            Application.Exit()
+        End Sub
+    End Class
+End Namespace
