@@ -91,7 +91,7 @@ Public Class F02CategoriaProdutoSoN2
         CADASTRAR_OU_ACTUALIZAR()
 
     End Sub
-    Private Sub textoDesignacao_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub textoDesignacao_KeyPress(sender As Object, e As KeyPressEventArgs) Handles textoDesignacao.KeyPress
         If e.KeyChar = Chr(13) Then CADASTRAR_OU_ACTUALIZAR()
     End Sub
     Private Sub botaoAdd_Click(sender As Object, e As EventArgs) Handles botaoAdd.Click

@@ -150,7 +150,7 @@ Public Class F02SubCategoriaN2
 
     End Sub
 
-    Private Sub textoDesignacao_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub textoDesignacao_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles textoDesignacao.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             CADASTRAR_OU_ACTUALIZAR()
         End If

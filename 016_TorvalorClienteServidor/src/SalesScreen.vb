@@ -176,7 +176,7 @@ Partial Public Class SalesScreen
     ''' <summary>
     ''' INICIALIZAR_VENDA runs before the lists are loaded.
     ''' </summary>
-    Private Sub SalesScreen_Load(sender As Object, e As EventArgs)
+    Private Sub SalesScreen_Load(sender As Object, e As EventArgs) Handles Me.Load
 
 
         INICIALIZAR_VENDA()
