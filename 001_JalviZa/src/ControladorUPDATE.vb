@@ -45,7 +45,7 @@ Module ControladorUPDATE
         StrConexao = Navegacao.BUSCAR_STRING_DE_CONEXAO()
 
 
-        VersaoInstalada = Programador.VERSAO_DO_CLICKONCE()
+        VersaoInstalada = Torvalor.Programador.VERSAO_DO_CLICKONCE()
         VersaoPreferencia = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(StrConexao, "JALNEVAN_Versao")
         Dim flagVersao As Boolean
 

@@ -173,7 +173,7 @@ Public Class FrmAfterUpDATE
         Try
 
             Dim CAMIHNO As String = Navegacao.BUSCAR_STRING_DE_CONEXAO
-            Dim valor As String = Programador.VERSAO_DO_CLICKONCE()
+            Dim valor As String = Torvalor.Programador.VERSAO_DO_CLICKONCE()
             actualizar1 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(CAMIHNO, "JALNEVAN_Versao", valor)
 
             If actualizar1 = True Then
@@ -241,7 +241,7 @@ Public Class FrmAfterUpDATE
     ''' here before EXECUTAR starts them.
     ''' </summary>
     Private Sub FrmAfterUpDATE_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim CAMINHO_DO_SERVIDOR2 As String = Programador.VERSAO_DO_CLICKONCE()
+        Dim CAMINHO_DO_SERVIDOR2 As String = Torvalor.Programador.VERSAO_DO_CLICKONCE()
         Dim mensagem7 As String = "PARABÉNS, O APLICATIVO FOI ACTUALIZADO PARA A VERSÃO [" & CAMINHO_DO_SERVIDOR2 & "]"
         legendaMensagem.Text = mensagem7
         Dim CAMINHO_DO_SERVIDOR As String
