@@ -1,0 +1,31 @@
+Imports Xunit
+Imports JalviZa
+
+' Issue 9: the login of FrmLOGIN (the check of user and password, then the session it loads).
+Public Class LoginTests
+
+    <Fact>
+    Public Sub SenhaCertaCarregaASessao()
+        BaseDaEmpresa.ABRIR_EMPRESA()
+        Assert.True(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "123"))
+
+        Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
+
+        Assert.Equal("admin", Navegacao.UsernameLogado)
+        Assert.Equal("Administrador Geral", Navegacao.NomeFuncionarioLogado)
+        Assert.Equal("Administrador", Navegacao.NomeCategoriaUtilizaodr)
+        Assert.Equal("Loja Teste", Navegacao.NomeEmpresa)
+        Assert.Equal("5000000000", Navegacao.NifDaEmpresa)
+        Assert.Equal(CStr(Now.Year), Navegacao.CodigoAnoFiscal)
+        Assert.Equal("Vazio", Navegacao.CodigoDiario)
+        Assert.Equal("Nenhum", Navegacao.EstadoDaMinhaCaixaPT)
+        Assert.Equal("System32", Navegacao.CaminhoWindows80)
+    End Sub
+
+    <Fact>
+    Public Sub SenhaErradaERecusada()
+        BaseDaEmpresa.ABRIR_EMPRESA()
+        Assert.False(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "321"))
+        Assert.False(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("ninguem", "123"))
+    End Sub
+End Class
