@@ -25,7 +25,7 @@ End Class
 
 ''' <summary>
 ''' The working day of a user: the journal of that date (tb05Diario), its fiscal year and the state
-''' of the cash box. With no journal for the date the codes stay "Vazio" and the state "Nenhum".
+''' of the user's till. With no journal or till for the date the codes stay "Vazio" and the state "Nenhum".
 ''' </summary>
 Public Class sESSAOdOuTILIZADOR
     Public Property CodigoDiario As String = "Vazio"
@@ -42,6 +42,14 @@ Public Class sESSAOdOuTILIZADOR
         ' The journal of a date is opened with that date's year as its fiscal year (ModuloCAIXA).
         If Diario.EXISTE_UM_E_UM_SO_DIARIO_PARA_HOHE1(Data50) Then
             Sessao.CodigoDiario = Format(Data50, "yyyyMMdd")
+        End If
+        ' The day's till and this user's shift in it (ControladorDeCaixa).
+        Dim MinhaCaixa As CaixaIndividual = CaixaIndividual.BUSCAR_CAIXA_DO_UTILIZADOR(Username50, Data50)
+        Sessao.CodigoCaixaGeral = Caixa.BUSCAR_CODIGO_DA_CAIXA_DO_DIA(Data50)
+        Sessao.CodigocaixaIndividual = MinhaCaixa.CodigoCaixaIndividual
+        Sessao.EstaAbertoEN = MinhaCaixa.EstaAberto
+        If UCase(MinhaCaixa.CodigoCaixaIndividual) <> "VAZIO" Then
+            Sessao.EstaAbertoPT = If(MinhaCaixa.EstaAberto, "Aberto", "Fechado")
         End If
         Return Sessao
     End Function

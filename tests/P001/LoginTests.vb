@@ -18,6 +18,7 @@ Public Class LoginTests
         Assert.Equal("5000000000", Navegacao.NifDaEmpresa)
         Assert.Equal(CStr(Now.Year), Navegacao.CodigoAnoFiscal)
         Assert.Equal("Vazio", Navegacao.CodigoDiario)
+        Assert.Equal("Vazio", Navegacao.CodigocaixaGaeral)
         Assert.Equal("Nenhum", Navegacao.EstadoDaMinhaCaixaPT)
         Assert.Equal("System32", Navegacao.CaminhoWindows80)
     End Sub
