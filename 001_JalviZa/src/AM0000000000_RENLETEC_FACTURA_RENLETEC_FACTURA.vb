@@ -11,7 +11,7 @@ Public Class AM0000000000_RENLETEC_FACTURA_RENLETEC_FACTURA
         ' they must be read after that call.
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
-        CodigoCaixaIndividual.Text = CodigocaixaIndividual
+        CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
         legendaUsername.Text = CodigoDiario
         ' The EN state is converted with CStr for display; the PT state is assigned as it is.
         textoEstadoCaixaIndividual.Text = CStr(EstadoDaCaixaEN)

@@ -26,7 +26,7 @@ Public Class AM000_API_SERVIDOR_API_SERVIDOR_API_SERVIDOR
         CARREGAR_VARIAVEIS_COM_LOGIN2(NOS_ESTAMOS_EM_TESTES, "admin", comboCaminhoWindows.Text)
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
-        CodigoCaixaIndividual.Text = CodigocaixaIndividual
+        CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
         legendaUsername.Text = CodigoDiario
         textoEstadoCaixaIndividual.Text = EstadoDaCaixaEN
         textoEstadoPT.Text = EstadoDaMinhaCaixaPT

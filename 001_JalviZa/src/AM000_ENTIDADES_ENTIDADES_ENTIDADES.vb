@@ -20,7 +20,7 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
         '
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
-        CodigoCaixaIndividual.Text = CodigocaixaIndividual
+        CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
         legendaUsername.Text = CodigoDiario
         textoEstadoCaixaIndividual.Text = EstadoDaCaixaEN
         textoEstadoPT.Text() = EstadoDaMinhaCaixaPT

@@ -373,7 +373,7 @@ Partial Public Class F00Empresa1
             Me.textoCodigoDoPais.Text = ConsParte2.CodigoDoPais
             ' Only the ISO code is stored. The country name shown is looked up from that code on
             ' each load.
-            Me.comboPais.Text = conversaoPARAELIMINAR.BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(ConsParte2.CodigoDoPais)
+            Me.comboPais.Text = Torvalor.Converter.BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(ConsParte2.CodigoDoPais)
 
             Me.textoIdentificacaoEstabelecimento.Text = ConsParte2.IdentificacaoDoEstabelecimento
             Me.textoFax.Text = ConsParte2.NumeroFax

@@ -95,7 +95,7 @@ Public Class FrmMenuFacturacaoMEGA
     End Sub
 
     Private Sub botaoRegistarLicenca_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles botaoRegistarLicenca.LinkClicked
-        Dim frmPreActivacao As New Torvalor.UniversalForms.FrmLicencaPreActivacao
+        Dim frmPreActivacao As New FrmLicencaPreActivacao
         frmPreActivacao.ShowDialog()
     End Sub
 

@@ -1,5 +1,6 @@
 Imports Torvalor.ACCESS
-Imports Torvalor.AGT.FicheiroAGT
+Imports FacturacaoElectronica.FicheiroAGT
+Imports Torvalor.JalviZa.Ficheiro
 Imports Eldatix.Validar
 
 Public Class FrmRequisitoDaFE
@@ -23,7 +24,7 @@ Public Class FrmRequisitoDaFE
 
 
         'Requisito2: Chave Privada da Empresa
-        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "MinhaFE"))
+        Dim EstaNoFormatoPEM2 As Boolean = ESTA_NO_FORMATO_PEM(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(BUSCAR_STRING_DE_CONEXAO, "ClientePrivFE"))
 
         'Requisito3: Logo da AGT
         Dim tem_logo_da_agt = VERIFICAR_SE_UM_FICHEIRO_EXISTE(CaminhoCompletoLogoAGT80)
@@ -74,10 +75,10 @@ Public Class FrmRequisitoDaFE
     End Sub
 
     Private Sub botaoActualizarChavesDoProdutor_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles botaoActualizarChavesDoProdutor.LinkClicked
-        ' Saves the text of the hidden boxes, which is set from the form's resources. Requirements
-        ' 1 and 2 read back "MinhaFE".
-        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
-        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
+        ' Saves the text of the hidden boxes, which is set from the form's resources. Requirement
+        ' 1 reads back "MinhaFE".
+        ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "MinhaFE", textoChavePrivada.Text)
+        ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BUSCAR_STRING_DE_CONEXAO, "NossaFE", textoChavePublica.Text)
 
         ' Checks again so the saved keys are validated at once.
         LISTAR_REQUISITOS()

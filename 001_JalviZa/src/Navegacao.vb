@@ -275,12 +275,12 @@ Module Navegacao
     ''' </summary>
     Public Function BUSCAR_CHAVE_PRIVADA() As String
         Dim chave As String = Application.StartupPath & "/privada.txt"
-        Dim Chave_Privada As String = Ficheiro.LER_FICHEIRO(chave)
+        Dim Chave_Privada As String = Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
         Return Chave_Privada
     End Function
     Public Function BUSCAR_CHAVE_PUBLICA() As String
         Dim chave As String = Application.StartupPath & "/publica.txt"
-        Dim Chave_Privada As String = Ficheiro.LER_FICHEIRO(chave)
+        Dim Chave_Privada As String = Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
         Return Chave_Privada
     End Function
     ''' <summary>
