@@ -8,7 +8,7 @@ Module Diagnostico
                                       CaminhoEnvio50 As String, CaminhoConsulta50 As String)
 
         ' The preference is read on every call, not kept between calls.
-        Dim estamosEmManutencao As Boolean = BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO(), "EstamosEmManutencao")
+        Dim estamosEmManutencao As Boolean = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO(), "EstamosEmManutencao")
 
 
         If estamosEmManutencao = True Then

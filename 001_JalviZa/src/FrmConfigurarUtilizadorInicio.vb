@@ -5,8 +5,8 @@ Public Class FrmConfigurarUtilizadorInicio
 
     Private Sub BUSCAR_E_ESCREVER(ByVal NomeDeUsuario50 As String)
         '   PRIMEIRO VAMOS BUSCAR O USUÁRIO
-        Dim UmUtilizador As New Utilizador()
-        UmUtilizador = Utilizador.BUSCAR_UM_UTILIZADOR(rodapeStringDeConexao.Text, NomeDeUsuario50)
+        Dim UmUtilizador As New Torvalor.JalviZa.Utilizador()
+        UmUtilizador = Torvalor.JalviZa.Utilizador.BUSCAR_UM_UTILIZADOR(rodapeStringDeConexao.Text, NomeDeUsuario50)
         '   DEPOIS, VAMOS ESCREVER OS DADOS NO FORMULÁRIO!
         textoNomeDeUsuario.Text = UmUtilizador.NomeDeUsuario
         ' Name and gender are cleared rather than loaded, so they must always be typed on this
@@ -91,7 +91,7 @@ Public Class FrmConfigurarUtilizadorInicio
     Private Sub LISTAR_TITULOS(ByVal Genero50 As String)
         Dim MaisTitulo As New List(Of String)
         ' Titles use Navegacao's connection string, not the one in the footer.
-        MaisTitulo = TituloPopular.LISTAR_APELIDOS_DESTE_GENERO1(Navegacao.BUSCAR_STRING_DE_CONEXAO, Genero50)
+        MaisTitulo = Torvalor.UniversalForms.TituloPopular.LISTAR_APELIDOS_DESTE_GENERO1(Navegacao.BUSCAR_STRING_DE_CONEXAO, Genero50)
         ' Cleared first so the combo holds only the titles for this gender.
         comboTituloApelido.Items.Clear()
         For Each LinhaStringtITULO As String In MaisTitulo
@@ -119,7 +119,7 @@ Public Class FrmConfigurarUtilizadorInicio
             Dim Apelido200 As String = textoApelido.Text
             Dim TituloDoApelido As String = comboTituloApelido.Text
             '   BUSCA O USUÁRIO, E ACTUALIZA OS DADOS
-            If Utilizador.ACTUALIZA_NOME_E_GENERO(StringDeConexao100, NomeCompleto200, NomeDeUsuario50, Senha100, Genero50, Email100, Telefone30, Apelido200, TituloDoApelido) = True Then
+            If Torvalor.JalviZa.Utilizador.ACTUALIZA_NOME_E_GENERO(StringDeConexao100, NomeCompleto200, NomeDeUsuario50, Senha100, Genero50, Email100, Telefone30, Apelido200, TituloDoApelido) = True Then
                 ' Signers are set up only after the user row is updated. If this step fails the
                 ' user data stay saved, but the form stays open and cannot be closed by Alt+F4.
                 ' Pressing Continuar again updates the user a second time.
@@ -150,7 +150,7 @@ Public Class FrmConfigurarUtilizadorInicio
         Dim NOME As String = Textos.Abreviar2(textoApelido.Text)
         Dim APELIDO_TITULO As String = comboTituloApelido.Text
         Dim GENERO As String = comboGenero.Text
-        Dim TITULO_PERSONALIZADO As String = TituloPopular.CRIAR_TITULO_POPULAT_TESTE(NOME, APELIDO_TITULO, GENERO)
+        Dim TITULO_PERSONALIZADO As String = Torvalor.UniversalForms.TituloPopular.CRIAR_TITULO_POPULAT_TESTE(NOME, APELIDO_TITULO, GENERO)
         ' Label12 shows the preview of the honorific title. Its designer text "Sem apelido" stays
         ' until the first rebuild.
         Label12.Text = TITULO_PERSONALIZADO

@@ -100,8 +100,8 @@ Public Class FrmMenuLicenca
             Dim EstadoENGLISH As String = Reg.EstadoDoModuloEN
             Dim CODIGO_DA_CHAVE_PRIVADA As String = textoChavePrivada.Text
 
-            Dim Licencaa10 As New LicencaControladorACC
-            Licencaa10 = LicencaControladorACC.BUSCAR_POR_CODIGO_DO_MODULO(St80, CodigoDoModulo, CODIGO_DA_CHAVE_PRIVADA)
+            Dim Licencaa10 As New Torvalor.EmpresaGERAL.LicencaControladorACC
+            Licencaa10 = Torvalor.EmpresaGERAL.LicencaControladorACC.BUSCAR_POR_CODIGO_DO_MODULO(St80, CodigoDoModulo, CODIGO_DA_CHAVE_PRIVADA)
 
             ' The serial is compared to "DEMO" in upper case, so "demo" and "Demo" also count as a
             ' demo.
