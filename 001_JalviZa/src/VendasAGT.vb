@@ -1,0 +1,288 @@
+Imports System.Data.OleDb
+Imports Newtonsoft.Json.Linq
+Imports Torvalor.JalviZa
+
+''' <summary>
+''' What FrmTelaVendaPagamento, FrmTelaDeNotaDeCredito and the sales monitor hand to
+''' Venda.CONFIRMAR_VENDA_ACTUALIZANDO_A to close a sale.
+''' </summary>
+Public Class ConcluirVenda
+    Public Property CodigoVendaSIGE As String
+    Public Property CodigoTipoDocumento As String
+    Public Property FormaDepagamentoXML As String
+    Public Property MoedaXML As String
+    Public Property OrderReferencesXML50 As String
+    Public Property AcordosXMLXML As String
+    Public Property ReferencesXML50 As String
+    Public Property LocalEntrega_Aqui_Ali As String
+    Public Property Data_Envio As Date
+    Public Property EntregaAoDomicilio As Boolean
+    Public Property ValorCaixa As Double
+    Public Property ValorBanco As Double
+    Public Property ValorPrazo As Double
+    Public Property ValorPagoAgoraDuranteAvenda As Double
+    Public Property GlobalValorLiquidadoNaFactura As Double
+    Public Property ValorEntreGueParaAferirtroco As Double
+    Public Property CodigoMoeda As String
+    Public Property TaxaMoeda As Double
+    Public Property DOcumentoJSON As Object
+    Public Property FormasDePagamentoJSON As Object
+    Public Property IdProformaOrigem As String = "Vazio"
+    Public Property VeioDePP As Boolean
+    Public Property CMV As Double
+    Public Property Username As String = Navegacao.UsernameLogado
+End Class
+
+''' <summary>
+''' One payment line of a sale: the same record as AgFormaPagamento, whose JSON goes into
+''' QuadroDePagamentosJSON.
+''' </summary>
+Public Class Pagamentos
+    Inherits AgFormaPagamento
+
+    Public Shared Function GERAR_JSON_PAGAMENTOS(Lista50 As List(Of Pagamentos)) As String
+        Return AgFormaPagamento.CONVERTER_LISTA_PARA_JSON(Lista50.Cast(Of AgFormaPagamento).ToList())
+    End Function
+End Class
+
+''' <summary>
+''' The JSON tables of a sale (taxes, withholdings, exemption reasons) built from its detail rows.
+''' </summary>
+Public Class DetalheVendaJsons
+    Public Shared Function CRIAR_LISTA_DE_IMPOSTOS(CodigoVenda50 As String) As String
+        Return AgImposto.CONVERTER_LISTA_PARA_JSON(AgImposto.LISTAR(Navegacao.BUSCAR_STRING_DE_CONEXAO(), CodigoVenda50))
+    End Function
+    Public Shared Function CRIAR_LISTA_DE_IPU(CodigoVenda50 As String) As String
+        Return AgRetencao.CONVERTER_LISTA_PARA_JSON(AgRetencao.LISTAR(Navegacao.BUSCAR_STRING_DE_CONEXAO(), CodigoVenda50))
+    End Function
+    Public Shared Function CRIAR_LISTA_DE_MOTIVOS(CodigoVenda50 As String) As String
+        Return AgMotivo.CONVERTER_LISTA_PARA_JSON(AgMotivo.LISTAR(Navegacao.BUSCAR_STRING_DE_CONEXAO(), CodigoVenda50))
+    End Function
+End Class
+
+''' <summary>
+''' What registering a sale as a SAF-T document gives back.
+''' </summary>
+Public Class VendaRespostaAGT
+    Public Property CodigoVendaAGT As String = "Vazio"
+    Public Property QuatroDigitos As String = "Vazio"
+    ''' <summary>
+    ''' Spliced unquoted into the sale's UPDATE, so it holds "True" or "False".
+    ''' </summary>
+    Public Property FoiSubmetidoNaFe As String = "False"
+    Public Property CodigoRequisicao As String = "Vazio"
+End Class
+
+''' <summary>
+''' The sale's document in tb100DocumentosSaft (signed, numbered per type and series) and its
+''' state at the tax authority, kept in step with tb03VendasMercadoria.
+''' </summary>
+Public Class VendasAGT
+
+    ''' <summary>
+    ''' Numbers and signs the sale in its type's series. The document goes to the portal later,
+    ''' from FzMenuVendasGestaoFE, so it leaves here not submitted.
+    ''' </summary>
+    Public Shared Function ADICIONAR_VENDA(Venda50 As ConcluirVenda, TotalBruto50 As Double, DescontoComercial50 As Double, DescontoTotal50 As Double,
+                                           Imposto50 As Double, Cliente50 As ClienteResumoParaVendaDaqui, TipoDeEmissao50 As String, CAE50 As String,
+                                           ValorDebito50 As Double, ValorCredito50 As Double, ChavePrivadaDoProgramador50 As String,
+                                           ChavePrivadaDoCliente50 As String, EhAngobalcao50 As Boolean) As VendaRespostaAGT
+        Dim St As String = Navegacao.BUSCAR_STRING_DE_CONEXAO()
+        Dim Serie As String = TipoDeDocumento.BUSCAR_SERIE_APLICACAO(TipoDeEmissao50)
+        Dim Formas As Object = ModoPgmtoConverterFE.DE_TEXTO_JALNEVAN_PARA_TEXTO_XML_AGT(Venda50.FormaDepagamentoXML, Venda50.Data_Envio)
+        Dim Registador As New ContraVendaVendasAGT(St)
+        Dim Assinatura As PreAssinatura = Registador.ADICIONAR_VENDA(Venda50.Username, Venda50.Username, Now.Year, CStr(Now.Month), TipoDeEmissao50,
+                                                                     0, Serie, Serie, CAE50, Venda50.CodigoVendaSIGE, Now.Date, Now,
+                                                                     Cliente50.Codigo_Cliente, "Vazio", "Vazio", TotalBruto50, DescontoComercial50,
+                                                                     Imposto50, ValorDebito50, ValorCredito50, CStr(Venda50.Data_Envio), Formas, "P", "Vazio",
+                                                                     Now, Venda50.Username, Navegacao.EstamosEmTeste, Venda50.MoedaXML, Venda50.AcordosXMLXML,
+                                                                     True, Venda50.OrderReferencesXML50, Venda50.ReferencesXML50, ChavePrivadaDoProgramador50)
+        Dim Resposta As New VendaRespostaAGT
+        Resposta.CodigoVendaAGT = Assinatura.Codigo_do_documentoAgt
+        Resposta.QuatroDigitos = Assinatura.Quatro_caracteres
+        Return Resposta
+    End Function
+
+    ''' <summary>
+    ''' Stores the portal's reply to registarFactura. Returns the requestID when the portal gave
+    ''' one, otherwise the reason it refused the document.
+    ''' </summary>
+    Public Shared Function ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50 As String, IdVendaAGT50 As String, RespostaJSON50 As String, FacturacaoRetroactiva50 As Boolean) As String
+        Dim Requisicao As String = "Vazio"
+        Dim Erros As String = ""
+        Try
+            Dim Resposta As JObject = JObject.Parse(RespostaJSON50)
+            If Resposta("requestID") IsNot Nothing AndAlso Resposta("requestID").ToString <> "" Then Requisicao = Resposta("requestID").ToString
+            If Resposta("errorList") IsNot Nothing Then
+                For Each Erro As JToken In Resposta("errorList")
+                    Erros &= Erro("idError")?.ToString & " " & Erro("descriptionError")?.ToString & vbNewLine
+                Next
+            End If
+        Catch ex As Exception
+            Erros = If(RespostaJSON50, "")
+        End Try
+
+        Dim Submetido As Boolean = UCase(Requisicao) <> "VAZIO"
+        Dim Sql As String = "UPDATE tb03VendasMercadoria SET AgtFoiSubmetidoNaFE = ?, AgtCodigoRequisicaoNaFE = ?, AgtEstadoJalnevanNaFE = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoVenda = ?"
+        EXECUTAR(Sql, CStr(Submetido), Requisicao, If(Submetido, "Submetido", "Rejeitado"), If(Erros = "", "Vazio", Erros), IdVenda50)
+        Return If(Submetido, Requisicao, If(Erros = "", "Vazio", Erros))
+    End Function
+
+    Public Shared Function ACTUALIZAR_ESTADO_VINDO_DA_AGT(IdVendaAGT50 As String, EstadoAgt50 As String) As Boolean
+        Return EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ? WHERE CodigoDocumento = ?", EstadoAgt50, IdVendaAGT50) = 1
+    End Function
+
+    Public Shared Function ACTUALIZAR_ESTADO_FE_COM_PAYLOAD(IdVendaAGT50 As String, Estado50 As String, Motivo50 As String, MotivoPayload50 As String) As Boolean
+        Dim Sql As String = "UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ?, AgtDescricaoMotivoEstado = ?, AgtDescricaoMotivoEstadoPayload = ? WHERE CodigoDocumento = ?"
+        Return EXECUTAR(Sql, Estado50, Motivo50, MotivoPayload50, IdVendaAGT50) = 1
+    End Function
+
+    Public Shared Function ACTUALIZAR_ESTADO_FE_SEM_PAYLOAD(IdVendaAGT50 As String, Estado50 As String, Motivo50 As String) As Boolean
+        Return EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoDocumento = ?", Estado50, Motivo50, IdVendaAGT50) = 1
+    End Function
+
+    ''' <summary>
+    ''' Marks the SAF-T document annulled ("A"), as Venda.ANULAR did with the sale.
+    ''' </summary>
+    Public Shared Function ANULAR(St50 As String, Username50 As String, IdVendaAGT50 As String, Motivo50 As String) As Boolean
+        Return ContraVendaVendasAGT.ANULAR_VENDA_NO_SAFT(IdVendaAGT50, "A", Motivo50, Username50)
+    End Function
+
+    ''' <summary>
+    ''' Annuls in tb100DocumentosSaft every document whose sale is annulled. True when one changed.
+    ''' </summary>
+    Public Shared Function CONCILIAR_ESTADO_DE_ANULAMENTO_COM_A_TABELA_VENDAS() As Boolean
+        Dim Sql As String = "UPDATE tb100DocumentosSaft SET EstadoDoDocumento = 'A' WHERE EstadoDoDocumento <> 'A' AND CodigoDocumento IN " &
+                            "(SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE EstadoDoDocumento = 'A')"
+        Return EXECUTAR(Sql) > 0
+    End Function
+
+    ''' <summary>
+    ''' Writes the portal QR code of the document where AjudaRelatorio.BUSCAR_CAMINHO_DO_CODIGO_QR
+    ''' looks for it.
+    ''' </summary>
+    Public Shared Function CRIAR_CODIGO_QR(IdVendaSige50 As String, IdVendaAGT50 As String, IdTipo50 As String) As Boolean
+        Try
+            FacturacaoElectronica.CodigoQR.GERAR_QR_FACTURA_AGT(Navegacao.NifDaEmpresa, IdVendaAGT50, Navegacao.CaminhoCompletoLogoAGT80,
+                                                               Navegacao.PastaDeDados80 & "/Fotos/Facturas", "AAM" & IdTipo50 & IdVendaSige50)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    Private Shared Function EXECUTAR(Sql50 As String, ParamArray Valores50() As Object) As Integer
+        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
+        Dim Comando As New OleDbCommand(Sql50, Conexao)
+        Conexao.Open()
+        For Each Valor In Valores50
+            Comando.Parameters.AddWithValue("?", If(Valor, ""))
+        Next
+        Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
+        Dim Linhas As Integer = Leitor.RecordsAffected
+        Conexao.Close()
+        Return Linhas
+    End Function
+End Class
+
+''' <summary>
+''' The sale this operator left open (not confirmed), which FT, FR and receipts resume first.
+''' </summary>
+Public Class VendaAberta
+    Public Property CodigoVenda As String
+    Public Property CodigoCliente As String
+    Public Property CodigoTipoDocumento As String
+    Public Property TipoDeItem As String
+
+    Public Shared Function BUSCAR_CODIGO_VENDA_ABERTA() As String
+        Dim Lista As List(Of VendaAberta) = LER(" WHERE Confirmada = False AND EstadoDoDocumento = 'N' AND (TipoDeEmissao = 'FT' OR TipoDeEmissao = 'FR') AND Username = ?", Navegacao.UsernameLogado)
+        Return If(Lista.Count > 0, Lista(0).CodigoVenda, "Vazio")
+    End Function
+
+    Public Shared Function BUSCAR_VENDA_ABERTA(CodigoVenda50 As String) As VendaAberta
+        Dim Lista As List(Of VendaAberta) = LER(" WHERE CodigoVenda = ?", CodigoVenda50)
+        Return If(Lista.Count > 0, Lista(0), New VendaAberta)
+    End Function
+
+    Private Shared Function LER(Where50 As String, Valor50 As String) As List(Of VendaAberta)
+        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
+        Dim Comando As New OleDbCommand("SELECT CodigoVenda, CodigoCliente, TipoDeEmissao, CaeNata FROM tb03VendasMercadoria" & Where50 & " ORDER BY Numeracao DESC", Conexao)
+        Comando.Parameters.AddWithValue("?", If(Valor50, ""))
+        Conexao.Open()
+        Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
+        Dim Lista As New List(Of VendaAberta)
+        While Leitor.Read()
+            Dim Aberta As New VendaAberta
+            Aberta.CodigoVenda = Leitor(0).ToString
+            Aberta.CodigoCliente = Leitor(1).ToString
+            Aberta.CodigoTipoDocumento = Leitor(2).ToString
+            ' INICIALIZAR_VENDA1 writes the sigla VD for products and PS for services there.
+            Aberta.TipoDeItem = If(Leitor(3).ToString = "VD", "P", "S")
+            Lista.Add(Aberta)
+        End While
+        Conexao.Close()
+        Return Lista
+    End Function
+End Class
+
+''' <summary>
+''' The users list of the sales filters: 012's Utilizador.
+''' </summary>
+Public Class UtilizadorLocal
+    Inherits Torvalor.JalviZa.Utilizador
+End Class
+
+''' <summary>
+''' The client as the sale screen and its client picker show it (tb01Clientes).
+''' </summary>
+Public Class cLIENTErESUMOsELECCAODaqui
+    Public Property CodigoCliente As String
+    Public Property NomeCliente As String
+    Public Property NIF As String
+    Public Property Telefone As String
+    Public Property CodigoPais As String
+    Public Property SaldoContacorrente As Double
+    Public Property LimiteDeCredito As Double
+    Public Property TipoDeContabilidadeLetra As String
+    ''' <summary>
+    ''' Clients with organised accounting ("O") withhold tax at source.
+    ''' </summary>
+    Public Property TemRetencao As Boolean
+
+    Public Shared Function BUSCAR_UM_CLIENTE_POR_CODIGO(CodigoCliente50 As String) As cLIENTErESUMOsELECCAODaqui
+        Dim Lista As List(Of cLIENTErESUMOsELECCAODaqui) = LER(" WHERE CodigoCliente = ?", CodigoCliente50)
+        Return If(Lista.Count > 0, Lista(0), New cLIENTErESUMOsELECCAODaqui With {.CodigoCliente = CodigoCliente50, .NomeCliente = "Consumidor Final", .TipoDeContabilidadeLetra = "N"})
+    End Function
+
+    ''' <summary>
+    ''' "Todos" lists every active client; any other text filters by name.
+    ''' </summary>
+    Public Shared Function LISTAR_TODOS_CLIENTES(Nome50 As String) As List(Of cLIENTErESUMOsELECCAODaqui)
+        If UCase(Nome50) = "TODOS" Or Nome50 = "" Then Return LER(" WHERE Excluido = False ORDER BY Designacao", Nothing)
+        Return LER(" WHERE Excluido = False AND Designacao LIKE ? ORDER BY Designacao", "%" & Nome50 & "%")
+    End Function
+
+    Private Shared Function LER(Where50 As String, Valor50 As String) As List(Of cLIENTErESUMOsELECCAODaqui)
+        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
+        Dim Comando As New OleDbCommand("SELECT CodigoCliente, Designacao, Contribuinte, Telefone1, CodigoPais, SaldoContacorrente, LimiteDeCredito, TipoDeContabilidade FROM tb01Clientes" & Where50, Conexao)
+        If Valor50 IsNot Nothing Then Comando.Parameters.AddWithValue("?", Valor50)
+        Conexao.Open()
+        Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
+        Dim Lista As New List(Of cLIENTErESUMOsELECCAODaqui)
+        While Leitor.Read()
+            Dim Cliente As New cLIENTErESUMOsELECCAODaqui
+            Cliente.CodigoCliente = Leitor(0).ToString
+            Cliente.NomeCliente = Leitor(1).ToString
+            Cliente.NIF = Leitor(2).ToString
+            Cliente.Telefone = Leitor(3).ToString
+            Cliente.CodigoPais = Leitor(4).ToString
+            Cliente.SaldoContacorrente = If(IsDBNull(Leitor(5)), 0, CDbl(Leitor(5)))
+            Cliente.LimiteDeCredito = If(IsDBNull(Leitor(6)), 0, CDbl(Leitor(6)))
+            Cliente.TipoDeContabilidadeLetra = If(IsDBNull(Leitor(7)), "N", Leitor(7).ToString)
+            Cliente.TemRetencao = Cliente.TipoDeContabilidadeLetra = "O"
+            Lista.Add(Cliente)
+        End While
+        Conexao.Close()
+        Return Lista
+    End Function
+End Class
