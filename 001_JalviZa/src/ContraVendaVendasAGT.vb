@@ -84,8 +84,8 @@ Public Class ContraVendaVendasAGT
     End Sub
     Public Function ADICIONAR_VENDA(Username_de_quem_Emitiu_a_factura50 As String, UsuarioMesmo50 As String, Ano_Fiscal50 As Integer, MesContabilistico50 As String, Id_Tipo_Doc50 As String, NumeroSequencialManual_se_eh_manual50 As Integer, Serie_Automatica50 As String, Serie_Manual50 As String, CAE50 As String,
 CodigoFactura50 As String,
-DataVenda50 As Date, DataHoraVenda50 As Date, Codigo_do_Cliente50 As String, EnderecoDeCargaXML50, EnderecoDeDescargaXML50, TotalSemDesconto50 As Double, TotalDesconto50 As Double, TotalDoImposto50 As Double, Debito50 As Double, Credito50 As Double, DataEntrega50 As String,
-Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao_de_Manualidade50 As String, DataHoraManual50 As Date, Username50 As String, Estamos_em_Teste50 As Boolean, MoedaXML50, AcordosXML50, Usar_Assinatura_digital50 As Boolean, OrderReferencesXML50, ReferencesXML50, Dalbenia_NasbiYetos50 As String) As PreAssinatura
+DataVenda50 As Date, DataHoraVenda50 As Date, Codigo_do_Cliente50 As String, EnderecoDeCargaXML50 As Object, EnderecoDeDescargaXML50 As Object, TotalSemDesconto50 As Double, TotalDesconto50 As Double, TotalDoImposto50 As Double, Debito50 As Double, Credito50 As Double, DataEntrega50 As String,
+Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao_de_Manualidade50 As String, DataHoraManual50 As Date, Username50 As String, Estamos_em_Teste50 As Boolean, MoedaXML50 As Object, AcordosXML50 As Object, Usar_Assinatura_digital50 As Boolean, OrderReferencesXML50 As Object, ReferencesXML50 As Object, Dalbenia_NasbiYetos50 As String) As PreAssinatura
         ' Read before the new row is inserted, so it returns the signature of the current last
         ' document in this type and series. An empty string starts a new chain.
         Dim Assinatura_Anterior As String = BUSCAR_ASSINATURA_ANTERIOR(Id_Tipo_Doc50, Serie_Automatica50)
@@ -552,7 +552,7 @@ Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao
     ''' <summary>
     ''' True only when exactly one document with this code was updated.
     ''' </summary>
-    Public Shared Function ACTUALIZAR_UM_ENDERECO_DE_DESCARGAXML(IdVendaAGT50 As String, Endereco_do_Cliente0) As Boolean
+    Public Shared Function ACTUALIZAR_UM_ENDERECO_DE_DESCARGAXML(IdVendaAGT50 As String, Endereco_do_Cliente0 As Object) As Boolean
         Dim Cone = New OleDbConnection
         Dim Comm = New OleDbCommand
 
@@ -629,8 +629,8 @@ Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao
     ''' Returns the concatenated Line elements for every detail row of this sale, joined to its
     ''' product. A sale with no rows gives an empty string.
     ''' </summary>
-    Private Shared Function CRIAR_ITENS_DE_UMA_VENDA_EM_XML(Codigo_da_Venda50 As String, EstamosEmTeste50 As Boolean, ListaDeReferenciasAoDocumentoXML50,
-                                                            ListaDeReferenciasXML50)
+    Private Shared Function CRIAR_ITENS_DE_UMA_VENDA_EM_XML(Codigo_da_Venda50 As String, EstamosEmTeste50 As Boolean, ListaDeReferenciasAoDocumentoXML50 As Object,
+                                                            ListaDeReferenciasXML50 As Object)
         Dim Venda As New ContraVenda
         Venda = ContraVenda.BUSCAR_UMA_VENDA1(Codigo_da_Venda50)
 

@@ -83,7 +83,7 @@ Public Class Encomenda444
 
         Me.String_de_conexao_local80 = String_de_conexao_local50
     End Sub
-    Public Function ADICIONAR_VENDA_INICIALIZADA(CodigoCaixa50 As String, CodigoCaixaIndividual50 As String, Ano_Economico50 As Integer, CodigoCliente50 As String, Nome_Cliente50 As String, DataVenda50 As Date, Tipo_de_Emissao50 As String, Nif_Cli50 As String, Telefone_Cli50 As String, Origem_P_ou_M_ou_I50 As String, NossoEnderecoXML50, EnderecoXMLDoCliente50, User50 As String, UserAcess50 As String, NomeCompletoDoUsuario50 As String, CAEdaActividade50 As String, LocalDeEntregaDosProdutos50 As String) As String
+    Public Function ADICIONAR_VENDA_INICIALIZADA(CodigoCaixa50 As String, CodigoCaixaIndividual50 As String, Ano_Economico50 As Integer, CodigoCliente50 As String, Nome_Cliente50 As String, DataVenda50 As Date, Tipo_de_Emissao50 As String, Nif_Cli50 As String, Telefone_Cli50 As String, Origem_P_ou_M_ou_I50 As String, NossoEnderecoXML50 As Object, EnderecoXMLDoCliente50 As Object, User50 As String, UserAcess50 As String, NomeCompletoDoUsuario50 As String, CAEdaActividade50 As String, LocalDeEntregaDosProdutos50 As String) As String
 
         Dim Endereco_de_DESCARGA_XML_AUTOMATICO As New Torvalor.EnderecoAGT
         Dim Desconto_financeiro_zero As Double = 0
@@ -264,7 +264,7 @@ Public Class Encomenda444
     ''' Starts a standard sale by calling ADICIONAR_VENDA_INICIALIZADA on a new instance with fixed
     ''' customer data.
     ''' </summary>
-    Public Function CHAMAR_VENDA_PADRAO(Ano50 As Integer, IdCx50 As String, IdCaixaInd50 As String, EnderecoXML80, Username50 As String, NomeFunc50 As String) As String
+    Public Function CHAMAR_VENDA_PADRAO(Ano50 As Integer, IdCx50 As String, IdCaixaInd50 As String, EnderecoXML80 As Object, Username50 As String, NomeFunc50 As String) As String
         '-----------------procedimeneto padrao de inicializacao da venda eh invocado
         '-----------pode ser feito a partir da app Movel ou a partir de uma finalizacao doutra venda que nao esta concluida
         Dim VendaPadrao As New Encomenda444(String_de_conexao_local80)
@@ -310,7 +310,7 @@ Public Class Encomenda444
     ''' Codigo_Venda50, and sets Confirmada to True. It returns True only when exactly one row
     ''' matched.
     ''' </summary>
-    Public Function CONFIRMAR_VENDA_ACTUALIZANDO_A2(Codigo_Caixa50 As String, CodigoCaixaInd50 As String, Codigo_do_no_saft50 As String, Codigo_Venda50 As String, Novo_codigo_do_Cliente50 As String, Apelido_do_Cliente50 As String, Valor_da_Venda50 As Double, Imposto_de_consumo50 As Double, Prazo_Pagamento50 As Integer, Valor_pago_no_Banco50 As Double, Valor_pago_na_Caixa50 As Double, Valor_a_pagar_a_Prazo50 As Double, Valor_Entregue50 As Double, Taxa_de_Juros50 As Double, Numero_de_prestacoes50 As Integer, CMV50 As Double, Desconto_Comercial50 As Double, Desconto_financeiro50 As Double, Tipo_de_Documento50 As String, Nif_Cli50 As String, Telef_Cli5 As String, Valor_Tributavel50 As Double, Quatro_digitos_da_Assinatura50 As String, Data_Envio50 As Date, Formas_de_pagamento50 As String, Endereco_de_DescargaXML51, Morada_do_ClienteXML52, OrigemDoDocumento_P_ou_M50 As String, Username50 As String, UsuarioMesmo50 As String, LancarTodaVenda50 As Boolean, cODIGOmOEDA50 As String, tAXACAMBIO50 As Double, OrderReferencesXML50, ReferencesXML50, CodigoDaActividadeEconomica50 As String, LocalDeEntregaDosProdutos50 As String, DataEntregaPrevista50 As Date) As Boolean
+    Public Function CONFIRMAR_VENDA_ACTUALIZANDO_A2(Codigo_Caixa50 As String, CodigoCaixaInd50 As String, Codigo_do_no_saft50 As String, Codigo_Venda50 As String, Novo_codigo_do_Cliente50 As String, Apelido_do_Cliente50 As String, Valor_da_Venda50 As Double, Imposto_de_consumo50 As Double, Prazo_Pagamento50 As Integer, Valor_pago_no_Banco50 As Double, Valor_pago_na_Caixa50 As Double, Valor_a_pagar_a_Prazo50 As Double, Valor_Entregue50 As Double, Taxa_de_Juros50 As Double, Numero_de_prestacoes50 As Integer, CMV50 As Double, Desconto_Comercial50 As Double, Desconto_financeiro50 As Double, Tipo_de_Documento50 As String, Nif_Cli50 As String, Telef_Cli5 As String, Valor_Tributavel50 As Double, Quatro_digitos_da_Assinatura50 As String, Data_Envio50 As Date, Formas_de_pagamento50 As String, Endereco_de_DescargaXML51 As Object, Morada_do_ClienteXML52 As Object, OrigemDoDocumento_P_ou_M50 As String, Username50 As String, UsuarioMesmo50 As String, LancarTodaVenda50 As Boolean, cODIGOmOEDA50 As String, tAXACAMBIO50 As Double, OrderReferencesXML50 As Object, ReferencesXML50 As Object, CodigoDaActividadeEconomica50 As String, LocalDeEntregaDosProdutos50 As String, DataEntregaPrevista50 As Date) As Boolean
         '------------------esta clase so serve para confirmar uma venda. Ou quando esta eh uma venda que veio duma encomenda
 
 
@@ -900,7 +900,7 @@ Public Class Encomenda444
     ''' Replaces the unloading address and also resets LocalDeEntregaDosprodutos to a fixed literal,
     ''' overwriting the value stored at confirmation.
     ''' </summary>
-    Public Function ACTUALIZAR_ENDERECO_DE_DESCARGA_XML(IdVenda50 As String, EnderecoDeDescargaxML50) As Boolean
+    Public Function ACTUALIZAR_ENDERECO_DE_DESCARGA_XML(IdVenda50 As String, EnderecoDeDescargaxML50 As Object) As Boolean
 
         Dim agente1_Oleconex = New OleDb.OleDbConnection
         Dim agente1_Olecoman = New OleDb.OleDbCommand
