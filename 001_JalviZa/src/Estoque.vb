@@ -1,3 +1,4 @@
+Imports Torvalor.EmpresaGERAL
 Imports System.Data.OleDb
 Imports iTextSharp.text
 Imports System.IO

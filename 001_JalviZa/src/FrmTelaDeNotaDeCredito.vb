@@ -110,7 +110,7 @@ Public Class FrmTelaDeNotaDeCredito
 
 
         'Pediremos dados do cliente**************************************************************
-        Dim CodigoVendaGerado As String = INICIALIZAR_VENDA1(rodapeTipoItem50,
+        Dim CodigoVendaGerado As String = Venda.INICIALIZAR_VENDA1(rodapeTipoItem50,
                                                                 rodapeCodigoActividadeEconomica,
                                                                 codigoCliente,
                                                                 username,

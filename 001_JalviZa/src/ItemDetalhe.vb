@@ -1,3 +1,4 @@
+Imports Torvalor.EmpresaGERAL
 ''' <summary>
 ''' One row of tb03DetalheLoteadoDoItemDeVenda: how many units of a sale item came from one batch,
 ''' and at what purchase price. Every method opens its own connection from the string given to the
