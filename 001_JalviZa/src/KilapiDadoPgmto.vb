@@ -74,7 +74,21 @@ Public Class KilapiDadoPgmto
         Return Lista_de_prestacoes_De_um_kilapi
     End Function
     Public Function ADICIONAR_UMA_PRESTACAO11(Id_Kilapi50 As String, CodigoreciboSige50 As String, CodigoReciboAGT50 As String, TipoActividade_PS_Venda50 As String, Valor50 As Double, Desconto50 As String, Data50 As Date, Num_Prestacao50 As Integer, Username50 As String, UsuarioMesmo50 As String) As Boolean
-
+        Dim Divida As KilapiDado = KilapiDado.BUSCAR_UM_KILAPI_POR_CODIGO_KILAPI(Id_Kilapi50)
+        Dim Codigo As String = CodigoreciboSige50 & "/" & Num_Prestacao50
+        Dim CONN As New OleDb.OleDbConnection(String_de_conexao_local80)
+        Dim COMM As New OleDb.OleDbCommand("INSERT INTO tb08KilapiDadoPgmto (CodigoKilapiDadoPgmto, CodigoKilapiDado, CodigoCaeNata, CodigoCliente, ValorDaPrestacao, DescontoDaPrestacao, " &
+                                           "DataRegistoDiario, UsernameRecebe, CodigoVendaOuPS, CodigoDocumentoAGT, CodigoReciboSige, CodigoReciboAGT, NumeroDaPrestacao, RegistoAnulado) " &
+                                           "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", CONN)
+        For Each Valor As Object In New Object() {Codigo, Id_Kilapi50, TipoActividade_PS_Venda50, Divida.CodigoCliente, Valor50, Val(Desconto50), Data50.Date, Username50,
+                                                  Divida.IdVendaOuPS, Divida.IdDocumentoAGT, CodigoreciboSige50, CodigoReciboAGT50, Num_Prestacao50, False}
+            COMM.Parameters.AddWithValue("?", If(Valor, ""))
+        Next
+        CONN.Open()
+        Dim LEITOR As OleDb.OleDbDataReader = COMM.ExecuteReader()
+        Dim Linhas As Integer = LEITOR.RecordsAffected
+        CONN.Close()
+        Return Linhas = 1
     End Function
     ''' <summary>
     ''' Marks a payment as voided instead of deleting it. The row must match both receipt codes.
