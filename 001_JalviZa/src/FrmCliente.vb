@@ -119,7 +119,7 @@ Public Class FrmCliente
         Registo.Site = textoSite.Text
         Registo.LimiteDeCredito = If(Trim(textoLimiteDeCredito.Text) = "", "0", textoLimiteDeCredito.Text)
         Registo.Comentario = textoComentario.Text
-        Registo.TipoContabilidade = Left(comboTipoContabilidade.Text & "N", 1)
+        Registo.TipoContabilidade = Microsoft.VisualBasic.Left(comboTipoContabilidade.Text & "N", 1)
 
         Dim Codigo As String = If(EhFornecedor, FornecedorDaqui.ADICIONAR(StConexao, Registo), ClienteDaqui.ADICIONAR(StConexao, Registo))
         If UCase(Codigo) <> "VAZIO" Then

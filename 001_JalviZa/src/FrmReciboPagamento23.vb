@@ -55,7 +55,7 @@ Public Class FrmReciboPagamento23
             Dim CodigoAGT As String = ReciboEmitido.CONFIRMAR(rodapeCodigoRecibo.Text, comboFormaPagamento.Text, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE())
             If UCase(CodigoAGT) <> "VAZIO" Then
                 FoiEmitido = True
-                IMPRIMIR_DOCUMENTO_DE_VENDA(Navegacao.BUSCAR_STRING_DE_CONEXAO(), rodapeCodigoRecibo.Text, CodigoAGT, rodapeCodigoCliente.Text,
+                ModuloImprimirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(Navegacao.BUSCAR_STRING_DE_CONEXAO(), rodapeCodigoRecibo.Text, CodigoAGT, rodapeCodigoCliente.Text,
                                             Navegacao.PastaDeDados80, "RC", Navegacao.EstamosEmTeste, Navegacao.UsernameLogado)
                 Me.Close()
             End If

@@ -235,8 +235,7 @@ Partial Class FzMenuProformas
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(1000, 560)
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Size = New System.Drawing.Size(1000, 560)
         Me.Controls.Add(Me.tabelaProformas)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.StatusStrip1)
