@@ -1,4 +1,6 @@
 Imports Torvalor.JalviZa
+Imports Torvalor.Converter
+Imports JalviZa.Venda
 
 Public Class FrmTelaDeNotaDeCredito
     ''' <summary>
@@ -110,7 +112,7 @@ Public Class FrmTelaDeNotaDeCredito
 
 
         'Pediremos dados do cliente**************************************************************
-        Dim CodigoVendaGerado As String = Venda.INICIALIZAR_VENDA1(rodapeTipoItem50,
+        Dim CodigoVendaGerado As String = INICIALIZAR_VENDA1(rodapeTipoItem50,
                                                                 rodapeCodigoActividadeEconomica,
                                                                 codigoCliente,
                                                                 username,
@@ -236,7 +238,7 @@ Public Class FrmTelaDeNotaDeCredito
             Dim BaixarParapdf As Boolean = False
 
             Dim StringDeConexao As String = BUSCAR_STRING_DE_CONEXAO()
-            Call IMPRIMIR_DOCUMENTO_DE_VENDA(StringDeConexao, codigo2, codigoGerado, codigo3, PastaDeMemoria, tipo,
+            Call ModuloImprimirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(StringDeConexao, codigo2, codigoGerado, codigo3, PastaDeMemoria, tipo,
                                              BaixarParapdf, UsernameLogado)
 
             Me.Close()

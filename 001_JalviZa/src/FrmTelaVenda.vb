@@ -349,7 +349,7 @@ Public Class FrmTelaVenda
                 ' here feeds both the cost (CMV) and ADICIONAR1, so the two must use the same
                 ' list.
                 ListaDePopsAlterados11 = Estoque.REDUZIR_PRODUTOS_NO_STOCK(BUSCAR_STRING_DE_CONEXAO, rodapeTipoItem.Text, CodigoTipoDocumento, CodigoProduto, QuantidadeOriginal, CodigoUsuario, NomeEvento, TemDataEvento, TemLogoEvento)
-                Dim CalculadoraDeStock As New LoteamentoCALC(ListaDePopsAlterados11)
+                Dim CalculadoraDeStock As New Torvalor.EmpresaGERAL.LoteamentoCALC(ListaDePopsAlterados11)
 
                 'vamos prepara o calculo de metodica de custeio
                 Dim CustoMercadoriaVendida As Double = 0
@@ -405,7 +405,7 @@ Public Class FrmTelaVenda
                 Dim CodigoUsuario As String = UsernameLogado
                 Dim ListaDePopsAlterados11 As New List(Of Torvalor.EmpresaGERAL.ItemDetalhe)
                 ListaDePopsAlterados11 = Estoque.REDUZIR_PRODUTOS_NO_STOCK(BUSCAR_STRING_DE_CONEXAO, rodapeTipoItem.Text, CodigoTipoDocumento, CodigoProduto, QuantidadeOriginal, CodigoUsuario, NomeEvento, TemDataEvento, TemLogoEvento)
-                Dim CalculadoraDeStock As New LoteamentoCALC(ListaDePopsAlterados11)
+                Dim CalculadoraDeStock As New Torvalor.EmpresaGERAL.LoteamentoCALC(ListaDePopsAlterados11)
 
                 'vamos prepara o calculo de metodica de custeio
                 Dim CustoMercadoriaVendida As Double = 0

@@ -8,7 +8,7 @@ Public Class FrmTelaVendaCVT
 
         Dim UltimoDetalhe As New DetalheVendaResumo27(Idvenda80, Somatorio)
 
-        Dim TotalFinal As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(UltimoDetalhe.Total_Liquido_a_Pagar, True, "AOA", 4)
+        Dim TotalFinal As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(UltimoDetalhe.Total_Liquido_a_Pagar, True, "AOA", 4)
         legendaValorTotal.Text = TotalFinal
 
 
@@ -36,7 +36,7 @@ Public Class FrmTelaVendaCVT
             Dim CodigoProduto As String = Elemento.CodigoProduto
             Dim NomeProduto As String = Elemento.NomeProduto
             Dim precoUnitario As String = Elemento.PrecoUnitarioComDescontoComIva
-            Dim PrecoUnitarioCliente As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(precoUnitario), False, "AOA", 4)
+            Dim PrecoUnitarioCliente As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(precoUnitario), False, "AOA", 4)
             Dim Quantidade As Double = Elemento.Quantidade
             Dim QuantidadeCliente As String = Quantidade & " Un"
             Dim PrecoTotalComDescontoComIVA As Double = Elemento.PrecoTotalComDescontoComIVA

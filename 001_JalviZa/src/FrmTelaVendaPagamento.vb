@@ -84,13 +84,13 @@ Public Class FrmTelaVendaPagamento
         Dim objDetalheV As New DetalheVendaResumo27(codigoVenda, textDescontoComercial)
 
         '3...1...variaveis resultantes
-        Dim totalBruto As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(objDetalheV.Total_Bruto77), True, "AOA", 4)
-        Dim totalLiquidoVenda As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Liquido_da_Venda, True, "AOA", 4)
-        Dim totalLiquidoPAgar As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Liquido_a_Pagar, True, "AOA", 4)
-        Dim totalRetencao As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_retencao, True, "AOA", 4)
-        Dim totalDescontoComercial As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(objDetalheV.Total_Desconto_Comercial77), True, "AOA", 4)
-        Dim totalDescontoFinanceiro As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Desconto_Financeiro, True, "AOA", 4)
-        Dim totalTotalImposto As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Imposto77, True, "AOA", 4)
+        Dim totalBruto As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(objDetalheV.Total_Bruto77), True, "AOA", 4)
+        Dim totalLiquidoVenda As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Liquido_da_Venda, True, "AOA", 4)
+        Dim totalLiquidoPAgar As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Liquido_a_Pagar, True, "AOA", 4)
+        Dim totalRetencao As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_retencao, True, "AOA", 4)
+        Dim totalDescontoComercial As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(objDetalheV.Total_Desconto_Comercial77), True, "AOA", 4)
+        Dim totalDescontoFinanceiro As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Desconto_Financeiro, True, "AOA", 4)
+        Dim totalTotalImposto As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(objDetalheV.Total_Imposto77, True, "AOA", 4)
 
         '4...PREPARANDO OS LEGENDAS
         legendaTotalBruto.Text = totalBruto
@@ -111,8 +111,8 @@ Public Class FrmTelaVendaPagamento
         '6...3... Tratando do conhecimento do dólar
         Dim taxaDaMoeda As Double = CDbl(rodapeTaxaMoeda.Text)
         Dim totalConvertido As Double = objDetalheV.Total_Liquido_a_Pagar / taxaDaMoeda
-        Dim totalConvertidoN4 As Double = Torvalor.JalviZa.Converter.DEFINIR_PRECISAO_DECIMAL(totalConvertido, 4)
-        Dim totalConvertido7 As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(totalConvertido, True, comboMoeda.Text, 4)
+        Dim totalConvertidoN4 As Double = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(totalConvertido, 4)
+        Dim totalConvertido7 As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(totalConvertido, True, comboMoeda.Text, 4)
         legendaValorDolar.Text = totalConvertido7
 
     End Sub

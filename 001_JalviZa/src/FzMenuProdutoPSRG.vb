@@ -30,7 +30,7 @@ Public Class FzMenuProdutoPSRG
         For Each produto In LISTA
             contador += 1
 
-            Dim Numero = Eldatix.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(contador, 3)
+            Dim Numero = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(contador, 3)
             Dim Codigo = produto.CodigoProduto
             Dim Designacao = produto.Designacao
             Dim Categoria = produto.NomeDaCategoria

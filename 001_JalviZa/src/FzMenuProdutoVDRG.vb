@@ -47,7 +47,7 @@ Public Class FzMenuProdutoVDRG
             Contador += 1
             ' The row counter is display only. It restarts at 1 on every reload and is not a
             ' product ID.
-            Dim New1 As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador, 3)
+            Dim New1 As String = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador, 3)
             Dim New2 As String = Item.CodigoProduto
             Dim New3 As String = Item.Designacao
             Dim New4 As String = Item.NomeDaCategoria

@@ -100,7 +100,7 @@ Public Class FzMenuRecibos
             Dim ImprimirNotificacao As Boolean = True
             Dim UsernameAPI As String = UsernameLogado
 
-            IMPRIMIR_DOCUMENTO_DE_VENDA(UrlDoServidor, CodigoDaFacturaDaAgt, CodigoDaFactura, NomeDaEmpresa, PastaDeDados, "RC", ImprimirNotificacao, UsernameAPI)
+            ModuloImprimirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(UrlDoServidor, CodigoDaFacturaDaAgt, CodigoDaFactura, NomeDaEmpresa, PastaDeDados, "RC", ImprimirNotificacao, UsernameAPI)
 
         Else
 

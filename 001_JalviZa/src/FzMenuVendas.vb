@@ -160,8 +160,8 @@ Public Class FzMenuVendas
             Dim RScodigoCausaRectificacao As String = VendaAtual.TipoRectificacao
             ' Rounding to 2 decimals affects only the displayed text. Cell 14 still receives the
             ' raw ValorLiquido.
-            Dim Total As Double = Torvalor.JalviZa.Converter.DEFINIR_PRECISAO_DECIMAL(VendaAtual.ValorLiquido, 2)
-            Dim TotalFormatado As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
+            Dim Total As Double = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(VendaAtual.ValorLiquido, 2)
+            Dim TotalFormatado As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
 
 
             ' This mapping must stay in step with the letter-to-colour chain at 985 and with the

@@ -107,7 +107,7 @@ Public Class FzMenuVendasPreFE
 
         For Each resultado In meuResultadoGeral
             contador = contador + 1
-            Dim No As String = Eldatix.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(contador, 3)
+            Dim No As String = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(contador, 3)
             Dim Codigo As String = resultado.CodigoVendaSige
             Dim Codigo2 As String = resultado.CodigoCliente
             Dim Codigo3 As String = resultado.CodigoVendaAGT
@@ -126,7 +126,7 @@ Public Class FzMenuVendasPreFE
             Dim EhDaKilapi As String = resultado.CodigoKilapiDado
             Dim NomedoModulo = "SERVIÇO"
             Dim valorBruto As String
-            valorBruto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(resultado.ValorLiquido, False, "AOA", 4)
+            valorBruto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(resultado.ValorLiquido, False, "AOA", 4)
             Dim MyResult As String
             MyResult = dataSelected
             Dim EstadoDoDocumento As String

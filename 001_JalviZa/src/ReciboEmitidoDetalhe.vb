@@ -140,7 +140,7 @@ Public Class ReciboEmitidoDetalhe
         ' instalment 3.
         Dim NumeroDaPrestacao = KilapiDadoPgmto.Quantas_prestacoe_ja_foram_pagas(IdKilapi50) + 1
         Dim DataTempoCompleto_SAFT = COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(Now.Date, Now.Hour, Now.Minute, Now.Second)
-        Dim Numera As Integer = BUSCAR_NOVA_NUMERACAO(Navegacao.BUSCAR_STRING_DE_CONEXAO, "tb100RecibosDePagamentoDetalhes", "Numeracao")
+        Dim Numera As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(Navegacao.BUSCAR_STRING_DE_CONEXAO, "tb100RecibosDePagamentoDetalhes", "Numeracao")
         ' Example: a new numbering of 57 gives the detail code "0057". This code is also what the
         ' function returns.
         Dim Codigo_Detalhe_Recibo = "00" + CStr(Numera)
