@@ -427,10 +427,10 @@ Partial Public Class FrmTelaDeNC
             totalDaNota = rodapeTotalGeralaPagar.Text
         End If
 
-        Dim prepararFormaPagamento As Torvalor.FormaDePgmtDaFacturaresumo = New Torvalor.FormaDePgmtDaFacturaresumo
+        Dim prepararFormaPagamento As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo = New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
 
         ' The whole note total is always recorded as a single cash refund with these fixed values.
-        prepararFormaPagamento = Torvalor.ModoPgmtoConverter.DE_NUMEROS_PARA_XML_E_TOTAIS(
+        prepararFormaPagamento = Torvalor.JalviZa.ModoPgmtoConverter.DE_NUMEROS_PARA_XML_E_TOTAIS(
                  "Numerário", "NU", "Banco", totalDaNota)
 
         rodapeFormaDePagamento.Text = prepararFormaPagamento.Texto

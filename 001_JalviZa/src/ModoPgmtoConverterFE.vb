@@ -36,7 +36,7 @@ Public Class ModoPgmtoConverterFE
     ''' Also uses column 3 as the account. Valor_Total always equals the sum of the cash, bank and
     ''' credit totals.
     ''' </summary>
-    Public Shared Function DE_GRID_PARA_XML_E_TOTAL(Tabela As DataGridView) As FormaDePgmtDaFacturaresumo
+    Public Shared Function DE_GRID_PARA_XML_E_TOTAL(Tabela As DataGridView) As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         Dim xmlDoc As New Xml.XmlDocument
         xmlDoc.LoadXml("<FormasdePagamento></FormasdePagamento>")
 
@@ -71,7 +71,7 @@ Public Class ModoPgmtoConverterFE
             End If
         Next
 
-        Dim EDF As New Torvalor.FormaDePgmtDaFacturaresumo
+        Dim EDF As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         EDF.Texto = xmlDoc.InnerXml
         EDF.Valor_Caixa = Total_caixa
         EDF.Valor_Banco = Total_Banco
@@ -85,7 +85,7 @@ Public Class ModoPgmtoConverterFE
     ''' An amount of zero or less gives "Vazio" and all totals zero. The readers treat that short
     ''' text as having no entries.
     ''' </summary>
-    Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(ByVal Nome_da_Forma50 As String, ByVal Codigo_da_Forma50 As String, ByVal Conta50 As String, ByVal Valor50 As Double) As Torvalor.FormaDePgmtDaFacturaresumo
+    Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(ByVal Nome_da_Forma50 As String, ByVal Codigo_da_Forma50 As String, ByVal Conta50 As String, ByVal Valor50 As Double) As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         If Valor50 > 0 Then
             Dim Formas As Object =
                 "<FormasdePagamento><Forma><Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Nome_da_Forma50 & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
@@ -102,7 +102,7 @@ Public Class ModoPgmtoConverterFE
                     Total_aprazo = Valor50
             End Select
 
-            Dim EDF As New Torvalor.FormaDePgmtDaFacturaresumo
+            Dim EDF As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
             EDF.Texto = Formas
             EDF.Valor_Caixa = Total_caixa
             EDF.Valor_Banco = Total_Banco
@@ -111,7 +111,7 @@ Public Class ModoPgmtoConverterFE
 
             Return EDF
         Else
-            Dim EDF2 As New Torvalor.FormaDePgmtDaFacturaresumo
+            Dim EDF2 As New Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
             EDF2.Texto = "Vazio"
             EDF2.Valor_Caixa = 0
             EDF2.Valor_Banco = 0

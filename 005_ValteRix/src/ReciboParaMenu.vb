@@ -32,18 +32,15 @@ Public Class ReciboParaMenu
     Property Requisicao As String
 
     ''' <summary>
-    ''' Both ends of the date range are today's date, so only receipts registered today are
-    ''' returned.
+    ''' Receipts registered between the two dates, both included.
     ''' </summary>
-    Public Shared Function LISTAR_VENDAS(St50 As String, Optional CodigoCliente50 As String = "Todos") As List(Of ReciboParaMenu)
+    Public Shared Function LISTAR_VENDAS(St50 As String, De50 As Date, Ate50 As Date, Optional CodigoCliente50 As String = "Todos") As List(Of ReciboParaMenu)
 
         Dim fILTRO As String = ""
         If UCase(CodigoCliente50) <> "TODOS" Then fILTRO = " AND CodigoCliente '" & CodigoCliente50 & "'"
 
 
         Dim Dias As String = 50
-        Dim De50 As Date = Now.Date
-        Dim Ate50 As Date = Now.Date
 
         Dim STRING_DE_CONEXAO_local50 As String = St50
 
