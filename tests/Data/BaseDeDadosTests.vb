@@ -67,8 +67,8 @@ Public Class BaseDeDadosTests
         Assert.Equal("31-03-2024", lista(0).DataRegisto)
     End Sub
 
-    ' 005 ReciboParaMenu: today's receipts, chosen by comparing CDATE of the stored day with CDATE of
-    ' today's date written in the culture's dd/MM/yyyy.
+    ' 005 ReciboParaMenu: the receipts of a period (here today), chosen by comparing CDATE of the stored
+    ' day with CDATE of the period's dates written in the culture's dd/MM/yyyy.
     <Fact>
     Public Sub RecibosDeHoje()
         Dim conexao = CRIAR_BASE_DE_DADOS("")
@@ -76,7 +76,7 @@ Public Class BaseDeDadosTests
             Executar(conexao, "INSERT INTO tb100RecibosDePagamento (CodigoCliente, CodigoRecibo, CodigoTipoDocumento, ValorRecibo, ValorCaixa, ValorBanco, ValorCliente, DescontoComercial, DescontoFinanceiro, DataRegistoDiario, Username, EstadoDoDocumento, EmitidoMesmo, CodigoDocAGT, CodigoVendaOuPs, NomeDoCliente, NifDoCliente, TelefoneCliente) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
                      "C1", "RC " & dia.Day, "RC", 1140, 1140, 0, 0, 0, 0, dia.ToString("yyyy-MM-dd HH:mm:ss"), "admin", "N", "Sim", "RC 1", "FT 1", "Cliente", "5417000123", "")
         Next
-        Dim recibos = ValteRix.ReciboParaMenu.LISTAR_VENDAS(conexao)
+        Dim recibos = ValteRix.ReciboParaMenu.LISTAR_VENDAS(conexao, Date.Today, Date.Today)
         Assert.Equal({"RC " & Date.Today.Day}, recibos.Select(Function(r) r.CodigoRecibo))
         Assert.Equal(Date.Today, recibos(0).DataRegistoDiario)
     End Sub
