@@ -187,7 +187,7 @@ Partial Class FrmMenuRetencao
         Me.botaoPadrao.ForeColor = System.Drawing.Color.White
         Me.botaoPadrao.Location = New System.Drawing.Point(405, 50)
         Me.botaoPadrao.Size = New System.Drawing.Size(170, 30)
-        Me.botaoPadrao.Text = "Definir como padrão"
+        Me.botaoPadrao.Text = "Padrão sim/não"
         Me.botaoPadrao.UseVisualStyleBackColor = False
         Me.botaoPadrao.Name = "botaoPadrao"
         '
