@@ -11,23 +11,32 @@ Namespace Global.Torvalor.ACCESS
     Public Class ProdutoTransferencia
 
         ''' <summary>
+        ''' The columns of an item that travel; codes, stock and numbering are the target's own.
+        ''' </summary>
+        Private Shared ReadOnly Colunas() As String = {"Designacao", "EhServico", "CodigoMicroCategoriaProduto", "NomeDaCategoria", "CodigoUnidadeProduto", "NomeDaUnidade",
+            "ApelidoDaUnidade", "PrecoDeVenda", "PrecoFixoDeCompra", "TaxaDeLucro", "MetodoCusteio", "CodigoDoImposto", "CodigoDoImpostoAGT", "NomeDoImposto",
+            "TaxaDoImposto", "ValeIVA", "CodigoCategoriaImpostoAGT", "CodigoMotivo", "DesignacaoDoMotivo", "CodigoTipoRetencao", "CodigoTipoRetencaoAGT",
+            "DescricaoRetencaoAGT", "NomeRetencaoNaFonte", "PossuiRetencaoNaFonte", "TaxaRetencaoNaFonte", "TempoDeGarantia", "EssaCategoriaExpira",
+            "StockMinimo", "StockMaximo", "LimitePreventivo", "CodigoModulo", "Comentario", "Excluido"}
+
+        ''' <summary>
         ''' Writes Transferencia/Produtos.json in the company's data folder; returns its path.
         ''' </summary>
         Public Shared Function LISTAR_TODOS_SERVICOS_E_GERAR_JSON(St50 As String) As String
             Dim Conexao As New OleDbConnection(St50)
-            Dim Comando As New OleDbCommand("SELECT * FROM tb03Produtos WHERE Excluido = False ORDER BY Numeracao", Conexao)
+            Dim Comando As New OleDbCommand("SELECT " & String.Join(", ", Colunas) & " FROM tb03Produtos WHERE Excluido = False ORDER BY Numeracao", Conexao)
             Conexao.Open()
             Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
             Dim Linhas As New List(Of Dictionary(Of String, Object))
             While Leitor.Read()
                 Dim Linha As New Dictionary(Of String, Object)
-                For i As Integer = 0 To Leitor.FieldCount - 1
-                    Linha(Leitor.GetName(i)) = If(IsDBNull(Leitor(i)), Nothing, Leitor(i))
+                For i As Integer = 0 To Colunas.Length - 1
+                    Linha(Colunas(i)) = If(IsDBNull(Leitor(i)), Nothing, Leitor(i))
                 Next
                 Linhas.Add(Linha)
             End While
             Conexao.Close()
-            Dim Pasta As String = Path.Combine(JalviZa.Navegacao.PastaDeDados80, "Transferencia")
+            Dim Pasta As String = Path.Combine(Global.JalviZa.Navegacao.PastaDeDados80, "Transferencia")
             Directory.CreateDirectory(Pasta)
             Dim Caminho As String = Path.Combine(Pasta, "Produtos.json")
             File.WriteAllText(Caminho, JsonConvert.SerializeObject(Linhas, Formatting.Indented))
@@ -40,18 +49,10 @@ Namespace Global.Torvalor.ACCESS
 
         ''' <summary>
         ''' Adds the items whose name the database lacks, with new codes and no stock; returns how
-        ''' many were added. Only the columns that the target table has are written.
+        ''' many were added. Only the columns of the export are written.
         ''' </summary>
         Public Shared Function IMPORTAR(St50 As String, Itens50 As List(Of Dictionary(Of String, Object))) As Integer
             Dim Conexao As New OleDbConnection(St50)
-            Conexao.Open()
-            Dim Colunas As New List(Of String)
-            Dim Estrutura As OleDbDataReader = New OleDbCommand("SELECT * FROM tb03Produtos WHERE 1 = 0", Conexao).ExecuteReader()
-            For i As Integer = 0 To Estrutura.FieldCount - 1
-                Colunas.Add(Estrutura.GetName(i))
-            Next
-            Estrutura.Close()
-            Conexao.Close()
 
             Dim Importados As Integer = 0
             For Each Item In Itens50
@@ -68,7 +69,7 @@ Namespace Global.Torvalor.ACCESS
                 Item("CodigoProduto") = "AAM" & Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 7)
                 Item("EstoqueActual") = 0
                 Item("EstoqueVirtual") = 0
-                Dim Campos As List(Of String) = Item.Keys.Where(Function(Campo) Colunas.Contains(Campo)).ToList()
+                Dim Campos As List(Of String) = Item.Keys.Where(Function(Campo) Colunas.Contains(Campo) Or Campo = "Numeracao" Or Campo = "CodigoProduto" Or Campo.StartsWith("EstoqueV") Or Campo = "EstoqueActual").ToList()
                 Dim Insercao As New OleDbCommand("INSERT INTO tb03Produtos (" & String.Join(", ", Campos) & ") VALUES (" &
                                                  String.Join(", ", Campos.Select(Function(Campo) "?")) & ")", Conexao)
                 For Each Campo In Campos
