@@ -69,7 +69,8 @@ Namespace Global.Torvalor.ACCESS
                 Item("CodigoProduto") = "AAM" & Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 7)
                 Item("EstoqueActual") = 0
                 Item("EstoqueVirtual") = 0
-                Dim Campos As List(Of String) = Item.Keys.Where(Function(Campo) Colunas.Contains(Campo) Or Campo = "Numeracao" Or Campo = "CodigoProduto" Or Campo.StartsWith("EstoqueV") Or Campo = "EstoqueActual").ToList()
+                ' Column names come from this class, never from the file.
+                Dim Campos As List(Of String) = Colunas.Where(Function(Campo) Item.ContainsKey(Campo)).Concat({"Numeracao", "CodigoProduto", "EstoqueActual", "EstoqueVirtual"}).ToList()
                 Dim Insercao As New OleDbCommand("INSERT INTO tb03Produtos (" & String.Join(", ", Campos) & ") VALUES (" &
                                                  String.Join(", ", Campos.Select(Function(Campo) "?")) & ")", Conexao)
                 For Each Campo In Campos
