@@ -63,8 +63,8 @@ Public Class ClienteDaqui
             Dim rd As OleDb.OleDbDataReader
             ' The new number comes from the Numeracao column and is also embedded in the code. The
             ' code is "AAM" followed by the 7-character string built from that number.
-            Dim NovaNumeracao As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(StringDeConexao50, "tb01Clientes", "Numeracao")
-            Dim CodigoDeTresDigitos As String = Eldatix.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(NovaNumeracao, 7)
+            Dim NovaNumeracao As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(StringDeConexao50, "tb01Clientes", "Numeracao")
+            Dim CodigoDeTresDigitos As String = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(NovaNumeracao, 7)
             ' The generated code is returned without checking that the insert affected a row.
             CodigoDoClienteGerado = "AAM" & CodigoDeTresDigitos
             Dim Parte01 As String = "Numeracao, CodigoCliente, Designacao, CodigoCategoriaCliente,"

@@ -75,8 +75,8 @@ Public Class DetalheDetalhado
     Private Shared Function Criar_formas_de_pagamentos(TextoDasFormas50 As String, Data_Pagamento50 As Date)
         Dim aHOJE = Now.Date
 
-        Dim aListadeMeiosDePagamento As New List(Of Torvalor.ModoPgmtoConverter)
-        aListadeMeiosDePagamento = Torvalor.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(TextoDasFormas50)
+        Dim aListadeMeiosDePagamento As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
+        aListadeMeiosDePagamento = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(TextoDasFormas50)
         Dim aIndice_item5 = 0
         'Adiciona o xml de cada gorma de pagamento
         Dim aAmalgamarFormasPagamento As String = ""

@@ -23,7 +23,7 @@ Public Class FornecedorCategoria
             ' The new Numeracao is fetched before the connection opens, and the same number feeds
             ' both the Numeracao column and the "AAM" code. Those two values only stay paired if
             ' nothing else inserts between the lookup and this INSERT.
-            Dim NumeroProduto As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb01CategoriaFornecedores", "Numeracao") '--- Não apagar esta linha
+            Dim NumeroProduto As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb01CategoriaFornecedores", "Numeracao") '--- Não apagar esta linha
             Dim NumeroProdutoTexto As String = Torvalor.JalviZa.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(NumeroProduto, 6)
             ' The category code is "AAM" followed by the text built from the number with a length
             ' argument of 6. This value is what the caller gets back for a new row.

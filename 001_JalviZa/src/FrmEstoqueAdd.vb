@@ -306,7 +306,7 @@ Public Class FrmEstoqueAdd
                         Dim expira_em_numero As Integer = 7
                         ' When the category expires, the batch is saved only if more than 7 days
                         ' remain. For example, 5 days left blocks the save and 8 days allows it.
-                        Dim Testa_quantos_dias_faltam As Integer = Torvalor.Tempo.Dias_Restantes_desta_data_para_aquela_data(DD, d_expira)
+                        Dim Testa_quantos_dias_faltam As Integer = Torvalor.JalviZa.Tempo.Dias_Restantes_desta_data_para_aquela_data(DD, d_expira)
                         If Testa_quantos_dias_faltam > expira_em_numero Or Expira = False Then
                             ACTUALIZAR_DADOS_DO_LOTE()
                         Else

@@ -68,7 +68,7 @@ Public Class FrmMenuExpiracao
 
             contador = contador + 1
 
-            Dim CONTADOR_ASCII As String = ConversaoPARAELIMINAR.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 2)
+            Dim CONTADOR_ASCII As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 2)
             Dim Codigo = Item.CodigoProduto
             Dim DESIGNACAO = Item.NomeProduto
             Dim ExpiraEm = CStr(Item.DataDeExpiracao)

@@ -534,7 +534,7 @@ Public Class Imposto27
         Dim Taxa_De_Imposto As Double = Rd(1)
         Cn.Close()
 
-        Dim StTaxaImposto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(Taxa_De_Imposto, True, "%", 4)
+        Dim StTaxaImposto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Taxa_De_Imposto, True, "%", 4)
 
         Dim Precos As Double = 0
         If Not CaixaPreSemImposto50 Is Nothing Then
@@ -557,7 +557,7 @@ Public Class Imposto27
         Dim PreSemImposto As Double = Precos - TotDesconto
         Dim PrecoDoImposto As Double = (PreSemImposto * Taxa_De_Imposto) / 100
         Dim PrecoLiquido As Double = PreSemImposto + PrecoDoImposto
-        Dim StPrecoLiq As String = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquido, True, "AOA", 4)
+        Dim StPrecoLiq As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquido, True, "AOA", 4)
 
         RodapeCodigoImposto50.Text = Codigo_Imposto
         LegendaTaxaImposto50.Text = StTaxaImposto

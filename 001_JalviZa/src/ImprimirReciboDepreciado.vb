@@ -1,3 +1,4 @@
+Imports JalviZa.AjudaRelatorioDepreciado
 ''' <summary>
 ''' One instance per printed row: header, footer and payment fields are copied onto every row so the
 ''' report can read them from any row.

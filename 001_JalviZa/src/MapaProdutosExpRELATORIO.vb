@@ -1,3 +1,5 @@
+Imports Torvalor.JalviZa
+Imports Torvalor.JalviZa.Soldevan
 Imports Torvalor
 
 ''' <summary>
@@ -69,7 +71,7 @@ Public Class MapaProdutosExpRELATORIO
             ' call.
             NumeroOrdem += 1
             Dim Mapa As New MapaProdutosExpRELATORIO
-            Mapa.NumeroOrdem = ConversaoPARAELIMINAR.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(CInt(NumeroOrdem), 3)
+            Mapa.NumeroOrdem = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(CInt(NumeroOrdem), 3)
             ' These indexes follow the order of Campos. Adding or reordering a field shifts them.
             ' A null in any of these columns makes the CStr, CDbl, CInt or CDate conversion throw.
             Mapa.CodigoProduto = CStr(Reader(0))
@@ -119,7 +121,7 @@ Public Class MapaProdutosExpRELATORIO
             Mapa.NomeEmpresa = UCase(Navegacao.NomeEmpresa)
             Mapa.TituloDoRelatorio = "LISTAGEM DE PRODUTOS"
             'NOME DO LOCAL DA EMISSAO
-            Dim DiaAtualDoSistema = ConversaoPARAELIMINAR.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
+            Dim DiaAtualDoSistema = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
             Dim MesAtual = Soldevan.BUSCAR_NOME_APARTIR_DO_NUMERO(Now.Month)
             ' Produces "<PROVINCE>, AOS dd DE <month> DE yyyy" from the current system date, with
             ' the day passed at length 2.
@@ -163,7 +165,7 @@ Public Class MapaProdutosExpRELATORIO
         While Reader.Read
             NumeroOrdem += 1
             Dim Mapa As New MapaProdutosExpRELATORIO
-            Mapa.NumeroOrdem = ConversaoPARAELIMINAR.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(CInt(NumeroOrdem), 3)
+            Mapa.NumeroOrdem = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(CInt(NumeroOrdem), 3)
             Mapa.CodigoProduto = CStr(Reader(0))
             Mapa.NomeDoProduto = CStr(Reader(1))
             Mapa.PrecoDeVenda = CDbl(Reader(2))
@@ -216,7 +218,7 @@ Public Class MapaProdutosExpRELATORIO
             Mapa.NomeEmpresa = UCase(Navegacao.NomeEmpresa)
             Mapa.TituloDoRelatorio = "LISTAGEM DE PRODUTOS"
             'NOME DO LOCAL DA EMISSAO
-            Dim DiaAtualDoSistema = ConversaoPARAELIMINAR.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
+            Dim DiaAtualDoSistema = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now.Day, 2)
             Dim MesAtual = Soldevan.BUSCAR_NOME_APARTIR_DO_NUMERO(Now.Month)
             Mapa.DataAssinatura = UCase(NomeProvincia) & ", AOS " & DiaAtualDoSistema & " DE " & MesAtual & " DE " & Now.Year
             'Infro de Publicidade

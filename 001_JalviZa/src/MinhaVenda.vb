@@ -76,8 +76,8 @@ Public Class MinhaVenda
         Me.AgtNumeroFacturaNaFE = CodigoVenda
         Me.FacturaDataVenda = NovaVenda.DataDocuemnto
         Me.FacturaDataVendaTexto = NovaVenda.DataDocuemnto
-        Me.FacturaDataHoraVendaTexto = Torvalor.JalviZa.Converter.DATA_NO_FORMATO_DE_FACTURA_GRANDE(NovaVenda.DataHoraDocumento)
-        Me.FacturaDataHoraVendaAGTexto = Torvalor.JalviZa.Converter.DATA_NO_FORMATO_DE_FACTURA_PEQUENA(NovaVenda.DataHoraDocumento)
+        Me.FacturaDataHoraVendaTexto = Torvalor.Converter.DATA_NO_FORMATO_DE_FACTURA_GRANDE(NovaVenda.DataHoraDocumento)
+        Me.FacturaDataHoraVendaAGTexto = Torvalor.Converter.DATA_NO_FORMATO_DE_FACTURA_PEQUENA(NovaVenda.DataHoraDocumento)
         Me.GlobalValorLiquidoPorPagarExtrangeiro = NovaVenda.TotaisDocumento.GlobalValorLiquidoPorPagarExtrangeiro
         Me.TextoNomeMoedaExtrangeira = "CONTRA VALOR (" & CodigoMoeda & ")"
 
@@ -199,7 +199,7 @@ Public Class MinhaVenda
         Me.NarracaoFacturaDataEntrega = AjudaRelatorio.CRIA_NARRACAO_DE_ENTREGA(Me.TipoDeEmissao, Me.FacturaDataVenda, Me.DataEnvioDaMercadoria, Me.MoradaDaNossaLoja, Me.LocalDeEntregaDosprodutos)
 
 
-        Me.NotasDataEntrega = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Me.DataDaEntrega)
+        Me.NotasDataEntrega = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Me.DataDaEntrega)
         ' The province in the signature line comes from Navegacao.NomeProvincia, not from the
         ' document's company block.
         Me.FacturaDataAssinatura = Tempo.CRIAR_DATA_DE_ASSINATURA(Me.DataDaEntrega, Navegacao.NomeProvincia)
@@ -349,8 +349,8 @@ Public Class MinhaVenda
         Me.FacturaDataVenda = Data
         Me.FacturaDataVendaTexto = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Me.FacturaDataVenda)
         Dim Data2 As Date = Leitor.Item("DataEnvioDaMercadoria")
-        Me.FacturaDataHoraVendaTexto = Torvalor.JalviZa.Converter.DATA_NO_FORMATO_DE_FACTURA_GRANDE(Data2)
-        Me.FacturaDataHoraVendaAGTexto = Torvalor.JalviZa.Converter.DATA_NO_FORMATO_DE_FACTURA_PEQUENA(Data2)
+        Me.FacturaDataHoraVendaTexto = Torvalor.Converter.DATA_NO_FORMATO_DE_FACTURA_GRANDE(Data2)
+        Me.FacturaDataHoraVendaAGTexto = Torvalor.Converter.DATA_NO_FORMATO_DE_FACTURA_PEQUENA(Data2)
         ' The foreign amount is the AOA total divided by the exchange rate and rounded to 2
         ' decimals, e.g. 90000 / 900 = 100.00. The rate is a String here and is converted to
         ' Double. Double division by a zero rate gives Infinity rather than an exception.
@@ -462,7 +462,7 @@ Public Class MinhaVenda
 
         Me.NarracaoFacturaDataEntrega = AjudaRelatorio.CRIA_NARRACAO_DE_ENTREGA(Me.TipoDeEmissao, DateDaFactura, Me.DataEnvioDaMercadoria, Me.MoradaDaNossaLoja, Me.LocalDeEntregaDosprodutos)
 
-        Me.NotasDataEntrega = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Me.DataDaEntrega)
+        Me.NotasDataEntrega = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Me.DataDaEntrega)
         Me.FacturaDataAssinatura = Tempo.CRIAR_DATA_DE_ASSINATURA(Me.DataDaEntrega, Navegacao.NomeProvincia)
         ' Lines are fetched with the same sale code, and warranty end dates count from
         ' FacturaDataVenda (DataRegistoDiario).

@@ -180,7 +180,7 @@ Public Class Moeda
         Dim moeda1 As New Moeda(String_de_conexao_local80)
         moeda1.CodigoMoeda = LEITOR.Item(0)
         moeda1.NomeMoeda = LEITOR.Item(1)
-        moeda1.TaxaDeCambio = Torvalor.JalviZa.Converter.DEFINIR_PRECISAO_DECIMAL(CDbl(LEITOR.Item(2)), 4)
+        moeda1.TaxaDeCambio = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(CDbl(LEITOR.Item(2)), 4)
         moeda1.EstaActivo = LEITOR.Item(3)
         moeda1.EhPadrao = LEITOR.Item(4)
 

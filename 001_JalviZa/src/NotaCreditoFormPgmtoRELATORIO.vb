@@ -53,10 +53,10 @@ Public Class NotaCreditoFormPgmtoRELATORIO
 
 
             ConexaoVendaUnica.Close()
-            Dim Lista_de_extractos_bancario_do_Cliente50 As New List(Of Torvalor.ModoPgmtoConverter)
+            Dim Lista_de_extractos_bancario_do_Cliente50 As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
             ' The sample string in LISTAR_TODOS_KILAPI_DADOS_TESTE shows the text this parser
             ' takes: FormasdePagamento/Forma elements with Codigo, Nome and Valor.
-            Lista_de_extractos_bancario_do_Cliente50 = Torvalor.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(FormaPgmto50)
+            Lista_de_extractos_bancario_do_Cliente50 = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(FormaPgmto50)
 
             Dim Narracao_Texto_VENDA_forma_pgmto As String = "Através dos seguintes meios de pagamento:"
 
@@ -106,8 +106,8 @@ Public Class NotaCreditoFormPgmtoRELATORIO
         ' decimal separator out of the text.
         Dim Json30 = "<FormasdePagamento><Forma><Codigo>NU</Codigo><Nome>Numerário</Nome><Valor>" & valorNU & "</Valor></Forma><Forma><Codigo>CD</Codigo><Nome>Cartão de Débito</Nome><Valor>" & valorCD & "</Valor></Forma></FormasdePagamento>"
         Dim fhgh As String = Json30
-        Dim Lista_de_extractos_bancario_do_Cliente50 As New List(Of Torvalor.ModoPgmtoConverter)
-        Lista_de_extractos_bancario_do_Cliente50 = Torvalor.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(fhgh)
+        Dim Lista_de_extractos_bancario_do_Cliente50 As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
+        Lista_de_extractos_bancario_do_Cliente50 = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(fhgh)
 
         Dim Narracao_Texto_VENDA_forma_pgmto As String = "Através dos seguintes meios de pagamento:"
 

@@ -1,3 +1,5 @@
+Imports Torvalor.JalviZa
+Imports Torvalor.JalviZa.Soldevan
 Imports System.Data.OleDb
 Imports Torvalor
 

@@ -47,8 +47,8 @@ Public Class NotaCreditoUniversalFormaPgmtoRELATORIO
             ' parsing.
             Conecccao.Close()
 
-            Dim listagemconvertida As New List(Of ModoPgmtoConverter)
-            listagemconvertida = ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(cliente)
+            Dim listagemconvertida As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
+            listagemconvertida = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(cliente)
 
             Dim GlosaNarracaoForma As String = "Através dos seguintes meios de pagamento:"
 
@@ -91,8 +91,8 @@ Public Class NotaCreditoUniversalFormaPgmtoRELATORIO
 
 
         Dim cliente As String = FormasdePagamento
-        Dim listagemconvertida As New List(Of ModoPgmtoConverter)
-        listagemconvertida = ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(cliente)
+        Dim listagemconvertida As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
+        listagemconvertida = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(cliente)
 
         Dim GlosaNarracaoForma As String = "Através dos seguintes meios de pagamento:"
 

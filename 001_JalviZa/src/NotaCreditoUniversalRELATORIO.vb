@@ -1,3 +1,5 @@
+Imports Torvalor.JalviZa
+Imports Torvalor.JalviZa.Soldevan
 Imports Torvalor
 
 ''' <summary>

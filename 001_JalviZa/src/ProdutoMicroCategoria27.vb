@@ -125,7 +125,7 @@ Public Class ProdutoMicroCategoria27
 
     Public Function ADICIONAR(Designacao50 As String, Comentario50 As String, Expira50 As Boolean, Codigo_categoria50 As String) As String
 
-        Dim Numeracao_nova50 As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03MicroCategoriaProdutos", "Numeracao")
+        Dim Numeracao_nova50 As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb03MicroCategoriaProdutos", "Numeracao")
         Dim CodigoMicroProduto80 As String = "0" & Numeracao_nova50
 
         Dim Conexão As New OleDbConnection

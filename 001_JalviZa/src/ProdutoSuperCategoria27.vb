@@ -1,5 +1,5 @@
 Imports System.Data.OleDb
-Imports Torvalor.ACCESS.Buscas
+Imports Torvalor.Buscas
 ''' <summary>
 ''' An instance both holds one super-category row and runs the queries on tb03SuperCategoriaProdutos
 ''' with the connection string given to the constructor. Instances built by the lookups below carry

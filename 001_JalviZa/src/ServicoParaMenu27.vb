@@ -84,11 +84,11 @@ Public Class ServicoParaMenu27
         ' DescontoUnidade holds column 5, the tax rate, so tax is added on the full price. For
         ' example, 1000 with 10% off and 14% tax gives 1000 - 100 + 140 = 1040.
         Dim PrecoLiquidoDeVenda = Produto.PrecoDeVenda - ValorMonetarioDesconto + ((Produto.PrecoDeVenda * DescontoUnidade) / 100)
-        Produto.TaxaDescontoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDesconto, True, "%", 4)
-        Produto.TaxaDoImpostoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(DescontoUnidade, True, "%", 4)
-        Produto.TaxaRetencaoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDaRetencao, True, "%", 4)
-        Produto.PrecoDeVendaTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(Produto.PrecoDeVenda, False, "AOA", 4)
-        Produto.PrecoLiquidoTexto = Eldatix.Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquidoDeVenda, False, "AOA", 4)
+        Produto.TaxaDescontoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDesconto, True, "%", 4)
+        Produto.TaxaDoImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(DescontoUnidade, True, "%", 4)
+        Produto.TaxaRetencaoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDaRetencao, True, "%", 4)
+        Produto.PrecoDeVendaTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Produto.PrecoDeVenda, False, "AOA", 4)
+        Produto.PrecoLiquidoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquidoDeVenda, False, "AOA", 4)
 
         Cn.Close()
 

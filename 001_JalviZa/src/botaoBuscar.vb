@@ -54,7 +54,7 @@ Public Class botaoBuscar
             Me.tabelaPRODUTOS.Rows(rowIndex).Cells(6).Style.BackColor = corquaquer
             Me.tabelaPRODUTOS.Rows(rowIndex).Cells(7).Style.BackColor = corquaquer
         Next
-        Dim totalFormatado As String = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(total, True, "AOA", 4)
+        Dim totalFormatado As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(total, True, "AOA", 4)
 
         Me.legendaTotal.Text = totalFormatado
     End Sub
