@@ -78,7 +78,7 @@ Public Class FornecedorDaqui
 
             Dim rw As OleDb.OleDbDataReader
             'buscar nova numeracao
-            Dim Nova_Numeracao As Integer = ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(StringDeConexao50, "tb01Fornecedores", "Numeracao")
+            Dim Nova_Numeracao As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(StringDeConexao50, "tb01Fornecedores", "Numeracao")
             ' The new code is "AAM" followed by this fixed-length Id built from the next value of
             ' Numeracao.
             Dim Id As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Nova_Numeracao, 7)

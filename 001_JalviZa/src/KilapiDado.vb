@@ -108,6 +108,12 @@ End Class
 ''' A receipt's header (tb100RecibosDePagamento).
 ''' </summary>
 Public Class ReciboEmitido
+    Private ReadOnly String_de_conexao_local80 As String
+
+    Public Sub New(String_de_conexao_local50 As String)
+        String_de_conexao_local80 = String_de_conexao_local50
+    End Sub
+
     ''' <summary>
     ''' Opens a pending receipt (state "P") for the client; returns its code.
     ''' </summary>
