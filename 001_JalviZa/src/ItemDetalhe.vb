@@ -374,7 +374,7 @@ Public Class ItemDetalhe
         If Controlar_data_de_expiracao50 Then
             'Depois de devolver é necessário recalcular o custo dos produtos que estavam presentes naquele lote, logicamente porque houve alteração da quantidade
             Dim OBJ_LoteEstoque As New LoteEstoque(String_de_conexao_local80)
-            Dim ExecutadaComSucesso As Boolean = OBJ_LoteEstoque.ACTUALIZAR_ESTATISTICA23(CodigoProduto50)
+            Dim ExecutadaComSucesso As Boolean = OBJ_LoteEstoque.ACTUALIZAR_ESTATISTICA23(String_de_conexao_local80, CodigoProduto50)
             If Not ExecutadaComSucesso Then
 
             End If

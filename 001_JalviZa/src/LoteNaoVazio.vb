@@ -75,7 +75,7 @@ Public Class LoteNaoVazio
     End Function
     Public Function LISTAR_TODOS_LOTES_ORIGINAIS_NAO_VAZIOS_AGORA(ByVal Codigo_Produto50 As String) As List(Of LoteNaoVazio)
         Dim PRODUTO_FIFO_LIFO_INSTANCIA As New ProdutoLixoLixoLixo
-        Dim Metodo_de_Custeio As String = ProdutoLixoLixoLixo.BUSCAR_METODO_DE_CUSTEIO(Codigo_Produto50)
+        Dim Metodo_de_Custeio As String = ProdutoLixoLixoLixo.BUSCAR_METODO_DE_CUSTEIO(String_de_conexao_local, Codigo_Produto50)
         ' Any costing method other than FIFO or LIFO falls back to ordering by stock, smallest
         ' first. UCase makes the match case-insensitive. The leading space is needed because the
         ' text is appended straight after "ORDER By".
