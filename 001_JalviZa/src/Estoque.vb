@@ -77,7 +77,7 @@ Public Class Estoque
             ' returned.
             If Controlar_data_de_expiracao50 = True Then
                 Dim Lot_ete = New LoteEstoque(String_de_conexao_local80)
-                Dim Houve_Baixa_de_estatistica = Lot_ete.ACTUALIZAR_ESTATISTICA23(Codigo_do_Prodto50)
+                Dim Houve_Baixa_de_estatistica = Lot_ete.ACTUALIZAR_ESTATISTICA23(String_de_conexao_local80, Codigo_do_Prodto50)
                 If Houve_Baixa_de_estatistica = False Then MessageBox.Show("A data de expiração não foi actualizada")
             End If
             'Não havendo actualização aqui, o debito não é sustentado

@@ -207,7 +207,7 @@ Public Class FrmCategoriaFORNECEDOR
             Dim TUDO_OK As String = "OS DADOS FORAM GRAVADOS COM SUCESSO!"
             MessageBox.Show(TUDO_OK, "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
             String_do_momento = LER_NOME_CATEGORIA
-            Codigo_do_momento = BUSCAR_ID_RETORNADO
+            Navegacao.Codigo_do_momento = BUSCAR_ID_RETORNADO
             CARREGAR_TABELA()
         Else
             Dim TEXTO As String = "Não foi possível Gravar os dados" + vbNewLine + "Tente novamente."

@@ -115,7 +115,7 @@ Public Class FrmEditaQuantidade
 
         If TipoItem = "P" Then
 
-            QuantidadeExistencia = CInt(Torvalor.Produto.ACCESS.Produto.BUSCAR_QUANTIDADE_EM_ESTOQUE(Navegacao.BUSCAR_STRING_DE_CONEXAO, rodapeCodigoProduto.Text))
+            QuantidadeExistencia = CInt(Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(Navegacao.BUSCAR_STRING_DE_CONEXAO, rodapeCodigoProduto.Text).EstoqueActual)
             TEXTOeXISTENCIA.Text = CStr(QuantidadeExistencia)
 
             ' For example 12 shows as "12Un".

@@ -306,7 +306,7 @@ Public Class FrmProdutoVDRG
 
         Dim ConexaoCMD As String = rodapeStringDeConexaoPrincipal.Text
 
-        Dim Nivel50 = GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(ConexaoCMD, "VENDA_NiveisDeCategorias")
+        Dim Nivel50 = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(ConexaoCMD, "VENDA_NiveisDeCategorias")
         ' If this marker cannot be saved, the shortcut is refused and no dialog opens.
         Dim Guardar = Salvar.SALVAR_DADOS_DO_MOMENTO(ConexaoCMD, "Vazio", "Vazio")
         If Guardar Then

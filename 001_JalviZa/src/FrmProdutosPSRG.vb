@@ -183,7 +183,7 @@ Public Class FrmProdutosPSRG
 
     Private Sub IR_PARA_ADICIONAR_CATEGORIA()
         Dim stringDeconexao As String = rodapeStringDeConexaoPrincipal.Text
-        Dim Nivel As Integer = Torvalor.ACCESS.GestorDepreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(stringDeconexao, "VENDA_NiveisDeCategorias")
+        Dim Nivel As Integer = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(stringDeconexao, "VENDA_NiveisDeCategorias")
         ' Stores "Vazio" as the current name before the category form opens. After it closes, a
         ' name other than "Vazio" means a category was just registered.
         Dim ResultadoDoTeste As Boolean = Torvalor.ACCESS.Salvar.SALVAR_DADOS_DO_MOMENTO(stringDeconexao, "Vazio", "Vazio")
@@ -192,7 +192,7 @@ Public Class FrmProdutosPSRG
             ' Reload before selecting the new name. The DropDownList only accepts text that is
             ' already in its items.
             LISTAR_MICRO_CATEGORIAS()
-            Dim nome As String = Torvalor.ACCESS.Buscar.BUSCAR_NOME_DO_MOMENTO(stringDeconexao)
+            Dim nome As String = Torvalor.JalviZa.Buscar.BUSCAR_NOME_DO_MOMENTO(stringDeconexao)
             If UCase(nome) <> UCase("Vazio") Then
                 comboMicroCategoria.Text = nome
             End If
