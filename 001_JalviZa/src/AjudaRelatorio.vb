@@ -69,7 +69,7 @@ Public Class AjudaRelatorio
         Dim StrEntrega = "Os Bens/Serviços foram colocados à disposição do adquirente na data e local de emissão."
         Dim dataDaRegisto = DataRegisto50.Date
         Dim DataDeEntrega = DataEntrega50.Date
-        Dim Entrega2 = Torvalor.JalviZa.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataDeEntrega)
+        Dim Entrega2 = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataDeEntrega)
         ' Verificação dos casos
         If dataDaRegisto = DataDeEntrega Then
             If Endereco1 = Endereco2 Then

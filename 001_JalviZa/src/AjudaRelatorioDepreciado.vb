@@ -89,8 +89,8 @@ Public Class AjudaRelatorioDepreciado
         ''' </summary>
         Public Shared Function CriaDadosDavenda() As String
 
-        Dim DataEmissao As String = Eldatix.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date)
-        Dim DataVencimento As String = Eldatix.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date.AddDays(15))
+        Dim DataEmissao As String = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date)
+        Dim DataVencimento As String = Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date.AddDays(15))
 
         ' Currency and document type are literals, the same on every call.
         Dim Moeda As String = "AOA"
@@ -143,8 +143,8 @@ Public Class AjudaRelatorioDepreciado
     ''' currency AOA, then an empty line.
     ''' </summary>
     Public Shared Function CRIAR_INFORMACAO_GERAL() As String
-        Dim DATA As String = "Data: " & Eldatix.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date) & ControlChars.NewLine
-        Dim VENCIMENTO As String = "Vencimento: " & Eldatix.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date.AddDays(15)) & ControlChars.NewLine
+        Dim DATA As String = "Data: " & Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date) & ControlChars.NewLine
+        Dim VENCIMENTO As String = "Vencimento: " & Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date.AddDays(15)) & ControlChars.NewLine
         Dim MOEDA As String = "Moeda: " & "AOA" & ControlChars.NewLine
         Dim ORIGEM As String = "" & "" & ControlChars.NewLine
         Dim INFORMACAO As String = DATA & VENCIMENTO & MOEDA & ORIGEM

@@ -49,9 +49,9 @@ Public Class FrmFacturaAG
             Dim nomeRDLC As String = "JalviZa.FacturaAG8" + tipoDocumento + tamanhoFactura + ".rdlc"
             Dim rds As String = "DsFacturaAG8" + tipoDocumento + tamanhoFactura
 
-            Dim obj As New ImprimirRecibo
-            Dim Lista As New List(Of ImprimirRecibo)
-            Lista = obj.LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA(_conexaoMinhaEmpresa, objMinhaEmpresa, IdVendaSige50, Via50, NumeroDaVia50, "Vazio")
+            Dim obj As New ImprimirReciboDepreciado
+            Dim Lista As New List(Of ImprimirReciboDepreciado)
+            Lista = obj.LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA(IdVendaSige50, Via50, NumeroDaVia50)
 
             ReportViewer1.LocalReport.DataSources.Clear()
             ReportViewer1.LocalReport.EnableExternalImages = True

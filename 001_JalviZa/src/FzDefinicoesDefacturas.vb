@@ -8,11 +8,11 @@ Public Class FzDefinicoesDefacturas
     Private Sub BUSCAR_ESCREVER()
         ' Setting Text to a listed value selects that item, which fires the handlers below and
         ' writes the same value straight back.
-        comboTamanhoFactura.Text = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "TamanhoFactura")
-        comboTamanhoFaturaRecibo.Text = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "TamanhoFacturaRecibo")
+        comboTamanhoFactura.Text = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "TamanhoFactura")
+        comboTamanhoFaturaRecibo.Text = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "TamanhoFacturaRecibo")
 
-        comboModeloFT.Text = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "DocModel_Venda_FT")
-        comboModeloFR.Text = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "DocModel_Venda_FR")
+        comboModeloFT.Text = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "DocModel_Venda_FT")
+        comboModeloFR.Text = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(St80, "DocModel_Venda_FR")
     End Sub
 
     Private Sub FzDefinicoesDefacturas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -27,24 +27,24 @@ Public Class FzDefinicoesDefacturas
     Private Sub comboTamanhoFactura_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboTamanhoFactura.SelectedIndexChanged
         'SelectedIndexChanged
         Dim Rc80 As Boolean
-        Rc80 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "TamanhoFactura", comboTamanhoFactura.Text)
+        Rc80 = Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "TamanhoFactura", comboTamanhoFactura.Text)
     End Sub
 
     Private Sub comboTamanhoFaturaRecibo_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboTamanhoFaturaRecibo.SelectedIndexChanged
         'SelectedIndexChanged
         Dim Rc80 As Boolean
-        Rc80 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "TamanhoFacturaRecibo", comboTamanhoFaturaRecibo.Text)
+        Rc80 = Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "TamanhoFacturaRecibo", comboTamanhoFaturaRecibo.Text)
     End Sub
 
     Private Sub comboModeloFT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboModeloFT.SelectedIndexChanged
         'SelectedIndexChanged
         Dim Rc80 As Boolean
-        Rc80 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "DocModel_Venda_FT", comboModeloFT.Text)
+        Rc80 = Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "DocModel_Venda_FT", comboModeloFT.Text)
     End Sub
 
     Private Sub comboModeloFR_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboModeloFR.SelectedIndexChanged
         'SelectedIndexChanged
         Dim Rc80 As Boolean
-        Rc80 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "DocModel_Venda_FR", comboModeloFR.Text)
+        Rc80 = Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St80, "DocModel_Venda_FR", comboModeloFR.Text)
     End Sub
 End Class

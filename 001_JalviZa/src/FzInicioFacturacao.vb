@@ -1,4 +1,5 @@
 Imports Torvalor.JalviZa
+Imports Torvalor
 
 Public Class FzInicioFacturacao
     Private Sub IR_PARA_CARREGAR_DADOS_DE_SESSAO()

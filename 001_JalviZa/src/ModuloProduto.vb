@@ -11,7 +11,7 @@ Module ModuloProduto
     Sub ABRIR_CATEGORIA_DE_PRODUTOS()
         Dim st80, modelo As String
         st80 = BUSCAR_STRING_DE_CONEXAO()
-        modelo = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(st80, "VENDA_NiveisDeCategorias")
+        modelo = Torvalor.JalviZa.ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(st80, "VENDA_NiveisDeCategorias")
         If modelo = 1 Then 'SOMENTE 1 NIVEL
             Dim painel As New FrmMenuCategoriaSoN1
             painel.rodapeStringDeConexao.Text = st80

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Module ModuloRelatorioVendas
     Public Sub PREVISUALIZAR_LISTA(ByVal Username50 As String, ByVal TipoDoc50 As String)
 
-        Dim NewRelatorio As New Torvalor.RenletecRelatorios.FrmAdocVendasDoCAIXA
+        Dim NewRelatorio As New WeltaFen.FrmAdocVendasDoCAIXA
         NewRelatorio.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
         NewRelatorio.rodapeUsernameLogado.Text = Navegacao.UsernameLogado
         NewRelatorio.rodapeUsernamePesquisa.Text = Username50
