@@ -192,7 +192,7 @@ Public Class FrmProdutosPSRG
             ' Reload before selecting the new name. The DropDownList only accepts text that is
             ' already in its items.
             LISTAR_MICRO_CATEGORIAS()
-            Dim nome As String = Torvalor.ACCESS.Buscar.BUSCAR_NOME_DO_MOMENTO(stringDeconexao)
+            Dim nome As String = Torvalor.JalviZa.Buscar.BUSCAR_NOME_DO_MOMENTO(stringDeconexao)
             If UCase(nome) <> UCase("Vazio") Then
                 comboMicroCategoria.Text = nome
             End If
