@@ -115,7 +115,7 @@ Public Class FzMenuVendasOnLine
             End If
 
 
-            Dim valorLiquido = Torvalor.JalviZa.Converter.COLOCAR_NO_FORMATO_CLIENTE(item.ValorLiquido, False, "AOA", 4)
+            Dim valorLiquido = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(item.ValorLiquido, False, "AOA", 4)
 
             Dim dataFinal As String = dataVenda
             Dim estadoVenda As String = "Normal"
