@@ -6,9 +6,9 @@
 Public Class FrmDIreitosDaCategoria
     Inherits Form
 
-    Public rodapeStringDeConexao As New ToolStripStatusLabel("Vazio")
-    Public rodapeCodigoCategoria As New ToolStripStatusLabel("Vazio")
-    Public rodapeEmTeste As New ToolStripStatusLabel("Vazio")
+    Public WithEvents rodapeStringDeConexao As New ToolStripStatusLabel("Vazio")
+    Public WithEvents rodapeCodigoCategoria As New ToolStripStatusLabel("Vazio")
+    Public WithEvents rodapeEmTeste As New ToolStripStatusLabel("Vazio")
     Friend WithEvents comboModulo As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
     Friend WithEvents ListBox1 As New ListBox With {.Dock = DockStyle.Left, .Width = 300}
     Friend WithEvents ListBox2 As New ListBox With {.Dock = DockStyle.Right, .Width = 300}

@@ -5,6 +5,6 @@
 Public Class FrmRegistoDeLicenca
     Inherits FrmRegistoMAIS
 
-    Public rodapeSenhaParceiro As New ToolStripStatusLabel
-    Public rodapeStringDeConexaoDeLicencas As New ToolStripStatusLabel
+    Public WithEvents rodapeSenhaParceiro As New ToolStripStatusLabel
+    Public WithEvents rodapeStringDeConexaoDeLicencas As New ToolStripStatusLabel
 End Class

@@ -6,7 +6,7 @@
 Public Class FrmUpDateTabela
     Inherits Form
 
-    Public rodapeStringDeConexao As New ToolStripStatusLabel("Vazio")
+    Public WithEvents rodapeStringDeConexao As New ToolStripStatusLabel("Vazio")
     Protected ReadOnly ListaDeResultados As New ListBox With {.Dock = DockStyle.Fill}
 
     Public Sub New()

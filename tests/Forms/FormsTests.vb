@@ -4,12 +4,10 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ' Issue 8: every form and user control of the parts these tests reference is created, shown and
-' closed without an exception (their resources and fonts load). The parts are found by reflection
-' over the built assemblies beside the tests; a part the tests don't reference is not there.
-<Collection("Ecras")>
 ' closed without an exception (their resources and fonts load), on a database made from the shipped
 ' schema. The parts are found by reflection over the built assemblies beside the tests; a part the
 ' tests don't reference is not there.
+<Collection("Ecras")>
 Public Class FormsTests
     Private Shared ReadOnly Partes As String() = {"Eldatix", "Torvalor", "TorvalorJalviZa", "TorvalorACCESS", "FacturacaoElectronica",
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",

@@ -3,6 +3,7 @@ Imports Xunit
 
 ' 010: a write-off takes the quantity out of the product's batches, oldest first under FIFO,
 ' records each reduction as a write-off, and updates the product's stock.
+<Collection("Ecras")>
 Public Class BaixaTests
     Private Const Produto As String =
         "INSERT INTO tb03Produtos (CodigoProduto, Designacao, MetodoCusteio, EstoqueActual) VALUES ('P01', 'Caderno', 'FIFO', 12);" & vbLf &

@@ -2,6 +2,7 @@ Imports Torvalor.UniversalForms
 Imports Xunit
 
 ' 014: with one level of categories, a product category is saved under the default category GERAL.
+<Collection("Ecras")>
 Public Class CategoriaTests
     Private Const Geral As String =
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', 'GERAL', '', 1);" & vbLf &

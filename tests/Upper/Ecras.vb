@@ -1,9 +1,6 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Windows Forms screens are driven from one thread at a time: run the test classes one after another.
-<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
-
 ' Helpers of the tests of parts 010, 014 and 011: a screen driven as a user drives it, and reads of
 ' the test database.
 Public Module Ecras

@@ -3,6 +3,7 @@ Imports Xunit
 
 ' 010: "Definir como padrão" makes the chosen active payment method the only default, and stores
 ' its name as the company's default method.
+<Collection("Ecras")>
 Public Class FormasDePagamentoTests
     Private Const Dados As String =
         "INSERT INTO tb100FormasDePgmto (Numeracao, CodigoForma, Designacao, EhPadrao, Comentario, VamosUsar, Conta, TaxaDesconto) VALUES (1, 'NU', 'Numerário', 1, '', 1, '', 0), (2, 'TB', 'Transferência', 0, '', 1, '', 0), (3, 'CC', 'Cartão', 0, '', 0, '', 0);" & vbLf &
