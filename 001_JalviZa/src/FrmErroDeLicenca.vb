@@ -1,7 +1,8 @@
 Namespace Global.Torvalor.EmpresaGERAL
     ''' <summary>
     ''' Shown by the sales menus when the module's licence time is out of range. Closing it by any
-    ''' route ends the whole application.
+    ''' route ends the whole application (Mono raises FormClosing again from inside Application.Exit,
+    ''' so that second call is not passed on).
     ''' </summary>
     Public Class FrmErroDeLicenca
 
@@ -10,7 +11,7 @@ Namespace Global.Torvalor.EmpresaGERAL
         End Sub
 
         Private Sub FrmErroDeLicenca_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-            Application.Exit()
+            If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
         End Sub
     End Class
 End Namespace

@@ -64,7 +64,8 @@ Public Class FrmRecuperacaoSenha
         BUSCAR_E_ECREVER()
     End Sub
 
+    ' Mono raises FormClosing again from inside Application.Exit, so that second call is not passed on.
     Private Sub FrmRecuperacaoSenha_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 End Class

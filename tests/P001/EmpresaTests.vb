@@ -1,8 +1,10 @@
+Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
 
 ' Issue 14: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
 ' refused.
+<Collection("Ecras")>
 Public Class EmpresaTests
 
     Private Shared Sub PREENCHER(Formulario As F00Empresa1, Nif50 As String)
@@ -32,7 +34,14 @@ Public Class EmpresaTests
 
     Private Shared Function GRAVAR_COM_NIF(Nif50 As String) As String
         Dim StringDeConexao = BaseDaEmpresa.ABRIR_EMPRESA()
-        Using Formulario As New F00Empresa1
+        Using Formulario As New F00Empresa1, Vigia As New Timer With {.Interval = 300}
+            ' A message the form shows is closed, so that its modal loop returns.
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Formulario).ToList()
+                                           Outra.Close()
+                                       Next
+                                   End Sub
+            Vigia.Start()
             Formulario.Show()
             PREENCHER(Formulario, Nif50)
             Formulario.botaoGravar.PerformClick()
