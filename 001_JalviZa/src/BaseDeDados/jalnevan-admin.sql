@@ -7,3 +7,11 @@ INSERT INTO Tb00TiposDeUtilizadores (CodigoModulo, CodigoTipoUtilizador, Designa
 INSERT INTO tb00ParametrosEmpresa (Designacao) VALUES ('Empresa');
 -- The version of the last update run; 'Vazio' makes the first start run the update (FrmAfterUpDATE), which writes it.
 INSERT INTO tbConfVariaveisstring (Grupo, Nome, Valor) VALUES ('JALNEVAN', 'JALNEVAN_Versao', 'Vazio');
+-- The company's constants that the company form reads and only updates (ConstantesDaEmpresaParte2), and
+-- the economic activity of the code's default CAE (Navegacao.CodigoActividadeEconomicaAGT).
+INSERT INTO tb100ActEncoAGT (CodigoDaActividadeEconomica, Designacao, Excluido) VALUES ('47420', 'Comércio a retalho', 0);
+INSERT INTO tbConfVariaveisstring (Grupo, Nome, Valor) VALUES ('EMPRESA', 'EMPRESA_CAE', '47420'), ('EMPRESA', 'EMPRESA_CodigoDoPais', 'AO'),
+  ('EMPRESA', 'EMPRESA_RegimeDoIVA', 'Regime Geral'), ('EMPRESA', 'EMPRESA_CodigoDaMoeda', 'AOA'), ('EMPRESA', 'EMPRESA_SistemaContabilistico', 'F'),
+  ('EMPRESA', 'EMPRESA_IdentificacaoDoEstabelecimento', 'Geral'), ('EMPRESA', 'EMPRESA_RegistoComercial', 'Vazio'), ('EMPRESA', 'EMPRESA_DesignacaoComercial', 'Vazio'),
+  ('EMPRESA', 'EMPRESA_EnderecoDetalhado', 'Vazio'), ('EMPRESA', 'EMPRESA_NomeDaCidade', 'Vazio'), ('EMPRESA', 'EMPRESA_NumeroFax', 'Vazio'),
+  ('EMPRESA', 'EMPRESA_NumeroDaPorta', 'Vazio'), ('EMPRESA', 'EMPRESA_NomeDaRua', 'Vazio'), ('EMPRESA', 'EMPRESA_CodigoPostal', 'Vazio'), ('EMPRESA', 'EMPRESA_TelefoneDaEmpresa3', 'Vazio');
