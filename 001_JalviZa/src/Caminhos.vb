@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The addresses of the vendor's server (invoices to this company, licences). The server comes
-''' from the setting ServidorAngogestao; DEFINIR_SERVIDOR_ANGOGESTAO builds each address from it.
+''' from the setting ServidorAngogestao; DEFINIR_SERVIDOR_ANGOGESTAO builds each address from it, the
+''' server followed by the address's own name.
 ''' </summary>
 Module Caminhos
     Public ServidorAngogestao As String = My.Settings.ServidorAngogestao
@@ -11,9 +12,9 @@ Module Caminhos
 
     Public Sub DEFINIR_SERVIDOR_ANGOGESTAO()
         ServidorAngogestao = My.Settings.ServidorAngogestao
-        Listar_vendas = ServidorAngogestao & "/api/listarvendas.php"
-        buscarjsondaFactura = ServidorAngogestao & "/api/buscarjsondafactura.php"
-        gravaractivacaodelicenca = ServidorAngogestao & "/api/gravaractivacaodelicenca.php"
-        buscarumalicencaporfacturaagt = ServidorAngogestao & "/api/buscarumalicencaporfacturaagt.php"
+        Listar_vendas = ServidorAngogestao & "/Listar_vendas"
+        buscarjsondaFactura = ServidorAngogestao & "/buscarjsondaFactura"
+        gravaractivacaodelicenca = ServidorAngogestao & "/gravaractivacaodelicenca"
+        buscarumalicencaporfacturaagt = ServidorAngogestao & "/buscarumalicencaporfacturaagt"
     End Sub
 End Module
