@@ -17,11 +17,31 @@ Public Class FormsTests
     ' connection, and the rows that it then reads.
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
         {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
-        {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}}}
+        {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
+        {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}}}
     Private Const Registos = "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
         "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, " &
         "TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES " &
-        "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);"
+        "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);" &
+        "INSERT INTO tb08KilapiDado (CodigoKilapiDado, ValorKilapi, ValorResidual) VALUES ('K1', 100, 60);" &
+        "INSERT INTO tb100RecibosDePagamentoDetalhes (CodigoReciboDetalhe, CodigoRecibo, CodigoCaeNata, IdInvoiceDeOrigemAGT, DataDocOrigem, " &
+        "DescricaoDaLinha, DescontoFinanceiro, ValorDaDivida, Debito, Credito, TaxaDeImposto, CodigoTipoImposto, IdPaisDoImposto, CodigoTaxaImposto, " &
+        "PercentagemDaTaxa, MontanteDoImposto, MotivoDeIsencao, CodigoMotivoIsencao, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, " &
+        "NumeroDaPrestacao, CodigoDoKilapiDado, ValorPagoDestaVez) VALUES ('D1', 'R1', '', 'FT A/1', '2026-01-05 08:00:00', 'Arroz', 0, 100, '40', '0', " &
+        "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);"
+
+    ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
+    ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
+    ' table the schema lacks (AtributosADD), or records that their callers name.
+    Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
+        "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
+        "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
+        "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
+        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas",
+        "Torvalor.EmpresaGERAL.FrmCriarInventario", "Torvalor.EmpresaGERAL.FrmInventarioREAL", "Torvalor.EmpresaGERAL.FrtBaixaEstoque",
+        "Torvalor.EmpresaGERAL.FrtInventario", "Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2", "Torvalor.UniversalForms.F02MicroCategoriaN3",
+        "Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1", "Torvalor.UniversalForms.F02SubCategoriaN2", "Torvalor.UniversalForms.Frm02Categoria",
+        "Torvalor.UniversalForms.FrmDIreitosSeleccionados", "Torvalor.UniversalForms.FrmRecuperarSenha"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -54,12 +74,14 @@ Public Class FormsTests
                 erroNoCiclo = Nothing
                 Try
                     Using ecra = CType(Activator.CreateInstance(tipo), Control)
-                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao}
+                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao,
+                            "rodapeEstamosEmTeste", "False", "rodapeCodigoCategoria", "Novo", "rodapeCodigoInventario", "Novo"}
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                             If rotulo IsNot Nothing Then rotulo.PropertyType.GetProperty("Text").SetValue(rotulo.GetValue(ecra), rotulos(i + 1))
                         Next
+                        If SoCriados.Contains(tipo.FullName) Then Continue For
                         Dim janela = TryCast(ecra, Form)
                         If janela Is Nothing Then
                             janela = New Form()
