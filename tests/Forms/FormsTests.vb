@@ -18,8 +18,16 @@ Public Class FormsTests
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
         {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
-        {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}}}
-    Private Const Registos = "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
+        {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
+        {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
+    Private Const Registos = "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte) VALUES ('Loja Teste', '5417000123');" &
+        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
+        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
+        "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
+        "EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) VALUES ('I1', 'P1', 'IT1', 'Arroz', 10, 0, 10, 0, " &
+        "'2026-01-05 08:00:00', 'ana', 500, '2027-01-05 00:00:00');" &
+        "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
         "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, " &
         "TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES " &
         "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);" &
@@ -37,11 +45,7 @@ Public Class FormsTests
         "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
         "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
         "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
-        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas",
-        "Torvalor.EmpresaGERAL.FrmCriarInventario", "Torvalor.EmpresaGERAL.FrmInventarioREAL", "Torvalor.EmpresaGERAL.FrtBaixaEstoque",
-        "Torvalor.EmpresaGERAL.FrtInventario", "Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2", "Torvalor.UniversalForms.F02MicroCategoriaN3",
-        "Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1", "Torvalor.UniversalForms.F02SubCategoriaN2", "Torvalor.UniversalForms.Frm02Categoria",
-        "Torvalor.UniversalForms.FrmDIreitosSeleccionados", "Torvalor.UniversalForms.FrmRecuperarSenha"}
+        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -75,7 +79,8 @@ Public Class FormsTests
                 Try
                     Using ecra = CType(Activator.CreateInstance(tipo), Control)
                         Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao,
-                            "rodapeEstamosEmTeste", "False", "rodapeCodigoCategoria", "Novo", "rodapeCodigoInventario", "Novo"}
+                            "rodapeEstamosEmTeste", "False", "rodapeCodigoCategoria", "Novo", "rodapeCodigoInventario", "Novo",
+                            "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
