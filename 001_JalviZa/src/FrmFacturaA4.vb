@@ -45,8 +45,8 @@ Public Class FrmFacturaA4
         ElseIf CODIGO_TIPO_DOCUMENTO = "RC" Or CODIGO_TIPO_DOCUMENTO = "RE" Then
             Dim nome_do_repport As String = "JalviZa.FacturaA4" & CODIGO_TIPO_DOCUMENTO & MODELO & ".rdlc"
             Dim NOME_DO_DATA_SET As String = "DsFacturaA4" & CODIGO_TIPO_DOCUMENTO & MODELO
-            Dim obterImprimirReciboDepreciado As New ImprimirRecibo
-            Dim listaImprimirReciboDepreciado As New List(Of ImprimirRecibo)
+            Dim obterImprimirRecibo As New ImprimirReciboDepreciado
+            Dim listaImprimirRecibo As New List(Of ImprimirReciboDepreciado)
             listaImprimirRecibo = obterImprimirRecibo.LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA(IdVendaSige50, Via50, CInt(NumeroDaVia50))
             ReportViewer1.LocalReport.DataSources.Clear()
             ReportViewer1.LocalReport.EnableExternalImages = True

@@ -5,10 +5,9 @@ Module ModuloRelatorioVendas
 
         Dim NewRelatorio As New WeltaFen.FrmAdocVendasDoCAIXA
         NewRelatorio.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
-        NewRelatorio.rodapeUsernameLogado.Text = Navegacao.UsernameLogado
+        NewRelatorio.rodapeUsername.Text = Navegacao.UsernameLogado
         NewRelatorio.rodapeUsernamePesquisa.Text = Username50
         NewRelatorio.rodapeCaminhoLogo.Text = Navegacao.CaminhoCompletoDoLogotipo80
-        NewRelatorio.rodapeCodigoTipoDocumento.Text = TipoDoc50
         ' Every footer label is set before this call, because ShowDialog blocks until the report
         ' form closes.
         NewRelatorio.ShowDialog()
