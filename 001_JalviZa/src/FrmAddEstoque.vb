@@ -71,7 +71,7 @@ Public Class FrmAddEstoque
         If IsNumeric(textoCustoDeArmazem.Text) Then
             iCustoDoArmazem = textoCustoDeArmazem.Text
         End If
-        Dim Resultado As String = LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(rodapeStringConexao.Text, codigoProduto, codigoLote, PUnitario_de_compra, dataExpiraca, dataFabricacao, TotalAdicional0, Comentario, codigoFornecedor, PTotal_de_compra, PUnitario_adicional, PTotal_adicional, NumeroDeFactura, iLote, iCustoDoArmazem)
+        Dim Resultado As String = LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(rodapeStringConexao.Text, codigoProduto, codigoLote, PUnitario_de_compra, dataFabricacao, dataExpiraca, TotalAdicional0, Comentario, codigoFornecedor, PTotal_de_compra, PUnitario_adicional, PTotal_adicional, NumeroDeFactura, iLote, iCustoDoArmazem)
         ' Resultado must be text CBool accepts, such as "True", "False" or a number.
         If CBool(Resultado) Then
             MessageBox.Show("ESTOQUE ADICIONADO COM SUCESSO!", "Confirmação", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -94,8 +94,8 @@ Public Class FrmProdutoVDRG
         Dim MargemDeLucro As Double = 0
 
         'Informações em referência a compras  
-        Dim V As String = LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(StDeconexao50, Idproduto, BatchCode50, UnidadeRegistada, DataExpiracao,
-                                                 Dtafabrico, QuantidadeInicial, Observacao, IdArmazem52, ValorEmStock, PrecoMedioPonderado, ValorDesalfandegado, CodigonConvertivel, CodigoArmazemHistorico, MargemDeLucro)
+        Dim V As String = LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(StDeconexao50, Idproduto, BatchCode50, UnidadeRegistada, Dtafabrico,
+                                                 DataExpiracao, QuantidadeInicial, Observacao, IdArmazem52, ValorEmStock, PrecoMedioPonderado, ValorDesalfandegado, CodigonConvertivel, CodigoArmazemHistorico, MargemDeLucro)
         ' A failure here only warns; the product saved before this call stays saved.
         If V Then
         Else
