@@ -52,7 +52,7 @@ Public Class FrmReciboPagamento23
             ' A receipt settles the whole residual of its invoices (ReciboEmitidoDetalhe.ADICIONAR).
             MessageBox.Show("O valor entregue é inferior ao valor a pagar!", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
-            Dim CodigoAGT As String = ReciboEmitido.CONFIRMAR(rodapeCodigoRecibo.Text, comboFormaPagamento.Text, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE())
+            Dim CodigoAGT As String = ReciboEmitido.CONFIRMAR(rodapeCodigoRecibo.Text, comboFormaPagamento.Text, Navegacao.BUSCAR_CHAVE_PRIVADA())
             If UCase(CodigoAGT) <> "VAZIO" Then
                 FoiEmitido = True
                 ModuloImprimirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(Navegacao.BUSCAR_STRING_DE_CONEXAO(), rodapeCodigoRecibo.Text, CodigoAGT, rodapeCodigoCliente.Text,

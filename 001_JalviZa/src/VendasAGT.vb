@@ -80,8 +80,9 @@ End Class
 Public Class VendasAGT
 
     ''' <summary>
-    ''' Numbers and signs the sale in its type's series. The document goes to the portal later,
-    ''' from FzMenuVendasGestaoFE, so it leaves here not submitted.
+    ''' Numbers and signs the sale in its type's series with the software's SAF-T key (the one the
+    ''' credit note signs with). The document goes to the portal later, from FzMenuVendasGestaoFE,
+    ''' with the PEM keys, so it leaves here not submitted.
     ''' </summary>
     Public Shared Function ADICIONAR_VENDA(Venda50 As ConcluirVenda, TotalBruto50 As Double, DescontoComercial50 As Double, DescontoTotal50 As Double,
                                            Imposto50 As Double, Cliente50 As ClienteResumoParaVendaDaqui, TipoDeEmissao50 As String, CAE50 As String,
@@ -96,7 +97,7 @@ Public Class VendasAGT
                                                                      Cliente50.Codigo_Cliente, "Vazio", "Vazio", TotalBruto50, DescontoComercial50,
                                                                      Imposto50, ValorDebito50, ValorCredito50, CStr(Venda50.Data_Envio), Formas, "P", "Vazio",
                                                                      Now, Venda50.Username, Navegacao.EstamosEmTeste, Venda50.MoedaXML, Venda50.AcordosXMLXML,
-                                                                     True, Venda50.OrderReferencesXML50, Venda50.ReferencesXML50, ChavePrivadaDoProgramador50)
+                                                                     True, Venda50.OrderReferencesXML50, Venda50.ReferencesXML50, Navegacao.BUSCAR_CHAVE_PRIVADA())
         Dim Resposta As New VendaRespostaAGT
         Resposta.CodigoVendaAGT = Assinatura.Codigo_do_documentoAgt
         Resposta.QuatroDigitos = Assinatura.Quatro_caracteres
