@@ -1,0 +1,92 @@
+Imports System.Windows.Forms
+Imports Xunit
+Imports JalviZa
+
+' 001: master data and stock, through the classes that the clients, suppliers, product and stock
+' screens call, on a database made from the shipped schema.
+Public Class CadastrosTests
+
+    <Fact>
+    Public Sub GravaEListaUmClienteEUmFornecedor()
+        Dim St = Base001.INICIAR(Base001.CLIENTES)
+        ' FrmCliente: a new client (code "Novo") in the default territory.
+        Dim Cliente As New ClienteDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Ana Lda", .Codigo_Categoria = "0", .NIF = "5000123456",
+            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+        Dim Codigo = ClienteDaqui.ADICIONAR(St, Cliente)
+        Assert.StartsWith("AAM", Codigo)
+        ' An edit goes to the same row.
+        Cliente.Codigo_Cliente = Codigo
+        Cliente.Telefone1 = "924000000"
+        Assert.Equal(Codigo, ClienteDaqui.ADICIONAR(St, Cliente))
+
+        ' FzMenuClientes: filtered by name; the consumer "0" stays out of the list.
+        Dim Lista = ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Ana"}, New ComboBox)
+        Assert.Equal("5000123456", Lista.Single.NIF)
+        Assert.Equal("924000000", Lista.Single.Telefone)
+        Assert.Equal(1, ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox, New ComboBox).Count)
+        Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
+
+        Dim Fornecedor As New FornecedorDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Grossista SA", .Codigo_Categoria = "0", .NIF = "5400999999",
+            .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+        Dim CodigoFornecedor = FornecedorDaqui.ADICIONAR(St, Fornecedor)
+        Assert.NotEqual("Vazio", CodigoFornecedor)
+        Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
+    End Sub
+
+    ''' <summary>
+    ''' FrmProdutoVDRG "Salvar": the product, then its first batch with the initial stock.
+    ''' </summary>
+    Private Shared Function GRAVAR_PRODUTO_COM_ESTOQUE(St50 As String, Quantidade50 As Integer) As String
+        Dim Dados As New ProdutoCadastro27 With {.TipoDeItem = "Produto", .CodigoProduto = "Novo", .Designacao = "Oleo 1L", .Codigocategoria = "0", .PrecoDeVendaBruto = 1500,
+            .CodigoDoImposto = "IVA14", .CodigoMotivo = "0", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
+            .CodigoUnidadeProduto = "0", .CodigoModulo = "PS"}
+        Dim Particular = ProdutoParticular27.Criar_Produto_Particular_para_PS("Novo")
+        Particular.PrecoFixoDeCompra = 1000
+        Dim Codigo = ProdutoCadastro27.GRAVAR_DADOS(St50, Dados, Particular)
+        Assert.NotEqual("VAZIO", UCase(Codigo))
+        Dim Lote = New CustosAdicionaisDoLote27(St50).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
+        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St50, Codigo, Lote, "1000", New Date(2026, 1, 10), New Date(2027, 6, 30),
+                                                                                        Quantidade50, "Sem comentário", "0", 1000 * Quantidade50, 0, 0, "000000", 0, 0)))
+        Return Codigo
+    End Function
+
+    Private Const TABELAS_DO_PRODUTO As String =
+        "INSERT INTO tb100Impostos (CodigoImposto, CodigoImpostoAGT, CodigoCategoriaImposto, DescricaoDoImposto, TaxaDoImposto, Estado, Excluido) VALUES ('IVA14', 'IVA', 'NOR', 'IVA 14%', 14, 'Activo', 0);" & vbLf &
+        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, Designacao, TaxaRetencao, Activo, Numeracao) VALUES ('Padrao', 'Sem retenção', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', 'Un', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, Designacao, DescricaoAGT, Activo, Excluido, EhParanada) VALUES ('0', 'Nenhum', 'Nenhum', 1, 0, 1);"
+
+    <Fact>
+    Public Sub GravaUmProdutoComEstoqueInicial()
+        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
+        Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
+        Dim Produto = Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo)
+        Assert.Equal("Oleo 1L", Produto.Designacao)
+        Assert.Equal("12", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        ' The batch keeps its own fabrication and expiry dates.
+        Assert.StartsWith("2027-06-30", Base001.CONSULTAR("SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        ' A product that was never sold leaves for good; sent to recycling, it only hides.
+        Assert.True(Produto27.EXCLUIR_PARA_RECICLAGEM_UM_PRODUTO(St, Codigo))
+        Assert.Equal("1", Base001.CONSULTAR("SELECT Excluido FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.True(Produto27.EXCLUIR_DEFINITIVAMENTE_UM_PRODUTO(St, Codigo))
+        Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub DaEntradaEBaixaDeEstoque()
+        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
+        Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 5)
+        ' FrmAddEstoque "Gravar": a second batch of 20.
+        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
+        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
+                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
+        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
+        Assert.Equal("25", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
+        ' FrmDarBaixa "CONFIRMAR": 7 units written off, taken from the batches in stock.
+        New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "BX", Codigo, 7, "admin", "Avaria no armazém", True, True)
+        Assert.Equal("18", Base001.CONSULTAR("SELECT SUM(Existencia) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.Equal("18", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.NotEqual("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteHistorico WHERE CodigoProduto = '" & Codigo & "'"))
+    End Sub
+End Class

@@ -1,0 +1,146 @@
+Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Windows.Forms
+Imports Xunit
+Imports JalviZa
+
+' 001: the selling side, through the classes that the sale, credit-note, receipt and shift screens
+' call, on a database made from the shipped schema.
+Public Class VendasTests
+
+    ''' <summary>
+    ''' The SAF-T signing key that Navegacao.BUSCAR_CHAVE_PRIVADA reads beside the program.
+    ''' </summary>
+    Private Shared Sub PREPARAR_CHAVE()
+        Dim Caminho = Path.Combine(Application.StartupPath, "privada.txt")
+        If Not File.Exists(Caminho) Then File.WriteAllText(Caminho, New RSACryptoServiceProvider(1024).ToXmlString(True))
+    End Sub
+
+    Private Shared Function ABRIR_TURNO() As String
+        Assert.True(Diario.ADICIONAR_DIARIO_INCLUIR_CAIXA_GERAL1("admin", Now.Date, False))
+        Return CaixaIndividual.ADICIONAR1("admin", Now.Date, "1000")
+    End Function
+
+    <Fact>
+    Public Sub AbreEFechaUmTurno()
+        Base001.INICIAR("")
+        Dim Codigo = ABRIR_TURNO()
+        Assert.NotEqual("Vazio", Codigo)
+        Assert.Equal("Aberto", Base001.LER("EstadoDaMinhaCaixaPT"))
+        ' A drawer amount that is no number opens nothing.
+        Assert.Equal("Vazio", CaixaIndividual.ADICIONAR1("maria", Now.Date, "mil"))
+
+        ' A cash sale of 2500 in this shift.
+        Base001.CONSULTAR("INSERT INTO tb03VendasMercadoria (CodigoVenda, EstadoDoDocumento, TipoDeEmissao, CodigoCaixaIndividual, ValorCaixa, ValorBanco, ValorCliente) VALUES ('FR1', 'N', 'FR', '" & Codigo & "', 2500, 0, 0)")
+        Assert.True(CaixaIndividualNovo.ENCERRAR_CAIXA_E_ACTUALIZAR_SALDO(Codigo))
+        Dim Fechada = CaixaIndividual.BUSCAR_CAIXA_POR_CODIGO_CAIXA_INDIVIDUAL(Codigo)
+        Assert.False(Fechada.EstaAberto)
+        Assert.Equal(3500.0, Fechada.ValorFinal)
+        Assert.Equal(2500.0, Caixa.BUSCAR_CAIXA_POR_CODIGO(Fechada.CodigoCaixa).Saldo_Final_na_Caixa)
+        Assert.Equal("Fechado", Base001.LER("EstadoDaMinhaCaixaPT"))
+        ' A closed shift is not closed twice.
+        Assert.False(CaixaIndividualNovo.ENCERRAR_CAIXA_E_ACTUALIZAR_SALDO(Codigo))
+    End Sub
+
+    ''' <summary>
+    ''' The sale screen's steps: the open sale, each product taken from stock into the basket, then
+    ''' the payment screen's confirmation. Returns the sale's code.
+    ''' </summary>
+    Private Shared Function VENDER_DOIS_PRODUTOS(TipoDocumento50 As String, ValorPago50 As Double) As String
+        Dim St = Navegacao_St()
+        Dim Codigo = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), TipoDocumento50, "Vazio", "Vazio")
+        For Each Produto In {"P1", "P2"}
+            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", TipoDocumento50, Produto, 1, "admin", "Durante a venda", True, True)
+            DetalheDevenda.ADICIONAR1(Codigo, False, Produto, 1, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
+        Next
+        Dim Pagamento As New Pagamentos With {.Numeracao = "1", .CodigoFormaPagamento = "NU", .NomeForma = "Numerário", .Valor = CStr(ValorPago50)}
+        Dim Concluir As New ConcluirVenda With {.CodigoVendaSIGE = Codigo, .CodigoTipoDocumento = TipoDocumento50, .FormaDepagamentoXML = "Vazio", .MoedaXML = "Vazio",
+            .OrderReferencesXML50 = "Vazio", .AcordosXMLXML = "Vazio", .ReferencesXML50 = "Vazio", .LocalEntrega_Aqui_Ali = "Vazio", .Data_Envio = Now.Date,
+            .ValorCaixa = ValorPago50, .ValorPagoAgoraDuranteAvenda = ValorPago50, .GlobalValorLiquidadoNaFactura = ValorPago50, .ValorEntreGueParaAferirtroco = ValorPago50,
+            .ValorPrazo = If(TipoDocumento50 = "FT", 2280, 0), .CodigoMoeda = "AOA", .TaxaMoeda = 1, .DOcumentoJSON = "{}",
+            .FormasDePagamentoJSON = Pagamentos.GERAR_JSON_PAGAMENTOS(New List(Of Pagamentos) From {Pagamento})}
+        Dim Confirmacao = Venda.CONFIRMAR_VENDA_ACTUALIZANDO_A(Concluir, 0, False)
+        Assert.True(Confirmacao.Sucesso)
+        Assert.StartsWith(TipoDocumento50 & " ", Confirmacao.CodigoVendaAGT)
+        Return Codigo
+    End Function
+
+    Private Shared Function Navegacao_St() As String
+        Return "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & Base001.Ficheiro & "'"
+    End Function
+
+    Private Shared Sub INICIAR_VENDAS()
+        PREPARAR_CHAVE()
+        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10))
+        ABRIR_TURNO()
+    End Sub
+
+    <Fact>
+    Public Sub VendeDoisProdutosComValorPago()
+        INICIAR_VENDAS()
+        ' 2 x 1000 plus 14% VAT: 2280 paid in cash.
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+        Assert.Equal("2", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal("1", Base001.CONSULTAR("SELECT Confirmada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorCaixa FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
+        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorLiquidoEntregue FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
+        Assert.Equal("9", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+        ' The sale's SAF-T document, numbered in its series.
+        Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = 'FR'"))
+        ' A confirmed sale is no longer the open one that the next sale resumes.
+        Assert.Equal("Vazio", VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
+    End Sub
+
+    <Fact>
+    Public Sub EmiteUmaNotaDeCreditoContraAVenda()
+        INICIAR_VENDAS()
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+        ' FrmTelaDeNotaDeCredito: a draft NC, one line marked, then its confirmation.
+        Dim Nota = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", "Vazio", "Vazio", "NC", "Vazio", "Vazio")
+        Dim Linha = DetalheVendaParaNC.LISTAR(Codigo)(0)
+        Assert.True(DetalheVendaParaNC.ACTUALIZAR_COMO_MARCADO(Linha.CodigoItemVenda, Nota, Linha.Quantidade))
+        DetalheDevenda.ADICIONAR_TODOS_DETALHES_DA_VENDA_PARA_NC(Codigo, Nota)
+        Assert.True(Venda.ACTUALIZAR_QUE_FOI_RECTIFICADA(Codigo, Nota, "Rectificação", "P"))
+        Dim Concluir As New ConcluirVenda With {.CodigoVendaSIGE = Nota, .CodigoTipoDocumento = "NC", .FormaDepagamentoXML = "Vazio", .MoedaXML = "Vazio",
+            .OrderReferencesXML50 = "Vazio", .AcordosXMLXML = "Vazio", .ReferencesXML50 = "Vazio", .LocalEntrega_Aqui_Ali = "Vazio", .Data_Envio = Now.Date,
+            .CodigoMoeda = "AOA", .TaxaMoeda = 1, .DOcumentoJSON = "{}", .FormasDePagamentoJSON = Pagamentos.GERAR_JSON_PAGAMENTOS(New List(Of Pagamentos))}
+        Dim Confirmacao = Venda.CONFIRMAR_VENDA_ACTUALIZANDO_A(Concluir, 0, False)
+        Assert.StartsWith("NC ", Confirmacao.CodigoVendaAGT)
+        Assert.Equal("1", Base001.CONSULTAR("SELECT FoiRectificada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Nota & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub UmReciboLiquidaAFacturaACredito()
+        INICIAR_VENDAS()
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FT", 0)
+        Dim Divida = Base001.CONSULTAR("SELECT CodigoKilapiDado FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")
+        Assert.Equal("2280", Base001.CONSULTAR("SELECT ValorResidual FROM tb08KilapiDado WHERE CodigoKilapiDado = '" & Divida & "'").Split("."c)(0))
+
+        ' FrmReciboPagamento23: a pending receipt with the invoice's debt, then CONFIRMAR.
+        Dim Recibo = ReciboEmitido.ADICIONAR("0", Codigo)
+        ReciboEmitidoDetalhe.ADICIONAR(Recibo, Divida)
+        Dim Documento = ReciboEmitido.CONFIRMAR(Recibo, "Numerário", File.ReadAllText(Path.Combine(Application.StartupPath, "privada.txt")))
+        Assert.StartsWith("RC ", Documento)
+        Assert.Equal(0.0, CDbl(Base001.CONSULTAR("SELECT ValorResidual FROM tb08KilapiDado WHERE CodigoKilapiDado = '" & Divida & "'")))
+        Assert.Equal(0.0, CDbl(Base001.CONSULTAR("SELECT GlobalValorResidual FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
+        Assert.Equal("N", Base001.CONSULTAR("SELECT EstadoDoDocumento FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'"))
+        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorCaixa FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'")))
+        Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb08KilapiDadoPgmto WHERE CodigoKilapiDado = '" & Divida & "'"))
+        ' A receipt with nothing left to pay issues nothing, and CANCELAR drops it.
+        Dim Vazio = ReciboEmitido.ADICIONAR("0", Codigo)
+        Assert.Equal("Vazio", ReciboEmitido.CONFIRMAR(Vazio, "Numerário", "x"))
+        Assert.True(ReciboEmitido.CANCELAR(Vazio))
+    End Sub
+
+    <Fact>
+    Public Sub EscreveValoresPorExtenso()
+        Dim Extenso As New Torvalor.NumeroPorExtenso
+        Assert.Equal("Mil e cem kwanzas", Extenso.CONVERTER_PARA_EXTENSO_AOA(1100D))
+        Assert.Equal("Mil duzentos e trinta e quatro kwanzas e cinquenta e seis cêntimos", Extenso.CONVERTER_PARA_EXTENSO_AOA(1234.56D))
+        Assert.Equal("Dois milhões de kwanzas", Extenso.CONVERTER_PARA_EXTENSO_AOA(2000000D))
+        Assert.Equal("Um milhão duzentos e cinquenta mil trezentos e quarenta e cinco kwanzas e um cêntimo", Extenso.CONVERTER_PARA_EXTENSO_AOA(1250345.01D))
+        ' Foreign amounts arrive as the formatted text of the invoice.
+        Assert.Equal("Mil duzentos e cinquenta dólares e cinquenta cêntimos", Extenso.CONVERTER_PARA_EXTENSO_AOA_USD_EUR("1.250,50 USD", "USD"))
+    End Sub
+End Class
