@@ -373,7 +373,7 @@ Partial Public Class F00Empresa1
             Me.textoCodigoDoPais.Text = ConsParte2.CodigoDoPais
             ' Only the ISO code is stored. The country name shown is looked up from that code on
             ' each load.
-            Me.comboPais.Text = conversaoPARAELIMINAR.BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(ConsParte2.CodigoDoPais)
+            Me.comboPais.Text = Torvalor.Converter.BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO(ConsParte2.CodigoDoPais)
 
             Me.textoIdentificacaoEstabelecimento.Text = ConsParte2.IdentificacaoDoEstabelecimento
             Me.textoFax.Text = ConsParte2.NumeroFax
@@ -540,8 +540,7 @@ Partial Public Class F00Empresa1
         Dim SistemaContabilistico As String = Me.textoSistemaContabilistico.Text
         Dim CodigoDaMoeda As String = Me.textoCodigoDaMoeda.Text
         ' The CAE code is not typed by the user. It is read back from the status label, which the
-        ' load path fills from the stored constants. If that label is not filled, an empty code is
-        ' saved.
+        ' load path and the choice of an activity fill.
         Dim CodigoCAE As String = Me.rodapeCodigoCAE.Text
         ' The regime is saved as the combo text, not as the 0 to 2 code used for the products.
         Dim RegimeDoIva As String = Me.comboRegime.Text

@@ -156,7 +156,7 @@ Public Class LoteEstoque27
         Dim ListaDeCampos1 As String = "L.Existencia, L.Historico, L.DataRegistoDiario, L.LotePadrao, L.CodigoFornecedor, L.NomeLote,"
         Dim ListaDeCampos2 As String = "L.DataCompra, L.PrecoCompraTotal, L.CustoAdicionalTotal, L.CustoAdicionalUnitario,"
         Dim ListaDeCampos3 As String = "L.NumeroDaFactura, L.CustosGeraisTotal, L.CustosDeArmazemTotal, L.UsuarioMesmo"
-        Dim ListaDeCampos4 As String = "tb03LoteProdutos as L, tb03DetalheLoteadoDoItemDeVendaas K"
+        Dim ListaDeCampos4 As String = "tb03LoteProdutos as L, tb03DetalheLoteadoDoItemDeVenda K"
         ' The join condition comes after the single "?", so the one parameter still binds the
         ' product code.
         Dim ListaDeCampos5 As String = " AND L.CodigoLote = K.CodigoLote"
@@ -563,7 +563,7 @@ Public Class LoteEstoque27
     Public Shared Function ACTUALIZAR_ESTATISTICA23(St50 As String, CodigoProduto50 As String) As Boolean
         Dim Existencia_actual As Integer = LoteEstoque27.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(St50, CodigoProduto50)
         Dim Data_expiracao As Date = LoteEstoque27.BUSCAR_DATA_EXPIRACAO_DO_LOTE_MAIS_ANTIGO(St50, CodigoProduto50)
-        Dim ResultadoAbaixoDescrito As Boolean = Produto27.ACTUALIZAR_DATA_DE_EXPIRACAO_E_STOCK(St50, CodigoProduto50, Data_expiracao, Existencia_actual)
+        Dim ResultadoAbaixoDescrito As Boolean = ProdutoLixoLixoLixo.ACTUALIZAR_DATA_DE_EXPIRACAO_E_STOCK(St50, CodigoProduto50, Data_expiracao, Existencia_actual)
         If ResultadoAbaixoDescrito = True Then
             Return True
         Else : Return False
