@@ -16,7 +16,7 @@ Public Class CategoriaProdutos27
     End Sub
 
     Public Shared Function ADICIONAR(St50 As String, Designacao50 As String, Comentario50 As String, Expira50 As Boolean, Codigo_categoria50 As String) As String
-        Dim Novo_Codigo_de_Categoria As Int32 = Torvalor.ACCESS.Buscar.BUSCAR_NOVA_NUMERACAO(St50, "tb03MicroCategoriaProdutos", "Numeracao")
+        Dim Novo_Codigo_de_Categoria As Int32 = Torvalor.JalviZa.Buscar.BUSCAR_NOVA_NUMERACAO(St50, "tb03MicroCategoriaProdutos", "Numeracao")
         Dim CODIGO_DA_CATEGORIA As String = "0" & Novo_Codigo_de_Categoria
 
         Dim conl As New OleDbConnection

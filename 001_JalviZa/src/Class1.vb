@@ -88,7 +88,7 @@ Public Class PreAssinatura
 
         End If
 
-        Teto_digital55 = Torvalor.AssinaturaDIgital.ASSINAT_ESTE_TEXTO11(Momteiro_do_Modelo_NSABI_YETO50, Data_e_Hora_da_AssinaturaAGT_Texto)
+        Teto_digital55 = AssinaturaDIgital.ASSINAT_ESTE_TEXTO11(Momteiro_do_Modelo_NSABI_YETO50, Data_e_Hora_da_AssinaturaAGT_Texto)
 
         '' Quatro caracteres
         Dim Carac01 As String

@@ -18,7 +18,7 @@ Public Class ClienteCategoria
         If UCase(Id50) = "NOVO" Then
             ' The code is "AAM" followed by the six-character text the helper builds from the next
             ' Numeracao value.
-            Dim NovoNumero As Integer = Torvalor.ACCESS.Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb01CategoriaClientes", "Numeracao")
+            Dim NovoNumero As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(St50, "tb01CategoriaClientes", "Numeracao")
             Dim Letra As String = Torvalor.JalviZa.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(NovoNumero, 6)
             Dim CodigoCategoriaCliente As String = "AAM" & Letra
 

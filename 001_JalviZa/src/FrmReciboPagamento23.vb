@@ -73,13 +73,13 @@ Public Class FrmReciboPagamento23
     Private Sub legendaNomeCliente_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles legendaNomeCliente.LinkClicked
         ' The picker writes the chosen client to the receipt (ReciboEmitido.ACTUALIZAR_CLIENTE); the
         ' client's debts then replace the lines.
-        agora.Codigo_do_momento = rodapeCodigoCliente.Text
+        Navegacao.Codigo_do_momento = rodapeCodigoCliente.Text
         Dim Selector As New FrmSeleccionaCliVenda
         Selector.rodapeCodigovenda.Text = rodapeCodigoRecibo.Text
         Selector.rodapeCodigoTipoDocumento.Text = "RC"
         Selector.ShowDialog()
-        If agora.Codigo_do_momento <> rodapeCodigoCliente.Text Then
-            rodapeCodigoCliente.Text = agora.Codigo_do_momento
+        If Navegacao.Codigo_do_momento <> rodapeCodigoCliente.Text Then
+            rodapeCodigoCliente.Text = Navegacao.Codigo_do_momento
             ReciboEmitidoDetalhe.EXCLUIR_TODOS(rodapeCodigoRecibo.Text)
             ReciboEmitidoDetalhe.ADICIONAR_TODOS_KILAPI_NESTE_RECIBO(rodapeCodigoCliente.Text, rodapeCodigoRecibo.Text)
             legendaNomeCliente.Text = cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(rodapeCodigoCliente.Text).NomeCliente

@@ -23,7 +23,7 @@ Public Class FzMenuRecibos
         Dim textoNomeUsername As String = comboUsername.Text
 
         Dim Lista As List(Of ReciboParaMenu) = New List(Of ReciboParaMenu)
-        Lista = LISTAR_VENDAS(StringConexao, textDataInicio, TextDataFim, "Todos")
+        Lista = ReciboParaMenu.LISTAR_VENDAS(StringConexao, textDataInicio, TextDataFim, "Todos")
 
         'Antes de listar no datagrid, limpar tudo
         tabelaVendas.Rows.Clear()

@@ -47,7 +47,7 @@ Public Class Venda
         Dim EstadoJalnevan As String = "Vazio"
         Dim EnderecoDeCargaXML As String = "Vazio"
         Dim EnderecoDeDescargaXML As String = "Vazio"
-        Dim VersaoDaChavePrivada As String = Programador.Versão_da_chave_privada
+        Dim VersaoDaChavePrivada As String = Torvalor.Programador.Versão_da_chave_privada
 
         Dim Data_da_Venda As Date = Now.Date
         Dim Data_de_Envio As Date = Now
