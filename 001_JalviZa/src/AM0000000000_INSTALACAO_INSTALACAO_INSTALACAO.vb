@@ -5,7 +5,7 @@ Public Class AM0000000000_INSTALACAO_INSTALACAO_INSTALACAO
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim resultado As Boolean = CRIAR_SERVIDOR("Vazio", False)
+        Dim resultado As Boolean = Instalacao.CRIAR_SERVIDOR("Vazio", False)
         ' The Boolean result is shown as the text True or False.
         MessageBox.Show(resultado)
     End Sub
