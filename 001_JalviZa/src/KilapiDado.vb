@@ -145,11 +145,8 @@ Public Class ReciboEmitido
         Next
         If Total <= 0 Then Return "Vazio"
 
-        Dim Serie As String = TipoDeDocumento.BUSCAR_SERIE_APLICACAO("RC")
-        Dim Assinatura As PreAssinatura = New ContraVendaVendasAGT(St).ADICIONAR_VENDA(Navegacao.UsernameLogado, Navegacao.UsernameLogado, Now.Year, CStr(Now.Month), "RC", 0, Serie, Serie,
-                                            Navegacao.CodigoActividadeEconomicaAGT, CodigoRecibo50, Now.Date, Now, Linhas(0).CodigoDaVendaOuPS, "Vazio", "Vazio", Total, 0, 0,
-                                            0, Total, CStr(Now.Date), NomeFormaPagamento50, "P", "Vazio", Now, Navegacao.UsernameLogado, Navegacao.EstamosEmTeste,
-                                            "Vazio", "Vazio", True, "Vazio", "Vazio", ChavePrivada50)
+        Dim Assinatura As PreAssinatura = VendasAGT.REGISTAR_DOCUMENTO_SAFT("RC", Navegacao.CodigoActividadeEconomicaAGT, KilapiDado.BUSCAR_UM_KILAPI_POR_CODIGO_KILAPI(Linhas(0).CodigoDoKilapiDado).CodigoCliente, Total, 0, 0,
+                                                                           0, Total, NomeFormaPagamento50, Navegacao.UsernameLogado, ChavePrivada50)
         Dim Prestacoes As New KilapiDadoPgmto(St)
         For Each Linha In Linhas
             Dim Pago As Double = CDbl(Linha.ValorPagoDestaVez)

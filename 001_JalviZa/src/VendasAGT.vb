@@ -88,20 +88,51 @@ Public Class VendasAGT
                                            Imposto50 As Double, Cliente50 As ClienteResumoParaVendaDaqui, TipoDeEmissao50 As String, CAE50 As String,
                                            ValorDebito50 As Double, ValorCredito50 As Double, ChavePrivadaDoProgramador50 As String,
                                            ChavePrivadaDoCliente50 As String, EhAngobalcao50 As Boolean) As VendaRespostaAGT
-        Dim St As String = Navegacao.BUSCAR_STRING_DE_CONEXAO()
-        Dim Serie As String = TipoDeDocumento.BUSCAR_SERIE_APLICACAO(TipoDeEmissao50)
-        Dim Formas As Object = ModoPgmtoConverterFE.DE_TEXTO_JALNEVAN_PARA_TEXTO_XML_AGT(Venda50.FormaDepagamentoXML, Venda50.Data_Envio)
-        Dim Registador As New ContraVendaVendasAGT(St)
-        Dim Assinatura As PreAssinatura = Registador.ADICIONAR_VENDA(Venda50.Username, Venda50.Username, Now.Year, CStr(Now.Month), TipoDeEmissao50,
-                                                                     0, Serie, Serie, CAE50, Venda50.CodigoVendaSIGE, Now.Date, Now,
-                                                                     Cliente50.Codigo_Cliente, "Vazio", "Vazio", TotalBruto50, DescontoComercial50,
-                                                                     Imposto50, ValorDebito50, ValorCredito50, CStr(Venda50.Data_Envio), Formas, "P", "Vazio",
-                                                                     Now, Venda50.Username, Navegacao.EstamosEmTeste, Venda50.MoedaXML, Venda50.AcordosXMLXML,
-                                                                     True, Venda50.OrderReferencesXML50, Venda50.ReferencesXML50, Navegacao.BUSCAR_CHAVE_PRIVADA())
+        Dim Assinatura As PreAssinatura = REGISTAR_DOCUMENTO_SAFT(TipoDeEmissao50, CAE50, Cliente50.Codigo_Cliente, TotalBruto50, DescontoComercial50, Imposto50,
+                                                                 ValorDebito50, ValorCredito50, Venda50.FormaDepagamentoXML, Venda50.Username, Navegacao.BUSCAR_CHAVE_PRIVADA())
         Dim Resposta As New VendaRespostaAGT
         Resposta.CodigoVendaAGT = Assinatura.Codigo_do_documentoAgt
         Resposta.QuatroDigitos = Assinatura.Quatro_caracteres
         Return Resposta
+    End Function
+
+    ''' <summary>
+    ''' Adds the document to tb100DocumentosSaft as "TIPO SERIE/N", N following the last number of
+    ''' its type and series, signed over its gross total and chained to the signature before it.
+    ''' </summary>
+    Public Shared Function REGISTAR_DOCUMENTO_SAFT(TipoDocumento50 As String, CAE50 As String, CodigoCliente50 As String, TotalBruto50 As Double, Desconto50 As Double,
+                                                   Imposto50 As Double, Debito50 As Double, Credito50 As Double, FormasDePagamento50 As String, Username50 As String,
+                                                   ChavePrivada50 As String) As PreAssinatura
+        Dim Serie As String = TipoDeDocumento.BUSCAR_SERIE_APLICACAO(TipoDocumento50)
+        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
+        Conexao.Open()
+        Dim Ultimo As New OleDbCommand("SELECT Numeracao, AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = ? AND CodigoSerie = ? ORDER BY Numeracao DESC", Conexao)
+        Ultimo.Parameters.AddWithValue("?", TipoDocumento50)
+        Ultimo.Parameters.AddWithValue("?", If(Serie, ""))
+        Dim Leitor As OleDbDataReader = Ultimo.ExecuteReader()
+        Dim Numeracao As Integer = 1
+        Dim AssinaturaAnterior As String = ""
+        If Leitor.Read() Then
+            Numeracao = CInt(Leitor(0)) + 1
+            AssinaturaAnterior = Leitor(1).ToString
+        End If
+        Leitor.Close()
+        Conexao.Close()
+
+        Dim CodigoDocumento As String = TipoDocumento50 & " " & Serie & "/" & Numeracao
+        Dim Liquido As Double = Converter.DEFINIR_PRECISAO_DECIMAL(TotalBruto50 - Desconto50, 4)
+        Dim TotalGeral As String = Converter.COLOCAR_NO_FORMATO_AGT(Converter.DEFINIR_PRECISAO_DECIMAL(Liquido + Imposto50, 4))
+        Dim DataHora As String = Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(Now.Date, Now.Hour, Now.Minute, Now.Second)
+        Dim Assinatura As New PreAssinatura(CodigoDocumento, Now.Date, DataHora, TotalGeral, AssinaturaAnterior, True, Navegacao.EstamosEmTeste, ChavePrivada50)
+
+        EXECUTAR("INSERT INTO tb100DocumentosSaft (Numeracao, CodigoDocumento, CodigoTipoDocumento, CodigoCAE, DataRegistoDiario, DataHoraDaVenda, EstadoDoDocumento, " &
+                 "DataDaUltimaModificacaoAGT, MotivoDaAlteracaoDoEstado, UsernameUltimoModificador, UsernameEmissorDaFactura, AssinaturaDigital, VersaoDaChave, DataDaAssinaturaDigital, " &
+                 "CodigoCliente, ValorTotalSemDesconto, ValorTotalDoDesconto, ValorTotalDoImposto, ValorDebito, ValorCredito, AnoFiscal, PeriodoTributario, CodigoSerie, " &
+                 "FormasDePagamento, OrigemDoDocumento, GrossTotalNoHash, NetTotalEstatico, UsuarioMesmo) VALUES (?, ?, ?, ?, ?, ?, 'N', ?, 'Estado Inicial', ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'P', ?, ?, ?)",
+                 Numeracao, CodigoDocumento, TipoDocumento50, CAE50, Now.Date, Now, DataHora, Username50, Username50, Assinatura.Teto_Assinado, Torvalor.Programador.Versão_da_chave_privada,
+                 DataHora, CodigoCliente50, TotalBruto50, Desconto50, Imposto50, Debito50, Credito50, Now.Year, CStr(Now.Month), Serie, FormasDePagamento50, TotalGeral,
+                 Converter.COLOCAR_NO_FORMATO_AGT(Liquido), Username50)
+        Return Assinatura
     End Function
 
     ''' <summary>

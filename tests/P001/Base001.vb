@@ -8,9 +8,11 @@ Public Module Base001
     Public Ficheiro As String
 
     ''' <summary>
-    ''' A new database with Dados50, opened by the program as the session of user "admin".
+    ''' A new database with Dados50, opened by the program as the session of user "admin", on a
+    ''' machine set to Portuguese, as the program's dates and amounts expect.
     ''' </summary>
     Public Function INICIAR(Dados50 As String) As String
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Dados50)
         Ficheiro = St.Split("'"c)(3)
         Dim Pasta = Path.GetDirectoryName(Ficheiro)
@@ -38,6 +40,13 @@ Public Module Base001
         Return Saida.Split(ChrW(10))(0).Trim
     End Function
 
+    ''' <summary>
+    ''' A number that sqlite3 printed.
+    ''' </summary>
+    Public Function NUMERO(Sql50 As String) As Double
+        Return Double.Parse(CONSULTAR(Sql50), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Public Const CLIENTES As String =
         "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Excluido, Numeracao) VALUES ('0', 'Geral', 0, 1);" & vbLf &
         "INSERT INTO tb01CategoriaFornecedores (CodigoCategoriaFornecedor, Designacao, Excluido, Numeracao) VALUES ('0', 'Geral', 0, 1);" & vbLf &
@@ -46,27 +55,38 @@ Public Module Base001
         "INSERT INTO Tb00Municipios (CodigoProvincia, CodigoMunicipio, Designacao, Excluido, Numeracao) VALUES ('LDA', 'LDA01', 'Luanda', 0, 1);" & vbLf &
         "INSERT INTO tbConfVariaveisstring (Nome, Valor) VALUES ('NomePaisPadrao', 'Angola');" & vbLf &
         "INSERT INTO tbConfVariaveisstring (Nome, Valor) VALUES ('NomeProvinciaPadrao', 'Luanda');" & vbLf &
-        "INSERT INTO tb01Clientes (Numeracao, CodigoCliente, Designacao, CodigoCategoriaCliente, CodigoPais, CodigoProvincia, CodigoMunicipio, Contribuinte, Telefone1, Excluido, TipoDeContabilidade) " &
-        "VALUES (1, '0', 'Consumidor Final', '0', 'AO', 'LDA', 'LDA01', '999999999', '', 0, 'N');"
+        "INSERT INTO tb01Clientes (Numeracao, CodigoCliente, Designacao, CodigoCategoriaCliente, Endereco, Telefone1, Telefone2, Email, Site, Contribuinte, Comentario, Excluido, " &
+        "CodigoDeContas, NomeCidade, CodigoPostal, NumeroDoFax, IdAutoFacturacao, EnderecoDeExpedicao, EnderecoDeFacturacao, CodigoProvincia, CodigoMunicipio, CodigoPais, " &
+        "NomeDaRua, NumeroDaPorta, NomeDeContactoNaEmpresa, LimiteDeCredito, CompanyName, EnderecoPadraoXML, NumeroComprasDeProduto, NumeroComprasDeServicos, VolumeDeCompras, " &
+        "DataDaPrimeiraCompra, DataDaUltimaCompra, SaldoContacorrente, CanalDeNotificacao, DataRegisto, GeneroDoCliente, TipoDeContabilidade, FoiValidadoAGT) " &
+        "VALUES (1, '0', 'Consumidor Final', '0', 'Luanda', '', '', '', '', '999999999', '', 0, '', 'Luanda', '', '', '', 'Luanda', 'Luanda', 'LDA', 'LDA01', 'AO', " &
+        "'', '', '', 0, 'Consumidor Final', '', 0, 0, 0, '2026-01-01', '2026-01-01', 0, 'Email', '2026-01-01', 'Empresa', 'N', 0);"
+
+    Public Const IMPOSTOS As String =
+        "INSERT INTO tb100CategoriaImpostos (CodigoCategoriaImposto, Designacao) VALUES ('NOR', 'Normal');" & vbLf &
+        "INSERT INTO tb100Impostos (CodigoImposto, CodigoImpostoAGT, CodigoCategoriaImposto, PaisDoImposto, DescricaoDoImposto, DataDeFimDeVigencia, TaxaDoImposto, EhEstatico, MontanteDoImposto, Estado, Excluido) " &
+        "VALUES ('IVA14', 'IVA', 'NOR', 'AO', 'IVA 14%', '2099-12-31', 14, 0, 0, 'Activo', 0);"
 
     Public Const DOCUMENTOS As String =
         "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('FR', 'FR7026S44427N', 'Factura-Recibo', 0);" & vbLf &
         "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('FT', 'FT7026S44427N', 'Factura', 0);" & vbLf &
         "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('NC', 'NC7026S44427N', 'Nota de Crédito', 0);" & vbLf &
         "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('RC', 'RC7026S44427N', 'Recibo', 0);" & vbLf &
-        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Conta, EhPadrao, VamosUsar, Numeracao) VALUES ('NU', 'Numerário', 'Caixa', 1, 1, 1);" & vbLf &
-        "INSERT INTO tb100Impostos (CodigoImposto, CodigoImpostoAGT, CodigoCategoriaImposto, DescricaoDoImposto, TaxaDoImposto, Estado, Excluido) VALUES ('IVA14', 'IVA', 'NOR', 'IVA 14%', 14, 'Activo', 0);"
+        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Comentario, Conta, EhPadrao, VamosUsar, TaxaDesconto, Numeracao) VALUES ('NU', 'Numerário', '', 'Caixa', 1, 1, 0, 1);" & vbLf &
+        IMPOSTOS
 
     ''' <summary>
     ''' A product with a batch of Quantidade50 units, as the sale screen finds it.
     ''' </summary>
     Public Function PRODUTO(Numero50 As Integer, Codigo50 As String, Nome50 As String, Preco50 As Double, Quantidade50 As Integer) As String
         Return "INSERT INTO tb03Produtos (Numeracao, CodigoProduto, Designacao, PrecoDeVenda, CodigoDoImposto, CodigoDoImpostoAGT, NomeDoImposto, TaxaDoImposto, ValeIVA, EhServico, " &
-               "EstoqueActual, EstoqueVirtual, Excluido, MetodoCusteio, CodigoMicroCategoriaProduto, CodigoUnidadeProduto, CodigoMotivo, CodigoTipoRetencao, TaxaRetencaoNaFonte, EssaCategoriaExpira, DataExpiracao) " &
+               "EstoqueActual, EstoqueVirtual, Excluido, MetodoCusteio, CodigoMicroCategoriaProduto, CodigoUnidadeProduto, CodigoMotivo, CodigoTipoRetencao, TaxaRetencaoNaFonte, EssaCategoriaExpira, DataExpiracao, " &
+               "QuantidadeGrossista, PrecoFixoDeCompra, DescontoDePromocao, DescontoDePromocaoUnidade, DesignacaoDoMotivo, TempoDeGarantia, CodigoCategoriaImpostoAGT, NomeDaUnidade, ApelidoDaUnidade, " &
+               "NomeRetencaoNaFonte, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT, TaxaDeLucro) " &
                "VALUES (" & Numero50 & ", '" & Codigo50 & "', '" & Nome50 & "', " & Preco50 & ", 'IVA14', 'IVA', 'IVA 14%', 14, 1, 0, " & Quantidade50 & ", " & Quantidade50 &
-               ", 0, 'FIFO', '0', '0', '0', 'Padrao', 0, 0, '2030-01-01');" & vbLf &
+               ", 0, 'FIFO', '0', '0', '0', 'Padrao', 0, 0, '2030-01-01', 1, " & Preco50 / 2 & ", 0, '%', 'Nenhum', 0, 'NOR', 'Unidade', 'Un', 'Sem retenção', 'NA', 'Sem retenção', '100');" & vbLf &
                "INSERT INTO tb03LoteProdutos (Numeracao, CodigoLote, NomeLote, CodigoProduto, PrecoCompra, PrecoCompraUnitario, QuantidadeInicial, Existencia, DataCompra, DataExpiracao, DataFabricacao, " &
-               "DataRegistoDiario, LotePadrao, CodigoFornecedor) VALUES (" & Numero50 & ", 'Lt" & Codigo50 & "', 'Lt" & Codigo50 & "', '" & Codigo50 & "', " & Preco50 / 2 & ", " & Preco50 / 2 & ", " &
-               Quantidade50 & ", " & Quantidade50 & ", '2026-01-01', '2030-01-01', '2026-01-01', '2026-01-01', 'N', '0');"
+               "DataRegistoDiario, LotePadrao, CodigoFornecedor, CustoAdicionalUnitario, CustoAdicionalTotal, CustosGeraisTotal, CustosDeArmazemTotal) VALUES (" & Numero50 & ", 'Lt" & Codigo50 & "', 'Lt" & Codigo50 & "', '" & Codigo50 & "', " & Preco50 / 2 & ", " & Preco50 / 2 & ", " &
+               Quantidade50 & ", " & Quantidade50 & ", '2026-01-01', '2030-01-01', '2026-01-01', '2026-01-01', 'N', '0', 0, 0, 0, 0);"
     End Function
 End Module

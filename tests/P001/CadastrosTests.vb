@@ -4,6 +4,7 @@ Imports JalviZa
 
 ' 001: master data and stock, through the classes that the clients, suppliers, product and stock
 ' screens call, on a database made from the shipped schema.
+<Collection("Sessao001")>
 Public Class CadastrosTests
 
     <Fact>
@@ -51,11 +52,13 @@ Public Class CadastrosTests
     End Function
 
     Private Const TABELAS_DO_PRODUTO As String =
-        "INSERT INTO tb100Impostos (CodigoImposto, CodigoImpostoAGT, CodigoCategoriaImposto, DescricaoDoImposto, TaxaDoImposto, Estado, Excluido) VALUES ('IVA14', 'IVA', 'NOR', 'IVA 14%', 14, 'Activo', 0);" & vbLf &
-        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, Designacao, TaxaRetencao, Activo, Numeracao) VALUES ('Padrao', 'Sem retenção', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', 'Un', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, Designacao, DescricaoAGT, Activo, Excluido, EhParanada) VALUES ('0', 'Nenhum', 'Nenhum', 1, 0, 1);"
+        Base001.IMPOSTOS & vbLf &
+        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT, Designacao, TaxaRetencao, Activo, Padrao, Numeracao) VALUES ('Padrao', 'NA', 'Sem retenção', 'Sem retenção', 0, 1, 1, 1);" & vbLf &
+        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', 'Geral', '', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', '', 'Un', 0, 1, 1);" & vbLf &
+        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);"
 
     <Fact>
     Public Sub GravaUmProdutoComEstoqueInicial()
@@ -82,11 +85,11 @@ Public Class CadastrosTests
         Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
                                                                                         20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
         Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
-        Assert.Equal("25", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.Equal(25.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         ' FrmDarBaixa "CONFIRMAR": 7 units written off, taken from the batches in stock.
-        New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "BX", Codigo, 7, "admin", "Avaria no armazém", True, True)
-        Assert.Equal("18", Base001.CONSULTAR("SELECT SUM(Existencia) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-        Assert.Equal("18", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
+        Call New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "BX", Codigo, 7, "admin", "Avaria no armazém", True, True)
+        Assert.Equal(18.0, Base001.NUMERO("SELECT SUM(Existencia) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.Equal(18.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         Assert.NotEqual("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteHistorico WHERE CodigoProduto = '" & Codigo & "'"))
     End Sub
 End Class

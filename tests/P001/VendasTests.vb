@@ -6,6 +6,7 @@ Imports JalviZa
 
 ' 001: the selling side, through the classes that the sale, credit-note, receipt and shift screens
 ' call, on a database made from the shipped schema.
+<Collection("Sessao001")>
 Public Class VendasTests
 
     ''' <summary>
@@ -23,15 +24,15 @@ Public Class VendasTests
 
     <Fact>
     Public Sub AbreEFechaUmTurno()
-        Base001.INICIAR("")
+        ' A cash sale of 2500 in the first shift of the day (codes are numbered from CI0000000001).
+        Base001.INICIAR("INSERT INTO tb03VendasMercadoria (CodigoVenda, EstadoDoDocumento, TipoDeEmissao, CodigoCaixaIndividual, ValorCaixa, ValorBanco, ValorCliente) " &
+                        "VALUES ('FR1', 'N', 'FR', 'CI0000000001', 2500, 0, 0);")
         Dim Codigo = ABRIR_TURNO()
-        Assert.NotEqual("Vazio", Codigo)
+        Assert.Equal("CI0000000001", Codigo)
         Assert.Equal("Aberto", Base001.LER("EstadoDaMinhaCaixaPT"))
         ' A drawer amount that is no number opens nothing.
         Assert.Equal("Vazio", CaixaIndividual.ADICIONAR1("maria", Now.Date, "mil"))
 
-        ' A cash sale of 2500 in this shift.
-        Base001.CONSULTAR("INSERT INTO tb03VendasMercadoria (CodigoVenda, EstadoDoDocumento, TipoDeEmissao, CodigoCaixaIndividual, ValorCaixa, ValorBanco, ValorCliente) VALUES ('FR1', 'N', 'FR', '" & Codigo & "', 2500, 0, 0)")
         Assert.True(CaixaIndividualNovo.ENCERRAR_CAIXA_E_ACTUALIZAR_SALDO(Codigo))
         Dim Fechada = CaixaIndividual.BUSCAR_CAIXA_POR_CODIGO_CAIXA_INDIVIDUAL(Codigo)
         Assert.False(Fechada.EstaAberto)
@@ -49,9 +50,9 @@ Public Class VendasTests
     Private Shared Function VENDER_DOIS_PRODUTOS(TipoDocumento50 As String, ValorPago50 As Double) As String
         Dim St = Navegacao_St()
         Dim Codigo = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), TipoDocumento50, "Vazio", "Vazio")
-        For Each Produto In {"P1", "P2"}
-            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", TipoDocumento50, Produto, 1, "admin", "Durante a venda", True, True)
-            DetalheDevenda.ADICIONAR1(Codigo, False, Produto, 1, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
+        For Each CodigoProduto In {"P1", "P2"}
+            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", TipoDocumento50, CodigoProduto, 1, "admin", "Durante a venda", True, True)
+            DetalheDevenda.ADICIONAR1(Codigo, False, CodigoProduto, 1, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
         Next
         Dim Pagamento As New Pagamentos With {.Numeracao = "1", .CodigoFormaPagamento = "NU", .NomeForma = "Numerário", .Valor = CStr(ValorPago50)}
         Dim Concluir As New ConcluirVenda With {.CodigoVendaSIGE = Codigo, .CodigoTipoDocumento = TipoDocumento50, .FormaDepagamentoXML = "Vazio", .MoedaXML = "Vazio",
@@ -82,9 +83,9 @@ Public Class VendasTests
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
         Assert.Equal("2", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Codigo & "'"))
         Assert.Equal("1", Base001.CONSULTAR("SELECT Confirmada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
-        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorCaixa FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
-        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorLiquidoEntregue FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
-        Assert.Equal("9", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+        Assert.Equal(2280.0, Base001.NUMERO("SELECT ValorCaixa FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal(2280.0, Base001.NUMERO("SELECT ValorLiquidoEntregue FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal(9.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
         ' The sale's SAF-T document, numbered in its series.
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = 'FR'"))
         ' A confirmed sale is no longer the open one that the next sale resumes.
@@ -122,10 +123,10 @@ Public Class VendasTests
         ReciboEmitidoDetalhe.ADICIONAR(Recibo, Divida)
         Dim Documento = ReciboEmitido.CONFIRMAR(Recibo, "Numerário", File.ReadAllText(Path.Combine(Application.StartupPath, "privada.txt")))
         Assert.StartsWith("RC ", Documento)
-        Assert.Equal(0.0, CDbl(Base001.CONSULTAR("SELECT ValorResidual FROM tb08KilapiDado WHERE CodigoKilapiDado = '" & Divida & "'")))
-        Assert.Equal(0.0, CDbl(Base001.CONSULTAR("SELECT GlobalValorResidual FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")))
+        Assert.Equal(0.0, Base001.NUMERO("SELECT ValorResidual FROM tb08KilapiDado WHERE CodigoKilapiDado = '" & Divida & "'"))
+        Assert.Equal(0.0, Base001.NUMERO("SELECT GlobalValorResidual FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Assert.Equal("N", Base001.CONSULTAR("SELECT EstadoDoDocumento FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'"))
-        Assert.Equal(2280.0, CDbl(Base001.CONSULTAR("SELECT ValorCaixa FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'")))
+        Assert.Equal(2280.0, Base001.NUMERO("SELECT ValorCaixa FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'"))
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb08KilapiDadoPgmto WHERE CodigoKilapiDado = '" & Divida & "'"))
         ' A receipt with nothing left to pay issues nothing, and CANCELAR drops it.
         Dim Vazio = ReciboEmitido.ADICIONAR("0", Codigo)
