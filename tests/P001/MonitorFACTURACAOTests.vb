@@ -1,0 +1,65 @@
+Imports System.IO
+Imports System.Net
+Imports System.Security.Cryptography
+Imports System.Threading.Tasks
+Imports System.Windows.Forms
+Imports Newtonsoft.Json.Linq
+Imports Xunit
+Imports JalviZa
+
+' 001 FrmMonitorFACTURACAO: the program's own sales server, as the counter (016 SalesScreen) calls
+' it on port 8080, answering from the session's database.
+<Collection("Ecras")>
+Public Class MonitorFACTURACAOTests
+
+    ''' <summary>
+    ''' POSTs Json50 to the monitor's route while the screen's thread keeps its messages going.
+    ''' </summary>
+    Private Shared Function PEDIR(Rota50 As String, Json50 As String) As String
+        Dim Pedido = Task.Run(Function()
+                                  Using Cliente As New WebClient With {.Encoding = Text.Encoding.UTF8}
+                                      Return Cliente.UploadString("http://127.0.0.1:8080/" & Rota50, Json50)
+                                  End Using
+                              End Function)
+        While Not Pedido.IsCompleted
+            Application.DoEvents()
+        End While
+        Return Pedido.Result
+    End Function
+
+    <Fact>
+    Public Sub VendaPeloServidorDoPrograma()
+        Dim Chave = Path.Combine(Application.StartupPath, "privada.txt")
+        If Not File.Exists(Chave) Then File.WriteAllText(Chave, New RSACryptoServiceProvider(1024).ToXmlString(True))
+        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & "UPDATE tb03LoteProdutos SET CustoAdicionalUnitario = 0;" & vbLf &
+            "UPDATE tb03Produtos SET PrecoFixoDeCompra = 500, QuantidadeGrossista = 0, DescontoDePromocao = 0, DescontoDePromocaoUnidade = 0, DesignacaoDoMotivo = '', TempoDeGarantia = 0, CodigoCategoriaImpostoAGT = 'NOR', NomeDaUnidade = 'Unidade', ApelidoDaUnidade = 'UN';" & vbLf &
+            "UPDATE tb100FormasDePgmto SET Comentario = '', TaxaDesconto = 0;" & vbLf &
+            "UPDATE tb01Clientes SET Endereco = 'Luanda', Telefone2 = '', Email = '', Site = '', Comentario = '', CodigoDeContas = '', NomeCidade = 'Luanda', CodigoPostal = '', NumeroDoFax = '', " &
+            "IdAutoFacturacao = '', EnderecoDeExpedicao = '', EnderecoDeFacturacao = '', NomeDaRua = '', NumeroDaPorta = '', NomeDeContactoNaEmpresa = '', LimiteDeCredito = 0, CompanyName = '', " &
+            "EnderecoPadraoXML = '', NumeroComprasDeProduto = 0, NumeroComprasDeServicos = 0, VolumeDeCompras = 0, DataDaPrimeiraCompra = '2026-01-01 00:00:00', DataDaUltimaCompra = '2026-01-01 00:00:00', SaldoContacorrente = 0, CanalDeNotificacao = '';")
+        Assert.True(Diario.ADICIONAR_DIARIO_INCLUIR_CAIXA_GERAL1("admin", Now.Date, False))
+        CaixaIndividual.ADICIONAR1("admin", Now.Date, "1000")
+
+        Dim Monitor As New FrmMonitorFACTURACAO
+        Monitor.Show()
+        Try
+            Assert.True(CBool(JObject.Parse(PEDIR("ping", ""))("online")))
+            Assert.Contains("Arroz", PEDIR("listarprodutos", ""))
+            Dim Erro = Assert.Throws(Of AggregateException)(Function() PEDIR("nada", "")).InnerException
+            Assert.Contains("Rota não encontrada", New StreamReader(CType(Erro, WebException).Response.GetResponseStream).ReadToEnd())
+
+            Dim Inicio = JObject.Parse(PEDIR("inicializarvenda", "{""CodigoCliente"":""0"",""Username"":""admin"",""CodigoTipoDocumento"":""FR""}"))
+            Assert.Equal("Sucesso", Inicio("Resposta").ToString)
+            Dim CodigoVenda = Inicio("Codigo").ToString
+            Dim Item = JObject.Parse(PEDIR("adicionaritemdevenda", "{""TipoItem"":""P"",""CodigoVenda"":""" & CodigoVenda & """,""CodigoProduto"":""P1"",""NomeProduto"":""Arroz"",""Quantidade"":""2""}"))
+            Assert.Equal("Sucesso", Item("Resposta").ToString)
+            Assert.Equal("2.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.Equal("8", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
+            Assert.Equal("8.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+        Finally
+            ' The screen's "Parar" button stops the server; closing the screen leaves it running.
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
+            Monitor.Close()
+        End Try
+    End Sub
+End Class
