@@ -10,9 +10,9 @@ RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.conso
 OUT="$(mktemp -d)"
 set +e
 if [ -n "${DISPLAY:-}" ]; then
-  mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+  timeout 2400 mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 else
-  xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+  timeout 2400 xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 fi
 rc=$?
 set -e

@@ -1,5 +1,9 @@
 Imports Xunit
 
+' The tests share one SQLite library, whose function registration is not thread-safe, and the
+' program's session, which is global: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' 003 Validar: the NIF checks that the company and client forms rest on.
 Public Class ValidarTests
     <Fact>

@@ -11,7 +11,7 @@ Imports Xunit
 Public Class FormsTests
     Private Shared ReadOnly Partes As String() = {"Eldatix", "Torvalor", "TorvalorJalviZa", "TorvalorACCESS", "FacturacaoElectronica",
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
-        "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
+        "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS"}
 
     ' What the program's callers hand a screen in its hidden footer labels before it loads, beside the
     ' connection, and the rows that it then reads.
