@@ -11,7 +11,7 @@ Imports Xunit
 Public Class FormsTests
     Private Shared ReadOnly Partes As String() = {"Eldatix", "Torvalor", "TorvalorJalviZa", "TorvalorACCESS", "FacturacaoElectronica",
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
-        "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS"}
+        "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
 
     ' What the program's callers hand a screen in its hidden footer labels before it loads, beside the
     ' connection, and the rows that it then reads.
@@ -21,8 +21,7 @@ Public Class FormsTests
         {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
         {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
         {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
-    Private Const Registos = "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte) VALUES ('Loja Teste', '5417000123');" &
-        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
+    Private Const Registos = "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
         "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
         "EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) VALUES ('I1', 'P1', 'IT1', 'Arroz', 10, 0, 10, 0, " &
@@ -60,17 +59,31 @@ Public Class FormsTests
 
     <Fact>
     Public Sub CadaEcraAbreEFecha()
-        Dim conexao = CRIAR_BASE_DE_DADOS(Registos)
+        ' 001's screens read the session that the login loads, from the company list C:\Wimdows/agconfig.accdb
+        ' and the company's database C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb in the folder the
+        ' program starts from, as the build lays them out in its run folder.
+        Dim pastaAnterior = Environment.CurrentDirectory
+        Dim lista = CRIAR_BASE_DE_DADOS("", "agconfig.sql").Split("'"c)(3)
+        Environment.CurrentDirectory = Path.GetDirectoryName(lista)
+        Directory.CreateDirectory("C:\Wimdows")
+        Directory.CreateDirectory("C:\Wimdows\System32\Dados\Bancos")
+        File.Move(lista, "C:\Wimdows/agconfig.accdb")
+        File.Move(CRIAR_BASE_DE_DADOS(BaseDaEmpresa.DADOS & Registos).Split("'"c)(3), "C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb")
+        JalviZa.Navegacao.DEFINIR_CAMINHO_DO_SERVIDOR("System32")
+        JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
+        Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()
+        Dim culturaAnterior = CulturaDoPrograma()
         Dim falhas As New List(Of String)
         Dim erroNoCiclo As Exception = Nothing
         Dim apanhar As Threading.ThreadExceptionEventHandler = Sub(s, e) erroNoCiclo = e.Exception
         AddHandler Application.ThreadException, apanhar
-        ' A dialog that a screen opens while it loads is closed, so that its modal loop returns.
+        ' A dialog that a screen opens while it loads is closed, so that its modal loop returns; the close
+        ' is posted, so a dialog that closing opens (a question) gets its own turn of the timer.
         Dim abertas As New HashSet(Of Form)
         Using vigia As New Timer With {.Interval = 300}
             AddHandler vigia.Tick, Sub()
                                        For Each outra In Application.OpenForms.Cast(Of Form).Where(Function(f) Not abertas.Contains(f)).ToList()
-                                           outra.Close()
+                                           outra.BeginInvoke(New Action(AddressOf outra.Close))
                                        Next
                                    End Sub
             vigia.Start()
@@ -95,6 +108,13 @@ Public Class FormsTests
                         abertas.Add(janela)
                         janela.Show()
                         Application.DoEvents()
+                        ' A screen's background work ends (its dialogs closed by the timer) before the next one opens.
+                        Dim fim = Now.AddSeconds(60)
+                        While Now < fim AndAlso tipo.GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Any(
+                            Function(c) GetType(System.ComponentModel.BackgroundWorker).IsAssignableFrom(c.FieldType) AndAlso CType(c.GetValue(ecra), System.ComponentModel.BackgroundWorker)?.IsBusy)
+                            Application.DoEvents()
+                            Threading.Thread.Sleep(20)
+                        End While
                         janela.Close()
                         abertas.Remove(janela)
                         janela.Dispose()
@@ -106,6 +126,8 @@ Public Class FormsTests
             Next
         End Using
         RemoveHandler Application.ThreadException, apanhar
+        Environment.CurrentDirectory = pastaAnterior
+        Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
         Assert.True(falhas.Count = 0, String.Join(Environment.NewLine, falhas))
     End Sub
 End Class
