@@ -73,6 +73,7 @@ Public Class FormsTests
         JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
         Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Dim culturaAnterior = CulturaDoPrograma()
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
         Dim falhas As New List(Of String)
         Dim erroNoCiclo As Exception = Nothing
         Dim apanhar As Threading.ThreadExceptionEventHandler = Sub(s, e) erroNoCiclo = e.Exception
@@ -94,6 +95,8 @@ Public Class FormsTests
                         Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao,
                             "rodapeEstamosEmTeste", "False", "rodapeCodigoCategoria", "Novo", "rodapeCodigoInventario", "Novo",
                             "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
+                        ' 001's screens take the company's folder name (the session's) where the parts take the connection.
+                        If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeCaminho", "System32", "rodapeStringConexao", conexao})
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
@@ -127,6 +130,7 @@ Public Class FormsTests
         End Using
         RemoveHandler Application.ThreadException, apanhar
         Environment.CurrentDirectory = pastaAnterior
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
         Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
         Assert.True(falhas.Count = 0, String.Join(Environment.NewLine, falhas))
     End Sub
