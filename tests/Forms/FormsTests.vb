@@ -40,11 +40,22 @@ Public Class FormsTests
     ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
     ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
     ' table the schema lacks (AtributosADD), or records that their callers name.
+    ' 001's three menus that read the module's licence row (tb00Registos) in Load, and FrmActivaLicenca that decrypts the
+    ' stored licence, stay behind that check; FrmMenuUtilizadores opens 014's FrmUtilizadores. The 001/006 screens after
+    ' FrmActivaLicenca still wait for the records and footer labels that their callers name.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
         "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
         "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
         "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
-        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas"}
+        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas", "JalviZa.FrmMenuUtilizadores",
+        "JalviZa.FrmMenuFacturacaoVD", "JalviZa.AM0000000000_FACTURACAO_ELECTRONICA", "JalviZa.AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL",
+        "JalviZa.FrmActivaLicenca",
+        "JalviZa.FrmAddEstoque", "JalviZa.FrmEstoqueAdd", "JalviZa.FrmAnoFiscal", "JalviZa.FrmCliente", "JalviZa.FrmFornecedor",
+        "JalviZa.FrmConfigurarUtilizadorInicio", "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmDetalheDoEstado", "JalviZa.FrmFacturaA4",
+        "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES", "JalviZa.FrmInstalacaoMulti",
+        "JalviZa.FrmProdutosPSRG", "JalviZa.FrmProdutoVDRG", "JalviZa.FzMenuClientes", "JalviZa.FzMenuFornecedores", "JalviZa.FzMenuProdutoPSRG",
+        "JalviZa.FzMenuProdutoVDRG", "JalviZa.FrmSerieDocsAgtOnline", "JalviZa.FrmTelaDeNC", "JalviZa.FrmTelaVendaPagamento",
+        "JalviZa.FzLinhaDoCexto", "JalviZa.FrmUniversalFacturaA4", "JalviZa.FzMenuVendasOnLine"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
