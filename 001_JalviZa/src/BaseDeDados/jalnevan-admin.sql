@@ -1,11 +1,9 @@
 -- The administrator of the company that a new checkout starts with (the user and password that
--- FrmAUTENTICACAO fills in when run from a debug build), added to a database made from jalnevan.sql.
+-- FrmAUTENTICACAO fills in when run from a debug build), added to a database made from jalnevan.sql
+-- and jalnevan-modelo.sql.
 INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES ('00', 'admin', '123', 'Administrador', '', 0, 'Normal', datetime('now', 'localtime'), 4, datetime('now', 'localtime'), '', '', 'admin', '', 'Vazio', 0);
 -- The administrator's category, as 012 Utilizador.ADICIONAR_USUARIO_PADRAO1 creates it (the login reads it).
 INSERT INTO Tb00TiposDeUtilizadores (CodigoModulo, CodigoTipoUtilizador, Designacao, Excluido, ListaDePrivilegios, Numeracao) VALUES ('', '00', 'Super Administrador', 0, '', 0);
--- The company's one parameters row, which the program only updates (the company form fills it on first run).
-INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Tipo, Tamanho, Gerente, Endereco, Email, Site, Telefone1, Telefone2, CapitalSocial, Provincia, Actividade, ComentarioRodapeDaFactura, EnderecoDoFacebook, NumeroINSS)
-  VALUES ('Empresa', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', '0', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio');
 -- The version of the last update run; 'Vazio' makes the first start run the update (FrmAfterUpDATE), which writes it.
 INSERT INTO tbConfVariaveisstring (Grupo, Nome, Valor) VALUES ('JALNEVAN', 'JALNEVAN_Versao', 'Vazio');
 -- The company's constants that the company form reads and only updates (ConstantesDaEmpresaParte2), and
