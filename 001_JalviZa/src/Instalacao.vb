@@ -117,7 +117,8 @@ Public Class Instalacao
         Directory.CreateDirectory(pastaFotos & "\Funcionarios")
         Directory.CreateDirectory(pastaFotos & "\Produtos")
 
-        Dim dbDestino = pastaBancos & "\jalnevan.accdb"
+        ' Joined with "/" as Navegacao builds the path it opens, so the copy lands there under Mono too.
+        Dim dbDestino = pastaBancos & "/jalnevan.accdb"
         Dim dbOrigem = PROCURAR_FICHEIRO(pastaTemp, "jalnevan.accdb")
         ' An existing database is never overwritten. If the package has none, the result is False,
         ' but the folders are already created.
