@@ -47,6 +47,10 @@ Public Class FormsTests
         "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
         "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas"}
 
+    ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
+    ' under Mono that closes every form again and overflows the stack.
+    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre"}
+
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
         Return From parte In Partes
@@ -54,7 +58,7 @@ Public Class FormsTests
                Where File.Exists(ficheiro)
                From tipo In Assembly.LoadFrom(ficheiro).GetTypes()
                Where (GetType(Form).IsAssignableFrom(tipo) OrElse GetType(UserControl).IsAssignableFrom(tipo)) AndAlso
-                     Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
+                     Not TerminamOPrograma.Contains(tipo.Name) AndAlso Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
                Select tipo
     End Function
 
