@@ -48,8 +48,9 @@ Public Class FormsTests
         "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas"}
 
     ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
-    ' under Mono that closes every form again and overflows the stack.
-    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre"}
+    ' under Mono that closes every form again and overflows the stack. The sales monitor starts the
+    ' program's HTTP server on load; its own test covers it.
+    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre", "FrmMonitorFACTURACAO"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)

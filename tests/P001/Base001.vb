@@ -10,12 +10,14 @@ Public Module Base001
     Private ReadOnly Navegacao As Type = GetType(JalviZa.Venda).Assembly.GetType("JalviZa.Navegacao")
 
     Public Ficheiro As String
+    Private CulturaAnterior As Globalization.CultureInfo
 
     ''' <summary>
     ''' A new database with Dados50, opened by the program as the session of user "admin", on a
     ''' machine set to Portuguese, as the program's dates and amounts expect.
     ''' </summary>
     Public Function INICIAR(Dados50 As String) As String
+        If CulturaAnterior Is Nothing Then CulturaAnterior = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Dados50)
         Ficheiro = St.Split("'"c)(3)
@@ -25,6 +27,14 @@ Public Module Base001
         DEFINIR("UsernameLogado", "admin")
         Return St
     End Function
+
+    ''' <summary>
+    ''' Gives the other tests back the culture they run with.
+    ''' </summary>
+    Public Sub REPOR_CULTURA()
+        If CulturaAnterior IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = CulturaAnterior
+        CulturaAnterior = Nothing
+    End Sub
 
     Public Sub DEFINIR(Campo50 As String, Valor50 As Object)
         Navegacao.GetField(Campo50).SetValue(Nothing, Valor50)

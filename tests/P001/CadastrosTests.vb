@@ -6,6 +6,11 @@ Imports JalviZa
 ' screens call, on a database made from the shipped schema.
 <Collection("Sessao001")>
 Public Class CadastrosTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Base001.REPOR_CULTURA()
+    End Sub
 
     <Fact>
     Public Sub GravaEListaUmClienteEUmFornecedor()

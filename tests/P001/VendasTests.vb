@@ -8,6 +8,11 @@ Imports JalviZa
 ' call, on a database made from the shipped schema.
 <Collection("Sessao001")>
 Public Class VendasTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Base001.REPOR_CULTURA()
+    End Sub
 
     ''' <summary>
     ''' The SAF-T signing key that Navegacao.BUSCAR_CHAVE_PRIVADA reads beside the program.
