@@ -5,7 +5,7 @@ Public Class Programador
     Public Shared Property VersaoDoAplicativoINTEIRO As Integer = 8
 
     Public Shared Property VersaoDoAplicativoTEXTO As String = "8.5"
-    Public Shared Property DataDeExpiracao As Date = "31-12-2026"
+    Public Shared Property DataDeExpiracao As Date = #12/31/2026#
     Public Shared Property Nome_do_Aplicativo As String = "Angogestão"
     Public Shared Property Versão_da_chave_privada As String = "1"
     Public Shared Property Nome_da_empresa_produtora As String = "EMPRESA EXEMPLO-SERVICOS LDA"
