@@ -13,12 +13,9 @@ Public Module Base001
     Private CulturaAnterior As Globalization.CultureInfo
 
     ''' <summary>
-    ''' A new database with Dados50, opened by the program as the session of user "admin", on a
-    ''' machine set to Portuguese, as the program's dates and amounts expect.
+    ''' A new database with Dados50, opened by the program as the session of user "admin".
     ''' </summary>
     Public Function INICIAR(Dados50 As String) As String
-        If CulturaAnterior Is Nothing Then CulturaAnterior = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Dados50)
         Ficheiro = St.Split("'"c)(3)
         Dim Pasta = Path.GetDirectoryName(Ficheiro)
@@ -29,8 +26,14 @@ Public Module Base001
     End Function
 
     ''' <summary>
-    ''' Gives the other tests back the culture they run with.
+    ''' A machine set to Portuguese, as the program's dates and amounts expect; REPOR_CULTURA gives
+    ''' the other tests back the culture they run with.
     ''' </summary>
+    Public Sub PORTUGUES()
+        CulturaAnterior = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+    End Sub
+
     Public Sub REPOR_CULTURA()
         If CulturaAnterior IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = CulturaAnterior
         CulturaAnterior = Nothing

@@ -8,6 +8,10 @@ Imports JalviZa
 Public Class CadastrosTests
     Implements IDisposable
 
+    Public Sub New()
+        Base001.PORTUGUES()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Base001.REPOR_CULTURA()
     End Sub

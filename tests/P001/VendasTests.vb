@@ -10,6 +10,10 @@ Imports JalviZa
 Public Class VendasTests
     Implements IDisposable
 
+    Public Sub New()
+        Base001.PORTUGUES()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Base001.REPOR_CULTURA()
     End Sub
