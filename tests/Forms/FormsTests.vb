@@ -17,11 +17,30 @@ Public Class FormsTests
     ' connection, and the rows that it then reads.
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
         {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
-        {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}}}
+        {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
+        {"FrmCriarInventario", {"rodapeCodigoInventario", "Novo", "rodapeusername", "ana"}},
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "INV26/01", "rodapeCodigoProduto", "P01"}},
+        {"FrtInventario", {"rodapeCodigoInventario", "Tudo", "rodapeModelo", "01"}},
+        {"FrtBaixaEstoque", {"rodapeCodigoProduto", "Todos", "rodapeModelo", "01"}},
+        {"F02MicroCategoriaProdutoSoN1", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"F02MicroCategoriaProdutoSoN2", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"F02MicroCategoriaN3", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"F02SubCategoriaN2", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"F02CategoriaProdutoN3", {"rodapeCodigoCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"F02CategoriaProdutoSoN2", {"rodapeCodigoCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
+        {"Frm02Categoria", {"rodapeCodigoCategoriaFuncionario", "Novo", "rodapeEstamosEmTeste", "False", "rodapeUsarEscalao", "False"}},
+        {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana", "rodapeEmTeste", "False"}}}
     Private Const Registos = "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
         "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, " &
         "TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES " &
-        "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);"
+        "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);" &
+        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', 'GERAL', '', 1);" &
+        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'GERAL', '', 1);" &
+        "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Tipo, Tamanho, Gerente, Endereco, Email, Site, Telefone1, Telefone2, CapitalSocial, Provincia, Actividade, ComentarioRodapeDaFactura, EnderecoDoFacebook, NumeroINSS) " &
+        "VALUES ('Empresa', '5000000000', 'Luanda', 'Lda', 'Pequena', 'Gerente', 'Rua 1', 'geral@empresa.example', '', '923000000', '', '0', 'Luanda', 'Comércio', '', '', '');" &
+        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero, Numeroordem) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Ana Silva', 'F', 1);" &
+        "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) " &
+        "VALUES ('INV26/01', 'P01', 'INV26/01/0001', 'Caderno', 10, 0, 10, 0, '2026-01-05 08:00:00', 'ana', 50, '2028-01-01 00:00:00');"
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -54,7 +73,7 @@ Public Class FormsTests
                 erroNoCiclo = Nothing
                 Try
                     Using ecra = CType(Activator.CreateInstance(tipo), Control)
-                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao}
+                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao}
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
