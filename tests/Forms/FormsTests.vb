@@ -18,29 +18,34 @@ Public Class FormsTests
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
         {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
-        {"FrmCriarInventario", {"rodapeCodigoInventario", "Novo", "rodapeusername", "ana"}},
-        {"FrmInventarioREAL", {"rodapeCodigoInventario", "INV26/01", "rodapeCodigoProduto", "P01"}},
-        {"FrtInventario", {"rodapeCodigoInventario", "Tudo", "rodapeModelo", "01"}},
-        {"FrtBaixaEstoque", {"rodapeCodigoProduto", "Todos", "rodapeModelo", "01"}},
-        {"F02MicroCategoriaProdutoSoN1", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"F02MicroCategoriaProdutoSoN2", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"F02MicroCategoriaN3", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"F02SubCategoriaN2", {"rodapeCodigoMicroCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"F02CategoriaProdutoN3", {"rodapeCodigoCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"F02CategoriaProdutoSoN2", {"rodapeCodigoCategoria", "Novo", "rodapeEstamosEmTeste", "False"}},
-        {"Frm02Categoria", {"rodapeCodigoCategoriaFuncionario", "Novo", "rodapeEstamosEmTeste", "False", "rodapeUsarEscalao", "False"}},
-        {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana", "rodapeEmTeste", "False"}}}
-    Private Const Registos = "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
+        {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
+        {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
+    Private Const Registos = "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte) VALUES ('Loja Teste', '5417000123');" &
+        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
+        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
+        "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
+        "EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) VALUES ('I1', 'P1', 'IT1', 'Arroz', 10, 0, 10, 0, " &
+        "'2026-01-05 08:00:00', 'ana', 500, '2027-01-05 00:00:00');" &
+        "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Excluido) VALUES ('T1', 'Caixa', 0);" &
         "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Conectado, Estado, LastLoginDate, " &
         "TentativasRestantes, NextUpDateDate, EmailDoUsuario, TelefoneDoUsuario, Apelido, Titulo, CaminhoDaFoto, Excluido) VALUES " &
         "('T1', 'ana', '123', 'Ana Silva', 'F', 0, 'Normal', '2026-01-05 08:00:00', 4, '2026-06-05 08:00:00', '', '', 'Ana', '', 'Vazio', 0);" &
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', 'GERAL', '', 1);" &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'GERAL', '', 1);" &
-        "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Tipo, Tamanho, Gerente, Endereco, Email, Site, Telefone1, Telefone2, CapitalSocial, Provincia, Actividade, ComentarioRodapeDaFactura, EnderecoDoFacebook, NumeroINSS) " &
-        "VALUES ('Empresa', '5000000000', 'Luanda', 'Lda', 'Pequena', 'Gerente', 'Rua 1', 'geral@empresa.example', '', '923000000', '', '0', 'Luanda', 'Comércio', '', '', '');" &
-        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero, Numeroordem) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Ana Silva', 'F', 1);" &
-        "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) " &
-        "VALUES ('INV26/01', 'P01', 'INV26/01/0001', 'Caderno', 10, 0, 10, 0, '2026-01-05 08:00:00', 'ana', 50, '2028-01-01 00:00:00');"
+        "INSERT INTO tb08KilapiDado (CodigoKilapiDado, ValorKilapi, ValorResidual) VALUES ('K1', 100, 60);" &
+        "INSERT INTO tb100RecibosDePagamentoDetalhes (CodigoReciboDetalhe, CodigoRecibo, CodigoCaeNata, IdInvoiceDeOrigemAGT, DataDocOrigem, " &
+        "DescricaoDaLinha, DescontoFinanceiro, ValorDaDivida, Debito, Credito, TaxaDeImposto, CodigoTipoImposto, IdPaisDoImposto, CodigoTaxaImposto, " &
+        "PercentagemDaTaxa, MontanteDoImposto, MotivoDeIsencao, CodigoMotivoIsencao, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, " &
+        "NumeroDaPrestacao, CodigoDoKilapiDado, ValorPagoDestaVez) VALUES ('D1', 'R1', '', 'FT A/1', '2026-01-05 08:00:00', 'Arroz', 0, 100, '40', '0', " &
+        "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);"
+
+    ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
+    ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
+    ' table the schema lacks (AtributosADD), or records that their callers name.
+    Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
+        "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
+        "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
+        "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
+        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -73,12 +78,15 @@ Public Class FormsTests
                 erroNoCiclo = Nothing
                 Try
                     Using ecra = CType(Activator.CreateInstance(tipo), Control)
-                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao}
+                        Dim rotulos As New List(Of String) From {"rodapeConexao", conexao, "rodapeStringDeConexao", conexao, "rodapeCaminho", conexao,
+                            "rodapeEstamosEmTeste", "False", "rodapeCodigoCategoria", "Novo", "rodapeCodigoInventario", "Novo",
+                            "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                             If rotulo IsNot Nothing Then rotulo.PropertyType.GetProperty("Text").SetValue(rotulo.GetValue(ecra), rotulos(i + 1))
                         Next
+                        If SoCriados.Contains(tipo.FullName) Then Continue For
                         Dim janela = TryCast(ecra, Form)
                         If janela Is Nothing Then
                             janela = New Form()
