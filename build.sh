@@ -4,7 +4,7 @@
 #   bash build.sh test     build, then run tests/ (prints "N passed, N failed" last)
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build tests/Tests.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build JalviZa.slnx -nologo -v q -clp:ErrorsOnly
 [ "${1:-}" = "test" ] || exit 0
 RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 OUT="$(mktemp -d)"
