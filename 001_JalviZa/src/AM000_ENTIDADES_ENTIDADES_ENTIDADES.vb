@@ -210,7 +210,7 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
     End Sub
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
-        Dim Formulario As New Torvalor.JalviZa.FrmUtilizadores
+        Dim Formulario As New Torvalor.UniversalForms.FrmUtilizadores
         Formulario.rodapeStringDeConexao.Text = BUSCAR_STRING_DE_CONEXAO()
         Formulario.ShowDialog()
     End Sub

@@ -330,7 +330,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub UtilizadoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UtilizadoresToolStripMenuItem.Click
 
-        Dim painel As New Torvalor.JalviZa.FrmUtilizadores
+        Dim painel As New Torvalor.UniversalForms.FrmUtilizadores
         painel.rodapeStringDeConexao.Text = BUSCAR_STRING_DE_CONEXAO()
         painel.ShowDialog()
 
