@@ -4,15 +4,15 @@
 #   bash build.sh test     build, then run tests/ (prints "N passed, N failed" last)
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build tests/Tests.vbproj -nologo -v q -clp:ErrorsOnly
+dotnet build JalviZa.slnx -nologo -v q -clp:ErrorsOnly
 [ "${1:-}" = "test" ] || exit 0
 RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 OUT="$(mktemp -d)"
 set +e
 if [ -n "${DISPLAY:-}" ]; then
-  mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+  timeout 2400 mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 else
-  xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+  timeout 2400 xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 fi
 rc=$?
 set -e
