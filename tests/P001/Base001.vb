@@ -1,11 +1,7 @@
 Imports System.IO
-Imports Xunit
 
 ' Helpers of the 001 tests: the program's session (module Navegacao, Friend in 001) pointed at a
 ' database made from the shipped schema, and plain reads of that database through sqlite3.
-' The session is one per process, and the screens and classes of 001 read it, so the test classes
-' run one after the other.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Public Module Base001
     Private ReadOnly Navegacao As Type = GetType(JalviZa.Venda).Assembly.GetType("JalviZa.Navegacao")
 
