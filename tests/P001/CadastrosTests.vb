@@ -6,6 +6,15 @@ Imports JalviZa
 ' screens call, on a database made from the shipped schema.
 <Collection("Sessao001")>
 Public Class CadastrosTests
+    Implements IDisposable
+
+    Public Sub New()
+        Base001.PORTUGUES()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Base001.REPOR_CULTURA()
+    End Sub
 
     <Fact>
     Public Sub GravaEListaUmClienteEUmFornecedor()
