@@ -1,0 +1,73 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Xunit
+Imports JalviZa
+Imports Newtonsoft.Json.Linq
+
+' Issue 13: the mail and the vendor's API as the program reaches them, through its settings pointed
+' at the stand-ins on 127.0.0.1 (stubs/SmtpSink, stubs/VendorApi; bash stubs/services.sh start).
+<Collection("Ecras")>
+Public Class ServidoresTests
+
+    ' "Esqueci minha senha": FrmRecuperacaoSenha mails the user a new password and stores it.
+    <Fact>
+    Public Sub RecuperacaoDeSenhaEnviaPorCorreioANovaSenhaGravada()
+        Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
+        ' Read by ModuloConexao when the screen first reaches it.
+        JalviZa.My.MySettings.Default.ServidorDeEmails = "127.0.0.1"
+        JalviZa.My.MySettings.Default.PortaServidorEmail = "2525"
+        Dim Pasta = If(Environment.GetEnvironmentVariable("SMTP_PASTA"), "/tmp/jalviza-servicos/correio")
+        Dim Antes = Now.AddSeconds(-1)
+        ' The screen ends the program once the mail is sent; this form, opened first, refuses that.
+        Using Guarda As New Form With {.ShowInTaskbar = False}, Ecra As New FrmRecuperacaoSenha
+            AddHandler Guarda.FormClosing, Sub(s, e) e.Cancel = (e.CloseReason = CloseReason.ApplicationExitCall)
+            Guarda.Show()
+            Ecra.rodapeUsername.Text = "admin"
+            Ecra.Show()
+            CLICAR(Ecra, "BunifuThinButton21")
+            Ecra.Close()
+            Guarda.Close()
+        End Using
+
+        Dim Senha = Ecras.LER(St, "SELECT PalavraPasse FROM Tb00Utilizadores WHERE NomeDeUsuario = 'admin'")
+        Assert.NotEqual("123", Senha)
+        Assert.Equal(6, Senha.Length)
+        Dim Correio = Directory.GetFiles(Pasta, "*.eml").Where(Function(f) File.GetLastWriteTime(f) >= Antes).Select(Function(f) File.ReadAllText(f)).
+            Single(Function(m) m.Contains("<admin@teste.ao>"))
+        Assert.Contains("redefinida para: " & Senha & ".", Correio)
+    End Sub
+
+    ' FzMenuVendasOnLine (a panel of FrmPainelCONTROLO) lists the vendor's invoices to this company;
+    ' one invoice's JSON is fetched as its link does; a licence request (AM000_ENTIDADES_ENTIDADES_ENTIDADES's
+    ' Button39) is refused.
+    <Fact>
+    Public Sub VendasDoFornecedorListadasELicencaRecusada()
+        Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
+        JalviZa.My.MySettings.Default.ServidorAngogestao = "http://127.0.0.1:8382"
+        Caminhos.DEFINIR_SERVIDOR_ANGOGESTAO()
+        Base001.PORTUGUES()
+        Try
+            Dim Linha As DataGridViewRow
+            Using Janela As New Form, Ecra As New FzMenuVendasOnLine
+                Janela.Controls.Add(Ecra)
+                Janela.Show()
+                Assert.Equal(1, Ecra.tabelaVendas.Rows.Count)
+                Linha = Ecra.tabelaVendas.Rows(0)
+                Assert.Equal({"V000001", "FT FT202601/1", "EMPRESA EXEMPLO COMERCIO LDA", "Normal", "FT", "Enviado"},
+                             {1, 2, 5, 6, 7, 8}.Select(Function(i) CStr(Linha.Cells(i).Value)))
+                Dim Factura = JObject.Parse(VendaOnLine.BUSCAR_JSON_DE_UMA_FACTURA("AG", CStr(Linha.Cells(1).Value), CStr(Linha.Cells(2).Value), CStr(Linha.Cells(7).Value)))
+                Assert.Equal("FT FT202601/1", CStr(Factura("CodigoDocumentoAGT")))
+            End Using
+
+            Dim Resposta As Torvalor.JalviZa.MunicipioUniversalResposta = Nothing
+            Using Janela As New Form, Botao As New Button With {.Name = "Licenca"}
+                AddHandler Botao.Click, Sub() Resposta = Torvalor.JalviZa.MunicipioUniversal.GRAvar(St, Caminhos.gravaractivacaodelicenca, "BGO", "Bengo")
+                Janela.Controls.Add(Botao)
+                CLICAR(Janela, "Licenca")
+            End Using
+            Assert.False(Resposta.ComSucesso)
+        Finally
+            Base001.REPOR_CULTURA()
+        End Try
+    End Sub
+End Class
