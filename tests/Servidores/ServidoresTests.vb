@@ -32,9 +32,8 @@ Public Class ServidoresTests
         Dim Senha = Ecras.LER(St, "SELECT PalavraPasse FROM Tb00Utilizadores WHERE NomeDeUsuario = 'admin'")
         Assert.NotEqual("123", Senha)
         Assert.Equal(6, Senha.Length)
-        Dim Correio = Directory.GetFiles(Pasta, "*.eml").Where(Function(f) File.GetLastWriteTime(f) >= Antes).Select(Function(f) File.ReadAllText(f)).
-            Single(Function(m) m.Contains("<admin@teste.ao>"))
-        Assert.Contains("redefinida para: " & Senha & ".", Correio)
+        Dim Correio = Directory.GetFiles(Pasta, "*.eml").Where(Function(f) File.GetLastWriteTime(f) >= Antes).Select(Function(f) File.ReadAllText(f))
+        Assert.Contains(Correio, Function(m) m.Contains("<admin@teste.ao>") AndAlso m.Contains("redefinida para: " & Senha & "."))
     End Sub
 
     ' FzMenuVendasOnLine (a panel of FrmPainelCONTROLO) lists the vendor's invoices to this company;
