@@ -9,11 +9,11 @@ Public Class LinhaDoDocumentoFE
     Public Property productDescription As String
     Public Property quantity As Integer
     Public Property unitOfMeasure As String
-    Public Property unitPrice As Double
+    Public Property unitPrice As String
     Public Property Desconto As Double
     Public Property unitPriceBase As String
-    Public Property debitAmount As Double
-    Public Property creditAmount As Double
+    Public Property debitAmount As String
+    Public Property creditAmount As String
     Public Property referenceInfoREFERENCE As String
     Public Property reference As String
     Public Property referenceItemLineNo As Integer
@@ -22,6 +22,6 @@ Public Class LinhaDoDocumentoFE
     Public Property taxes As List(Of Tax)
     Public Property taxesNSON As Object
     Public Property Jalnevan_TaxaImposto As Double
-    Public Property settlementAmount As Double
+    Public Property settlementAmount As String
 
 End Class

@@ -16,7 +16,15 @@ Public Class DocumentoFETests
         Dim Empresa = BaseDeTeste.NOVO_PAR_DE_CHAVES()
         Dim Vendas As New List(Of String) From {"FT 2026A/1"}
 
-        Dim Json = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(True, St, "5000000000", Vendas, BaseDeTeste.EM_PEM(Programador.Private), BaseDeTeste.EM_PEM(Empresa.Private), False, False)
+        ' In the program's own culture (decimal comma) the amounts still go in the tax authority's form.
+        Dim Antes = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-PT")
+        Dim Json As String
+        Try
+            Json = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(True, St, "5000000000", Vendas, BaseDeTeste.EM_PEM(Programador.Private), BaseDeTeste.EM_PEM(Empresa.Private), False, False)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Antes
+        End Try
 
         Dim Ficheiro = JObject.Parse(Json)
         Assert.Equal("1", Ficheiro("numberOfEntries").ToString)
@@ -29,8 +37,9 @@ Public Class DocumentoFETests
         Assert.Equal("NU", Doc("paymentMethod").ToString)
         Dim Linha = Doc("lines")(0)
         Assert.Equal(2, CInt(Linha("quantity")))
-        Assert.Equal(900.0, CDbl(Linha("unitPrice")))
-        Assert.Equal(1800.0, CDbl(Linha("creditAmount")))
+        Assert.Equal("900.00", Linha("unitPrice").ToString)
+        Assert.Equal("1800.00", Linha("creditAmount").ToString)
+        Assert.Null(Linha("debitAmount"))
         Assert.Equal("NOR", Linha("taxes")(0)("taxCode").ToString)
 
         ' The signature is the company's, over the document as sent without the signature.

@@ -21,9 +21,12 @@ Public Class MonitorFACTURACAOTests
                                       Return Cliente.UploadString("http://127.0.0.1:8080/" & Rota50, Json50)
                                   End Using
                               End Function)
-        While Not Pedido.IsCompleted
+        Dim Limite = Now.AddSeconds(30)
+        While Not Pedido.IsCompleted AndAlso Now < Limite
             Application.DoEvents()
+            Threading.Thread.Sleep(5)
         End While
+        Assert.True(Pedido.IsCompleted, "O servidor não respondeu a " & Rota50)
         Return Pedido.Result
     End Function
 
@@ -56,6 +59,10 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("2.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.Equal("8", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
             Assert.Equal("8.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+
+            Dim Factura = PEDIR("finalizarvenda", "{""CodigoVenda"":""" & CodigoVenda & """,""CodigoTipoDocumento"":""FR"",""NomeFormapagamento"":""Numerário"",""CodigoMoeda"":""AOA"",""DataEnvio"":""" & Now.Date.ToString("yyyy-MM-dd") & """,""DescontoFinanceiro"":""0""}")
+            Assert.StartsWith("FR ", Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.NotEqual("Vazio", Factura)
         Finally
             ' The screen's "Parar" button stops the server; closing the screen leaves it running.
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
