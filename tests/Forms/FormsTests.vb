@@ -57,6 +57,11 @@ Public Class FormsTests
         "JalviZa.FzMenuProdutoVDRG", "JalviZa.FrmSerieDocsAgtOnline", "JalviZa.FrmTelaDeNC", "JalviZa.FrmTelaVendaPagamento",
         "JalviZa.FzLinhaDoCexto", "JalviZa.FrmUniversalFacturaA4", "JalviZa.FzMenuVendasOnLine"}
 
+    ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
+    ' under Mono that closes every form again and overflows the stack. The sales monitor starts the
+    ' program's HTTP server on load; its own test covers it.
+    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre", "FrmMonitorFACTURACAO"}
+
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
         Return From parte In Partes
@@ -64,7 +69,7 @@ Public Class FormsTests
                Where File.Exists(ficheiro)
                From tipo In Assembly.LoadFrom(ficheiro).GetTypes()
                Where (GetType(Form).IsAssignableFrom(tipo) OrElse GetType(UserControl).IsAssignableFrom(tipo)) AndAlso
-                     Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
+                     Not TerminamOPrograma.Contains(tipo.Name) AndAlso Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
                Select tipo
     End Function
 
