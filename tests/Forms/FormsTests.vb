@@ -134,6 +134,9 @@ Public Class FormsTests
                             Application.DoEvents()
                             Threading.Thread.Sleep(20)
                         End While
+                        ' The program's HTTP server that FrmMonitorFACTURACAO starts outlives the screen: its "Parar" stops it.
+                        Dim parar = tipo.GetProperty("botaoPararServidor1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+                        If parar IsNot Nothing Then GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(parar.GetValue(ecra), {EventArgs.Empty})
                         janela.Close()
                         abertas.Remove(janela)
                         janela.Dispose()
