@@ -51,6 +51,8 @@ Public Class FrmMonitorFACTURACAO
             End Try
             Dim request = context.Request
             Dim response = context.Response
+            ' Read before the response closes: under Mono the closed connection no longer has it.
+            Dim remoto = request.RemoteEndPoint
 
             Dim rota = request.Url.AbsolutePath.ToLower().TrimEnd("/"c)
 
@@ -284,7 +286,7 @@ Public Class FrmMonitorFACTURACAO
 
             ' Log no servidor
             Invoke(Sub()
-                       lstLog.Items.Add($"[{DateTime.Now}] {request.RemoteEndPoint} -> {rota} | Método: {request.HttpMethod}")
+                       lstLog.Items.Add($"[{DateTime.Now}] {remoto} -> {rota} | Método: {request.HttpMethod}")
                        lstLog.TopIndex = lstLog.Items.Count - 1
                    End Sub)
         End While
