@@ -121,7 +121,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Dim maxY = Series.SelectMany(Function(s) s.Points).Select(Function(p) p.YValue).DefaultIfEmpty(0).Max()
             Dim slots = Series.Select(Function(s) s.Points.Count).DefaultIfEmpty(0).Max()
             If maxY > 0 AndAlso slots > 0 Then
-                TextRenderer.DrawText(g, maxY.ToString(), Font, New Point(2, plot.Top), ForeColor)
+                TextRenderer.DrawText(g, maxY.ToString(), Font, New Drawing.Point(2, plot.Top), ForeColor)
                 Dim slot = plot.Width / slots
                 Dim barWidth = slot * 0.8 / Series.Count
                 For s = 0 To Series.Count - 1
@@ -142,7 +142,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
                     Using fill As New SolidBrush(colors(s Mod colors.Length))
                         g.FillRectangle(fill, plot.Right + 10, y + 2, 12, Font.Height - 4)
                     End Using
-                    TextRenderer.DrawText(g, Series(s).Name, Font, New Point(plot.Right + 26, y), ForeColor)
+                    TextRenderer.DrawText(g, Series(s).Name, Font, New Drawing.Point(plot.Right + 26, y), ForeColor)
                 Next
             End If
         End Sub
