@@ -40,9 +40,8 @@ Namespace Bunifu.Framework.UI
 
     ''' <summary>A flat rounded button: the Idle* look, the Active* look while the mouse is over it.</summary>
     Public Class BunifuThinButton2
-        Inherits Control
+        Inherits HoverControl
 
-        Private _hover As Boolean
         Public Property ActiveBorderThickness As Integer = 1
         Public Property ActiveCornerRadius As Integer = 20
         Public Property ActiveFillColor As Color = Color.SeaGreen
@@ -69,25 +68,8 @@ Namespace Bunifu.Framework.UI
             End Set
         End Property
 
-        Protected Overrides Sub OnMouseEnter(e As EventArgs)
-            _hover = True
-            Invalidate()
-            MyBase.OnMouseEnter(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(e As EventArgs)
-            _hover = False
-            Invalidate()
-            MyBase.OnMouseLeave(e)
-        End Sub
-
-        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
-            Invalidate()
-            MyBase.OnEnabledChanged(e)
-        End Sub
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            Dim active = _hover AndAlso Enabled
+            Dim active = Hover AndAlso Enabled
             Dim thickness = If(active, ActiveBorderThickness, IdleBorderThickness)
             Dim rect = New Rectangle(thickness \ 2, thickness \ 2, Width - thickness - 1, Height - thickness - 1)
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
@@ -104,9 +86,8 @@ Namespace Bunifu.Framework.UI
 
     ''' <summary>A coloured tile with an image over a label; colorActive while the mouse is over it.</summary>
     Public Class BunifuTileButton
-        Inherits Control
+        Inherits HoverControl
 
-        Private _hover As Boolean
         Private _image As Image
         Public Property color As Color = Color.SeaGreen
         Public Property colorActive As Color = Color.MediumSeaGreen
@@ -141,25 +122,8 @@ Namespace Bunifu.Framework.UI
             End Set
         End Property
 
-        Protected Overrides Sub OnMouseEnter(e As EventArgs)
-            _hover = True
-            Invalidate()
-            MyBase.OnMouseEnter(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(e As EventArgs)
-            _hover = False
-            Invalidate()
-            MyBase.OnMouseLeave(e)
-        End Sub
-
-        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
-            Invalidate()
-            MyBase.OnEnabledChanged(e)
-        End Sub
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            Using fill As New SolidBrush(If(_hover AndAlso Enabled, colorActive, color))
+            Using fill As New SolidBrush(If(Hover AndAlso Enabled, colorActive, color))
                 e.Graphics.FillRectangle(fill, ClientRectangle)
             End Using
             If _image IsNot Nothing AndAlso _image.Height > 0 Then
@@ -174,11 +138,10 @@ Namespace Bunifu.Framework.UI
 
     ''' <summary>A borderless text box over a line, showing HintText while empty; OnValueChanged fires as the text changes.</summary>
     Public Class BunifuMaterialTextbox
-        Inherits Control
+        Inherits HoverControl
 
         Private ReadOnly _box As New TextBox With {.BorderStyle = BorderStyle.None}
         Private ReadOnly _hint As New Label With {.AutoSize = False}
-        Private _hover As Boolean
         Public Property LineFocusedColor As Color = Color.Blue
         Public Property LineIdleColor As Color = Color.Gray
         Public Property LineMouseHoverColor As Color = Color.Blue
@@ -288,20 +251,8 @@ Namespace Bunifu.Framework.UI
             _box.Focus()
         End Sub
 
-        Protected Overrides Sub OnMouseEnter(e As EventArgs)
-            _hover = True
-            Invalidate()
-            MyBase.OnMouseEnter(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(e As EventArgs)
-            _hover = False
-            Invalidate()
-            MyBase.OnMouseLeave(e)
-        End Sub
-
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
-            Using line As New SolidBrush(If(_box.Focused, LineFocusedColor, If(_hover, LineMouseHoverColor, LineIdleColor)))
+            Using line As New SolidBrush(If(_box.Focused, LineFocusedColor, If(Hover, LineMouseHoverColor, LineIdleColor)))
                 e.Graphics.FillRectangle(line, 0, Height - LineThickness, Width, LineThickness)
             End Using
         End Sub
@@ -385,6 +336,30 @@ Namespace Bunifu.Framework.UI
             If LabelVisible Then
                 TextRenderer.DrawText(e.Graphics, (_value * 100 \ _maxValue) & "%", Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             End If
+        End Sub
+    End Class
+
+    ''' <summary>A control drawn one way while the mouse is over it and another way otherwise.</summary>
+    Public MustInherit Class HoverControl
+        Inherits Control
+
+        Protected Hover As Boolean
+
+        Protected Overrides Sub OnMouseEnter(e As EventArgs)
+            Hover = True
+            Invalidate()
+            MyBase.OnMouseEnter(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseLeave(e As EventArgs)
+            Hover = False
+            Invalidate()
+            MyBase.OnMouseLeave(e)
+        End Sub
+
+        Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+            Invalidate()
+            MyBase.OnEnabledChanged(e)
         End Sub
     End Class
 
