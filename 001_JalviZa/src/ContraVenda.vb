@@ -493,8 +493,9 @@ Public Class ContraVenda
 
 
             'SE A NOTA FOI A 100% NAO EXISTEM ITENS
-            Dim ObjVendasDetalhes1 As VendasDetalhes
-            ObjVendasDetalhes1 = New VendasDetalhes(BUSCAR_STRING_DE_CONEXAO)
+            ' The activity picks the origin's detail table: goods for VENDA, services for PS.
+            Dim ObjVendasDetalhes1 As VendasDetalhesCompartilhada
+            ObjVendasDetalhes1 = New VendasDetalhesCompartilhada(BUSCAR_STRING_DE_CONEXAO, CodigoActividade50)
 
             Dim Existe As Boolean
             ' This check comes after ADICIONAR_TODOS_ITENS1, so it sees the items as they stand

@@ -8,8 +8,9 @@ Partial Public Class Controlo
 
     ''' <summary>
     ''' Opens the screen for the document type: FT, FR and PP go to FrmTelaVenda, NC to
-    ''' FrmTelaDeNotaDeCredito against the sale IdVendaOriginal50. As with receipts, an open sale is
-    ''' resumed first, and nothing is issued without an open shift and a valid series.
+    ''' FrmTelaDeNotaDeCredito against the sale IdVendaOriginal50, or for a service item ("S") to
+    ''' FrmTelaDeNC against that service invoice. As with receipts, an open sale is resumed first,
+    ''' and nothing is issued without an open shift and a valid series.
     ''' </summary>
     Public Shared Sub IR_PARA_TELA_DE_VENDA(TipoItem50 As String, TipoDocumento50 As String, CodigoDocumentoOrigem50 As String, IdVendaOriginal50 As String)
         Dim VendaPorConcluir As String = UCase(VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
@@ -39,6 +40,14 @@ Partial Public Class Controlo
             Case "FT", "FR", "PP"
                 ABRIR_TELA_DE_VENDA("Novo", "Novo", BUSCAR_CODIGO_DO_CONSUMIDOR_FINAL(), TipoDocumento50, TipoItem50)
             Case "NC"
+                If UCase(TipoItem50) = "S" Then
+                    ' A service invoice (PS) gets the fuller note screen, which loads it from tb011.
+                    Dim NotaPS As New FrmTelaDeNC
+                    NotaPS.rodapeActividade.Text = "PS"
+                    NotaPS.rodapeVendaOrigem.Text = IdVendaOriginal50
+                    NotaPS.ShowDialog()
+                    Exit Sub
+                End If
                 Dim Origem As VendaAberta = VendaAberta.BUSCAR_VENDA_ABERTA(IdVendaOriginal50)
                 Dim Nota As New FrmTelaDeNotaDeCredito
                 Nota.rodapeCodigoVenda.Text = IdVendaOriginal50

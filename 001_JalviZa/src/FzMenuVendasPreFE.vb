@@ -241,8 +241,16 @@ Public Class FzMenuVendasPreFE
     End Sub
 
 
+    ''' <summary>
+    ''' Annuls the selected service invoice with a credit note against it (FrmTelaDeNC).
+    ''' </summary>
     Private Sub IR_PARA_ANULAR_VENDA()
-
+        If tabelaVendas.SelectedRows.Count = 1 Then
+            Controlo.IR_PARA_TELA_DE_VENDA(rodapeTipoItem.Text, "NC", tabelaVendas.SelectedRows(0).Cells(2).Value, tabelaVendas.SelectedRows(0).Cells(1).Value)
+            LISTAR_TODAS_VENDAS(False)
+        Else
+            MessageBox.Show("Por favor seleccione um documento!", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
     Private Sub FzMenuVendasPreFE_Load(sender As Object, e As EventArgs) Handles MyBase.Load

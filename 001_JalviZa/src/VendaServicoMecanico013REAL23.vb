@@ -1,4 +1,4 @@
-Imports System.Data.OleDb
+﻿Imports System.Data.OleDb
 
 
 ''' <summary>
@@ -107,8 +107,52 @@ Public Class VendaServicoMecanico013REAL23
         End If
     End Sub
 
+    ''' <summary>
+    ''' The header of one service sale, as the credit note copies it (VendaCompartilhada).
+    ''' </summary>
     Public Function BUSCAR_UMA_VENDA_DE_SERVICO23(CodigoVenda50 As String) As VendaServicoMecanico013REAL23
-
+        Dim Conexao As New OleDbConnection
+        Dim Comando As New OleDbCommand
+        Conexao.ConnectionString = Me.String_de_conexao_local80
+        Conexao.Open()
+        Dim CommandoLeitor As OleDbDataReader
+        Dim Atributo01 As String = "CodigoVendaServico, CodigoCliente, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco,"
+        Dim Atributo02 As String = " DescontoComercial, DescontoFinanceiro, AnoEconomico, ImpostoDeConsumo, EstadoDoDocumento, TipoDeEmissao, ValorAindaNaoLiquidado,"
+        Dim Atributo03 As String = " NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, EnderecoDeCargaXML, EnderecoDeDescargaXML, MoradaDoCliente, CodigoMoeda, TaxaDeCambio, EstadoDeRectificacaoPorNC"
+        Comando.CommandText = "SELECT " & Atributo01 & Atributo02 & Atributo03 & " FROM " & Me.NomeDaTabela23 & " WHERE CodigoVendaServico = ?"
+        Comando.CommandType = CommandType.Text
+        Comando.Connection = Conexao
+        Comando.Parameters.AddWithValue("?", If(CodigoVenda50, ""))
+        CommandoLeitor = Comando.ExecuteReader
+        CommandoLeitor.Read()
+        Dim VendaPS As New VendaServicoMecanico013REAL23(String_de_conexao_local80, Me.EhProforma23)
+        VendaPS.Codigo_Venda = CommandoLeitor(0)
+        VendaPS.Codigo_Cliente = CommandoLeitor(1)
+        VendaPS.Nome_Cliente = CommandoLeitor(2)
+        VendaPS.Valor_Total_sem_imposto = CommandoLeitor(3)
+        VendaPS.DataVenda = CommandoLeitor(4)
+        VendaPS.Username = CommandoLeitor(5)
+        VendaPS.ValorAPrazo = CommandoLeitor(6)
+        VendaPS.Valor_a_caixa = CommandoLeitor(7)
+        VendaPS.Valor_a_banco = CommandoLeitor(8)
+        VendaPS.DescontoComercial = CommandoLeitor(9)
+        VendaPS.DescontoFinanceiro = CommandoLeitor(10)
+        VendaPS.AnoEconomico = CommandoLeitor(11)
+        VendaPS.Valor_Total_IVA = CommandoLeitor(12)
+        VendaPS.Estado_do_documento = CommandoLeitor(13)
+        VendaPS.IdTipoDocumento = CommandoLeitor(14)
+        VendaPS.Valor_Residual = CommandoLeitor(15)
+        VendaPS.NifCliente = CommandoLeitor(16)
+        VendaPS.TelefoneCliente = CommandoLeitor(17)
+        VendaPS.NumeroDaFacturaAGT = CommandoLeitor(18)
+        VendaPS.EnderecoDeCargaXML = CommandoLeitor(19)
+        VendaPS.EnderecoDeDescargaXML = CommandoLeitor(20)
+        VendaPS.MoradaDoClienteXML = CommandoLeitor(21)
+        VendaPS.CodigoMoeda = CommandoLeitor(22)
+        VendaPS.TaxaMoeda = CommandoLeitor(23)
+        VendaPS.EstadoDeRectificacao = CommandoLeitor(24)
+        Conexao.Close()
+        Return VendaPS
     End Function
 
     Public Function BUSCAR_VENDA_QUE_ESTA_ABERTA() As VendaServicoMecanico013REAL23

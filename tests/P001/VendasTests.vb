@@ -120,6 +120,42 @@ Public Class VendasTests
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Nota & "'"))
     End Sub
 
+    ''' <summary>
+    ''' A service invoice PS1 (FzMenuVendasPreFE's list) of two lines of 1000 plus 14% VAT.
+    ''' </summary>
+    Private Const FACTURA_DE_SERVICO As String =
+        "INSERT INTO tb011Servicos (CodigoServico, Designacao, TaxaDoImposto) VALUES ('S1', 'Reparação', 14);" & vbLf &
+        "INSERT INTO tb011VendasServicos (CodigoVendaServico, CodigoCliente, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco, DescontoComercial, DescontoFinanceiro, " &
+        "AnoEconomico, ImpostoDeConsumo, EstadoDoDocumento, TipoDeEmissao, ValorAindaNaoLiquidado, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, EnderecoDeCargaXML, EnderecoDeDescargaXML, " &
+        "MoradaDoCliente, CodigoMoeda, TaxaDeCambio, EstadoDeRectificacaoPorNC, ValorAdiantado, AcordosXML) VALUES ('PS1', '0', 'Consumidor Final', 2000, '2026-01-05', 'admin', 0, 2280, 0, 0, 0, " &
+        "2026, 280, 'N', 'FR', 0, '999999999', '', 'FR FR7026S44427N/1', 'Vazio', 'Vazio', 'Vazio', 'AOA', 1, 'N', 0, 'Vazio');" & vbLf &
+        "INSERT INTO tb011DetalheServicosRealizados (CodigoItemVenda, CodigoVendaServico, CodigoServico, DesignacaoDoServico, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, " &
+        "DataRegistoDiario, ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, TempoDeGarantia, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, TaxaDoDesconto, MarcadoParaNc, UsadoNaNc) " &
+        "VALUES ('I1', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA14', 'IVA 14%', 'NOR', 0, 0, 0), " &
+        "('I2', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA14', 'IVA 14%', 'NOR', 0, 0, 0);"
+
+    <Fact>
+    Public Sub AnulaUmaLinhaDaFacturaDeServicoComNotaDeCredito()
+        PREPARAR_CHAVE()
+        Dim St = Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & FACTURA_DE_SERVICO)
+        ABRIR_TURNO()
+        ' FrmTelaDeNC for PS1: line I1 moved to the note, then "Gravar" (CADASTRAR).
+        Dim Linhas As New ServicosRealizadosDeUmaPSREAL23(St, False)
+        Assert.True(Linhas.ASSINALAR_PARA_EXPORTAR_NA_NOTA("PS1", "I1", True))
+        Dim Nota As New VendaPSDetalheResumoGeral2(St, "PS1", True, "AOA", 1)
+        Assert.Equal(1140.0, Nota.TotalFinalaPagarAOA)
+        Dim Serie = Seriedor.BUSCAR_SERIE_LOCAL_DESTE_DOCUMENTO(St, "NC")
+        Dim Codigo = ContraVenda.ADICIONAR("PS", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), Now.Year, Nota.TotalSemDescontos, Nota.TotalTributavel, Nota.TotalSemDescontos, 0, 0, "Vazio",
+            Nota.TotalDescontoComercial, 0, Nota.TotalCurstoDasExistencias, Nota.TotalDoIva, "P", "admin", "admin", "Administrador", "PS1", True, Serie, Serie, "Serviço não prestado",
+            "Numerário", Nota.ValorDebitoOuCredito, 0, "xxxxxxxxxxxxxxxxxxxx", "Parcial", False, False, File.ReadAllText(Path.Combine(Application.StartupPath, "privada.txt")))
+        Assert.StartsWith("NC ", Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03ContraVendasMercadoria WHERE CodigoContraVenda = '" & Codigo & "'"))
+        Assert.Equal("FR FR7026S44427N/1", Base001.CONSULTAR("SELECT CodigoVendaOrigemAGT FROM tb03ContraVendasMercadoria WHERE CodigoContraVenda = '" & Codigo & "'"))
+        Assert.Equal("I1", Base001.CONSULTAR("SELECT CodigoItemContraVenda FROM tb03DetalheContraVendaMercadorias WHERE CodigoContraVenda = '" & Codigo & "'"))
+        Assert.Equal("1", Base001.CONSULTAR("SELECT UsadoNaNc FROM tb011DetalheServicosRealizados WHERE CodigoItemVenda = 'I1'"))
+        ' I2 is still on the invoice, so the invoice is rectified in part.
+        Assert.Equal("P", Base001.CONSULTAR("SELECT EstadoDeRectificacaoPorNC FROM tb011VendasServicos WHERE CodigoVendaServico = 'PS1'"))
+    End Sub
+
     <Fact>
     Public Sub UmReciboLiquidaAFacturaACredito()
         INICIAR_VENDAS()
