@@ -73,7 +73,9 @@ Module Navegacao
     Public ModoDeUsoDoJALNEVAN As String = "AOA"
     Public Mensagem_de_Modo_de_uso As String = "AOA"
     Public Pasta_de_Fotos_da_Empresa As String = "AOA"
-    Public NIF_ConsumidorFinalFacturas As String = "AOA"
+    ' The final consumer's NIF, printed where a client has none; the credit-note reports also read it as
+    ' the switch that prints it, and a non-zero number reads as True.
+    Public NIF_ConsumidorFinalFacturas As String = "999999999"
     Public SIGE_InfoRodapeSIGE As String = "AOA"
     Public Regime_do_IVA As String = "AOA"
 

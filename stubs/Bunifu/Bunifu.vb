@@ -36,6 +36,26 @@ Namespace Bunifu.Framework.UI
                 MyBase.DoubleBuffered = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Rows whose Add drops the values beyond the grid's columns, as Windows Forms does; Mono's
+        ''' grid throws on them (FrmTelaDeNC adds twelve values to grids of ten and eleven columns).
+        ''' </summary>
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New Linhas(Me)
+        End Function
+
+        Private Class Linhas
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(Grelha As DataGridView)
+                MyBase.New(Grelha)
+            End Sub
+
+            Public Overrides Function Add(ParamArray values() As Object) As Integer
+                Return MyBase.Add(values.Take(DataGridView.ColumnCount).ToArray())
+            End Function
+        End Class
     End Class
 
     ''' <summary>A flat rounded button: the Idle* look, the Active* look while the mouse is over it.</summary>

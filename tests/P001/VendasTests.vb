@@ -124,6 +124,7 @@ Public Class VendasTests
     ''' A service invoice PS1 (FzMenuVendasPreFE's list) of two lines of 1000 plus 14% VAT.
     ''' </summary>
     Private Const FACTURA_DE_SERVICO As String =
+        "INSERT INTO tb100Moedas (Activo, CodigoMoeda, NomeDaMoeda, Padrao, TaxaDeCambio) VALUES (1, 'USD', 'Dólar', 0, 900);" & vbLf &
         "INSERT INTO tb011Servicos (CodigoServico, Designacao, TaxaDoImposto) VALUES ('S1', 'Reparação', 14);" & vbLf &
         "INSERT INTO tb011VendasServicos (CodigoVendaServico, CodigoCliente, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco, DescontoComercial, DescontoFinanceiro, " &
         "AnoEconomico, ImpostoDeConsumo, EstadoDoDocumento, TipoDeEmissao, ValorAindaNaoLiquidado, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, EnderecoDeCargaXML, EnderecoDeDescargaXML, " &
@@ -131,8 +132,8 @@ Public Class VendasTests
         "2026, 280, 'N', 'FR', 0, '999999999', '', 'FR FR7026S44427N/1', 'Vazio', 'Vazio', 'Vazio', 'AOA', 1, 'N', 0, 'Vazio');" & vbLf &
         "INSERT INTO tb011DetalheServicosRealizados (CodigoItemVenda, CodigoVendaServico, CodigoServico, DesignacaoDoServico, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, " &
         "DataRegistoDiario, ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, TempoDeGarantia, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, TaxaDoDesconto, MarcadoParaNc, UsadoNaNc) " &
-        "VALUES ('I1', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA14', 'IVA 14%', 'NOR', 0, 0, 0), " &
-        "('I2', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA14', 'IVA 14%', 'NOR', 0, 0, 0);"
+        "VALUES ('I1', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA', 'IVA 14%', 'NOR', 0, 0, 0), " &
+        "('I2', 'PS1', 'S1', 'Reparação', 1000, 1, 0, 140, 14, '2026-01-05', 0, 'Un', 'Vazio', '0', 0, '0', 'IVA', 'IVA 14%', 'NOR', 0, 0, 0);"
 
     <Fact>
     Public Sub AnulaUmaLinhaDaFacturaDeServicoComNotaDeCredito()
@@ -154,6 +155,9 @@ Public Class VendasTests
         Assert.Equal("1", Base001.CONSULTAR("SELECT UsadoNaNc FROM tb011DetalheServicosRealizados WHERE CodigoItemVenda = 'I1'"))
         ' I2 is still on the invoice, so the invoice is rectified in part.
         Assert.Equal("P", Base001.CONSULTAR("SELECT EstadoDeRectificacaoPorNC FROM tb011VendasServicos WHERE CodigoVendaServico = 'PS1'"))
+        ' FrmNCView2023 then prints the note.
+        Dim Impressa = New NotaCreditoRELATORIO(St).LISTAR_TODAS_CONTRA_VENDA(Codigo, 1, True, "01", 1, False)
+        Assert.Contains("FR FR7026S44427N/1", Assert.Single(Impressa).NarrativaDaNota)
     End Sub
 
     <Fact>
