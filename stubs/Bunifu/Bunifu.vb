@@ -42,14 +42,14 @@ Namespace Bunifu.Framework.UI
         ''' grid throws on them (FrmTelaDeNC adds twelve values to grids of ten and eleven columns).
         ''' </summary>
         Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
-            Return New Linhas(Me)
+            Return New ColumnBoundRows(Me)
         End Function
 
-        Private Class Linhas
+        Private Class ColumnBoundRows
             Inherits DataGridViewRowCollection
 
-            Public Sub New(Grelha As DataGridView)
-                MyBase.New(Grelha)
+            Public Sub New(grid As DataGridView)
+                MyBase.New(grid)
             End Sub
 
             Public Overrides Function Add(ParamArray values() As Object) As Integer
