@@ -370,7 +370,7 @@ Public Class NotaCreditoRELATORIO
                 Dim Via_pesquisada_1 As Integer
                 Dim Via_pesquisada_2 As Integer
                 Dim Via_pesquisada_3 As Integer
-                Via_pesquisada_1 = ApelidoDaMoeda
+                Via_pesquisada_1 = Navegacao.Numero_de_Produtos_por_pagina_01_Geral
                 Via_pesquisada_2 = 10
                 Via_pesquisada_3 = 20
                 ' Rows numbered up to the first limit add to page 1, rows up to 10 add to page 2,

@@ -36,6 +36,26 @@ Namespace Bunifu.Framework.UI
                 MyBase.DoubleBuffered = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Rows that keep, as Windows Forms does, only the values that the columns hold when a row is
+        ''' added with more values than columns (Mono's grid adds cells past the last column and fails).
+        ''' </summary>
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New Linhas(Me)
+        End Function
+
+        Private Class Linhas
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+
+            Public Overrides Function Add(ParamArray values As Object()) As Integer
+                Return MyBase.Add(values.Take(DataGridView.Columns.Count).ToArray())
+            End Function
+        End Class
     End Class
 
     ''' <summary>A flat rounded button: the Idle* look, the Active* look while the mouse is over it.</summary>

@@ -13,6 +13,9 @@ Public Class FormsTests
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
         "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
 
+    ' ModuloImprimirFactura's footer labels for the sale FR1 that the payment screen has just confirmed.
+    Private Shared ReadOnly Impressao As String() = {"rodapeCodigoVendaJalnevan", "FR1", "rodapeCodigoVendaAGT", "FR FR7026S44427N/1", "rodapeCodigoTipoDocumento", "FR",
+        "rodapeModelo", "A4-01", "rodapeCodigoTamanho", "A4", "rodapeCodigoCliente", "0", "rodapecaminhoPastaDados", "C:\Wimdows\System32\Dados", "rodapeUsername", "ana"}
     ' What the program's callers hand a screen in its hidden footer labels before it loads, beside the
     ' connection, and the rows that it then reads.
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
@@ -20,7 +23,11 @@ Public Class FormsTests
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
         {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
         {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
-        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}},
+        {"FrmTelaDeNC", {"rodapeActividade", "PS", "rodapeVendaOrigem", "PS1"}},
+        {"FrmTelaVendaPagamento", {"rodapeCodigoVenda", "FR1", "rodapeCodigoTipoDocumento", "FR", "rodapeCodigoCliente", "0"}},
+        {"FrmUniversalFacturaA4", {"rodapeCodigoVendaJalnevan", "V000001", "rodapeCodigoVendaAGT", "FT FT202601/1", "rodapeCodigoTipoDocumento", "FT", "rodapeModelo", "A4-01"}},
+        {"FrmFacturaA4", Impressao}, {"FrmFacturaAG", Impressao}, {"FrmNotasA4", Impressao}, {"FrmFacturaA4_TESTES", Impressao}}
     Private Const Registos = "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
         "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
@@ -35,7 +42,30 @@ Public Class FormsTests
         "DescricaoDaLinha, DescontoFinanceiro, ValorDaDivida, Debito, Credito, TaxaDeImposto, CodigoTipoImposto, IdPaisDoImposto, CodigoTaxaImposto, " &
         "PercentagemDaTaxa, MontanteDoImposto, MotivoDeIsencao, CodigoMotivoIsencao, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, " &
         "NumeroDaPrestacao, CodigoDoKilapiDado, ValorPagoDestaVez) VALUES ('D1', 'R1', '', 'FT A/1', '2026-01-05 08:00:00', 'Arroz', 0, 100, '40', '0', " &
-        "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);"
+        "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);" & vbLf & Base001.CLIENTES & vbLf &
+        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, Designacao, Apelido, CodigoSerieAplicacao, CodigoSerieManual, Excluido) VALUES ('NC', 'Nota de Crédito', 'NC', 'NC7026S44427N', 'Vazio', 0);" &
+        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Comentario, Conta, EhPadrao, VamosUsar, TaxaDesconto, Numeracao) VALUES ('NU', 'Numerário', '', 'Caixa', 1, 1, 0, 1);" &
+        "INSERT INTO tb03VendasMercadoria (CodigoVenda, CodigoCliente, NomeCliente, PrazoEmDias, Username, ValorLiquidoEntregue, TaxaJuros, NumeroDePrestacoes, EstadoDoDocumento, " &
+        "ValorAdiantado, TipoDeEmissao, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, NomeCompletoDoUtilizador, QuatroDigitosDoHash, DataEnvioDaMercadoria, FormasDePagamento, " &
+        "DataDaEntrega, EnderecoDeCargaXML, EnderecoDeDescargaXML, MoradaDoCliente, CodigoMoeda, TaxaDeCambio, AcordosXML, CodigoActividadeEconomicaAGT, LocalDeEntregaDosprodutos, " &
+        "CodigoDaPreFactura, CodigoDaPreFacturaAGT, Observaca1, Observaca2, GlobalValorVendaBruta, GlobalValorDescontoComercial, GlobalValorLiquidoSemImposto, GlobalValorImpostoIVA, " &
+        "GlobalValorImpostoExtra, GlobalValorImpostoTotal, GlobalValorLiquidoComImposto, GlobalValorRetencaoNaFonte, GlobalValorRetencaoExtra, GlobalValorRetencaoTotal, " &
+        "GlobalValorDescontoFinanceiro, GlobalValorLiquidoPorPagar, GlobalValorLiquidadoNaFactura, GlobalValorPorPagarDepois, GlobalValorResidual, AgtFoiSubmetidoNaFE, " &
+        "AgtCodigoRequisicaoNaFE, AgtNumeroFacturaNaFE, QuadroDeImpostosJSON, QuadroDeRetencoesJSON, QuadroDeIsencoesJSON, QuadroDePagamentosJSON, DataRegistoDiario, ValorCliente, " &
+        "ValorCaixa, ValorBanco, DescontoComercial, DescontoFinanceiro, AgtEstadoJalnevanNaFE, AgtEstadoAgtNaFE, CodigoKilapiDado, FoiEfectivadaPP, FoiRectificada, TipoDeNotaDeCredito) VALUES " &
+        "('FR1', '0', 'Consumidor Final', 0, 'ana', 1140, 0, 0, 'N', 0, 'FR', '999999999', '', 'FR FR7026S44427N/1', 'Ana Silva', 'Dg8y', '2026-01-05 08:00:00', 'Vazio', " &
+        "'2026-01-05 08:00:00', 'Vazio', 'Vazio', 'Vazio', 'AOA', 1, 'Vazio', '47420', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 'Vazio', 1000, 0, 1000, 140, 0, 140, 1140, 0, 0, 0, 0, " &
+        "1140, 1140, 0, 0, '0', 'Vazio', 'Vazio', '[{""DescricaoIva"":""IVA 14%"",""TaxaIva"":""14"",""IncidenciaIva"":""1000"",""ValorIva"":""140""}]', " &
+        "'[{""DescricaoIpu"":""Sem retenção"",""TaxaIpu"":""0"",""IncidenciaIpu"":""0"",""ValorIpu"":""0""}]', " &
+        "'[{""Numeros"":""1"",""CodigosMotivo"":""0"",""NomesMotivo"":""Nenhum"",""ComentariosMotivo"":""Nenhum""}]', " &
+        "'[{""Numeracao"":""1"",""CodigoFormaPagamento"":""NU"",""NomeForma"":""Numerário"",""Valor"":""1140""}]', '2026-01-05 08:00:00', 0, 1140, 0, 0, 0, 'Pendente', 'P', 'Vazio', 0, 0, 'Vazio');" &
+        "INSERT INTO tb03DetalheVendaMercadorias (CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario, Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, " &
+        "ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, TempoDeGarantia, TaxaDoDesconto, TaxaRetencao, ValorUnitarioRetencao) VALUES " &
+        "('IV1', 'FR1', 'P1', 1000, 1, 140, 14, 'Arroz', 0, 'Unidade', 'Nenhum', '0', 0, 0, 0, 0, 0);" &
+        "INSERT INTO tb011VendasServicos (CodigoVenda, CodigoVendaServico, DataRegistoDiario, DescontoFinanceiro, ValorAdiantado, AcordosXML) VALUES ('PS1', 'PS1', '2026-01-05 08:00:00', 0, 0, 'Vazio');" &
+        "INSERT INTO tb011Servicos (CodigoServico, Designacao) VALUES ('S1', 'Montagem');" &
+        "INSERT INTO tb011DetalheServicosRealizados (CodigoItemVenda, CodigoVendaServico, CodigoServico, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, " &
+        "DescontoComercial, MarcadoParaNc) VALUES ('IS1', 'PS1', 'S1', 1000, 1, 0, 140, 14, 0, 0);"
 
     ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
     ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
@@ -43,6 +73,8 @@ Public Class FormsTests
     ' 001's three menus that read the module's licence row (tb00Registos) in Load, and FrmActivaLicenca that decrypts the
     ' stored licence, stay behind that check; FrmMenuUtilizadores opens 014's FrmUtilizadores. The 001/006 screens after
     ' FrmActivaLicenca still wait for the records and footer labels that their callers name.
+    ' FrmNCView2023 (the credit note's print) reads Navegacao.NIF_ConsumidorFinalFacturas, a text that nothing sets (its
+    ' default is "AOA"), as a Boolean in NotaCreditoRELATORIO, so it fails for every note.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
         "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
         "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
@@ -51,11 +83,11 @@ Public Class FormsTests
         "JalviZa.FrmMenuFacturacaoVD", "JalviZa.AM0000000000_FACTURACAO_ELECTRONICA", "JalviZa.AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL",
         "JalviZa.FrmActivaLicenca",
         "JalviZa.FrmAddEstoque", "JalviZa.FrmEstoqueAdd", "JalviZa.FrmAnoFiscal", "JalviZa.FrmCliente", "JalviZa.FrmFornecedor",
-        "JalviZa.FrmConfigurarUtilizadorInicio", "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmDetalheDoEstado", "JalviZa.FrmFacturaA4",
-        "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES", "JalviZa.FrmInstalacaoMulti",
-        "JalviZa.FrmProdutosPSRG", "JalviZa.FrmProdutoVDRG", "JalviZa.FzMenuClientes", "JalviZa.FzMenuFornecedores", "JalviZa.FzMenuProdutoPSRG",
-        "JalviZa.FzMenuProdutoVDRG", "JalviZa.FrmSerieDocsAgtOnline", "JalviZa.FrmTelaDeNC", "JalviZa.FrmTelaVendaPagamento",
-        "JalviZa.FzLinhaDoCexto", "JalviZa.FrmUniversalFacturaA4", "JalviZa.FzMenuVendasOnLine"}
+        "JalviZa.FrmConfigurarUtilizadorInicio", "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmDetalheDoEstado",
+        "JalviZa.FrmNCView2023", "JalviZa.FrmInstalacaoMulti",
+        "JalviZa.FzMenuClientes", "JalviZa.FzMenuFornecedores",
+        "JalviZa.FrmSerieDocsAgtOnline",
+        "JalviZa.FzLinhaDoCexto", "JalviZa.FzMenuVendasOnLine"}
 
     ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
     ' under Mono that closes every form again and overflows the stack. The sales monitor starts the
@@ -85,6 +117,7 @@ Public Class FormsTests
         Directory.CreateDirectory("C:\Wimdows\System32\Dados\Bancos")
         File.Move(lista, "C:\Wimdows/agconfig.accdb")
         File.Move(CRIAR_BASE_DE_DADOS(BaseDaEmpresa.DADOS & Registos).Split("'"c)(3), "C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb")
+        JalviZa.My.MySettings.Default.ServidorAngogestao = "http://127.0.0.1:8382"
         JalviZa.Navegacao.DEFINIR_CAMINHO_DO_SERVIDOR("System32")
         JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
         Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()
@@ -113,6 +146,7 @@ Public Class FormsTests
                             "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
                         ' 001's screens take the company's folder name (the session's) where the parts take the connection.
                         If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeCaminho", "System32", "rodapeStringConexao", conexao})
+                        rotulos.AddRange({"rodapeConexaoPrincipal", conexao, "rodapeStringDeConexaoPrincipal", conexao})
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
