@@ -41,7 +41,7 @@ Namespace Global.Torvalor.EmpresaGERAL
             Me.imagemAGT.Dock = System.Windows.Forms.DockStyle.Left
             Me.imagemAGT.Location = New System.Drawing.Point(0, 0)
             Me.imagemAGT.Name = "imagemAGT"
-            Me.imagemAGT.Size = New System.Drawing.Size(70, 70)
+            Me.imagemAGT.Size = New System.Drawing.Size(51, 51)
             Me.imagemAGT.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
             Me.imagemAGT.TabIndex = 0
             Me.imagemAGT.TabStop = False
@@ -49,27 +49,27 @@ Namespace Global.Torvalor.EmpresaGERAL
             'legendaEmpresa
             '
             Me.legendaEmpresa.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            Me.legendaEmpresa.Location = New System.Drawing.Point(76, 2)
+            Me.legendaEmpresa.Location = New System.Drawing.Point(76, 0)
             Me.legendaEmpresa.Name = "legendaEmpresa"
-            Me.legendaEmpresa.Size = New System.Drawing.Size(300, 20)
+            Me.legendaEmpresa.Size = New System.Drawing.Size(300, 17)
             Me.legendaEmpresa.TabIndex = 1
             Me.legendaEmpresa.Text = "Empresa"
             '
             'legendaAmbiente
             '
             Me.legendaAmbiente.Font = New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            Me.legendaAmbiente.Location = New System.Drawing.Point(76, 24)
+            Me.legendaAmbiente.Location = New System.Drawing.Point(76, 17)
             Me.legendaAmbiente.Name = "legendaAmbiente"
-            Me.legendaAmbiente.Size = New System.Drawing.Size(300, 20)
+            Me.legendaAmbiente.Size = New System.Drawing.Size(300, 17)
             Me.legendaAmbiente.TabIndex = 2
             Me.legendaAmbiente.Text = "Ambiente"
             '
             'legendaModulo
             '
             Me.legendaModulo.Font = New System.Drawing.Font("Trebuchet MS", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-            Me.legendaModulo.Location = New System.Drawing.Point(76, 46)
+            Me.legendaModulo.Location = New System.Drawing.Point(76, 34)
             Me.legendaModulo.Name = "legendaModulo"
-            Me.legendaModulo.Size = New System.Drawing.Size(300, 20)
+            Me.legendaModulo.Size = New System.Drawing.Size(300, 17)
             Me.legendaModulo.TabIndex = 3
             Me.legendaModulo.Text = "Módulo"
             '
@@ -124,7 +124,7 @@ Namespace Global.Torvalor.EmpresaGERAL
             Me.Controls.Add(Me.imagemAGT)
             Me.Controls.Add(Me.rodape)
             Me.Name = "FrmDistintivoDeFE"
-            Me.Size = New System.Drawing.Size(380, 70)
+            Me.Size = New System.Drawing.Size(380, 51)
             CType(Me.imagemAGT, System.ComponentModel.ISupportInitialize).EndInit()
             Me.rodape.ResumeLayout(False)
             Me.rodape.PerformLayout()
