@@ -24,7 +24,7 @@ Public Class FrmAddEstoque
         comboUnidades.Items.Add(novoProduto.NomeUnidade)
         textoPrecoCompra.Text = novoProduto.PrecoFixoDeCompra
         textoDataExpiracao.Visible = novoProduto.EssaCategoriaExpira
-        Label11.Visible = Not novoProduto.EssaCategoriaExpira
+        Label11.Visible = Not CBool(novoProduto.EssaCategoriaExpira)
         ' Minimum, average and maximum prices are fetched only when the price criterion is not
         ' "EST", in any case.
         If UCase(novoProduto.CodigoCriterioDoPreco) <> "EST" Then

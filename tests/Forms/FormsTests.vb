@@ -13,6 +13,9 @@ Public Class FormsTests
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
         "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
 
+    ' The producer's key pair that FrmConfigChavePRODUTOR's resources hold (not in this tree); it stores
+    ' the pair for the company as it loads, and FrmSerieDocsAgtOnline signs with it.
+    Private Shared ReadOnly Produtor As Org.BouncyCastle.Crypto.AsymmetricCipherKeyPair = NOVO_PAR_DE_CHAVES()
     ' What the program's callers hand a screen in its hidden footer labels before it loads, beside the
     ' connection, and the rows that it then reads.
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
@@ -20,9 +23,34 @@ Public Class FormsTests
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
         {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
         {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
+        {"FrmAnoFiscal", {"rodapeAccao", "Novo"}},
+        {"FrmCliente", {"rodapeCodigoCliente", "Novo"}},
+        {"FrmFornecedor", {"rodapeCodigoCliente", "Novo"}},
+        {"FrmConfigurarUtilizadorInicio", {"rodaoeNomeDeUsuario", "ana"}},
+        {"FrmDetalheDoEstado", {"rodapeCodigovenda", "V2"}},
+        {"FrmInstalacaoMulti", {"rodapeConexao", "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='C:\Wimdows/agconfig.accdb'"}},
+        {"FzLinhaDoCexto", {"rodapePrecoUnitario", "25", "rodapeQuantidade", "4"}},
+        {"FrmAddEstoque", {"rodapeCodigoProduto", "P1", "rodapeusername", "ana"}},
+        {"FrmEstoqueAdd", {"rodapeCodigoProduto", "P1"}},
+        {"FrmConfigChavePRODUTOR", {"textoChavePrivada", EM_PEM(Produtor.Private), "textoChavePublica", EM_PEM(Produtor.Public)}},
         {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
     Private Const Registos = "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
+        "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', 'Vazio'), ('ClientePrivFE', 'Vazio');" &
+        "INSERT INTO tb03VendasMercadoria (CodigoVenda, AgtEstadoAgtNaFE, AgtDescricaoMotivoEstado) VALUES ('V2', 'R', 'customerTaxID: é obrigatório');" &
+        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'Geral', '', 1);" &
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('MC1', '0', 'Cereais', '', 0, 1);" &
+        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Numeracao, Quantidade) VALUES ('UN', 'Unidade', '', 'Un', 1, 1);" &
+        "INSERT INTO tb100Impostos (CodigoCategoriaImposto, CodigoImposto, PaisDoImposto, CodigoImpostoAGT, DescricaoDoImposto, DataDeFimDeVigencia, TaxaDoImposto, EhEstatico, MontanteDoImposto, Estado) " &
+        "VALUES ('IVA', 'NOR', 'AO', 'NOR', 'IVA 14%', '2099-12-31 00:00:00', 14, 0, 0, 'A');" &
+        "INSERT INTO tb100MotivosDeIsencao (CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Activo) VALUES ('IVA', 'M00', 'Regime geral', 'Regime geral', '', 1);" &
+        "INSERT INTO tb03Produtos (CodigoMicroCategoriaProduto, CodigoProduto, Designacao, CodigoUnidadeProduto, QuantidadeGrossista, StockMinimo, StockMaximo, Comentario, " &
+        "PrecoDeVenda, LimitePreventivo, CodigoDeBarras, MetodoCusteio, CriterioDoPreco, CodigoCriterioDoPreco, TaxaDeLucro, CaracterizacaoAduaneira, NumeroOnu, " &
+        "PrecoFixoDeCompra, DataRegisto, DescontoDePromocao, DescontoDePromocaoUnidade, CodigoDoImposto, CodigoDoImpostoAGT, CodigoMotivo, TaxaDoImposto, DesignacaoDoMotivo, " &
+        "TempoDeGarantia, NomeDoImposto, CodigoCategoriaImpostoAGT, CodigoProdutoExterno, EstoqueActual, NomeDaCategoria, NomeDaUnidade, ApelidoDaUnidade, DataExpiracao, " &
+        "CodigoModulo, CodigoTipoRetencao, TaxaRetencaoNaFonte, NomeRetencaoNaFonte, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) VALUES ('MC1', 'P1', 'Arroz', 'UN', 1, 1, 100, " &
+        "'', 1000, 5, '', 'FIFO', 'Fixo', 'Fixo', 25, '', 0, 500, '2026-01-05 08:00:00', 0, '%', 'NOR', 'NOR', 'M00', 14, 'Regime geral', 0, 'IVA 14%', 'IVA', 'P1', 10, " &
+        "'Cereais', 'Unidade', 'Un', '2027-01-05 00:00:00', 'VD', 'Padrao', 0, 'Sem retenção', '', '');" &
         "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
         "EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) VALUES ('I1', 'P1', 'IT1', 'Arroz', 10, 0, 10, 0, " &
         "'2026-01-05 08:00:00', 'ana', 500, '2027-01-05 00:00:00');" &
@@ -50,15 +78,15 @@ Public Class FormsTests
         "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas", "JalviZa.FrmMenuUtilizadores",
         "JalviZa.FrmMenuFacturacaoVD", "JalviZa.AM0000000000_FACTURACAO_ELECTRONICA", "JalviZa.AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL",
         "JalviZa.FrmActivaLicenca",
-        "JalviZa.FrmAddEstoque", "JalviZa.FrmEstoqueAdd", "JalviZa.FrmAnoFiscal", "JalviZa.FrmCliente", "JalviZa.FrmFornecedor",
-        "JalviZa.FrmConfigurarUtilizadorInicio", "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmDetalheDoEstado", "JalviZa.FrmFacturaA4",
-        "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES", "JalviZa.FrmInstalacaoMulti",
-        "JalviZa.FrmProdutosPSRG", "JalviZa.FrmProdutoVDRG", "JalviZa.FzMenuClientes", "JalviZa.FzMenuFornecedores", "JalviZa.FzMenuProdutoPSRG",
-        "JalviZa.FzMenuProdutoVDRG", "JalviZa.FrmSerieDocsAgtOnline", "JalviZa.FrmTelaDeNC", "JalviZa.FrmTelaVendaPagamento",
-        "JalviZa.FzLinhaDoCexto", "JalviZa.FrmUniversalFacturaA4", "JalviZa.FzMenuVendasOnLine"}
+        "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmFacturaA4",
+        "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES",
+        "JalviZa.FrmProdutosPSRG", "JalviZa.FrmProdutoVDRG", "JalviZa.FzMenuProdutoPSRG",
+        "JalviZa.FzMenuProdutoVDRG", "JalviZa.FrmTelaDeNC", "JalviZa.FrmTelaVendaPagamento",
+        "JalviZa.FrmUniversalFacturaA4"}
 
     ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
-    ' under Mono that closes every form again and overflows the stack. The sales monitor starts the
+    ' that closes every open form and ends the message loop, so the dialogs of the screens shown
+    ' after one no longer open (seen with FrmRecuperacaoSenha). The sales monitor starts the
     ' program's HTTP server on load; its own test covers it.
     Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre", "FrmMonitorFACTURACAO"}
 
@@ -85,11 +113,17 @@ Public Class FormsTests
         Directory.CreateDirectory("C:\Wimdows\System32\Dados\Bancos")
         File.Move(lista, "C:\Wimdows/agconfig.accdb")
         File.Move(CRIAR_BASE_DE_DADOS(BaseDaEmpresa.DADOS & Registos).Split("'"c)(3), "C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb")
+        ' The session's key (Chave) takes the AGT stand-in's address when the login loads; the vendor's
+        ' API is the stand-in's.
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
+        JalviZa.My.MySettings.Default.ServidorAngogestao = "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("VENDOR_API_PORTA"), "8382")
+        JalviZa.Caminhos.DEFINIR_SERVIDOR_ANGOGESTAO()
         JalviZa.Navegacao.DEFINIR_CAMINHO_DO_SERVIDOR("System32")
         JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
         Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()
+        ' The company's e-invoicing key that FrmAdrirFE keeps (FrmSerieDocsAgtOnline signs with it).
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(conexao, "ClientePrivFE", EM_PEM(NOVO_PAR_DE_CHAVES().Private))
         Dim culturaAnterior = CulturaDoPrograma()
-        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
         Dim falhas As New List(Of String)
         Dim erroNoCiclo As Exception = Nothing
         Dim apanhar As Threading.ThreadExceptionEventHandler = Sub(s, e) erroNoCiclo = e.Exception
@@ -113,6 +147,7 @@ Public Class FormsTests
                             "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
                         ' 001's screens take the company's folder name (the session's) where the parts take the connection.
                         If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeCaminho", "System32", "rodapeStringConexao", conexao})
+                        If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeConexaoPrincipal", conexao})
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
