@@ -20,8 +20,13 @@ Public Class FormsTests
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
         {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
         {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
-        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
-    Private Const Registos = "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}},
+        {"FrmConfigurarUtilizadorInicio", {"rodaoeNomeDeUsuario", "ana"}},
+        {"FrmGerirNovasTabelas", {"rodapeStringDeConexao", Torvalor.JalviZa.Aplicacao.CRIAR_STRING_DE_CONEXAO_RAIZ()}}}
+    ' The sales module's row as the program's installer leaves it with no licence (Serial 'Demo'), its demo time long run out.
+    Private Const Registos = "INSERT INTO tb00Registos (CodigoDoModulo, NomeDoModulo, Serial, DataInstalacao, DataRegisto, DataUltimaActualizacao, NomeDoComputador, " &
+        "EstadoDeActividade, NsabiVersion, LastKeyTime, ParceiroKey) VALUES ('VD', 'Vendas', 'Demo', '2025-01-05 08:00:00', '2025-01-05 08:00:00', '2025-01-05 08:00:00', 'PC', 0, '0', '0', 'Nenhuma');" &
+        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
         "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
         "EstoqueActual, Confirmado, DataHoraConfirmacao, UsernameConfirmacao, PrecoDeCompra, DataExpiracao) VALUES ('I1', 'P1', 'IT1', 'Arroz', 10, 0, 10, 0, " &
@@ -38,18 +43,13 @@ Public Class FormsTests
         "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);"
 
     ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
-    ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
-    ' table the schema lacks (AtributosADD), or records that their callers name.
-    ' 001's three menus that read the module's licence row (tb00Registos) in Load, and FrmActivaLicenca that decrypts the
-    ' stored licence, stay behind that check; FrmMenuUtilizadores opens 014's FrmUtilizadores. The 001/006 screens after
-    ' FrmActivaLicenca still wait for the records and footer labels that their callers name.
+    ' (none may be made) or records that their callers name.
+    ' FrmActivaLicenca, FrmRegistoMAIS and FrmRegistoDeLicenca decrypt in Load the licence that their caller hands them
+    ' with the RSA private key that they hold (in the resources that the first commit leaves out, or "Vazio"): with no
+    ' licence and no key they throw, and their callers open them only for a licence found. The 001/006 screens after
+    ' them still wait for the records and footer labels that their callers name.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
-        "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
-        "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
-        "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
-        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas", "JalviZa.FrmMenuUtilizadores",
-        "JalviZa.FrmMenuFacturacaoVD", "JalviZa.AM0000000000_FACTURACAO_ELECTRONICA", "JalviZa.AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL",
-        "JalviZa.FrmActivaLicenca",
+        "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca",
         "JalviZa.FrmAddEstoque", "JalviZa.FrmEstoqueAdd", "JalviZa.FrmAnoFiscal", "JalviZa.FrmCliente", "JalviZa.FrmFornecedor",
         "JalviZa.FrmConfigurarUtilizadorInicio", "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmDetalheDoEstado", "JalviZa.FrmFacturaA4",
         "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES", "JalviZa.FrmInstalacaoMulti",
@@ -85,6 +85,9 @@ Public Class FormsTests
         Directory.CreateDirectory("C:\Wimdows\System32\Dados\Bancos")
         File.Move(lista, "C:\Wimdows/agconfig.accdb")
         File.Move(CRIAR_BASE_DE_DADOS(BaseDaEmpresa.DADOS & Registos).Split("'"c)(3), "C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb")
+        ' 014's screens read the program's catalogue beside the running program, as 001's build lays it out.
+        Dim catalogo = Path.Combine(Application.StartupPath, "TorvalorSystem.accdb")
+        File.Copy(CRIAR_BASE_DE_DADOS("", "TorvalorSystem.sql").Split("'"c)(3), catalogo, True)
         JalviZa.Navegacao.DEFINIR_CAMINHO_DO_SERVIDOR("System32")
         JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
         Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()
@@ -149,6 +152,7 @@ Public Class FormsTests
         End Using
         RemoveHandler Application.ThreadException, apanhar
         Environment.CurrentDirectory = pastaAnterior
+        File.Delete(catalogo)
         Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
         Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
         Assert.True(falhas.Count = 0, String.Join(Environment.NewLine, falhas))
