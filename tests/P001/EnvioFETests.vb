@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
 
@@ -15,8 +16,10 @@ Public Class EnvioFETests
                "VALUES ('" & Codigo50 & "', 'P1', 1000, 1, 500, 140, 14, 'Arroz', 0, 'UN', '', '', 0, 'NOR', 'IVA', 'IVA', 0, 0, 0, '', 'NS', '');" & vbLf
     End Function
 
-    <Fact>
-    Public Sub EnviaOsDocumentosPendentes()
+    ''' <summary>
+    ''' A sale not yet sent (V01) and one the portal validated (V02), with the keys and the portal settings.
+    ''' </summary>
+    Private Shared Sub PREPARAR()
         Dim Chaves = "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf &
                      "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf
         Base001.INICIAR(Base001.CLIENTES & vbLf & Chaves & VENDA("V01", "FT 2026A/1", "False", "") & VENDA("V02", "FT 2026A/2", "True", "V"))
@@ -24,7 +27,11 @@ Public Class EnvioFETests
         Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
         Base001.DEFINIR("cyvatix", New FacturacaoElectronica.Chave(True, True))
         Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
+    End Sub
 
+    <Fact>
+    Public Sub EnviaOsDocumentosPendentes()
+        PREPARAR()
         Dim Tela As New FrmEnviaDocumentoNaFE
         Try
             Tela.Show()
@@ -37,5 +44,33 @@ Public Class EnvioFETests
         Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
         ' The validated sale is not sent again.
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
+    End Sub
+
+    ' FzMenuVendasGestaoFE "Enviar todos documentos pendentes": each one goes alone, and the state the
+    ' portal gives for its request (FrmMonoEnvioCompleto, closed once shown) lands on the sale.
+    <Fact>
+    Public Sub GestaoEnviaTodosOsPendentes()
+        PREPARAR()
+        Dim Tela As New FzMenuVendasGestaoFE, Janela As New Form
+        Janela.Controls.Add(Tela)
+        Using Vigia As New Timer With {.Interval = 300}
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList()
+                                           Outra.Close()
+                                       Next
+                                   End Sub
+            Try
+                Janela.Show()
+                Vigia.Start()
+                Tela.EnviarTodosDocumentosPendentesToolStripMenuItem.PerformClick()
+            Finally
+                Janela.Close()
+            End Try
+        End Using
+
+        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+        Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
+        ' The portal's verdict on it (here: its series was never granted) is kept on the sale.
+        Assert.Matches("^I.*E08", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE || replace(AgtDescricaoMotivoEstado, char(10), char(32)) FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
     End Sub
 End Class
