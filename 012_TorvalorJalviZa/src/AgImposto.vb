@@ -20,10 +20,9 @@ Public Class AgImposto
         Cn.Open()
 
         Dim Colunas As String
-        ' The trailing comma lets Colunas2 be appended directly, so ValorUnitarioRetencao is
-        ' selected twice.
+        ' The trailing comma lets Colunas2 be appended directly.
         Colunas = "NomeDoImposto, TaxaDoImpostoDeConsumo, ValorUnitarioRetencao, Quantidade,"
-        Dim Colunas2 = "ValorUnitarioRetencao"
+        Dim Colunas2 = "PrecoUnitario"
 
         Dim SelectColunas As String
         SelectColunas = Colunas & Colunas2
@@ -52,7 +51,7 @@ Public Class AgImposto
             ' stops the whole listing.
             Dim TxImposto As Double = CDbl(Dr("TaxaDoImpostoDeConsumo"))
             Dim Quantidade As Double = CDbl(Dr("Quantidade"))
-            Dim PrecoSemIva As Double = CDbl(Dr("ValorUnitarioRetencao"))
+            Dim PrecoSemIva As Double = CDbl(Dr("PrecoUnitario"))
             ' Example: price 100, quantity 3, rate 14 gives incidence 300 and tax 300 * 14 / 100 =
             ' 42.
             Dim BaseRetencao As Double = PrecoSemIva * Quantidade

@@ -61,8 +61,13 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("8.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
 
             Dim Factura = PEDIR("finalizarvenda", "{""CodigoVenda"":""" & CodigoVenda & """,""CodigoTipoDocumento"":""FR"",""NomeFormapagamento"":""Numerário"",""CodigoMoeda"":""AOA"",""DataEnvio"":""" & Now.Date.ToString("yyyy-MM-dd") & """,""DescontoFinanceiro"":""0""}")
-            Assert.StartsWith("FR ", Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
-            Assert.NotEqual("Vazio", Factura)
+            ' The sale is confirmed under its signed SAF-T document, with its tax table, and the client's movement is kept.
+            Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
+            Assert.Equal("FR FR7026S44427N/1", Documento)
+            Assert.Contains(Documento, Factura)
+            Assert.Contains("""IncidenciaIva"":""2000"",""ValorIva"":""280""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '2280.00'"))
+            Assert.Equal("2280.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
         Finally
             ' The screen's "Parar" button stops the server; closing the screen leaves it running.
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
