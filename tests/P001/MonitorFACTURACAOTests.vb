@@ -51,7 +51,7 @@ Public Class MonitorFACTURACAOTests
             Dim Erro = Assert.Throws(Of AggregateException)(Function() PEDIR("nada", "")).InnerException
             Assert.Contains("Rota não encontrada", New StreamReader(CType(Erro, WebException).Response.GetResponseStream).ReadToEnd())
 
-            Dim Inicio = JObject.Parse(PEDIR("inicializarvenda", "{""CodigoCliente"":""0"",""Username"":""admin"",""CodigoTipoDocumento"":""FR""}"))
+            Dim Inicio = JObject.Parse(PEDIR("inicializarvenda", DadosInicializarVenda.CRIAR_JSON_PARA_INICIALIZAR_VENDA("", "0", "admin", "FR")))
             Assert.Equal("Sucesso", Inicio("Resposta").ToString)
             Dim CodigoVenda = Inicio("Codigo").ToString
             Dim Item = JObject.Parse(PEDIR("adicionaritemdevenda", "{""TipoItem"":""P"",""CodigoVenda"":""" & CodigoVenda & """,""CodigoProduto"":""P1"",""NomeProduto"":""Arroz"",""Quantidade"":""2""}"))
@@ -60,7 +60,7 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("8", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
             Assert.Equal("8.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
 
-            Dim Factura = PEDIR("finalizarvenda", "{""CodigoVenda"":""" & CodigoVenda & """,""CodigoTipoDocumento"":""FR"",""NomeFormapagamento"":""Numerário"",""CodigoMoeda"":""AOA"",""DataEnvio"":""" & Now.Date.ToString("yyyy-MM-dd") & """,""DescontoFinanceiro"":""0""}")
+            Dim Factura = PEDIR("finalizarvenda", ConcluirVendaAPI.CRIAR_JSON_PARA_INICIALIZAR_VENDA(CodigoVenda, "Numerário", "FR", "AOA", 2280, "0", Now.Date.ToString("yyyy-MM-dd")))
             ' The sale is confirmed under its signed SAF-T document, with its tax table, and the client's movement is kept.
             Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
             Assert.Equal("FR FR7026S44427N/1", Documento)
