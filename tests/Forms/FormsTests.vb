@@ -26,15 +26,19 @@ Public Class FormsTests
         {"FrmAnoFiscal", {"rodapeAccao", "Novo"}},
         {"FrmCliente", {"rodapeCodigoCliente", "Novo"}},
         {"FrmFornecedor", {"rodapeCodigoCliente", "Novo"}},
-        {"FrmConfigurarUtilizadorInicio", {"rodaoeNomeDeUsuario", "ana"}},
         {"FrmDetalheDoEstado", {"rodapeCodigovenda", "V2"}},
         {"FrmInstalacaoMulti", {"rodapeConexao", "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='C:\Wimdows/agconfig.accdb'"}},
         {"FzLinhaDoCexto", {"rodapePrecoUnitario", "25", "rodapeQuantidade", "4"}},
         {"FrmAddEstoque", {"rodapeCodigoProduto", "P1", "rodapeusername", "ana"}},
         {"FrmEstoqueAdd", {"rodapeCodigoProduto", "P1"}},
         {"FrmConfigChavePRODUTOR", {"textoChavePrivada", EM_PEM(Produtor.Private), "textoChavePublica", EM_PEM(Produtor.Public)}},
-        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}}}
-    Private Const Registos = "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
+        {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}},
+        {"FrmConfigurarUtilizadorInicio", {"rodaoeNomeDeUsuario", "ana"}},
+        {"FrmGerirNovasTabelas", {"rodapeStringDeConexao", Torvalor.JalviZa.Aplicacao.CRIAR_STRING_DE_CONEXAO_RAIZ()}}}
+    ' The sales module's row as the program's installer leaves it with no licence (Serial 'Demo'), its demo time long run out.
+    Private Const Registos = "INSERT INTO tb00Registos (CodigoDoModulo, NomeDoModulo, Serial, DataInstalacao, DataRegisto, DataUltimaActualizacao, NomeDoComputador, " &
+        "EstadoDeActividade, NsabiVersion, LastKeyTime, ParceiroKey) VALUES ('VD', 'Vendas', 'Demo', '2025-01-05 08:00:00', '2025-01-05 08:00:00', '2025-01-05 08:00:00', 'PC', 0, '0', '0', 'Nenhuma');" &
+        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
         "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
         "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', 'Vazio'), ('ClientePrivFE', 'Vazio');" &
         "INSERT INTO tb03VendasMercadoria (CodigoVenda, AgtEstadoAgtNaFE, AgtDescricaoMotivoEstado) VALUES ('V2', 'R', 'customerTaxID: é obrigatório');" &
@@ -66,18 +70,13 @@ Public Class FormsTests
         "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);"
 
     ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
-    ' (none may be made), the program's catalogue TorvalorSystem.accdb beside the running program, a
-    ' table the schema lacks (AtributosADD), or records that their callers name.
-    ' 001's three menus that read the module's licence row (tb00Registos) in Load, and FrmActivaLicenca that decrypts the
-    ' stored licence, stay behind that check; FrmMenuUtilizadores opens 014's FrmUtilizadores. The 001/006 screens after
-    ' FrmActivaLicenca still wait for the records and footer labels that their callers name.
+    ' (none may be made) or records that their callers name.
+    ' FrmActivaLicenca, FrmRegistoMAIS and FrmRegistoDeLicenca decrypt in Load the licence that their caller hands them
+    ' with the RSA private key that they hold (in the resources that the first commit leaves out, or "Vazio"): with no
+    ' licence and no key they throw, and their callers open them only for a licence found. The 001/006 screens after
+    ' them still wait for the records and footer labels that their callers name.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
-        "Torvalor.UniversalForms.FrmRegistoDeLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS",
-        "Torvalor.UniversalForms.FrmConfigurarUtilizadorInicio", "Torvalor.UniversalForms.FrmUpDateCamposdeTabela",
-        "Torvalor.UniversalForms.FrmUpDateGeral", "Torvalor.UniversalForms.FrmUpDateTabela", "Torvalor.UniversalForms.FrmUpDateVariaveis",
-        "Torvalor.UniversalForms.FrmUtilizadores", "Torvalor.UniversalForms.FrmGerirNovasTabelas", "JalviZa.FrmMenuUtilizadores",
-        "JalviZa.FrmMenuFacturacaoVD", "JalviZa.AM0000000000_FACTURACAO_ELECTRONICA", "JalviZa.AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL",
-        "JalviZa.FrmActivaLicenca",
+        "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca",
         "JalviZa.FrmRecuperacaoSenha", "JalviZa.FrmFacturaA4",
         "JalviZa.FrmFacturaAG", "JalviZa.FrmNotasA4", "JalviZa.FrmNCView2023", "RenletecFactura.FrmFacturaA4_TESTES",
         "JalviZa.FrmProdutosPSRG", "JalviZa.FrmProdutoVDRG", "JalviZa.FzMenuProdutoPSRG",
@@ -113,6 +112,9 @@ Public Class FormsTests
         Directory.CreateDirectory("C:\Wimdows\System32\Dados\Bancos")
         File.Move(lista, "C:\Wimdows/agconfig.accdb")
         File.Move(CRIAR_BASE_DE_DADOS(BaseDaEmpresa.DADOS & Registos).Split("'"c)(3), "C:\Wimdows\System32\Dados\Bancos/jalnevan.accdb")
+        ' 014's screens read the program's catalogue beside the running program, as 001's build lays it out.
+        Dim catalogo = Path.Combine(Application.StartupPath, "TorvalorSystem.accdb")
+        File.Copy(CRIAR_BASE_DE_DADOS("", "TorvalorSystem.sql").Split("'"c)(3), catalogo, True)
         ' The session's key (Chave) takes the AGT stand-in's address when the login loads; the vendor's
         ' API is the stand-in's.
         Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
@@ -184,6 +186,7 @@ Public Class FormsTests
         End Using
         RemoveHandler Application.ThreadException, apanhar
         Environment.CurrentDirectory = pastaAnterior
+        File.Delete(catalogo)
         Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
         Threading.Thread.CurrentThread.CurrentCulture = culturaAnterior
         Assert.True(falhas.Count = 0, String.Join(Environment.NewLine, falhas))
