@@ -27,7 +27,7 @@ Public Class FormsTests
         {"FrmCliente", {"rodapeCodigoCliente", "Novo"}},
         {"FrmFornecedor", {"rodapeCodigoCliente", "Novo"}},
         {"FrmDetalheDoEstado", {"rodapeCodigovenda", "V2"}},
-        {"FrmInstalacaoMulti", {"rodapeConexao", "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='C:\Wimdows/agconfig.accdb'"}},
+        {"FrmInstalacaoMulti", {"rodapeConexao", JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO_multi_empresas()}},
         {"FzLinhaDoCexto", {"rodapePrecoUnitario", "25", "rodapeQuantidade", "4"}},
         {"FrmAddEstoque", {"rodapeCodigoProduto", "P1", "rodapeusername", "ana"}},
         {"FrmEstoqueAdd", {"rodapeCodigoProduto", "P1"}},
