@@ -40,6 +40,7 @@ Public Class FormsTests
         {"FrmGerirNovasTabelas", {"rodapeStringDeConexao", Torvalor.JalviZa.Aplicacao.CRIAR_STRING_DE_CONEXAO_RAIZ()}},
         {"FrmTelaDeNC", {"rodapeActividade", "PS", "rodapeVendaOrigem", "PS1"}},
         {"FrmTelaVendaPagamento", {"rodapeCodigoVenda", "FR1", "rodapeCodigoTipoDocumento", "FR", "rodapeCodigoCliente", "0"}},
+        {"FrmProdutoVDRG", {"rodapeCodigoProduto", "P1"}}, {"FrmProdutosPSRG", {"rodapeCodigoProduto", "Novo"}},
         {"FrmUniversalFacturaA4", {"rodapeCodigoVendaJalnevan", "V000001", "rodapeCodigoVendaAGT", "FT FT202601/1", "rodapeCodigoTipoDocumento", "FT", "rodapeModelo", "A4-01"}},
         {"FrmFacturaA4", Impressao}, {"FrmFacturaAG", Impressao}, {"FrmNotasA4", Impressao}, {"FrmFacturaA4_TESTES", Impressao}}
     ' The sales module's row as the program's installer leaves it with no licence (Serial 'Demo'), its demo time long run out.
@@ -178,7 +179,7 @@ Public Class FormsTests
                             "rodapeCodigoMicroCategoria", "Novo", "rodapeCodigoCategoriaFuncionario", "Novo", "rodapeNomeDeUsuario", "ana"}
                         ' 001's screens take the company's folder name (the session's) where the parts take the connection.
                         If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeCaminho", "System32", "rodapeStringConexao", conexao})
-                        If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeConexaoPrincipal", conexao})
+                        If tipo.Namespace = "JalviZa" Then rotulos.AddRange({"rodapeConexaoPrincipal", conexao, "rodapeStringDeConexaoPrincipal", conexao})
                         If Chamadas.ContainsKey(tipo.Name) Then rotulos.AddRange(Chamadas(tipo.Name))
                         For i = 0 To rotulos.Count - 1 Step 2
                             Dim rotulo = tipo.GetProperty(rotulos(i), BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
