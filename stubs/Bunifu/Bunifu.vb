@@ -38,22 +38,22 @@ Namespace Bunifu.Framework.UI
         End Property
 
         ''' <summary>
-        ''' Rows whose Add drops the values beyond the grid's columns, as Windows Forms does; Mono's
-        ''' grid throws on them (FrmTelaDeNC adds twelve values to grids of ten and eleven columns).
+        ''' Rows that keep, as Windows Forms does, only the values that the columns hold when a row is
+        ''' added with more values than columns (Mono's grid adds cells past the last column and fails).
         ''' </summary>
         Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
-            Return New ColumnBoundRows(Me)
+            Return New Linhas(Me)
         End Function
 
-        Private Class ColumnBoundRows
+        Private Class Linhas
             Inherits DataGridViewRowCollection
 
             Public Sub New(grid As DataGridView)
                 MyBase.New(grid)
             End Sub
 
-            Public Overrides Function Add(ParamArray values() As Object) As Integer
-                Return MyBase.Add(values.Take(DataGridView.ColumnCount).ToArray())
+            Public Overrides Function Add(ParamArray values As Object()) As Integer
+                Return MyBase.Add(values.Take(DataGridView.Columns.Count).ToArray())
             End Function
         End Class
     End Class
