@@ -42,6 +42,7 @@ Public Class FormsTests
         {"FrmTelaVendaPagamento", {"rodapeCodigoVenda", "FR1", "rodapeCodigoTipoDocumento", "FR", "rodapeCodigoCliente", "0"}},
         {"FrmProdutoVDRG", {"rodapeCodigoProduto", "P1"}}, {"FrmProdutosPSRG", {"rodapeCodigoProduto", "Novo"}},
         {"FrmUniversalFacturaA4", {"rodapeCodigoVendaJalnevan", "V000001", "rodapeCodigoVendaAGT", "FT FT202601/1", "rodapeCodigoTipoDocumento", "FT", "rodapeModelo", "A4-01"}},
+        {"FrmNCView2023", {"rodapeActividade", "GERAL", "rodapeCodigoFactura", "NC1"}},
         {"FrmFacturaA4", Impressao}, {"FrmFacturaAG", Impressao}, {"FrmNotasA4", Impressao}, {"FrmFacturaA4_TESTES", Impressao}}
     ' The sales module's row as the program's installer leaves it with no licence (Serial 'Demo'), its demo time long run out.
     Private Const Registos = "INSERT INTO tb00Registos (CodigoDoModulo, NomeDoModulo, Serial, DataInstalacao, DataRegisto, DataUltimaActualizacao, NomeDoComputador, " &
@@ -98,7 +99,18 @@ Public Class FormsTests
         "INSERT INTO tb011VendasServicos (CodigoVenda, CodigoVendaServico, DataRegistoDiario, DescontoFinanceiro, ValorAdiantado, AcordosXML) VALUES ('PS1', 'PS1', '2026-01-05 08:00:00', 0, 0, 'Vazio');" &
         "INSERT INTO tb011Servicos (CodigoServico, Designacao) VALUES ('S1', 'Montagem');" &
         "INSERT INTO tb011DetalheServicosRealizados (CodigoItemVenda, CodigoVendaServico, CodigoServico, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, " &
-        "DescontoComercial, MarcadoParaNc) VALUES ('IS1', 'PS1', 'S1', 1000, 1, 0, 140, 14, 0, 0);"
+        "DescontoComercial, MarcadoParaNc) VALUES ('IS1', 'PS1', 'S1', 1000, 1, 0, 140, 14, 0, 0);" &
+        "INSERT INTO tb03ContraVendasMercadoria (CodigoContraVenda, NomeCliente, ValorVenda, ValorTributaval, DataRegistoDiario, PrazoEmDias, Username, ValorCliente, ValorCaixa, " &
+        "ValorBanco, DescontoComercial, DescontoFinanceiro, ValorLiquidoEntregue, NumeroDePrestacoes, ImpostoDeConsumo, Hora, Minuto, EstadoDoDocumento, ValorAdiantado, " &
+        "DataDaUltimaModificacao, MotivoDaAlteracaoDoEstado, UsernameDoModificador, Segundo, TipoDeEmissao, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, " &
+        "NomeCompletoDoUtilizador, MotivoDaIsencao, QuatroDigitosDoHash, DataDaEntrega, MoradaDoCliente, OrigemDoDocumento, CodigoMoeda, TaxaDeCambio, CodigoVendaOrigemAGT, " &
+        "MotivoDaEmissao, TipoDeNota, DataDocumentoOrigem, FormasDePagamento) VALUES ('NC1', 'Consumidor Final', 1000, 1000, '2026-01-06 08:00:00', 0, 'ana', 0, 1140, 0, 0, 0, " &
+        "1140, 0, 140, '8', '0', 'N', 0, '2026-01-06 08:00:00', 'Vazio', 'ana', '0', 'NC', '999999999', '', 'NC NC7026S44427N/1', 'Ana Silva', 'Nenhum', 'Ab3d', " &
+        "'2026-01-06 08:00:00', 'Vazio', 'P', 'AOA', 1, 'FR FR7026S44427N/1', 'Arroz devolvido', 'Total', '2026-01-05 08:00:00', 'Vazio');" &
+        "INSERT INTO tb03DetalheContraVendaMercadorias (CodigoContraVenda, CodigoProduto, PrecoUnitario, Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, " &
+        "DescontoComercial, TempoDeGarantia, MotivoDaIsensao, CodigoMotivo, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, CodigoVendaOrigem, TaxaDoDesconto, ValorDesconto) " &
+        "VALUES ('NC1', 'P1', 1000, 1, 140, 14, 'Arroz', 0, '0', 'Nenhum', '0', 'NOR', 'IVA 14%', 'IVA', 'FR1', 0, 0);" &
+        "INSERT INTO tb100Moedas (Activo, CodigoMoeda, NomeDaMoeda, Padrao, TaxaDeCambio) VALUES (1, 'USD', 'Dólar', 0, 900);"
 
     ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
     ' (none may be made) or records that their callers name.
@@ -106,12 +118,9 @@ Public Class FormsTests
     ' with the RSA private key that they hold (in the resources that the first commit leaves out, or "Vazio"): with no
     ' licence and no key they throw, and their callers open them only for a licence found. The 001/006 screens after
     ' them still wait for the records and footer labels that their callers name.
-    ' FrmNCView2023 (the credit note's print) reads Navegacao.NIF_ConsumidorFinalFacturas, a text that nothing sets (its
-    ' default is "AOA"), as a Boolean in NotaCreditoRELATORIO, so it fails for every note.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
         "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca",
-        "JalviZa.FrmRecuperacaoSenha",
-        "JalviZa.FrmNCView2023"}
+        "JalviZa.FrmRecuperacaoSenha"}
 
     ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
     ' that closes every open form and ends the message loop, so the dialogs of the screens shown
