@@ -95,7 +95,7 @@ Public Class FormsTests
         "INSERT INTO tb03DetalheVendaMercadorias (CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario, Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, " &
         "ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, TempoDeGarantia, TaxaDoDesconto, TaxaRetencao, ValorUnitarioRetencao) VALUES " &
         "('IV1', 'FR1', 'P1', 1000, 1, 140, 14, 'Arroz', 0, 'Unidade', 'Nenhum', '0', 0, 0, 0, 0, 0);" &
-        "INSERT INTO tb011VendasServicos (CodigoVenda, CodigoVendaServico, DataRegistoDiario, DescontoFinanceiro, ValorAdiantado, AcordosXML) VALUES ('PS1', 'PS1', '2026-01-05 08:00:00', 0, 0, 'Vazio');" &
+        "INSERT INTO tb011VendasServicos (CodigoVenda, CodigoVendaServico, DataRegistoDiario, DescontoFinanceiro, ValorAdiantado, AcordosXML, DescontoComercial, ValorVenda, ImpostoDeConsumo) VALUES ('PS1', 'PS1', '2026-01-05 08:00:00', 0, 0, 'Vazio', 0, 1000, 140);" &
         "INSERT INTO tb011Servicos (CodigoServico, Designacao) VALUES ('S1', 'Montagem');" &
         "INSERT INTO tb011DetalheServicosRealizados (CodigoItemVenda, CodigoVendaServico, CodigoServico, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, " &
         "DescontoComercial, MarcadoParaNc) VALUES ('IS1', 'PS1', 'S1', 1000, 1, 0, 140, 14, 0, 0);"

@@ -155,6 +155,10 @@ Public Class VendasTests
         Assert.Equal("1", Base001.CONSULTAR("SELECT UsadoNaNc FROM tb011DetalheServicosRealizados WHERE CodigoItemVenda = 'I1'"))
         ' I2 is still on the invoice, so the invoice is rectified in part.
         Assert.Equal("P", Base001.CONSULTAR("SELECT EstadoDeRectificacaoPorNC FROM tb011VendasServicos WHERE CodigoVendaServico = 'PS1'"))
+        ' FrmTelaDeNC's footer for the next note: the invoice less what this note returned.
+        Dim Restante As New NotaCreditoEstatistica("PS1", "PS")
+        Assert.Equal(1000.0, Restante.Valor_da_venda_Disponivel)
+        Assert.Equal(140.0, Restante.Valor_da_iva_Disponivel)
         ' FrmNCView2023 then prints the note.
         Dim Impressa = New NotaCreditoRELATORIO(St).LISTAR_TODAS_CONTRA_VENDA(Codigo, 1, True, "01", 1, False)
         Assert.Contains("FR FR7026S44427N/1", Assert.Single(Impressa).NarrativaDaNota)
