@@ -216,6 +216,10 @@ Public Class FormsTests
                         janela.Close()
                         abertas.Remove(janela)
                         janela.Dispose()
+                        ' libgdiplus is not thread-safe: the screen's fonts and images are finalized here, while the
+                        ' UI thread waits, not on the finalizer thread during the next screen (a native double free).
+                        GC.Collect()
+                        GC.WaitForPendingFinalizers()
                     End Using
                 Catch ex As Exception
                     erroNoCiclo = If(TryCast(ex, TargetInvocationException)?.InnerException, ex)
