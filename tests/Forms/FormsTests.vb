@@ -24,6 +24,7 @@ Public Class FormsTests
     Private Shared ReadOnly Chamadas As New Dictionary(Of String, String()) From {
         {"FrmMunicipios", {"rodapeCodigoProvinciaEmGestao", "Todas"}},
         {"FrmCambioDeSenha", {"rodaoeNomeDeUsuario", "ana", "rodapeEhRecuperacao", "False"}},
+        {"FrmRecuperacaoSenha", {"rodapeUsername", "ana"}},
         {"FrmReciboAjustador", {"rodapeCodigorecibo", "R1", "rodapeReciboDetalhe", "D1"}},
         {"FrmDIreitosSeleccionados", {"textoNomedeUsuario", "ana"}},
         {"FrmAnoFiscal", {"rodapeAccao", "Novo"}},
@@ -112,21 +113,18 @@ Public Class FormsTests
         "VALUES ('NC1', 'P1', 1000, 1, 140, 14, 'Arroz', 0, '0', 'Nenhum', '0', 'NOR', 'IVA 14%', 'IVA', 'FR1', 0, 0);" &
         "INSERT INTO tb100Moedas (Activo, CodigoMoeda, NomeDaMoeda, Padrao, TaxaDeCambio) VALUES (1, 'USD', 'Dólar', 0, 900);"
 
-    ' Screens that are only created, not shown, until the test gives what their Load needs: a licence
-    ' (none may be made) or records that their callers name.
+    ' Screens that are only created, not shown, because their Load needs a licence (none may be made):
     ' FrmActivaLicenca, FrmRegistoMAIS and FrmRegistoDeLicenca decrypt in Load the licence that their caller hands them
     ' with the RSA private key that they hold (in the resources that the first commit leaves out, or "Vazio"): with no
-    ' licence and no key they throw, and their callers open them only for a licence found. The 001/006 screens after
-    ' them still wait for the records and footer labels that their callers name.
+    ' licence and no key they throw, and their callers open them only for a licence found.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
-        "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca",
-        "JalviZa.FrmRecuperacaoSenha"}
+        "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca"}
 
     ' Screens that end the program when they close (Application.Exit in FormClosing / FormClosed):
     ' that closes every open form and ends the message loop, so the dialogs of the screens shown
-    ' after one no longer open (seen with FrmRecuperacaoSenha). The sales monitor starts the
-    ' program's HTTP server on load; its own test covers it.
-    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre", "FrmMonitorFACTURACAO"}
+    ' after one would no longer open. They are shown, then disposed without a close. The sales
+    ' monitor starts the program's HTTP server on load; its own test covers it.
+    Private Shared ReadOnly TerminamOPrograma As String() = {"FrmRecuperacaoSenha", "FrmErroDeLicenca", "FrmLOGIN", "FrmRecSenhaPre"}
 
     Private Shared Function Ecras() As IEnumerable(Of Type)
         Dim pasta = Path.GetDirectoryName(GetType(FormsTests).Assembly.Location)
@@ -135,7 +133,7 @@ Public Class FormsTests
                Where File.Exists(ficheiro)
                From tipo In Assembly.LoadFrom(ficheiro).GetTypes()
                Where (GetType(Form).IsAssignableFrom(tipo) OrElse GetType(UserControl).IsAssignableFrom(tipo)) AndAlso
-                     Not TerminamOPrograma.Contains(tipo.Name) AndAlso Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
+                     tipo.Name <> "FrmMonitorFACTURACAO" AndAlso Not tipo.IsAbstract AndAlso Not tipo.ContainsGenericParameters AndAlso tipo.GetConstructor(Type.EmptyTypes) IsNot Nothing
                Select tipo
     End Function
 
@@ -213,7 +211,7 @@ Public Class FormsTests
                         ' The program's HTTP server that FrmMonitorFACTURACAO starts outlives the screen: its "Parar" stops it.
                         Dim parar = tipo.GetProperty("botaoPararServidor1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
                         If parar IsNot Nothing Then GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(parar.GetValue(ecra), {EventArgs.Empty})
-                        janela.Close()
+                        If Not TerminamOPrograma.Contains(tipo.Name) Then janela.Close()
                         abertas.Remove(janela)
                         janela.Dispose()
                         ' libgdiplus is not thread-safe: the screen's fonts and images are finalized here, while the
