@@ -122,7 +122,7 @@ Public Class ReciboEmitido
         Dim Cliente As cLIENTErESUMOsELECCAODaqui = cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(CodigoCliente50)
         Dim Numeracao As Integer = Buscas.BUSCAR_NOVA_NUMERACAO(St, "tb100RecibosDePagamento", "Numeracao")
         Dim Codigo As String = "RC" & Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Numeracao, 10)
-        EXECUTAR("INSERT INTO tb100RecibosDePagamento (Numeracao, CodigoRecibo, CodigoTipoDocumento, CodigoCliente, NomeDoCliente, NifDoCliente, TelefoneCliente, CodigoVendaOuPs, " &
+        BaseDaCaixa.EXECUTAR("INSERT INTO tb100RecibosDePagamento (Numeracao, CodigoRecibo, CodigoTipoDocumento, CodigoCliente, NomeDoCliente, NifDoCliente, TelefoneCliente, CodigoVendaOuPs, " &
                  "ValorRecibo, ValorCaixa, ValorBanco, ValorCliente, DescontoComercial, DescontoFinanceiro, DataRegistoDiario, DataHoraEstadoDoc, AnoFiscal, Username, " &
                  "EstadoDoDocumento, EmitidoMesmo, CodigoDocAGT, CodigoMoeda, TaxaDeCambio, FormasDePagamento, QuadroDePagamentosJSON) " &
                  "VALUES (?, ?, 'RC', ?, ?, ?, ?, ?, 0, 0, 0, 0, 0, 0, ?, ?, ?, ?, 'P', False, 'Vazio', 'AOA', 1, 'Vazio', '[]')",
@@ -150,10 +150,10 @@ Public Class ReciboEmitido
         Dim Prestacoes As New KilapiDadoPgmto(St)
         For Each Linha In Linhas
             Dim Pago As Double = CDbl(Linha.ValorPagoDestaVez)
-            EXECUTAR("UPDATE tb08KilapiDado SET ValorResidual = ValorResidual - ? WHERE CodigoKilapiDado = ?", Pago, Linha.CodigoDoKilapiDado)
-            EXECUTAR("UPDATE tb03VendasMercadoria SET GlobalValorResidual = GlobalValorResidual - ?, ValorAindaNaoLiquidado = ValorAindaNaoLiquidado - ? WHERE CodigoVenda = ?",
+            BaseDaCaixa.EXECUTAR("UPDATE tb08KilapiDado SET ValorResidual = ValorResidual - ? WHERE CodigoKilapiDado = ?", Pago, Linha.CodigoDoKilapiDado)
+            BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET GlobalValorResidual = GlobalValorResidual - ?, ValorAindaNaoLiquidado = ValorAindaNaoLiquidado - ? WHERE CodigoVenda = ?",
                      Pago, Pago, Linha.CodigoDaVendaOuPS)
-            EXECUTAR("UPDATE tb100RecibosDePagamentoDetalhes SET Confirmado = True WHERE CodigoReciboDetalhe = ?", Linha.CodigoReciboDetalhe)
+            BaseDaCaixa.EXECUTAR("UPDATE tb100RecibosDePagamentoDetalhes SET Confirmado = True WHERE CodigoReciboDetalhe = ?", Linha.CodigoReciboDetalhe)
             Prestacoes.ADICIONAR_UMA_PRESTACAO11(Linha.CodigoDoKilapiDado, CodigoRecibo50, Assinatura.Codigo_do_documentoAgt, Linha.CodigoCaeNata, Pago, "0",
                                                  Now.Date, Linha.Numero_da_prestacao, Navegacao.UsernameLogado, Navegacao.UsernameLogado)
         Next
@@ -162,7 +162,7 @@ Public Class ReciboEmitido
         Dim Pagamento As New Pagamentos With {.Numeracao = "1", .CodigoFormaPagamento = Forma.CodigoForma, .NomeForma = NomeFormaPagamento50, .Valor = CStr(Total)}
         ' Cash ("Numerário") goes to the till; every other method to the bank.
         Dim NaCaixa As Boolean = UCase(NomeFormaPagamento50) = UCase("Numerário")
-        EXECUTAR("UPDATE tb100RecibosDePagamento SET ValorRecibo = ?, ValorCaixa = ?, ValorBanco = ?, FormasDePagamento = ?, QuadroDePagamentosJSON = ?, CodigoDocAGT = ?, " &
+        BaseDaCaixa.EXECUTAR("UPDATE tb100RecibosDePagamento SET ValorRecibo = ?, ValorCaixa = ?, ValorBanco = ?, FormasDePagamento = ?, QuadroDePagamentosJSON = ?, CodigoDocAGT = ?, " &
                  "EstadoDoDocumento = 'N', EmitidoMesmo = True, DataHoraEstadoDoc = ? WHERE CodigoRecibo = ?",
                  Total, If(NaCaixa, Total, 0), If(NaCaixa, 0, Total), NomeFormaPagamento50, Pagamentos.GERAR_JSON_PAGAMENTOS(New List(Of Pagamentos) From {Pagamento}),
                  Assinatura.Codigo_do_documentoAgt, Now, CodigoRecibo50)
@@ -174,29 +174,17 @@ Public Class ReciboEmitido
     ''' </summary>
     Public Shared Function CANCELAR(CodigoRecibo50 As String) As Boolean
         ReciboEmitidoDetalhe.EXCLUIR_TODOS(CodigoRecibo50)
-        Return EXECUTAR("DELETE FROM tb100RecibosDePagamento WHERE CodigoRecibo = ? AND EstadoDoDocumento = 'P'", CodigoRecibo50) = 1
+        Return BaseDaCaixa.EXECUTAR("DELETE FROM tb100RecibosDePagamento WHERE CodigoRecibo = ? AND EstadoDoDocumento = 'P'", CodigoRecibo50) = 1
     End Function
 
     ''' <summary>
     ''' Sets the receipt's client, as FrmSeleccionaCliVenda does for a sale.
     ''' </summary>
     Public Shared Function ACTUALIZAR_CLIENTE(CodigoRecibo50 As String, Cliente50 As cLIENTErESUMOsELECCAODaqui) As Boolean
-        Return EXECUTAR("UPDATE tb100RecibosDePagamento SET CodigoCliente = ?, NomeDoCliente = ?, NifDoCliente = ?, TelefoneCliente = ? WHERE CodigoRecibo = ?",
+        Return BaseDaCaixa.EXECUTAR("UPDATE tb100RecibosDePagamento SET CodigoCliente = ?, NomeDoCliente = ?, NifDoCliente = ?, TelefoneCliente = ? WHERE CodigoRecibo = ?",
                         Cliente50.CodigoCliente, Cliente50.NomeCliente, Cliente50.NIF, Cliente50.Telefone, CodigoRecibo50) = 1
     End Function
 
-    Private Shared Function EXECUTAR(Sql50 As String, ParamArray Valores50() As Object) As Integer
-        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
-        Dim Comando As New OleDbCommand(Sql50, Conexao)
-        For Each Valor In Valores50
-            Comando.Parameters.AddWithValue("?", If(Valor, ""))
-        Next
-        Conexao.Open()
-        Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
-        Dim Linhas As Integer = Leitor.RecordsAffected
-        Conexao.Close()
-        Return Linhas
-    End Function
 End Class
 
 ''' <summary>

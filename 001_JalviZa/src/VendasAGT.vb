@@ -125,7 +125,7 @@ Public Class VendasAGT
         Dim DataHora As String = Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(Now.Date, Now.Hour, Now.Minute, Now.Second)
         Dim Assinatura As New PreAssinatura(CodigoDocumento, Now.Date, DataHora, TotalGeral, AssinaturaAnterior, True, Navegacao.EstamosEmTeste, ChavePrivada50)
 
-        EXECUTAR("INSERT INTO tb100DocumentosSaft (Numeracao, CodigoDocumento, CodigoTipoDocumento, CodigoCAE, DataRegistoDiario, DataHoraDaVenda, EstadoDoDocumento, " &
+        BaseDaCaixa.EXECUTAR("INSERT INTO tb100DocumentosSaft (Numeracao, CodigoDocumento, CodigoTipoDocumento, CodigoCAE, DataRegistoDiario, DataHoraDaVenda, EstadoDoDocumento, " &
                  "DataDaUltimaModificacaoAGT, MotivoDaAlteracaoDoEstado, UsernameUltimoModificador, UsernameEmissorDaFactura, AssinaturaDigital, VersaoDaChave, DataDaAssinaturaDigital, " &
                  "CodigoCliente, ValorTotalSemDesconto, ValorTotalDoDesconto, ValorTotalDoImposto, ValorDebito, ValorCredito, AnoFiscal, PeriodoTributario, CodigoSerie, " &
                  "FormasDePagamento, OrigemDoDocumento, GrossTotalNoHash, NetTotalEstatico, UsuarioMesmo) VALUES (?, ?, ?, ?, ?, ?, 'N', ?, 'Estado Inicial', ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 'P', ?, ?, ?)",
@@ -156,21 +156,21 @@ Public Class VendasAGT
 
         Dim Submetido As Boolean = UCase(Requisicao) <> "VAZIO"
         Dim Sql As String = "UPDATE tb03VendasMercadoria SET AgtFoiSubmetidoNaFE = ?, AgtCodigoRequisicaoNaFE = ?, AgtEstadoJalnevanNaFE = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoVenda = ?"
-        EXECUTAR(Sql, CStr(Submetido), Requisicao, If(Submetido, "Submetido", "Rejeitado"), If(Erros = "", "Vazio", Erros), IdVenda50)
+        BaseDaCaixa.EXECUTAR(Sql, CStr(Submetido), Requisicao, If(Submetido, "Submetido", "Rejeitado"), If(Erros = "", "Vazio", Erros), IdVenda50)
         Return If(Submetido, Requisicao, If(Erros = "", "Vazio", Erros))
     End Function
 
     Public Shared Function ACTUALIZAR_ESTADO_VINDO_DA_AGT(IdVendaAGT50 As String, EstadoAgt50 As String) As Boolean
-        Return EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ? WHERE CodigoDocumento = ?", EstadoAgt50, IdVendaAGT50) = 1
+        Return BaseDaCaixa.EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ? WHERE CodigoDocumento = ?", EstadoAgt50, IdVendaAGT50) = 1
     End Function
 
     Public Shared Function ACTUALIZAR_ESTADO_FE_COM_PAYLOAD(IdVendaAGT50 As String, Estado50 As String, Motivo50 As String, MotivoPayload50 As String) As Boolean
         Dim Sql As String = "UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ?, AgtDescricaoMotivoEstado = ?, AgtDescricaoMotivoEstadoPayload = ? WHERE CodigoDocumento = ?"
-        Return EXECUTAR(Sql, Estado50, Motivo50, MotivoPayload50, IdVendaAGT50) = 1
+        Return BaseDaCaixa.EXECUTAR(Sql, Estado50, Motivo50, MotivoPayload50, IdVendaAGT50) = 1
     End Function
 
     Public Shared Function ACTUALIZAR_ESTADO_FE_SEM_PAYLOAD(IdVendaAGT50 As String, Estado50 As String, Motivo50 As String) As Boolean
-        Return EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoDocumento = ?", Estado50, Motivo50, IdVendaAGT50) = 1
+        Return BaseDaCaixa.EXECUTAR("UPDATE tb100DocumentosSaft SET EstadoDoDocumento = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoDocumento = ?", Estado50, Motivo50, IdVendaAGT50) = 1
     End Function
 
     ''' <summary>
@@ -186,7 +186,7 @@ Public Class VendasAGT
     Public Shared Function CONCILIAR_ESTADO_DE_ANULAMENTO_COM_A_TABELA_VENDAS() As Boolean
         Dim Sql As String = "UPDATE tb100DocumentosSaft SET EstadoDoDocumento = 'A' WHERE EstadoDoDocumento <> 'A' AND CodigoDocumento IN " &
                             "(SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE EstadoDoDocumento = 'A')"
-        Return EXECUTAR(Sql) > 0
+        Return BaseDaCaixa.EXECUTAR(Sql) > 0
     End Function
 
     ''' <summary>
@@ -203,18 +203,6 @@ Public Class VendasAGT
         End Try
     End Function
 
-    Private Shared Function EXECUTAR(Sql50 As String, ParamArray Valores50() As Object) As Integer
-        Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
-        Dim Comando As New OleDbCommand(Sql50, Conexao)
-        Conexao.Open()
-        For Each Valor In Valores50
-            Comando.Parameters.AddWithValue("?", If(Valor, ""))
-        Next
-        Dim Leitor As OleDbDataReader = Comando.ExecuteReader()
-        Dim Linhas As Integer = Leitor.RecordsAffected
-        Conexao.Close()
-        Return Linhas
-    End Function
 End Class
 
 ''' <summary>
