@@ -125,7 +125,8 @@ Public Class ProdutoLixoLixoLixo
         Dim CN11 = "E.EssaCategoriaExpira, E.NomeDaCategoria, E.NomeDaUnidade,"
         Dim CN12 = "E.ApelidoDaUnidade, E.DataExpiracao, E.EhServico, E.CodigoModulo, E.CodigoTipoRetencao, E.PossuiRetencaoNaFonte, E.TaxaRetencaoNaFonte, E.NomeRetencaoNaFonte,"
         Dim CN13 = "E.CodigoTipoRetencaoAGT, E.DescricaoRetencaoAGT, C.Designacao, U.Designacao, U.Abreviatura,"
-        Dim CN14 = "I.DescricaoDoImposto, M.Designacao"
+        ' The reason by its AGT description, the text that the product forms list and select.
+        Dim CN14 = "I.DescricaoDoImposto, M.DescricaoAGT"
         Dim Colunas As String = CN1 & CN2 & CN3 & CN4 & CN5 & CN6 & CN7 & CN8 & CN9 & CN10 & CN11 & CN12 & CN13 & CN14
 
         'JUNCAO DAS TABELAS COMCONDICAO ON

@@ -67,7 +67,40 @@ Public Class CadastrosTests
         "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
         "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
         "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', '', 'Un', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);"
+        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);" & vbLf &
+        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('IVA', 'NOR', 'Sujeito', 'Sujeito a IVA', '', 1, 0, 0);"
+
+    <Fact>
+    Public Sub OEcraDoProdutoGravaEReabreUmProdutoComIVA()
+        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
+        ' FrmProdutoVDRG as FzMenuProdutoVDRG opens it: "Novo", then the saved code to edit it.
+        For Each Codigo In {"Novo", "AAM0000001"}
+            Using Ecra As New FrmProdutoVDRG
+                Dim Rodape = Function(Nome As String) CType(GetType(FrmProdutoVDRG).GetProperty(Nome).GetValue(Ecra), ToolStripItem)
+                Rodape("rodapeCodigoProduto").Text = Codigo
+                Rodape("rodapeStringDeConexaoPrincipal").Text = St
+                Ecra.Show()
+                Dim Campo = Function(Nome As String) Ecra.Controls.Find(Nome, True).Single()
+                If Codigo = "Novo" Then
+                    Campo("textoDesignacao").Text = "Oleo 1L"
+                    Campo("comboMicroCategoria").Text = "Geral"
+                    Campo("comboImposto").Text = "IVA 14%"
+                    Campo("comboMetordoCusteio").Text = "FIFO"
+                    Campo("textoPrecoDeVenda").Text = "1500"
+                    Campo("textoPrecoCompra").Text = "1000"
+                    Campo("textoTaxaLucro").Text = "50"
+                Else
+                    ' The edit comes back with the reason and the discount unit that were saved.
+                    Assert.Equal("Sujeito a IVA", Campo("comboMotivoDeIsencao").Text)
+                    Assert.Equal("AOA", Campo("comboUnidadeDesconto").Text)
+                End If
+                ' A taxed product needs no exemption reason: "Salvar" saves and closes the screen.
+                Ecras.CLICAR(Ecra, "botaoGravar")
+                Assert.True(Ecra.IsDisposed)
+            End Using
+        Next
+        Assert.Equal("IVA|AOA|1", Base001.CONSULTAR("SELECT CodigoMotivo || '|' || DescontoDePromocaoUnidade || '|' || COUNT(*) FROM tb03Produtos"))
+    End Sub
 
     <Fact>
     Public Sub GravaUmProdutoComEstoqueInicial()
