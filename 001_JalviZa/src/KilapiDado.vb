@@ -133,8 +133,9 @@ Public Class ReciboEmitido
 
     ''' <summary>
     ''' Issues the receipt: each line's amount leaves the debt (tb08KilapiDado) and the invoice's
-    ''' residual and is recorded as an instalment, and the receipt gets its SAF-T number, which
-    ''' is returned ("Vazio" when there is nothing to pay).
+    ''' residual for its paid total and is recorded as an instalment, the client's account is
+    ''' credited, and the receipt gets its SAF-T number, which is returned ("Vazio" when there is
+    ''' nothing to pay).
     ''' </summary>
     Public Shared Function CONFIRMAR(CodigoRecibo50 As String, NomeFormaPagamento50 As String, ChavePrivada50 As String) As String
         Dim St As String = Navegacao.BUSCAR_STRING_DE_CONEXAO()
@@ -145,18 +146,24 @@ Public Class ReciboEmitido
         Next
         If Total <= 0 Then Return "Vazio"
 
-        Dim Assinatura As PreAssinatura = VendasAGT.REGISTAR_DOCUMENTO_SAFT("RC", Navegacao.CodigoActividadeEconomicaAGT, KilapiDado.BUSCAR_UM_KILAPI_POR_CODIGO_KILAPI(Linhas(0).CodigoDoKilapiDado).CodigoCliente, Total, 0, 0,
+        Dim CodigoCliente As String = KilapiDado.BUSCAR_UM_KILAPI_POR_CODIGO_KILAPI(Linhas(0).CodigoDoKilapiDado).CodigoCliente
+        Dim Assinatura As PreAssinatura = VendasAGT.REGISTAR_DOCUMENTO_SAFT("RC", Navegacao.CodigoActividadeEconomicaAGT, CodigoCliente, Total, 0, 0,
                                                                            0, Total, NomeFormaPagamento50, Navegacao.UsernameLogado, ChavePrivada50)
         Dim Prestacoes As New KilapiDadoPgmto(St)
         For Each Linha In Linhas
             Dim Pago As Double = CDbl(Linha.ValorPagoDestaVez)
             BaseDaCaixa.EXECUTAR("UPDATE tb08KilapiDado SET ValorResidual = ValorResidual - ? WHERE CodigoKilapiDado = ?", Pago, Linha.CodigoDoKilapiDado)
-            BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET GlobalValorResidual = GlobalValorResidual - ?, ValorAindaNaoLiquidado = ValorAindaNaoLiquidado - ? WHERE CodigoVenda = ?",
-                     Pago, Pago, Linha.CodigoDaVendaOuPS)
+            BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET GlobalValorResidual = GlobalValorResidual - ?, ValorAindaNaoLiquidado = ValorAindaNaoLiquidado - ?, " &
+                     "GlobalValorLiquidadoNaFactura = GlobalValorLiquidadoNaFactura + ?, GlobalValorPorPagarDepois = GlobalValorPorPagarDepois - ? WHERE CodigoVenda = ?",
+                     Pago, Pago, Pago, Pago, Linha.CodigoDaVendaOuPS)
             BaseDaCaixa.EXECUTAR("UPDATE tb100RecibosDePagamentoDetalhes SET Confirmado = True WHERE CodigoReciboDetalhe = ?", Linha.CodigoReciboDetalhe)
             Prestacoes.ADICIONAR_UMA_PRESTACAO11(Linha.CodigoDoKilapiDado, CodigoRecibo50, Assinatura.Codigo_do_documentoAgt, Linha.CodigoCaeNata, Pago, "0",
                                                  Now.Date, Linha.Numero_da_prestacao, Navegacao.UsernameLogado, Navegacao.UsernameLogado)
         Next
+
+        ' The client's account is credited with the receipt, as the sale's confirmation debits it with the invoice.
+        Call New Torvalor.EmpresaGERAL.MovimentoDoCliente(St, "tb01Clientes").CRIAR_MOVIMENTO_FINANCEIRO_DO_CLIENTE88880(St, CodigoCliente, "Pagamento de dívida", "RC",
+                                                                                                                    Assinatura.Codigo_do_documentoAgt, Total, 0, Navegacao.UsernameLogado)
 
         Dim Forma As FormasDepagamentoLocal = FormasDepagamentoLocal.BUSCAR_UMA_FORMA_POR_NOME(NomeFormaPagamento50)
         Dim Pagamento As New Pagamentos With {.Numeracao = "1", .CodigoFormaPagamento = Forma.CodigoForma, .NomeForma = NomeFormaPagamento50, .Valor = CStr(Total)}

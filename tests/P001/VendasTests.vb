@@ -181,6 +181,10 @@ Public Class VendasTests
         Assert.Equal("N", Base001.CONSULTAR("SELECT EstadoDoDocumento FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'"))
         Assert.Equal(2280.0, Base001.NUMERO("SELECT ValorCaixa FROM tb100RecibosDePagamento WHERE CodigoRecibo = '" & Recibo & "'"))
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb08KilapiDadoPgmto WHERE CodigoKilapiDado = '" & Divida & "'"))
+        ' The invoice counts as paid, and FrtContaCorrenteCliente's statement credits the client with the receipt: no debt is left.
+        Assert.Equal("2280|0", Base001.CONSULTAR("SELECT CAST(GlobalValorLiquidadoNaFactura AS INT) || '|' || CAST(GlobalValorPorPagarDepois AS INT) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal("RC|2280", Base001.CONSULTAR("SELECT CodigoTipoDocumento || '|' || CAST(ValorCredito AS INT) FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
+        Assert.Equal(0.0, New Torvalor.EmpresaGERAL.SaldoCliente1(Navegacao_St(), "0").SaldoFinal)
         ' A receipt with nothing left to pay issues nothing, and CANCELAR drops it.
         Dim Vazio = ReciboEmitido.ADICIONAR("0", Codigo)
         Assert.Equal("Vazio", ReciboEmitido.CONFIRMAR(Vazio, "Numerário", "x"))
