@@ -71,10 +71,11 @@ Public Class ReciboParaMenu
         Dim tabela As String = ""
         Dim condição As String = ""
 
-        ' The dates become text in the current culture's format and are parsed back by CDATE
+        ' The days, without the time of day that date pickers carry (DataRegistoDiario is stored at
+        ' midnight), become text in the current culture's format and are parsed back by CDATE
         ' inside the query.
-        Dia_De_50 = CDate(De50)
-        Dia_Ate_50 = CDate(Ate50)
+        Dia_De_50 = De50.Date
+        Dia_Ate_50 = Ate50.Date
 
         Dim FiiiTRO As String = ""
         condição = " where (CDATE(DataRegistoDiario) BETWEEN CDATE('" & Dia_De_50 & "') AND CDATE('" & Dia_Ate_50 & "'))" & FiiiTRO

@@ -185,6 +185,14 @@ Public Class VendasTests
         Assert.Equal("2280|0", Base001.CONSULTAR("SELECT CAST(GlobalValorLiquidadoNaFactura AS INT) || '|' || CAST(GlobalValorPorPagarDepois AS INT) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Assert.Equal("RC|2280", Base001.CONSULTAR("SELECT CodigoTipoDocumento || '|' || CAST(ValorCredito AS INT) FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
         Assert.Equal(0.0, New Torvalor.EmpresaGERAL.SaldoCliente1(Navegacao_St(), "0").SaldoFinal)
+        ' FzMenuRecibos lists it in its default period, today to today as its date pickers hold it.
+        Using Janela As New Form, Menu As New FzMenuRecibos
+            Menu.rodapeConexao.Text = Navegacao_St()
+            Janela.Controls.Add(Menu)
+            Janela.Show()
+            Dim Lista = CType(Menu.Controls.Find("tabelaVendas", True).Single(), DataGridView)
+            Assert.Equal(Recibo, Assert.Single(Lista.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow)).Cells(1).Value)
+        End Using
         ' A receipt with nothing left to pay issues nothing, and CANCELAR drops it.
         Dim Vazio = ReciboEmitido.ADICIONAR("0", Codigo)
         Assert.Equal("Vazio", ReciboEmitido.CONFIRMAR(Vazio, "Numerário", "x"))
