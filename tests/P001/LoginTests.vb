@@ -8,7 +8,9 @@ Public Class LoginTests
 
     <Fact>
     Public Sub SenhaCertaCarregaASessao()
-        BaseDaEmpresa.ABRIR_EMPRESA()
+        Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
+        ' The company's activity code as its settings store it (not the fallback 47420).
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St, "EMPRESA_CAE", "46900")
         Assert.True(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "123"))
 
         Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
@@ -23,6 +25,8 @@ Public Class LoginTests
         Assert.Equal("Vazio", Navegacao.CodigocaixaGaeral)
         Assert.Equal("Nenhum", Navegacao.EstadoDaMinhaCaixaPT)
         Assert.Equal("System32", Navegacao.CaminhoWindows80)
+        ' The code that each sale of the session stores.
+        Assert.Equal("46900", Navegacao.CodigoActividadeEconomicaAGT)
     End Sub
 
     <Fact>
