@@ -339,14 +339,15 @@ Public Class FzMenuVendas
             Dim codigoDocAGT As String = Me.tabelaVendas.SelectedRows(0).Cells(2).Value
             Dim TipoSaftDoDoumentoSige As String = Me.tabelaVendas.SelectedRows(0).Cells(8).Value
 
-            ' The annul form receives the sale id, portal id, document type and connection string
-            ' through its footer labels, so they must be set before ShowDialog.
+            ' The annul form receives the sale id, portal id, document type, connection string and
+            ' the user who annuls through its footer labels, so they must be set before ShowDialog.
             Dim objEnvioDeEmail As FrmAnularDOCUMENTO
             objEnvioDeEmail = New FrmAnularDOCUMENTO
             objEnvioDeEmail.rodapeIdVenda.Text = idVenda
             objEnvioDeEmail.rodaeIdDocAGT.Text = codigoDocAGT
             objEnvioDeEmail.rodapeCodigoTipoDocumento.Text = TipoSaftDoDoumentoSige
             objEnvioDeEmail.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
+            objEnvioDeEmail.rodapeUsername.Text = Navegacao.UsernameLogado
             objEnvioDeEmail.ShowDialog()
             ' The list is reloaded whenever the dialog closes; the dialog result is not checked.
             LISTAR_TODAS_VENDAS()

@@ -102,6 +102,35 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub AnulaUmaVendaPeloMenuDeVendas()
+        INICIAR_VENDAS()
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+        ' FzMenuVendas: the sale's row, "Anular", then FrmAnularDOCUMENTO's reason and "Confirmar"; other dialogs are closed.
+        Using Janela As New Form, Menu As New FzMenuVendas, Vigia As New Timer With {.Interval = 100}
+            Janela.Controls.Add(Menu)
+            Janela.Show()
+            Dim Tabela = CType(Menu.Controls.Find("tabelaVendas", True).Single(), DataGridView)
+            Tabela.ClearSelection()
+            Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Codigo).Selected = True
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Janela).ToList()
+                                           If TypeOf Dialogo Is FrmAnularDOCUMENTO AndAlso Dialogo.Controls.Find("textoMotivo", True).Single().Text = "" Then
+                                               Dialogo.Controls.Find("textoMotivo", True).Single().Text = "Cliente desistiu"
+                                               Dialogo.BeginInvoke(New Action(Sub() Ecras.CLICAR(Dialogo, "botaoCorrigir")))
+                                           ElseIf Not TypeOf Dialogo Is FrmAnularDOCUMENTO Then
+                                               Dialogo.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            Vigia.Start()
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Menu.Controls.Find("notaoAnular", True).Single(), {EventArgs.Empty})
+        End Using
+        Assert.Equal("A|Cliente desistiu|admin", Base001.CONSULTAR("SELECT EstadoDoDocumento || '|' || MotivoDaAlteracaoDoEstado || '|' || UsernameDoModificador FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        ' Its SAF-T document too.
+        Assert.Equal("A|admin", Base001.CONSULTAR("SELECT D.EstadoDoDocumento || '|' || D.UsernameUltimoModificador FROM tb100DocumentosSaft AS D, tb03VendasMercadoria AS V WHERE D.CodigoDocumento = V.CodigoDoDocumentoNoSaft AND V.CodigoVenda = '" & Codigo & "'"))
+    End Sub
+
+    <Fact>
     Public Sub EmiteUmaNotaDeCreditoContraAVenda()
         INICIAR_VENDAS()
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
