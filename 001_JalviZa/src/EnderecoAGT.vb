@@ -6,8 +6,6 @@ Namespace Global.Torvalor
     ''' element with one child per field. Text that is no such XML is an address written by hand.
     ''' </summary>
     Public Class EnderecoAGT
-        Private Shared ReadOnly Campos() As String = {"NumeroDaPorta", "NomeDaRua", "Cidade", "CodigoPostal", "Municipio", "Provincia", "Pais", "Bairro", "PontoDeReferencia"}
-
         Public Property NumeroDaPorta As String = ""
         Public Property NomeDaRua As String = ""
         Public Property Cidade As String = ""
@@ -20,24 +18,33 @@ Namespace Global.Torvalor
 
         Public Shared Function CRIAR_ENDERECO_XML_A_PARTIR_DOS_ATRIBUTOS(NumeroDaPorta50 As String, NomeDaRua50 As String, Cidade50 As String, CodigoPostal50 As String, Municipio50 As String,
                                                                          Provincia50 As String, Pais50 As String, Bairro50 As String, PontoDeReferencia50 As String) As String
-            Dim Valores() As String = {NumeroDaPorta50, NomeDaRua50, Cidade50, CodigoPostal50, Municipio50, Provincia50, Pais50, Bairro50, PontoDeReferencia50}
-            Return New XElement("Endereco", Campos.Select(Function(Nome, i) New XElement(Nome, If(Valores(i), "")))).ToString(SaveOptions.DisableFormatting)
+            Dim Endereco As New XElement("Endereco",
+                New XElement("NumeroDaPorta", If(NumeroDaPorta50, "")), New XElement("NomeDaRua", If(NomeDaRua50, "")), New XElement("Cidade", If(Cidade50, "")),
+                New XElement("CodigoPostal", If(CodigoPostal50, "")), New XElement("Municipio", If(Municipio50, "")), New XElement("Provincia", If(Provincia50, "")),
+                New XElement("Pais", If(Pais50, "")), New XElement("Bairro", If(Bairro50, "")), New XElement("PontoDeReferencia", If(PontoDeReferencia50, "")))
+            Return Endereco.ToString(SaveOptions.DisableFormatting)
         End Function
 
         ''' <summary>
-        ''' The address in the XML; a hand-written address goes whole into NomeDaRua.
+        ''' The address in the XML; a hand-written address (no Endereco element) goes whole into NomeDaRua.
         ''' </summary>
         Public Shared Function CONVERTER_DE_XML_PARA_AGT(Xml50 As Object) As EnderecoAGT
             Dim Endereco As New EnderecoAGT
             Dim Texto As String = If(IsDBNull(Xml50) OrElse Xml50 Is Nothing, "", CStr(Xml50))
-            Try
-                Dim Elemento = XElement.Parse(Texto)
-                For Each Nome In Campos
-                    GetType(EnderecoAGT).GetProperty(Nome).SetValue(Endereco, If(Elemento.Element(Nome)?.Value, ""))
-                Next
-            Catch ex As Exception
+            If Not Texto.StartsWith("<Endereco>") Then
                 Endereco.NomeDaRua = Texto
-            End Try
+                Return Endereco
+            End If
+            Dim Elemento As XElement = XElement.Parse(Texto)
+            Endereco.NumeroDaPorta = Elemento.Element("NumeroDaPorta").Value
+            Endereco.NomeDaRua = Elemento.Element("NomeDaRua").Value
+            Endereco.Cidade = Elemento.Element("Cidade").Value
+            Endereco.CodigoPostal = Elemento.Element("CodigoPostal").Value
+            Endereco.Municipio = Elemento.Element("Municipio").Value
+            Endereco.Provincia = Elemento.Element("Provincia").Value
+            Endereco.Pais = Elemento.Element("Pais").Value
+            Endereco.Bairro = Elemento.Element("Bairro").Value
+            Endereco.PontoDeReferencia = Elemento.Element("PontoDeReferencia").Value
             Return Endereco
         End Function
 

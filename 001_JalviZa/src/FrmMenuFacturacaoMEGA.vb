@@ -39,7 +39,7 @@ Public Class FrmMenuFacturacaoMEGA
 
     Private Sub FrmMenuFacturacaoMEGA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        CONTROLAR_CONFIGURACAO_DA_EMPRESA()
+        ModuloESTADO.CONTROLAR_CONFIGURACAO_DA_EMPRESA()
 
         Dim jaEstaEmDia As Boolean = ControladorUPDATE.A_VERSAO_ESTA_EM_DIA(rodapeCaminhoWimdows.Text)
 

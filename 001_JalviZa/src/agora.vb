@@ -1,4 +1,5 @@
 Imports Torvalor
+Imports Torvalor.JalviZa.ProcuradorDePreferencias
 Imports Torvalor.Electronica20
 Imports Torvalor.Livraria
 Imports Torvalor.Produto
@@ -8,8 +9,36 @@ Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
 
 Module agora
+    Public Codigo_do_momento As String
     Public Nome_do_momento As String
 
+    Public Sub CONTROLAR_CONFIGURACAO_DA_EMPRESA()
+
+        ' Setup runs only while this preference is False.
+        Dim jaFoiConfigurada = BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO, "GERAL_EmpresaJaFoiConfigurada")
+
+        If jaFoiConfigurada = False Then
+
+            Dim f As New Torvalor.JalviZa.FrmTeritorioPadrao
+            f.rodapeStringDeConexao.Text = BUSCAR_STRING_DE_CONEXAO()
+            f.rodapeEstamosEmTeste.Text = "False"
+            f.rodapeMostrarMensagem.Text = "False"
+            ' ShowDialog blocks, so each setup dialog opens only after the previous one closes;
+            ' cancelling one does not skip the rest.
+            f.ShowDialog()
+
+            Carregar_Valores(UsernameLogado)
+
+            Dim ff As New F00EmpresaLogoTipoSimplifica
+            ff.ShowDialog()
+
+            Dim ft As New F00EmpresaSimplifica
+            ft.ShowDialog()
+
+            Dim FTs As New FrmContaBancarias
+            FTs.ShowDialog()
+        End If
+    End Sub
     Public Sub IR_PARA_CONTROLO_DE_IP()
     End Sub
     Public Sub ABRIR_NAVEGADOR_PARA_NOVO_TICKET(ByVal Nif50 As String)

@@ -112,13 +112,21 @@ Public Class Chave
                 CodigoTipoFacturacao80 = "SARE"
             End If
         End If
-        ' The setting AGT_URL_BASE (an environment variable), when set, keeps each path and puts
-        ' it on that base URL, such as a local stand-in; unset, the hosts above stay.
+        ' The setting AGT_URL_BASE (an environment variable), when set, takes the place of the
+        ' host above in each path, such as a local stand-in; unset, the hosts above stay.
         Dim UrlBase As String = Environment.GetEnvironmentVariable("AGT_URL_BASE")
-        If Not String.IsNullOrEmpty(UrlBase) Then
-            For Each Campo In GetType(Chave).GetFields()
-                If Campo.Name.StartsWith("Caminho_") Then Campo.SetValue(Me, UrlBase.TrimEnd("/"c) & New Uri(CStr(Campo.GetValue(Me))).AbsolutePath)
-            Next
+        If UrlBase <> "" Then
+            Dim Servidor As String = If(EstamosEmTeste50, "https://sifphml.minfin.gov.ao", "https://sifp.minfin.gov.ao")
+            UrlBase = UrlBase.TrimEnd("/"c)
+            Caminho_ConsultaDeNIF = Caminho_ConsultaDeNIF.Replace(Servidor, UrlBase)
+            Caminho_ListarNIF = Caminho_ListarNIF.Replace(Servidor, UrlBase)
+            Caminho_ListarFacturasNIF = Caminho_ListarFacturasNIF.Replace(Servidor, UrlBase)
+            Caminho_ConsultaFactura = Caminho_ConsultaFactura.Replace(Servidor, UrlBase)
+            Caminho_SolicitarSerie = Caminho_SolicitarSerie.Replace(Servidor, UrlBase)
+            Caminho_ListarSeries = Caminho_ListarSeries.Replace(Servidor, UrlBase)
+            Caminho_ValidarDocumento = Caminho_ValidarDocumento.Replace(Servidor, UrlBase)
+            Caminho_RegistarFactura = Caminho_RegistarFactura.Replace(Servidor, UrlBase)
+            Caminho_ObterEstado = Caminho_ObterEstado.Replace(Servidor, UrlBase)
         End If
     End Sub
 End Class

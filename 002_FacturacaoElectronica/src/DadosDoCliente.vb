@@ -17,11 +17,7 @@ Public Class DadosDoCliente
     End Sub
 
     Public Shared Function CONVERTER_DE_JSON_PARA_CLASSE(Json50 As String) As DadosDoCliente
-        Try
-            Return If(Newtonsoft.Json.JsonConvert.DeserializeObject(Of DadosDoCliente)(If(Json50, "")), New DadosDoCliente)
-        Catch ex As Exception
-            Return New DadosDoCliente
-        End Try
+        Return Newtonsoft.Json.JsonConvert.DeserializeObject(Of DadosDoCliente)(Json50)
     End Function
 
     Public Sub New(St50 As String, IdCliente50 As String)

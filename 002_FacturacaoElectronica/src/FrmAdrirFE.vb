@@ -1,7 +1,9 @@
 Imports System.Data.OleDb
 Imports System.Security.Cryptography.Pkcs
+Imports Eldatix
 Imports Torvalor
 Imports Torvalor.JalviZa
+Imports Validar = Torvalor.JalviZa.Validar
 
 Public Class FrmAdrirFE
 

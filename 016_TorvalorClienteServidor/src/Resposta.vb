@@ -39,15 +39,7 @@ Public Class EnvioPadrao
 End Class
 
 Friend Module ConversorJson
-    ''' <summary>
-    ''' Blank or unreadable JSON gives a new empty object, as the other Balcao classes do.
-    ''' </summary>
-    Function DE_JSON(Of T As New)(Json50 As String) As T
-        Try
-            Dim Obj As T = JsonConvert.DeserializeObject(Of T)(If(Json50, ""))
-            Return If(Obj Is Nothing, New T, Obj)
-        Catch ex As Exception
-            Return New T
-        End Try
+    Function DE_JSON(Of T)(Json50 As String) As T
+        Return JsonConvert.DeserializeObject(Of T)(Json50)
     End Function
 End Module
