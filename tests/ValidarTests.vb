@@ -4,13 +4,15 @@ Imports Xunit
 ' program's session, which is global: they run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' 003 Validar: the NIF checks that the company and client forms rest on.
+' 003 Validar: the NIF and e-mail checks that the company and client forms rest on.
 Public Class ValidarTests
     <Fact>
-    Public Sub NifPessoalEEmpresarial()
+    Public Sub NifPessoalEEmpresarialEEmail()
         Assert.True(Eldatix.Validar.Num_ContribuintePessoal("123456789AB123"))
         Assert.False(Eldatix.Validar.Num_ContribuintePessoal("123456789ab123"))
         Assert.True(Eldatix.Validar.Num_ContribuinteEmpresarial("5417000123"))
         Assert.False(Eldatix.Validar.Num_ContribuinteEmpresarial("5417"))
+        Assert.True(Eldatix.Validar.Email("a.b@c-d.ao"))
+        Assert.False(Eldatix.Validar.Email("a@b"))
     End Sub
 End Class

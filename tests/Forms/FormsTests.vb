@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 8: every form and user control of the parts these tests reference is created, shown and
+' Every form and user control of the parts these tests reference is created, shown and
 ' closed without an exception (their resources and fonts load), on a database made from the shipped
 ' schema. The parts are found by reflection over the built assemblies beside the tests; a part the
 ' tests don't reference is not there.
@@ -115,7 +115,7 @@ Public Class FormsTests
 
     ' Screens that are only created, not shown, because their Load needs a licence (none may be made):
     ' FrmActivaLicenca, FrmRegistoMAIS and FrmRegistoDeLicenca decrypt in Load the licence that their caller hands them
-    ' with the RSA private key that they hold (in the resources that the first commit leaves out, or "Vazio"): with no
+    ' with the RSA private key that they hold (in resources that are not in this tree, or "Vazio"): with no
     ' licence and no key they throw, and their callers open them only for a licence found.
     Private Shared ReadOnly SoCriados As New HashSet(Of String) From {
         "JalviZa.FrmActivaLicenca", "Torvalor.UniversalForms.FrmRegistoMAIS", "Torvalor.UniversalForms.FrmRegistoDeLicenca"}

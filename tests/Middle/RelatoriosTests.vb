@@ -1,7 +1,7 @@
 Imports Xunit
 
-' 013: the sales-by-cashier and withholding reports list the sales of a period, newest first,
-' with the company's header.
+' 013: the sales-by-cashier and withholding reports, and 007's sales list, list the sales of a period,
+' newest first, with the company's header.
 Public Class RelatoriosTests
     Private Const Empresa As String =
         "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES ('Loja Teste', '5000000000', 'Luanda', 'Gerente', 'Rua 1', 'loja@teste.ao', '', '923000000', '', 'Luanda', '', '');" & vbLf &
@@ -32,6 +32,10 @@ Public Class RelatoriosTests
         ' With an operator named, only that operator's sales.
         Dim DoAdmin = WeltaFen.ImprimirVendasDoCAIXA.CRIAR_LISTA(St, "admin", New Date(2026, 3, 1), New Date(2026, 3, 31), "logo.png", "admin")
         Assert.Equal({"V1"}, DoAdmin.Select(Function(L) L.CodigoVenda))
+
+        ' 007's list of one document type (FT and FR) takes the period as its screen's date text.
+        Dim Facturas = Torvalor.RenletecRelatorios.ImprimirVendasDoCAIXA.CRIAR_LISTA(St, "FR", "admin", CStr(New Date(2026, 3, 1)), CStr(New Date(2026, 3, 31)), "logo.png", "Todos")
+        Assert.Equal({"V2", "V1"}, Facturas.Select(Function(L) L.CodigoVenda))
     End Sub
 
     <Fact>

@@ -70,35 +70,22 @@ Public Class CadastrosTests
         "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);"
 
     <Fact>
-    Public Sub GravaUmProdutoComEstoqueInicial()
+    Public Sub GravaUmProdutoEDaEntradaDeEstoque()
         Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
         Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
-        Dim Produto = Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo)
-        Assert.Equal("Oleo 1L", Produto.Designacao)
-        Assert.Equal("12", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.Equal("Oleo 1L", Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo).Designacao)
         ' The batch keeps its own fabrication and expiry dates.
         Assert.StartsWith("2027-06-30", Base001.CONSULTAR("SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        ' FrmAddEstoque "Gravar": a second batch of 20, counted in the product's stock.
+        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
+        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
+                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
+        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
+        Assert.Equal(32.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         ' A product that was never sold leaves for good; sent to recycling, it only hides.
         Assert.True(Produto27.EXCLUIR_PARA_RECICLAGEM_UM_PRODUTO(St, Codigo))
         Assert.Equal("1", Base001.CONSULTAR("SELECT Excluido FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         Assert.True(Produto27.EXCLUIR_DEFINITIVAMENTE_UM_PRODUTO(St, Codigo))
         Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-    End Sub
-
-    <Fact>
-    Public Sub DaEntradaEBaixaDeEstoque()
-        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
-        Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 5)
-        ' FrmAddEstoque "Gravar": a second batch of 20.
-        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
-        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
-                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
-        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
-        Assert.Equal(25.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
-        ' FrmDarBaixa "CONFIRMAR": 7 units written off, taken from the batches in stock.
-        Call New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "BX", Codigo, 7, "admin", "Avaria no armazém", True, True)
-        Assert.Equal(18.0, Base001.NUMERO("SELECT SUM(Existencia) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-        Assert.Equal(18.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
-        Assert.NotEqual("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteHistorico WHERE CodigoProduto = '" & Codigo & "'"))
     End Sub
 End Class

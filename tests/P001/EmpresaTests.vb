@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
 
-' Issue 14: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
+' 001: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
 ' refused.
 <Collection("Ecras")>
 Public Class EmpresaTests

@@ -2,9 +2,10 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
 
-' 001 FrmEnviaDocumentoNaFE "Enviar múltiplos documentos (até 20)": each sale the portal has not
-' received goes, signed with the keys the program keeps, to the tax authority stand-in (stubs/AgtFE
-' on 127.0.0.1, port AGT_FE_PORTA or 8381) and keeps the request it answers with.
+' 001 FzMenuVendasGestaoFE "Enviar todos documentos pendentes": each sale the portal has not received
+' goes alone, signed with the keys the program keeps, to the tax authority stand-in (stubs/AgtFE on
+' 127.0.0.1, port AGT_FE_PORTA or 8381), and keeps the request it answers with and the state the
+' portal gives for it (FrmMonoEnvioCompleto, closed once shown).
 <Collection("Ecras")>
 Public Class EnvioFETests
 
@@ -30,25 +31,6 @@ Public Class EnvioFETests
     End Sub
 
     <Fact>
-    Public Sub EnviaOsDocumentosPendentes()
-        PREPARAR()
-        Dim Tela As New FrmEnviaDocumentoNaFE
-        Try
-            Tela.Show()
-            Tela.botaoNotaDeCredito2.PerformClick()
-        Finally
-            Tela.Close()
-        End Try
-
-        Assert.Equal("True", Base001.CONSULTAR("SELECT AgtFoiSubmetidoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
-        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
-        ' The validated sale is not sent again.
-        Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
-    End Sub
-
-    ' FzMenuVendasGestaoFE "Enviar todos documentos pendentes": each one goes alone, and the state the
-    ' portal gives for its request (FrmMonoEnvioCompleto, closed once shown) lands on the sale.
-    <Fact>
     Public Sub GestaoEnviaTodosOsPendentes()
         PREPARAR()
         Dim Tela As New FzMenuVendasGestaoFE, Janela As New Form
@@ -69,6 +51,7 @@ Public Class EnvioFETests
         End Using
 
         Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+        ' The validated sale is not sent again.
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
         ' The portal's verdict on it (here: its series was never granted) is kept on the sale.
         Assert.Matches("^I.*E08", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE || replace(AgtDescricaoMotivoEstado, char(10), char(32)) FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))

@@ -1,7 +1,7 @@
 Imports Xunit
 Imports JalviZa
 
-' Issue 9: the login of FrmLOGIN (the check of user and password, then the session it loads).
+' 001: the login of FrmLOGIN (the check of user and password, then the session it loads).
 ' The session is the program's global state (Navegacao), so these run in one collection with the screens.
 <Collection("Ecras")>
 Public Class LoginTests

@@ -7,8 +7,8 @@ Imports Newtonsoft.Json.Linq
 Imports Xunit
 Imports JalviZa
 
-' 001 FrmMonitorFACTURACAO: the program's own sales server, as the counter (016 SalesScreen) calls
-' it on port 8080, answering from the session's database.
+' 001 FrmMonitorFACTURACAO: the program's own sales server on port 8080, answering from the session's
+' database; the counter (016 SalesScreen) starts a sale on it, fills its lists from it and adds an item.
 <Collection("Ecras")>
 Public Class MonitorFACTURACAOTests
 
@@ -30,8 +30,19 @@ Public Class MonitorFACTURACAOTests
         Return Pedido.Result
     End Function
 
+    ''' <summary>
+    ''' Keeps the screens' messages going until the condition holds (at most 30 seconds).
+    ''' </summary>
+    Private Shared Sub ESPERAR(Condicao50 As Func(Of Boolean))
+        Dim Limite = Now.AddSeconds(30)
+        While Not Condicao50() AndAlso Now < Limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        End While
+    End Sub
+
     <Fact>
-    Public Sub VendaPeloServidorDoPrograma()
+    Public Sub VendaPeloBalcaoNoServidorDoPrograma()
         Dim Chave = Path.Combine(Application.StartupPath, "privada.txt")
         If Not File.Exists(Chave) Then File.WriteAllText(Chave, New RSACryptoServiceProvider(1024).ToXmlString(True))
         Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & "UPDATE tb03LoteProdutos SET CustoAdicionalUnitario = 0;" & vbLf &
@@ -43,34 +54,50 @@ Public Class MonitorFACTURACAOTests
         Assert.True(Diario.ADICIONAR_DIARIO_INCLUIR_CAIXA_GERAL1("admin", Now.Date, False))
         CaixaIndividual.ADICIONAR1("admin", Now.Date, "1000")
 
-        Dim Monitor As New FrmMonitorFACTURACAO
+        Dim Monitor As New FrmMonitorFACTURACAO, Balcao As New Torvalor.ClienteServidor.SalesScreen
         Monitor.Show()
         Try
             Assert.True(CBool(JObject.Parse(PEDIR("ping", ""))("online")))
-            Assert.Contains("Arroz", PEDIR("listarprodutos", ""))
             Dim Erro = Assert.Throws(Of AggregateException)(Function() PEDIR("nada", "")).InnerException
             Assert.Contains("Rota não encontrada", New StreamReader(CType(Erro, WebException).Response.GetResponseStream).ReadToEnd())
 
-            Dim Inicio = JObject.Parse(PEDIR("inicializarvenda", DadosInicializarVenda.CRIAR_JSON_PARA_INICIALIZAR_VENDA("", "0", "admin", "FR")))
-            Assert.Equal("Sucesso", Inicio("Resposta").ToString)
-            Dim CodigoVenda = Inicio("Codigo").ToString
-            Dim Item = JObject.Parse(PEDIR("adicionaritemdevenda", "{""TipoItem"":""P"",""CodigoVenda"":""" & CodigoVenda & """,""CodigoProduto"":""P1"",""NomeProduto"":""Arroz"",""Quantidade"":""2""}"))
-            Assert.Equal("Sucesso", Item("Resposta").ToString)
-            Assert.Equal("2.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
-            Assert.Equal("8", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
-            Assert.Equal("8.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+            Balcao.rodapeConexao.Text = "API"
+            Balcao.rodapeUsername.Text = "admin"
+            Balcao.rodapeCodigoCliente.Text = "0"
+            CType(Balcao.GetType().GetProperty("rodapeCodigoTipoDocumento", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Balcao), ToolStripItem).Text = "FR"
+            Balcao.Show()
+            Dim Clientes = CType(Balcao.Controls.Find("comboClientes", True)(0), ComboBox)
+            Dim Formas = CType(Balcao.Controls.Find("comboFormaPagamento", True)(0), ComboBox)
+            Dim Produtos = CType(Balcao.Controls.Find("tabelaPRODUTOS", True)(0), DataGridView)
+            Dim Cesto = CType(Balcao.Controls.Find("tabelaPRODUTOSDOCEXTO", True)(0), DataGridView)
+            ESPERAR(Function() Clientes.Items.Count > 0 AndAlso Formas.Items.Count > 0 AndAlso Produtos.Rows.Count > 0 AndAlso Balcao.rodapeCodigoVenda.Text <> "Vazio")
+            Assert.Equal({"Consumidor Final"}, Clientes.Items.Cast(Of String))
+            Assert.Equal({"Numerário"}, Formas.Items.Cast(Of String))
+            Assert.Equal("Arroz", Produtos.Rows(0).Cells(2).Value)
+            Dim CodigoVenda = Balcao.rodapeCodigoVenda.Text
+            Assert.Equal("admin", Base001.CONSULTAR("SELECT Username FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
 
-            Dim Factura = PEDIR("finalizarvenda", ConcluirVendaAPI.CRIAR_JSON_PARA_INICIALIZAR_VENDA(CodigoVenda, "Numerário", "FR", "AOA", 2280, "0", Now.Date.ToString("yyyy-MM-dd")))
+            ' The counter's "Adicionar" with Arroz selected: one unit taken from stock into the sale.
+            Produtos.Rows(0).Selected = True
+            Ecras.CLICAR(Balcao, "Button1")
+            ESPERAR(Function() Cesto.Rows.Count > 0)
+            Assert.Equal("Arroz", Cesto.Rows(0).Cells(2).Value)
+            Assert.Equal("1.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.Equal("9", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
+            Assert.Equal("9.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+
+            Dim Factura = PEDIR("finalizarvenda", ConcluirVendaAPI.CRIAR_JSON_PARA_INICIALIZAR_VENDA(CodigoVenda, "Numerário", "FR", "AOA", 1140, "0", Now.Date.ToString("yyyy-MM-dd")))
             ' The sale is confirmed under its signed SAF-T document, with its tax table, and the client's movement is kept.
             Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
             Assert.Equal("FR FR7026S44427N/1", Documento)
             Assert.Contains(Documento, Factura)
-            Assert.Contains("""IncidenciaIva"":""2000"",""ValorIva"":""280""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
-            Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '2280.00'"))
-            Assert.Equal("2280.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
+            Assert.Contains("""IncidenciaIva"":""1000"",""ValorIva"":""140""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '1140.00'"))
+            Assert.Equal("1140.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
         Finally
             ' The screen's "Parar" button stops the server; closing the screen leaves it running.
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
+            Balcao.Close()
             Monitor.Close()
         End Try
     End Sub

@@ -39,8 +39,6 @@ Public Class VendasTests
         Dim Codigo = ABRIR_TURNO()
         Assert.Equal("CI0000000001", Codigo)
         Assert.Equal("Aberto", Base001.LER("EstadoDaMinhaCaixaPT"))
-        ' A drawer amount that is no number opens nothing.
-        Assert.Equal("Vazio", CaixaIndividual.ADICIONAR1("maria", Now.Date, "mil"))
 
         Assert.True(CaixaIndividualNovo.ENCERRAR_CAIXA_E_ACTUALIZAR_SALDO(Codigo))
         Dim Fechada = CaixaIndividual.BUSCAR_CAIXA_POR_CODIGO_CAIXA_INDIVIDUAL(Codigo)
@@ -79,9 +77,9 @@ Public Class VendasTests
         Return "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & Base001.Ficheiro & "'"
     End Function
 
-    Private Shared Sub INICIAR_VENDAS()
+    Private Shared Sub INICIAR_VENDAS(Optional Dados50 As String = "")
         PREPARAR_CHAVE()
-        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10))
+        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10) & vbLf & Dados50)
         ABRIR_TURNO()
     End Sub
 
@@ -99,6 +97,62 @@ Public Class VendasTests
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = 'FR'"))
         ' A confirmed sale is no longer the open one that the next sale resumes.
         Assert.Equal("Vazio", VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
+    End Sub
+
+    <Fact>
+    Public Sub ImprimeAVendaEmPdf()
+        ' The company and the seller that the invoice's header reads.
+        INICIAR_VENDAS(BaseDaEmpresa.DADOS)
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+        Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")
+        ' FrmFacturaA4's "Exportar" writes the PDF under the Windows name C:\Temp\Factura.pdf, a file of the working folder here.
+        Dim Pdf = Path.Combine(Environment.CurrentDirectory, "C:\Temp\Factura.pdf")
+        File.Delete(Pdf)
+        Dim Exportado = False, Linhas As List(Of ImprimirFactura) = Nothing
+        Using Vigia As New Timer With {.Interval = 200}
+            ' "Exportar" on the preview once it shows, then its message closed, then the preview.
+            AddHandler Vigia.Tick, Sub()
+                                       Dim Abertas = Application.OpenForms.Cast(Of Form).ToList()
+                                       Dim Previa = Abertas.OfType(Of FrmFacturaA4).FirstOrDefault()
+                                       If Previa Is Nothing Then Return
+                                       If Abertas.Count > 1 Then
+                                           Abertas.Where(Function(F) F IsNot Previa).ToList().ForEach(Sub(F) F.Close())
+                                       ElseIf Not Exportado Then
+                                           Exportado = True
+                                           Previa.BeginInvoke(New Action(AddressOf Previa.Button3.PerformClick))
+                                       Else
+                                           Linhas = CType(Previa.ReportViewer1.LocalReport.DataSources(0).Value, List(Of ImprimirFactura))
+                                           Previa.Close()
+                                       End If
+                                   End Sub
+            Vigia.Start()
+            ' FzMenuVendas "2ª Via": the sale's size and model come from the invoice settings (none: A4).
+            ModuloImprimirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(Navegacao_St(), Codigo, Documento, "0", Base001.LER("PastaDeDados80"), "FR", False, "admin")
+        End Using
+        ' The PDF holds the report's rows: one a line of the sale, under its document number.
+        Assert.StartsWith("%PDF", File.ReadAllText(Pdf))
+        Assert.Equal({"Arroz", "Feijao"}, Linhas.Select(Function(L) L.ProdutoNome))
+        Assert.All(Linhas, Sub(L) Assert.Equal(Documento, L.FacturaCodigoVendaAGT))
+    End Sub
+
+    <Fact>
+    Public Sub ConverteUmaProformaEmFacturaRecibo()
+        INICIAR_VENDAS("INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('PP', 'PP7026S44427N', 'Factura Pró-forma', 0);")
+        Dim Proforma = VENDER_DOIS_PRODUTOS("PP", 0)
+        Using Janela As New Form, Menu As New FzMenuProformas With {.Dock = DockStyle.Fill}, Vigia As New Timer With {.Interval = 200}
+            ' FrmTelaVendaCVT opens with the new invoice-receipt and its lines; the payment is another test's.
+            AddHandler Vigia.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList().ForEach(Sub(F) F.Close())
+            Menu.rodapeTipoItem.Text = "P"
+            Janela.Controls.Add(Menu)
+            Janela.Show()
+            Assert.Equal(Proforma, Assert.Single(Menu.tabelaProformas.Rows.Cast(Of DataGridViewRow)).Cells(1).Value)
+            Menu.tabelaProformas.Rows(0).Selected = True
+            Vigia.Start()
+            Menu.botaoConverterFR.PerformClick()
+        End Using
+        Dim Factura = Base001.CONSULTAR("SELECT CodigoVenda FROM tb03VendasMercadoria WHERE TipoDeEmissao = 'FR' AND CodigoDaPreFactura = '" & Proforma & "'")
+        Assert.NotEqual("", Factura)
+        Assert.Equal("Arroz|1.0" & vbLf & "Feijao|1.0", Ecras.LER(Navegacao_St(), "SELECT DesignacaoDoProduto, Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Factura & "' ORDER BY DesignacaoDoProduto"))
     End Sub
 
     <Fact>

@@ -4,7 +4,7 @@ Imports Xunit
 Imports JalviZa
 Imports Newtonsoft.Json.Linq
 
-' Issue 13: the mail and the vendor's API as the program reaches them, through its settings pointed
+' 001: the mail and the vendor's API as the program reaches them, through its settings pointed
 ' at the stand-ins on 127.0.0.1 (stubs/SmtpSink, stubs/VendorApi; bash stubs/services.sh start).
 <Collection("Ecras")>
 Public Class ServidoresTests
