@@ -117,6 +117,13 @@ Partial Public Class F00Empresa1
         VALIDAR_CAMPOS()
     End Sub
 
+    ''' <summary>
+    ''' The detailed address is not typed: it is the city, street and door number, as a client's is.
+    ''' </summary>
+    Private Sub ENDERECO_ALTERADO(sender As Object, e As EventArgs) Handles comboCidade.TextChanged, textoNomeDaRua.TextChanged, textoNumeroDaPorta.TextChanged
+        textoEnderecoDetalhado.Text = ClienteDaqui.CRIAR_ENDERECO_COMPLETO(comboCidade.Text, textoNomeDaRua.Text, textoNumeroDaPorta.Text)
+    End Sub
+
     Private Sub CAMPOS_ALTERADOS(sender As Object, e As EventArgs) Handles textoCodigoDaMoeda.SelectedIndexChanged, textoIdentificacaoEstabelecimento.SelectedIndexChanged,
             textoSistemaContabilistico.SelectedIndexChanged, textoEmail.TextChanged, textoFacebook.TextChanged, textoSite.TextChanged,
             textoTelefone1.TextChanged, textoTelefone2.TextChanged, textoTelefoneN.TextChanged
