@@ -29,6 +29,7 @@ Partial Class FrmLOGIN
         Me.textoSenha = New System.Windows.Forms.TextBox()
         Me.botaoEntrar = New System.Windows.Forms.Button()
         Me.botaoSair = New System.Windows.Forms.Button()
+        Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.rodapeCaminhoWimdows = New System.Windows.Forms.ToolStripStatusLabel()
@@ -103,6 +104,15 @@ Partial Class FrmLOGIN
         Me.botaoSair.Text = "Sair"
         Me.botaoSair.UseVisualStyleBackColor = True
         '
+        'LinkLabel1
+        '
+        Me.LinkLabel1.AutoSize = True
+        Me.LinkLabel1.Location = New System.Drawing.Point(30, 238)
+        Me.LinkLabel1.Name = "LinkLabel1"
+        Me.LinkLabel1.TabIndex = 8
+        Me.LinkLabel1.TabStop = True
+        Me.LinkLabel1.Text = "Esqueci minha senha"
+        '
         'StatusStrip1
         '
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.rodapeCaminhoWimdows})
@@ -129,6 +139,7 @@ Partial Class FrmLOGIN
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(384, 277)
+        Me.Controls.Add(Me.LinkLabel1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.botaoSair)
         Me.Controls.Add(Me.botaoEntrar)
@@ -156,6 +167,7 @@ Partial Class FrmLOGIN
     Friend WithEvents textoSenha As TextBox
     Friend WithEvents botaoEntrar As Button
     Friend WithEvents botaoSair As Button
+    Friend WithEvents LinkLabel1 As LinkLabel
     Friend WithEvents StatusStrip1 As StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
     Public WithEvents rodapeCaminhoWimdows As ToolStripStatusLabel

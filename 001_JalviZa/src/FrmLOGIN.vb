@@ -44,6 +44,13 @@ Public Class FrmLOGIN
         Me.Close()
     End Sub
 
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Dim cs As New FrmRecSenhaPre
+        ShowInTaskbar = False
+        Me.Hide()
+        cs.ShowDialog()
+    End Sub
+
     ''' <summary>
     ''' The company chooser stays hidden behind this form, so closing it ends the program.
     ''' </summary>
