@@ -125,6 +125,8 @@ Public Class Instalacao
         If Not File.Exists(dbDestino) Then
             If dbOrigem <> "" Then File.Copy(dbOrigem, dbDestino, False) Else Return False
         End If
+        ' The company's first user: the default administrator, when it has none.
+        Torvalor.JalviZa.Utilizador.ADICIONAR_USUARIO_PADRAO1(Torvalor.JalviZa.MultiEmpresa.BUSCAR_STRING_DE_CONEXAO_da_empresa_x(pastaNome))
 
         Dim logoDestino = pastaFotos & "\Empresa\100foto.png"
         Dim logoOrigem = PROCURAR_FICHEIRO(pastaTemp, "100foto.png")
