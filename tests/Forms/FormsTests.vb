@@ -157,6 +157,11 @@ Public Class FormsTests
         Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
         JalviZa.My.MySettings.Default.ServidorAngogestao = "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("VENDOR_API_PORTA"), "8382")
         JalviZa.Caminhos.DEFINIR_SERVIDOR_ANGOGESTAO()
+        ' The licence server is the local MariaDB of stubs/services.sh; Inicializacao reads the settings again.
+        JalviZa.My.MySettings.Default.ServidorMySqlLicencas = "127.0.0.1"
+        JalviZa.My.MySettings.Default.UtilizadorMySqlLicencas = "root"
+        JalviZa.My.MySettings.Default.SenhaMySqlLicencas = ""
+        JalviZa.Inicializacao.InicializaConexaoMySQL1(False)
         JalviZa.Navegacao.DEFINIR_CAMINHO_DO_SERVIDOR("System32")
         JalviZa.Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
         Dim conexao = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO()

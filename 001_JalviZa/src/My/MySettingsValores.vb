@@ -1,12 +1,14 @@
 Namespace My
 
     ' The addresses of the servers this program talks to. Each setting can be changed in
-    ' JalviZa.exe.config (userSettings) so that it points at this machine.
+    ' JalviZa.exe.config (applicationSettings, which Mono reads; it ignores userSettings there) so
+    ' that it points at this machine.
     Partial Friend NotInheritable Class MySettings
 
-        ' The licence database (MySQL/MariaDB) read by Conector and ConectorAccess.
-        <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>
+        ' The licence database (MySQL/MariaDB) read by Conector and ConectorAccess; the defaults are
+        ' Inicializacao's remote server.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("203.0.113.10")>
         Public Property ServidorMySqlLicencas() As String
             Get
                 Return CType(Me("ServidorMySqlLicencas"), String)
@@ -16,7 +18,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("bd_principal")>
         Public Property BancoMySqlLicencas() As String
             Get
@@ -27,8 +29,8 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("root")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("utilizador_remoto")>
         Public Property UtilizadorMySqlLicencas() As String
             Get
                 Return CType(Me("UtilizadorMySqlLicencas"), String)
@@ -38,8 +40,8 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("<SENHA_DO_BANCO>")>
         Public Property SenhaMySqlLicencas() As String
             Get
                 Return CType(Me("SenhaMySqlLicencas"), String)
@@ -50,7 +52,7 @@ Namespace My
         End Property
 
         ' The vendor's server (Caminhos); the default is the host the code names in Navegacao.
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("http://localhost/4_Jalnevan")>
         Public Property ServidorAngogestao() As String
             Get
@@ -62,7 +64,7 @@ Namespace My
         End Property
 
         ' The mail server and port; the defaults are Navegacao's ServidorDeEmails/PortaServidorEmail.
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("smtp.hostinger.com")>
         Public Property ServidorDeEmails() As String
             Get
@@ -73,7 +75,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("465")>
         Public Property PortaServidorEmail() As String
             Get
