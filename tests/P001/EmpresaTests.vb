@@ -3,7 +3,8 @@ Imports Xunit
 Imports JalviZa
 
 ' Issue 14: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
-' refused.
+' refused. Issue 19: its first save marks the company configured and gives the documents the year's
+' series.
 <Collection("Ecras")>
 Public Class EmpresaTests
 
@@ -25,7 +26,6 @@ Public Class EmpresaTests
         Formulario.textoNumeroDaPorta.Text = "10"
         Formulario.textoNomeDaRua.Text = "Rua Direita"
         Formulario.textoCodigoPostal.Text = "0000"
-        Formulario.textoEnderecoDetalhado.Text = "Rua Direita 10"
         Formulario.textoEmail.Text = "loja@nova.ao"
         Formulario.textoTelefone1.Text = "923111111"
         Formulario.comboRegime.Text = "Regime Geral"
@@ -34,6 +34,7 @@ Public Class EmpresaTests
 
     Private Shared Function GRAVAR_COM_NIF(Nif50 As String) As String
         Dim StringDeConexao = BaseDaEmpresa.ABRIR_EMPRESA()
+        Ecras.LER(StringDeConexao, "INSERT INTO tbConfVariveisBoleanas (Grupo, Nome, Valor) VALUES ('GERAL', 'GERAL_EmpresaJaFoiConfigurada', 0); INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, Excluido) VALUES ('FT', 0)")
         Using Formulario As New F00Empresa1, Vigia As New Timer With {.Interval = 300}
             ' A message the form shows is closed, so that its modal loop returns.
             AddHandler Vigia.Tick, Sub()
@@ -46,16 +47,18 @@ Public Class EmpresaTests
             PREENCHER(Formulario, Nif50)
             Formulario.botaoGravar.PerformClick()
         End Using
-        Return New Parametros(StringDeConexao).Designacao
+        Return StringDeConexao
     End Function
 
     <Fact>
     Public Sub GravarGuardaAEmpresa()
-        Assert.Equal("Loja Nova Comercial", GRAVAR_COM_NIF("5417000000"))
+        Dim St = GRAVAR_COM_NIF("5417000000")
+        Assert.Equal("Loja Nova Comercial", New Parametros(St).Designacao)
+        Assert.Equal("1|" & Now.Year, Ecras.LER(St, "SELECT P.Valor, T.CodigoSerieAplicacao FROM tbConfVariveisBoleanas P, tb100TiposDocAGT T"))
     End Sub
 
     <Fact>
     Public Sub NifErradoERecusado()
-        Assert.Equal("Loja Teste", GRAVAR_COM_NIF("12AB"))
+        Assert.Equal("Loja Teste", New Parametros(GRAVAR_COM_NIF("12AB")).Designacao)
     End Sub
 End Class
