@@ -9,7 +9,8 @@ Imports Newtonsoft.Json.Linq
 <Collection("Ecras")>
 Public Class ServidoresTests
 
-    ' "Esqueci minha senha": FrmRecuperacaoSenha mails the user a new password and stores it.
+    ' "Esqueci minha senha" on the login (FrmLOGIN): FrmRecSenhaPre takes the user, FrmRecuperacaoSenha
+    ' mails him a new password and stores it.
     <Fact>
     Public Sub RecuperacaoDeSenhaEnviaPorCorreioANovaSenhaGravada()
         Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
@@ -18,14 +19,29 @@ Public Class ServidoresTests
         JalviZa.My.MySettings.Default.PortaServidorEmail = "2525"
         Dim Pasta = If(Environment.GetEnvironmentVariable("SMTP_PASTA"), "/tmp/jalviza-servicos/correio")
         Dim Antes = Now.AddSeconds(-1)
-        ' The screen ends the program once the mail is sent; this form, opened first, refuses that.
-        Using Guarda As New Form With {.ShowInTaskbar = False}, Ecra As New FrmRecuperacaoSenha
+        ' The screens end the program once the mail is sent; this form, opened first, refuses that.
+        Using Guarda As New Form With {.ShowInTaskbar = False}, Login As New FrmLOGIN, Vigia As New Timer With {.Interval = 200}
             AddHandler Guarda.FormClosing, Sub(s, e) e.Cancel = (e.CloseReason = CloseReason.ApplicationExitCall)
+            ' Each dialog is filled in as it opens.
+            AddHandler Vigia.Tick, Sub()
+                                       Vigia.Stop()
+                                       Dim Recuperacao = Application.OpenForms.OfType(Of FrmRecuperacaoSenha).FirstOrDefault()
+                                       Dim Pre = Application.OpenForms.OfType(Of FrmRecSenhaPre).FirstOrDefault()
+                                       If Recuperacao IsNot Nothing Then
+                                           CLICAR(Recuperacao, "BunifuThinButton21")
+                                           Recuperacao.Close()
+                                       ElseIf Pre IsNot Nothing Then
+                                           Pre.textoUsername.Text = "admin"
+                                           Vigia.Start()
+                                           Pre.BeginInvoke(New MethodInvoker(AddressOf Pre.botaoContinuar.PerformClick))
+                                       Else
+                                           Vigia.Start()
+                                       End If
+                                   End Sub
             Guarda.Show()
-            Ecra.rodapeUsername.Text = "admin"
-            Ecra.Show()
-            CLICAR(Ecra, "BunifuThinButton21")
-            Ecra.Close()
+            Login.Show()
+            Vigia.Start()
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Login.LinkLabel1, {New LinkLabelLinkClickedEventArgs(Login.LinkLabel1.Links(0))})
             Guarda.Close()
         End Using
 
