@@ -25,8 +25,8 @@ Public Class ServidoresTests
             ' Each dialog is filled in as it opens.
             AddHandler Vigia.Tick, Sub()
                                        Vigia.Stop()
-                                       Dim Recuperacao = Application.OpenForms.OfType(Of FrmRecuperacaoSenha).FirstOrDefault()
-                                       Dim Pre = Application.OpenForms.OfType(Of FrmRecSenhaPre).FirstOrDefault()
+                                       Dim Recuperacao = Application.OpenForms.OfType(Of FrmRecuperacaoSenha).FirstOrDefault(Function(f) f.Visible)
+                                       Dim Pre = Application.OpenForms.OfType(Of FrmRecSenhaPre).FirstOrDefault(Function(f) f.Visible)
                                        If Recuperacao IsNot Nothing Then
                                            CLICAR(Recuperacao, "BunifuThinButton21")
                                            Recuperacao.Close()
