@@ -138,9 +138,23 @@ Public Class FrmEnviaDocumentoNaFE
         LISTAR_TODAS_VENDAS()
     End Sub
 
+    ''' <summary>
+    ''' The row's ACÇÃO button (cell 5) does what cell 8 asks: ENVIAR or REENVIAR sends the row's
+    ''' document, CONSULTAR asks the portal for the state of its request (cell 3).
+    ''' </summary>
     Private Sub tabelaClientes_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles tabelaClientes.CellContentClick
-
-
+        If e.ColumnIndex <> 5 Or e.RowIndex < 0 Then Exit Sub
+        Dim Linha As DataGridViewRow = tabelaClientes.Rows(e.RowIndex)
+        If Linha.Cells(8).Value = "CONSULTAR" Then
+            Dim Estado As New FrmMonoEnvioCompleto
+            Estado.rodapeCodigovendaSIGE.Text = Linha.Cells(1).Value
+            Estado.rodapeCodigovendaAGT.Text = Linha.Cells(2).Value
+            Estado.rodapeCodigoRequisicao.Text = Linha.Cells(3).Value
+            Estado.ShowDialog()
+        Else
+            ENVIAR_UM(Linha.Cells(1).Value, Linha.Cells(2).Value, Linha.Cells(8).Value = "REENVIAR")
+        End If
+        LISTAR_TODAS_VENDAS()
     End Sub
 
     Private Sub selectorMostrarEnviado_CheckedChanged(sender As Object, e As EventArgs) Handles selectorMostrarEnviado.CheckedChanged
@@ -151,15 +165,17 @@ Public Class FrmEnviaDocumentoNaFE
     ''' single "Enviar" does, and keeps each reply against its sale.
     ''' </summary>
     Private Sub IR_PARA_ENVIAR_TODOS_ATE_20()
-        Dim Chaveprivada80 As String = MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE
-        Dim Chaveprivada80DoCliente As String = MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE
         For Each Venda In VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Where(Function(V) V.AccaoNecessaaria = "ENVIAR").Take(20)
-            Dim listadasVendas As New List(Of String) From {Venda.CodigoVendaAGT}
-            Dim StringJson As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa, listadasVendas, Chaveprivada80, Chaveprivada80DoCliente, False, Navegacao.EstamosEmModoDiagnostico)
-            Dim StringfromResposeEnvio As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(StringJson, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
-            VendasAGT.ACTUALIZAR_REQUISICAO_COM_JSON28(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, StringfromResposeEnvio, False)
+            ENVIAR_UM(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, False)
         Next
         LISTAR_TODAS_VENDAS()
+    End Sub
+    Private Sub ENVIAR_UM(IdVenda50 As String, IdVendaAGT50 As String, EhReenvio50 As Boolean)
+        Dim listadasVendas As New List(Of String) From {IdVendaAGT50}
+        Dim StringJson As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa, listadasVendas,
+            MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE, EhReenvio50, Navegacao.EstamosEmModoDiagnostico)
+        Dim StringfromResposeEnvio As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(StringJson, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
+        VendasAGT.ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50, IdVendaAGT50, StringfromResposeEnvio, EhReenvio50)
     End Sub
     Private Sub botaorecarregar_Click(sender As Object, e As EventArgs) Handles botaorecarregar.Click
         LISTAR_TODAS_VENDAS()

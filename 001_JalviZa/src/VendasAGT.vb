@@ -81,8 +81,9 @@ Public Class VendasAGT
 
     ''' <summary>
     ''' Numbers and signs the sale in its type's series with the software's SAF-T key (the one the
-    ''' credit note signs with). The document goes to the portal later, from FzMenuVendasGestaoFE,
-    ''' with the PEM keys, so it leaves here not submitted.
+    ''' credit note signs with). When the company is in e-invoicing, the document then goes to the
+    ''' portal as FzMenuVendasGestaoFE's send does, signed with the PEM keys, and the reply's request
+    ''' comes back; otherwise it leaves here not submitted.
     ''' </summary>
     Public Shared Function ADICIONAR_VENDA(Venda50 As ConcluirVenda, TotalBruto50 As Double, DescontoComercial50 As Double, DescontoTotal50 As Double,
                                            Imposto50 As Double, Cliente50 As ClienteResumoParaVendaDaqui, TipoDeEmissao50 As String, CAE50 As String,
@@ -93,6 +94,16 @@ Public Class VendasAGT
         Dim Resposta As New VendaRespostaAGT
         Resposta.CodigoVendaAGT = Assinatura.Codigo_do_documentoAgt
         Resposta.QuatroDigitos = Assinatura.Quatro_caracteres
+        If Navegacao.EstamosNaFE Then
+            ' The document is built from the sale's row, which gets its code, total and payments here.
+            BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET CodigoDoDocumentoNoSaft = ?, GlobalValorLiquidoComImposto = ?, FormasDePagamento = ? WHERE CodigoVenda = ?",
+                                 Resposta.CodigoVendaAGT, TotalBruto50 - DescontoComercial50 + Imposto50, Venda50.FormaDepagamentoXML, Venda50.CodigoVendaSIGE)
+            Dim Ficheiro As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa,
+                New List(Of String) From {Resposta.CodigoVendaAGT}, ChavePrivadaDoProgramador50, ChavePrivadaDoCliente50, False, Navegacao.EstamosEmModoDiagnostico)
+            Dim RespostaJSON As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(Ficheiro, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
+            Resposta.CodigoRequisicao = ACTUALIZAR_REQUISICAO_COM_JSON28(Venda50.CodigoVendaSIGE, Resposta.CodigoVendaAGT, RespostaJSON, False)
+            Resposta.FoiSubmetidoNaFe = CStr(Resposta.CodigoRequisicao <> "Vazio")
+        End If
         Return Resposta
     End Function
 
@@ -136,8 +147,8 @@ Public Class VendasAGT
     End Function
 
     ''' <summary>
-    ''' Stores the portal's reply to registarFactura. Returns the requestID when the portal gave
-    ''' one, otherwise the reason it refused the document.
+    ''' Stores the portal's reply to registarFactura, a refusal's reasons in AgtDescricaoMotivoEstado.
+    ''' Returns the requestID when the portal gave one, otherwise "Vazio".
     ''' </summary>
     Public Shared Function ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50 As String, IdVendaAGT50 As String, RespostaJSON50 As String, FacturacaoRetroactiva50 As Boolean) As String
         Dim Requisicao As String = "Vazio"
@@ -157,7 +168,7 @@ Public Class VendasAGT
         Dim Submetido As Boolean = UCase(Requisicao) <> "VAZIO"
         Dim Sql As String = "UPDATE tb03VendasMercadoria SET AgtFoiSubmetidoNaFE = ?, AgtCodigoRequisicaoNaFE = ?, AgtEstadoJalnevanNaFE = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoVenda = ?"
         BaseDaCaixa.EXECUTAR(Sql, CStr(Submetido), Requisicao, If(Submetido, "Submetido", "Rejeitado"), If(Erros = "", "Vazio", Erros), IdVenda50)
-        Return If(Submetido, Requisicao, If(Erros = "", "Vazio", Erros))
+        Return Requisicao
     End Function
 
     Public Shared Function ACTUALIZAR_ESTADO_VINDO_DA_AGT(IdVendaAGT50 As String, EstadoAgt50 As String) As Boolean
@@ -194,13 +205,9 @@ Public Class VendasAGT
     ''' looks for it.
     ''' </summary>
     Public Shared Function CRIAR_CODIGO_QR(IdVendaSige50 As String, IdVendaAGT50 As String, IdTipo50 As String) As Boolean
-        Try
-            FacturacaoElectronica.CodigoQR.GERAR_QR_FACTURA_AGT(Navegacao.NifDaEmpresa, IdVendaAGT50, Navegacao.CaminhoCompletoLogoAGT80,
-                                                               Navegacao.PastaDeDados80 & "/Fotos/Facturas", "AAM" & IdTipo50 & IdVendaSige50)
-            Return True
-        Catch ex As Exception
-            Return False
-        End Try
+        FacturacaoElectronica.CodigoQR.GERAR_QR_FACTURA_AGT(Navegacao.NifDaEmpresa, IdVendaAGT50, Navegacao.CaminhoCompletoLogoAGT80,
+                                                           Navegacao.PastaDeDados80 & "/Fotos/Facturas", "AAM" & IdTipo50 & IdVendaSige50)
+        Return True
     End Function
 
 End Class
@@ -271,7 +278,7 @@ Public Class cLIENTErESUMOsELECCAODaqui
 
     Public Shared Function BUSCAR_UM_CLIENTE_POR_CODIGO(CodigoCliente50 As String) As cLIENTErESUMOsELECCAODaqui
         Dim Lista As List(Of cLIENTErESUMOsELECCAODaqui) = LER(" WHERE CodigoCliente = ?", CodigoCliente50)
-        Return If(Lista.Count > 0, Lista(0), New cLIENTErESUMOsELECCAODaqui With {.CodigoCliente = CodigoCliente50, .NomeCliente = "Consumidor Final", .TipoDeContabilidadeLetra = "N"})
+        Return If(Lista.Count > 0, Lista(0), New cLIENTErESUMOsELECCAODaqui)
     End Function
 
     ''' <summary>
@@ -296,9 +303,9 @@ Public Class cLIENTErESUMOsELECCAODaqui
             Cliente.NIF = Leitor(2).ToString
             Cliente.Telefone = Leitor(3).ToString
             Cliente.CodigoPais = Leitor(4).ToString
-            Cliente.SaldoContacorrente = If(IsDBNull(Leitor(5)), 0, CDbl(Leitor(5)))
-            Cliente.LimiteDeCredito = If(IsDBNull(Leitor(6)), 0, CDbl(Leitor(6)))
-            Cliente.TipoDeContabilidadeLetra = If(IsDBNull(Leitor(7)), "N", Leitor(7).ToString)
+            Cliente.SaldoContacorrente = CDbl(Leitor(5))
+            Cliente.LimiteDeCredito = CDbl(Leitor(6))
+            Cliente.TipoDeContabilidadeLetra = Leitor(7).ToString
             Cliente.TemRetencao = Cliente.TipoDeContabilidadeLetra = "O"
             Lista.Add(Cliente)
         End While

@@ -3,7 +3,8 @@
 ' authentication: consultarNIF/v5/obter (from contribuintes.txt), fe/v1/solicitarSerie,
 ' fe/v1/listarSeries, fe/v1/registarFactura and fe/v1/obterEstado. It checks each request's fields
 ' and the form of its RS256 compact JWS signatures (not the keys), keeps in memory the series it
-' grants and the documents it receives, and answers their state.
+' grants (codes such as FT202601N) and the documents it receives, and answers their state: V, or E
+' (rejected) with the errors found.
 ' Use: mono AgtFE.exe [port]   (or the AGT_FE_PORTA environment variable; default 8381).
 ' AGT_FE_UTILIZADOR and AGT_FE_SENHA, when set, are the only credentials accepted.
 Imports System.IO
@@ -102,7 +103,7 @@ Module Programa
         Dim Ano = CStr(Pedido("seriesYear"))
         Dim Tipo = CStr(Pedido("documentType"))
         Dim Ordem = Series.Where(Function(s) CStr(s("nif")) = Nif AndAlso CStr(s("seriesYear")) = Ano AndAlso CStr(s("documentType")) = Tipo).Count() + 1
-        Dim Serie As New JObject(New JProperty("id", CStr(Series.Count + 1)), New JProperty("seriesCode", Tipo & Ano & Ordem.ToString("00")),
+        Dim Serie As New JObject(New JProperty("id", CStr(Series.Count + 1)), New JProperty("seriesCode", Tipo & Ano & Ordem.ToString("00") & "N"),
                                  New JProperty("seriesYear", Ano), New JProperty("seriesStatus", "A"), New JProperty("documentType", Tipo),
                                  New JProperty("establishmentNumber", CStr(Pedido("establishmentNumber"))),
                                  New JProperty("seriesCreationDate", Now.ToString("yyyy-MM-dd")), New JProperty("firstDocumentCreated", ""),
@@ -156,7 +157,7 @@ Module Programa
             For Each E As JObject In ErrosDoc
                 E("documentNo") = Numero
             Next
-            Estados.Add(New JObject(New JProperty("documentNo", Numero), New JProperty("documentStatus", If(ErrosDoc.Count = 0, "V", "I")),
+            Estados.Add(New JObject(New JProperty("documentNo", Numero), New JProperty("documentStatus", If(ErrosDoc.Count = 0, "V", "E")),
                                     New JProperty("errorList", ErrosDoc), New JProperty("document", Documento)))
         Next
         Dim IdPedido = Guid.NewGuid().ToString()

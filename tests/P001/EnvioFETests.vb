@@ -17,16 +17,52 @@ Public Class EnvioFETests
     End Function
 
     ''' <summary>
-    ''' A sale not yet sent (V01) and one the portal validated (V02), with the keys and the portal settings.
+    ''' The producer's and the company's private keys, as the program keeps them.
     ''' </summary>
-    Private Shared Sub PREPARAR()
-        Dim Chaves = "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf &
-                     "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf
-        Base001.INICIAR(Base001.CLIENTES & vbLf & Chaves & VENDA("V01", "FT 2026A/1", "False", "") & VENDA("V02", "FT 2026A/2", "True", "V"))
+    Friend Shared Function CHAVES() As String
+        Return "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf &
+               "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf
+    End Function
+
+    ''' <summary>
+    ''' The company's NIF and the portal's settings in the session, the portal being the stand-in.
+    ''' </summary>
+    Friend Shared Sub LIGAR_AO_PORTAL()
         Base001.DEFINIR("NifDaEmpresa", "5000000001")
         Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
         Base001.DEFINIR("cyvatix", New FacturacaoElectronica.Chave(True, True))
         Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' A sale not yet sent (V01), one the portal validated (V02) and one it rejected (V03), with the
+    ''' keys and the portal settings.
+    ''' </summary>
+    Private Shared Sub PREPARAR()
+        Base001.INICIAR(Base001.CLIENTES & vbLf & CHAVES() & VENDA("V01", "FT 2026A/1", "False", "") & VENDA("V02", "FT 2026A/2", "True", "V") & VENDA("V03", "FT 2026A/3", "True", "E"))
+        LIGAR_AO_PORTAL()
+    End Sub
+
+    ''' <summary>
+    ''' Accao50 on FzMenuVendasGestaoFE in a window; each dialog it opens is closed once shown.
+    ''' </summary>
+    Private Shared Sub NA_GESTAO(Accao50 As Action(Of FzMenuVendasGestaoFE))
+        Dim Tela As New FzMenuVendasGestaoFE, Janela As New Form
+        Janela.Controls.Add(Tela)
+        Using Vigia As New Timer With {.Interval = 300}
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList()
+                                           Outra.Close()
+                                       Next
+                                   End Sub
+            Try
+                Janela.Show()
+                Vigia.Start()
+                Accao50(Tela)
+            Finally
+                Janela.Close()
+            End Try
+        End Using
     End Sub
 
     <Fact>
@@ -46,31 +82,50 @@ Public Class EnvioFETests
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
     End Sub
 
+    ' FrmEnviaDocumentoNaFE's own button on a row ("Reenviar" for the rejected sale) sends that sale alone.
+    <Fact>
+    Public Sub OBotaoDaLinhaReenviaASuaVenda()
+        PREPARAR()
+        Dim Tela As New FrmEnviaDocumentoNaFE
+        Try
+            Tela.Show()
+            Dim Linha = Tela.tabelaClientes.Rows.Cast(Of DataGridViewRow).Single(Function(L) CStr(L.Cells(1).Value) = "V03")
+            Assert.Equal("Reenviar", Linha.Cells(5).Value)
+            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.tabelaClientes, {New DataGridViewCellEventArgs(5, Linha.Index)})
+        Finally
+            Tela.Close()
+        End Try
+
+        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
+        Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+    End Sub
+
     ' FzMenuVendasGestaoFE "Enviar todos documentos pendentes": each one goes alone, and the state the
     ' portal gives for its request (FrmMonoEnvioCompleto, closed once shown) lands on the sale.
     <Fact>
     Public Sub GestaoEnviaTodosOsPendentes()
         PREPARAR()
-        Dim Tela As New FzMenuVendasGestaoFE, Janela As New Form
-        Janela.Controls.Add(Tela)
-        Using Vigia As New Timer With {.Interval = 300}
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList()
-                                           Outra.Close()
-                                       Next
-                                   End Sub
-            Try
-                Janela.Show()
-                Vigia.Start()
-                Tela.EnviarTodosDocumentosPendentesToolStripMenuItem.PerformClick()
-            Finally
-                Janela.Close()
-            End Try
-        End Using
+        NA_GESTAO(Sub(Tela) Tela.EnviarTodosDocumentosPendentesToolStripMenuItem.PerformClick())
 
         Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
-        ' The portal's verdict on it (here: its series was never granted) is kept on the sale.
-        Assert.Matches("^I.*E08", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE || replace(AgtDescricaoMotivoEstado, char(10), char(32)) FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+        ' The portal's verdict on it (rejected: its series was never granted) is kept on the sale.
+        Assert.Matches("^E.*E08", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE || replace(AgtDescricaoMotivoEstado, char(10), char(32)) FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+    End Sub
+
+    ' FzMenuVendasGestaoFE "Corrigir Documento" on the sale the portal rejected: the sale takes its
+    ' client's data again (CorrecaoFe.RecriarTUDO) and goes to the portal anew, under a new request.
+    <Fact>
+    Public Sub GestaoCorrigeEReenviaUmRejeitado()
+        PREPARAR()
+        NA_GESTAO(Sub(Tela)
+                      Tela.tabelaVendas.Rows.Cast(Of DataGridViewRow).Single(Function(L) CStr(L.Cells(1).Value) = "V03").Selected = True
+                      Tela.CorrigirDocumentoToolStripMenuItem.PerformClick()
+                  End Sub)
+
+        Assert.Equal("999999999", Base001.CONSULTAR("SELECT NifDoCliente FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
+        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
+        ' The resend's verdict is read back and kept (the series is still not granted).
+        Assert.Equal("E", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
     End Sub
 End Class

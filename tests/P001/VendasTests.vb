@@ -79,9 +79,9 @@ Public Class VendasTests
         Return "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & Base001.Ficheiro & "'"
     End Function
 
-    Private Shared Sub INICIAR_VENDAS()
+    Private Shared Sub INICIAR_VENDAS(Optional Mais50 As String = "")
         PREPARAR_CHAVE()
-        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10))
+        Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10) & vbLf & Mais50)
         ABRIR_TURNO()
     End Sub
 
@@ -99,6 +99,22 @@ Public Class VendasTests
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = 'FR'"))
         ' A confirmed sale is no longer the open one that the next sale resumes.
         Assert.Equal("Vazio", VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
+    End Sub
+
+    ' A sale confirmed while the company is in e-invoicing (AderiuNaFE) goes at once to the portal
+    ' (stubs/AgtFE), signed with the keys the program keeps, and keeps the request it answers with.
+    <Fact>
+    Public Sub UmaVendaNaFEESubmetidaAoConfirmar()
+        INICIAR_VENDAS(EnvioFETests.CHAVES())
+        EnvioFETests.LIGAR_AO_PORTAL()
+        Base001.DEFINIR("EstamosNaFE", True)
+        Try
+            Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+            Assert.Equal("1", Base001.CONSULTAR("SELECT AgtFoiSubmetidoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+            Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Finally
+            Base001.DEFINIR("EstamosNaFE", False)
+        End Try
     End Sub
 
     <Fact>
