@@ -205,9 +205,13 @@ Public Class VendasAGT
     ''' looks for it.
     ''' </summary>
     Public Shared Function CRIAR_CODIGO_QR(IdVendaSige50 As String, IdVendaAGT50 As String, IdTipo50 As String) As Boolean
-        FacturacaoElectronica.CodigoQR.GERAR_QR_FACTURA_AGT(Navegacao.NifDaEmpresa, IdVendaAGT50, Navegacao.CaminhoCompletoLogoAGT80,
-                                                           Navegacao.PastaDeDados80 & "/Fotos/Facturas", "AAM" & IdTipo50 & IdVendaSige50)
-        Return True
+        Try
+            FacturacaoElectronica.CodigoQR.GERAR_QR_FACTURA_AGT(Navegacao.NifDaEmpresa, IdVendaAGT50, Navegacao.CaminhoCompletoLogoAGT80,
+                                                               Navegacao.PastaDeDados80 & "/Fotos/Facturas", "AAM" & IdTipo50 & IdVendaSige50)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
 
 End Class
