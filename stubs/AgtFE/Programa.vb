@@ -3,8 +3,8 @@
 ' authentication: consultarNIF/v5/obter (from contribuintes.txt), fe/v1/solicitarSerie,
 ' fe/v1/listarSeries, fe/v1/registarFactura and fe/v1/obterEstado. It checks each request's fields
 ' and the form of its RS256 compact JWS signatures (not the keys), keeps in memory the series it
-' grants (codes such as FT202601N) and the documents it receives, and answers their state: V, or E
-' (rejected) with the errors found.
+' grants (type, year, order and the N or C asked for, as FT202601N) and the documents it receives,
+' and answers their state: V, or E (rejected) with the errors found.
 ' Use: mono AgtFE.exe [port]   (or the AGT_FE_PORTA environment variable; default 8381).
 ' AGT_FE_UTILIZADOR and AGT_FE_SENHA, when set, are the only credentials accepted.
 Imports System.IO
@@ -97,13 +97,14 @@ Module Programa
         OBRIGATORIO(Pedido, Erros, "seriesYear", "^\d{4}$")
         OBRIGATORIO(Pedido, Erros, "documentType", "^[A-Z]{2}$")
         OBRIGATORIO(Pedido, Erros, "establishmentNumber", ".")
+        OBRIGATORIO(Pedido, Erros, "seriesContingencyIndicator", "^[NC]$")
         VERIFICAR_JWS(Pedido, Erros, "jwsSignature", "taxRegistrationNumber", "seriesYear", "documentType")
         If Erros.Count > 0 Then Return New JObject(New JProperty("resultCode", 0), New JProperty("errorList", Erros))
         Dim Nif = CStr(Pedido("taxRegistrationNumber"))
         Dim Ano = CStr(Pedido("seriesYear"))
         Dim Tipo = CStr(Pedido("documentType"))
         Dim Ordem = Series.Where(Function(s) CStr(s("nif")) = Nif AndAlso CStr(s("seriesYear")) = Ano AndAlso CStr(s("documentType")) = Tipo).Count() + 1
-        Dim Serie As New JObject(New JProperty("id", CStr(Series.Count + 1)), New JProperty("seriesCode", Tipo & Ano & Ordem.ToString("00") & "N"),
+        Dim Serie As New JObject(New JProperty("id", CStr(Series.Count + 1)), New JProperty("seriesCode", Tipo & Ano & Ordem.ToString("00") & CStr(Pedido("seriesContingencyIndicator"))),
                                  New JProperty("seriesYear", Ano), New JProperty("seriesStatus", "A"), New JProperty("documentType", Tipo),
                                  New JProperty("establishmentNumber", CStr(Pedido("establishmentNumber"))),
                                  New JProperty("seriesCreationDate", Now.ToString("yyyy-MM-dd")), New JProperty("firstDocumentCreated", ""),
