@@ -99,6 +99,22 @@ Public Class VendasTests
         Assert.Equal("Vazio", VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
     End Sub
 
+    ' A sale confirmed while the company is in e-invoicing (AderiuNaFE) goes at once to the portal
+    ' (stubs/AgtFE), signed with the keys the program keeps, and keeps the request it answers with.
+    <Fact>
+    Public Sub UmaVendaNaFEESubmetidaAoConfirmar()
+        INICIAR_VENDAS(EnvioFETests.CHAVES())
+        EnvioFETests.LIGAR_AO_PORTAL()
+        Base001.DEFINIR("EstamosNaFE", True)
+        Try
+            Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+            Assert.Equal("1", Base001.CONSULTAR("SELECT AgtFoiSubmetidoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+            Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Finally
+            Base001.DEFINIR("EstamosNaFE", False)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ImprimeAVendaEmPdf()
         ' The company and the seller that the invoice's header reads.
