@@ -235,7 +235,6 @@ Partial Class FrmMenuFacturacaoVD
         Me.ToolStripButton6.Size = New System.Drawing.Size(153, 60)
         Me.ToolStripButton6.Text = "ESTATÍSTICA"
         Me.ToolStripButton6.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
-        Me.ToolStripButton6.Visible = False
         '
         'ToolStripSeparator3
         '

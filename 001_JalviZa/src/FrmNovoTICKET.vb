@@ -69,14 +69,16 @@ Public Class Ticket
         ' below.
         Dim NomeDoTickeit As String = "TICKET" & "-" & Nif50 & "-" & DataDoZip & ".zip"
 
+        ' Joined with "/" as Navegacao builds the path it opens, so the copy finds it under Mono too,
+        ' and Tiket is the folder that APAGAR_PASTA_TIKET deletes.
         '1. Caminho do Arquivo Fonte (Origem)
-        Dim pastaOrigem As String = PastaDoBanco & "\" & "jalnevan.accdb"
+        Dim pastaOrigem As String = PastaDoBanco & "/" & "jalnevan.accdb"
 
         '2. Caminho da Pasta de Destino Local "TIKET"
-        Dim pastaLocalDeDestino As String = PastaDoBanco & "\" & "Tiket"
+        Dim pastaLocalDeDestino As String = PastaDoBanco & "/" & "Tiket"
 
         '3. Caminho da Pasta de do Mês de Destino Local "TIKET"
-        Dim pastaLocalDeDestino2ndn As String = pastaLocalDeDestino & "\" & Nif50 & "2026"
+        Dim pastaLocalDeDestino2ndn As String = pastaLocalDeDestino & "/" & Nif50 & "2026"
 
         '4. Cria a pasta "TIKET" se ela não existir
         If Not Directory.Exists(pastaLocalDeDestino) Then

@@ -252,6 +252,19 @@ Public Class FrmPainelCONTROLO
 
     End Sub
 
+    Private Sub IR_PARA_ESTATISTICA()
+
+        panelSalaCentral.Controls.Clear()
+        Dim painel As New FzClientesPorProvincia
+        painel.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(painel)
+
+    End Sub
+
+    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
+        IR_PARA_ESTATISTICA()
+    End Sub
+
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
 
         IR_PARA_LISTAR_VENDAS_PRE_FE()

@@ -162,6 +162,8 @@ Teste:
             nnn50.ValorPagoCaixaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoCaixa, False, "AOA", 4)
             nnn50.ValorPagoBancoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoBanco, False, "AOA", 4)
             nnn50.ValorPagoPrazoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorPagoPrazo, False, "AOA", 4)
+            ' The sale's net value as 001 DetalheVendaResumo27 sums it: gross less commercial discount, plus IVA.
+            nnn50.ValorLiquidoDaVenda = nnn50.ValoreVendaComImposto - nnn50.DescontoComercial
             nnn50.ValorLiquidoDaVendaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(nnn50.ValorLiquidoDaVenda, False, "AOA", 4)
             nnn50.DataHoraVenda = nnn50.DataRegisto
             nnn50.NomeTipoDocumento = nnn50.CodigoTipoDocumento

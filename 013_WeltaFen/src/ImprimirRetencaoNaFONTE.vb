@@ -101,14 +101,13 @@ Public Class ImprimirRetencaoNaFONTE
 
             Dto.NumeroOrdem = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Indice, 3)
             ' The reader is read by position, so these indexes must follow the order of the fields
-            ' in Campos. A Null in any of these columns cannot be converted to Double, String or
-            ' Date and stops the whole list.
+            ' in Campos. The withholding names stay Null on the program's own sales: they read as "".
             Dim GlobalVenda As Double = Extrato(0)
             Dto.ValorLiquidoDavenda = Extrato(1)
             Dto.ValorRetencao = Extrato(2)
             Dim GlobalLiquidoPorPagar As Double = Extrato(3)
-            Dto.NomeRetencao = Extrato(4)
-            Dto.NomeRetencaoAGT = Extrato(5)
+            Dto.NomeRetencao = Extrato(4).ToString
+            Dto.NomeRetencaoAGT = Extrato(5).ToString
             Dim CodigoNaFE As String = Extrato(6)
             Dto.NomeCliente = Extrato(7)
             DataEmissao = Extrato(8)
@@ -124,11 +123,6 @@ Public Class ImprimirRetencaoNaFONTE
             Dto.ValorLiquidoDavendaTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.ValorLiquidoDavenda, False, "AOA", 4)
             Dto.ValorRetencaoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.ValorRetencao, False, "AOA", 4)
             Dto.ValorPagoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.ValorPago, False, "AOA", 4)
-
-            Dto.GlobalValorLiquido = 7777
-            Dto.GlobalValorLiquidoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.GlobalValorLiquido, False, "AOA", 4)
-            Dto.GlobalValorRetencao = 7777
-            Dto.GlobalValorRetencaoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.GlobalValorRetencao, False, "AOA", 4)
 
             Dto.DataRegisto = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataEmissao)
             Dto.DataHoraVenda = Dto.DataRegisto
@@ -152,6 +146,14 @@ Public Class ImprimirRetencaoNaFONTE
         Loop
 
         Ligacao.Close()
+
+        ' The period's totals, the same on every row.
+        For Each Dto In Lista
+            Dto.GlobalValorLiquido = Lista.Sum(Function(L) L.ValorLiquidoDavenda)
+            Dto.GlobalValorLiquidoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.GlobalValorLiquido, False, "AOA", 4)
+            Dto.GlobalValorRetencao = Lista.Sum(Function(L) L.ValorRetencao)
+            Dto.GlobalValorRetencaoTexto = COLOCAR_NO_FORMATO_CLIENTE(Dto.GlobalValorRetencao, False, "AOA", 4)
+        Next
 
         Return Lista
 

@@ -148,6 +148,8 @@ Public Class ImprimirVendasDoCAIXA
             Leitura.ValorPagoCaixaTexto = COLOCAR_NO_FORMATO_CLIENTE(Leitura.ValorPagoCaixa, False, "AOA", 4)
             Leitura.ValorPagoBancoTexto = COLOCAR_NO_FORMATO_CLIENTE(Leitura.ValorPagoBanco, False, "AOA", 4)
             Leitura.ValorPagoPrazoTexto = COLOCAR_NO_FORMATO_CLIENTE(Leitura.ValorPagoPrazo, False, "AOA", 4)
+            ' The sale's net value as 001 DetalheVendaResumo27 sums it: gross less commercial discount, plus IVA.
+            Leitura.ValorLiquidoDaVenda = Leitura.ValoreVendaComImposto - Leitura.DescontoComercial
             Leitura.ValorLiquidoDaVendaTexto = COLOCAR_NO_FORMATO_CLIENTE(Leitura.ValorLiquidoDaVenda, False, "AOA", 4)
 
             Leitura.DataHoraVenda = Leitura.DataRegisto
