@@ -13,3 +13,24 @@ Public Class EstatisticaTests
         Assert.Equal(2, JalviZa.EstatisticaClientes.LISTAR(Date.Today, Date.Today, 2).Count)
     End Sub
 End Class
+
+' 001 FrmPainelCONTROLO: its ESTATÍSTICA shows the clients by province (FzClientesPorProvincia) in the
+' panel's centre, as the menus show their other screens.
+<Collection("Ecras")>
+Public Class EstatisticaDoPainelTests
+    <Fact>
+    Public Sub EstatisticaAbreNoPainel()
+        Dim conexao = INICIAR("")
+        Executar(conexao, "INSERT INTO tb01Clientes (CodigoCliente, CodigoProvincia) VALUES ('C1', 'LDA'), ('C2', 'LDA'), ('C3', 'BGO')")
+        DEFINIR("cyvatix", New FacturacaoElectronica.Chave(False, False))
+        Using Painel As New JalviZa.FrmPainelCONTROLO
+            Painel.Show()
+            Painel.ToolStripButton6.PerformClick()
+            Dim Estatistica = Painel.panelSalaCentral.Controls.OfType(Of JalviZa.FzClientesPorProvincia).Single()
+            Estatistica.Button1.PerformClick()
+            Dim Pontos = Estatistica.graficoDeClientes.Series("Resultados").Points
+            Assert.Equal({"BGO 1", "LDA 2"}, Pontos.Select(Function(p) p.AxisLabel & " " & p.YValue).OrderBy(Function(p) p))
+            Painel.Close()
+        End Using
+    End Sub
+End Class

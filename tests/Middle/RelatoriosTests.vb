@@ -1,7 +1,10 @@
+Imports Microsoft.Reporting.WinForms
 Imports Xunit
 
 ' 013: the sales-by-cashier and withholding reports list the sales of a period, newest first,
-' with the company's header.
+' with the company's header; 007: the sales menus' list of one document type. The screens share
+' the one thread of Windows Forms with the other tests that show screens.
+<Collection("Ecras")>
 Public Class RelatoriosTests
     Private Const Empresa As String =
         "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES ('Loja Teste', '5000000000', 'Luanda', 'Gerente', 'Rua 1', 'loja@teste.ao', '', '923000000', '', 'Luanda', '', '');" & vbLf &
@@ -26,6 +29,7 @@ Public Class RelatoriosTests
         Dim Todas = WeltaFen.ImprimirVendasDoCAIXA.CRIAR_LISTA(St, "admin", New Date(2026, 3, 1), New Date(2026, 3, 31), "logo.png", "Todos")
         Assert.Equal({"V2", "V1"}, Todas.Select(Function(L) L.CodigoVenda))
         Assert.Equal(2280.0, Todas(0).ValoreVendaComImposto)
+        Assert.Equal(2280.0, Todas(0).ValorLiquidoDaVenda)
         Assert.Equal("LOJA TESTE", Todas(0).NomeEmpresa)
         Assert.Equal("Administrador", Todas(0).NomeOperador)
 
@@ -43,5 +47,50 @@ Public Class RelatoriosTests
         Assert.Equal(325.0, Lista(0).ValorRetencao)
         Assert.Equal(5375.0, Lista(0).ValorPago)
         Assert.Equal("001", Lista(0).NumeroOrdem)
+    End Sub
+
+    ''' <summary>The rows that the report screen hands its viewer.</summary>
+    Private Shared Function LINHAS(Of T)(Ecra As Form) As List(Of T)
+        Return CType(CType(Ecra.Controls.Find("ReportViewer1", True)(0), ReportViewer).LocalReport.DataSources(0).Value, List(Of T))
+    End Function
+
+    <Fact>
+    Public Sub ListagemDosMenusPorTipoDeDocumento()
+        Dim Hoje = Now.ToString("yyyy-MM-dd")
+        Base001.INICIAR(Empresa & Venda("V1", Hoje, "admin", 1000, 140, 0) & Venda("P1", Hoje, "admin", 2000, 280, 0).Replace("'FR'", "'PP'"))
+        Dim Lista As List(Of Torvalor.RenletecRelatorios.ImprimirVendasDoCAIXA) = Nothing
+        ' The sales menus' "Listagem de Pró-formas": the list opens as a dialog, read and closed here.
+        Using Vigia As New Timer With {.Interval = 100}
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Ecra In Application.OpenForms.OfType(Of Torvalor.RenletecRelatorios.FrmAdocVendasDoCAIXA).ToList()
+                                           Lista = LINHAS(Of Torvalor.RenletecRelatorios.ImprimirVendasDoCAIXA)(Ecra)
+                                           Ecra.Close()
+                                       Next
+                                   End Sub
+            Vigia.Start()
+            JalviZa.ModuloRelatorioVendas.PREVISUALIZAR_LISTA("admin", "PP")
+        End Using
+        Assert.Equal({"P1"}, Lista.Select(Function(L) L.CodigoVenda))
+        Assert.Equal("LISTAGEM DE PRÓ-FORMAS/ORÇAMENTOS", Lista(0).TituloRelatorio)
+        Assert.Equal(2280.0, Lista(0).ValorLiquidoDaVenda)
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioDeRetencaoNaFonte()
+        ' The program's own sales leave the withholding names empty.
+        Dim Hoje = Now.ToString("yyyy-MM-dd")
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS((Empresa & Venda("V1", Hoje, "admin", 1000, 140, 0) & Venda("V2", Hoje, "admin", 30000, 4200, 1950)).Replace("'Serviços', 'IRT'", "NULL, NULL"))
+        ' As the control panel's RELATÓRIO › "Retenção na Fonte" opens it.
+        Using Ecra As New WeltaFen.FrmAdocRetencaoNaFONTE
+            Ecra.rodapeConexao.Text = St
+            Ecra.rodapeUsername.Text = "admin"
+            Ecra.rodapeCaminhoLogo.Text = "logo.png"
+            Ecra.Show()
+            Dim Lista = LINHAS(Of WeltaFen.ImprimirRetencaoNaFONTE)(Ecra)
+            Ecra.Close()
+            Assert.Equal(2, Lista.Count)
+            Assert.All(Lista, Sub(L) Assert.Equal(35340.0, L.GlobalValorLiquido))
+            Assert.All(Lista, Sub(L) Assert.Equal(1950.0, L.GlobalValorRetencao))
+        End Using
     End Sub
 End Class
