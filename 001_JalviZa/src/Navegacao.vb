@@ -212,7 +212,7 @@ Module Navegacao
         EstamosEmContingenciaVoluntaria = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO, "EstamosEmContingencia")
 
         'Actividade Economica
-        Dim EstaPreferencia As String = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO, "EMPRESA_CAE")
+        Dim EstaPreferencia As String = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING11(BUSCAR_STRING_DE_CONEXAO, "EMPRESA_CAE")
         CodigoActividadeEconomicaAGT = EstaPreferencia
         ' Falls back to CAE 47420 when the preference is "Vazio" in any letter case or empty. In
         ' Visual Basic a Nothing string also compares equal to "".
