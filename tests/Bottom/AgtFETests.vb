@@ -20,7 +20,7 @@ Public Class AgtFETests
 
         Dim Documento = "FT " & Serie.CodigoSerie & "/1"
         Dim St = CRIAR_BASE_DE_DADOS(
-            "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Endereco, Contribuinte, CodigoPais, CodigoProvincia, CodigoMunicipio) VALUES ('C01', 'Cliente Um', 'Rua 1', '5417000001', 'AO', 'LDA', 'LDA01');" & vbLf &
+            "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Endereco, Contribuinte, CodigoPais, CodigoProvincia, CodigoMunicipio) VALUES ('C01', 'Cliente Um', 'Rua 1', '5417000001', 'AO', 'LDA', '01');" & vbLf &
             "INSERT INTO tb03VendasMercadoria (CodigoVenda, CodigoDoDocumentoNoSaft, TipoDeEmissao, DataRegistoDiario, CodigoCliente, EstadoDoDocumento, GlobalValorLiquidoComImposto, FormasDePagamento) VALUES ('V01', '" & Documento & "', 'FT', '2026-03-04 10:00:00', 'C01', 'N', 1140, '<FormasdePagamento><Forma><Codigo>NU</Codigo><Nome>Numerário</Nome><Valor>1140</Valor></Forma></FormasdePagamento>');" & vbLf &
             "INSERT INTO tb03DetalheVendaMercadorias (CodigoVenda, CodigoProduto, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, TaxaDoDesconto, TaxaRetencao, ValorUnitarioRetencao, NomeRetencao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) " &
             "VALUES ('V01', 'P01', 1000, 1, 1000, 140, 14, 'Caderno', 0, 'UN', '', '', 0, 'NOR', 'IVA', 'IVA', 0, 0, 0, '', 'NS', '');")

@@ -6,7 +6,8 @@ Public Class DadosDaEmpresaTests
     <Fact>
     Public Sub CabecalhoEUtilizadorDosRelatorios()
         Dim St = CRIAR_BASE_DE_DADOS(
-            "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES ('EMPRESA EXEMPLO', '5000000001', 'Luanda', 'Gerente', 'Rua 1', 'geral@exemplo.example', '', '900000000', '', 'Luanda', '', '');" & vbLf &
+            "UPDATE tb00ParametrosEmpresa SET Designacao = 'EMPRESA EXEMPLO', Contribuinte = '5000000001', Sede = 'Luanda', Gerente = 'Gerente', Endereco = 'Rua 1', Email = 'geral@exemplo.example', " &
+            "Site = '', Telefone1 = '900000000', Telefone2 = '', Provincia = 'Luanda', NumeroINSS = '', EnderecoDoFacebook = '';" & vbLf &
             "INSERT INTO Tb00Utilizadores (NomeDeUsuario, NomeCompleto, Genero, EmailDoUsuario, TelefoneDoUsuario) VALUES ('ana', 'Ana Exemplo', 'F', '', '');")
 
         Dim Empresa As New Torvalor.ACCESS.DadosDaEmpresa(St, "ana")

@@ -55,7 +55,7 @@ Public Class BaseDeDadosTests
     <Fact>
     Public Sub VendasDoPeriodo()
         Dim conexao = CRIAR_BASE_DE_DADOS("")
-        Executar(conexao, "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
+        Executar(conexao, "UPDATE tb00ParametrosEmpresa SET Designacao = ?, Contribuinte = ?, Sede = ?, Gerente = ?, Endereco = ?, Email = ?, Site = ?, Telefone1 = ?, Telefone2 = ?, Provincia = ?, NumeroINSS = ?, EnderecoDoFacebook = ?",
                  "Loja", "5417000123", "Luanda", "Gerente", "Rua 1", "loja@example.com", "", "923000000", "", "Luanda", "", "")
         Executar(conexao, "INSERT INTO Tb00Utilizadores (NomeDeUsuario, NomeCompleto, Genero, EmailDoUsuario, TelefoneDoUsuario) VALUES (?, ?, ?, ?, ?)", "admin", "Administrador", "M", "", "")
         For Each venda In {({"Antes", "2024-02-29 00:00:00"}), ({"Primeiro dia", "2024-03-01 00:00:00"}), ({"Ultimo dia", "2024-03-31 00:00:00"}), ({"Depois", "2024-04-01 00:00:00"})}

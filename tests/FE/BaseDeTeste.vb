@@ -8,14 +8,17 @@ Imports Org.BouncyCastle.Security
 ' and RSA key pairs in PEM.
 Public Module BaseDeTeste
     ''' <summary>
-    ''' Runs the schema (jalnevan's unless another is named) and then Dados50 through sqlite3 and
-    ''' returns the OleDb connection string.
+    ''' Runs the schema (jalnevan's, with the rows a company ships with, unless another is named) and
+    ''' then Dados50 through sqlite3 and returns the OleDb connection string.
     ''' </summary>
     Public Function CRIAR_BASE_DE_DADOS(Dados50 As String, Optional Esquema50 As String = "jalnevan.sql") As String
         Dim Pasta = Path.Combine(Path.GetTempPath, Path.GetRandomFileName)
         Directory.CreateDirectory(Pasta)
         Dim Ficheiro = Path.Combine(Pasta, Path.ChangeExtension(Esquema50, "accdb"))
-        Dim Esquema = File.ReadAllText(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), Esquema50))
+        Dim Fontes = Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location)
+        Dim Esquema = File.ReadAllText(Path.Combine(Fontes, Esquema50))
+        ' A company's database holds what the build and the new-company package ship beside the schema.
+        If Esquema50 = "jalnevan.sql" Then Esquema &= vbLf & File.ReadAllText(Path.Combine(Fontes, "jalnevan-modelo.sql"))
         Dim Processo = Process.Start(New ProcessStartInfo("sqlite3", """" & Ficheiro & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
         Processo.StandardInput.Write(Esquema & vbLf & Dados50)
         Processo.StandardInput.Close()

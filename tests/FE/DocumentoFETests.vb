@@ -4,7 +4,7 @@ Imports Xunit
 ' 002: the submission file (registarFactura) that a sale gives, with its RS256 signatures.
 Public Class DocumentoFETests
     Private Const Venda As String =
-        "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Endereco, Contribuinte, CodigoPais, CodigoProvincia, CodigoMunicipio) VALUES ('C01', 'Cliente Um', 'Rua 1', '5417000001', 'AO', 'LDA', 'LDA01');" & vbLf &
+        "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Endereco, Contribuinte, CodigoPais, CodigoProvincia, CodigoMunicipio) VALUES ('C01', 'Cliente Um', 'Rua 1', '5417000001', 'AO', 'LDA', '01');" & vbLf &
         "INSERT INTO tb03VendasMercadoria (CodigoVenda, CodigoDoDocumentoNoSaft, TipoDeEmissao, DataRegistoDiario, CodigoCliente, EstadoDoDocumento, GlobalValorLiquidoComImposto, FormasDePagamento) VALUES ('V01', 'FT 2026A/1', 'FT', '2026-03-04 10:00:00', 'C01', 'N', 2052, '<FormasdePagamento><Forma><Codigo>NU</Codigo><Nome>Numerário</Nome><Valor>2052</Valor></Forma></FormasdePagamento>');" & vbLf &
         "INSERT INTO tb03DetalheVendaMercadorias (CodigoVenda, CodigoProduto, PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo, DescontoComercial, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, TaxaDoDesconto, TaxaRetencao, ValorUnitarioRetencao, NomeRetencao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) " &
         "VALUES ('V01', 'P01', 1000, 2, 1800, 252, 14, 'Caderno', 0, 'UN', '', '', 100, 'NOR', 'IVA', 'IVA', 0, 0, 0, '', 'NS', '');"

@@ -45,24 +45,15 @@ Public Class FormsTests
         {"FrmUniversalFacturaA4", {"rodapeCodigoVendaJalnevan", "V000001", "rodapeCodigoVendaAGT", "FT FT202601/1", "rodapeCodigoTipoDocumento", "FT", "rodapeModelo", "A4-01"}},
         {"FrmNCView2023", {"rodapeActividade", "GERAL", "rodapeCodigoFactura", "NC1"}},
         {"FrmFacturaA4", Impressao}, {"FrmFacturaAG", Impressao}, {"FrmNotasA4", Impressao}, {"FrmFacturaA4_TESTES", Impressao}}
-    ' The sales module's row as the program's installer leaves it with no licence (Serial 'Demo'), its demo time long run out.
-    Private Const Registos = "INSERT INTO tb00Registos (CodigoDoModulo, NomeDoModulo, Serial, DataInstalacao, DataRegisto, DataUltimaActualizacao, NomeDoComputador, " &
-        "EstadoDeActividade, NsabiVersion, LastKeyTime, ParceiroKey) VALUES ('VD', 'Vendas', 'Demo', '2025-01-05 08:00:00', '2025-01-05 08:00:00', '2025-01-05 08:00:00', 'PC', 0, '0', '0', 'Nenhuma');" &
-        "INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero) VALUES ('DCO', 'Director Comercial', 'Director', 'Dr.', 'Rui Lopes', 'M');" &
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Expira, Excluido) VALUES ('0', 'Geral', '', 0, 0);" &
-        "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', 'Vazio'), ('ClientePrivFE', 'Vazio');" &
-        "INSERT INTO tb03VendasMercadoria (CodigoVenda, AgtEstadoAgtNaFE, AgtDescricaoMotivoEstado) VALUES ('V2', 'R', 'customerTaxID: é obrigatório');" &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'Geral', '', 1);" &
+    ' The rows that the screens read beyond those a company ships with (jalnevan-modelo.sql: the modules'
+    ' rows, the signer, the categories GERAL, the unit, the taxes, the currencies...).
+    Private Const Registos = "INSERT INTO tb03VendasMercadoria (CodigoVenda, AgtEstadoAgtNaFE, AgtDescricaoMotivoEstado) VALUES ('V2', 'R', 'customerTaxID: é obrigatório');" &
         "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('MC1', '0', 'Cereais', '', 0, 1);" &
-        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Numeracao, Quantidade) VALUES ('UN', 'Unidade', '', 'Un', 1, 1);" &
-        "INSERT INTO tb100Impostos (CodigoCategoriaImposto, CodigoImposto, PaisDoImposto, CodigoImpostoAGT, DescricaoDoImposto, DataDeFimDeVigencia, TaxaDoImposto, EhEstatico, MontanteDoImposto, Estado) " &
-        "VALUES ('IVA', 'NOR', 'AO', 'NOR', 'IVA 14%', '2099-12-31 00:00:00', 14, 0, 0, 'A');" &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Activo) VALUES ('IVA', 'M00', 'Regime geral', 'Regime geral', '', 1);" &
         "INSERT INTO tb03Produtos (CodigoMicroCategoriaProduto, CodigoProduto, Designacao, CodigoUnidadeProduto, QuantidadeGrossista, StockMinimo, StockMaximo, Comentario, " &
         "PrecoDeVenda, LimitePreventivo, CodigoDeBarras, MetodoCusteio, CriterioDoPreco, CodigoCriterioDoPreco, TaxaDeLucro, CaracterizacaoAduaneira, NumeroOnu, " &
         "PrecoFixoDeCompra, DataRegisto, DescontoDePromocao, DescontoDePromocaoUnidade, CodigoDoImposto, CodigoDoImpostoAGT, CodigoMotivo, TaxaDoImposto, DesignacaoDoMotivo, " &
         "TempoDeGarantia, NomeDoImposto, CodigoCategoriaImpostoAGT, CodigoProdutoExterno, EstoqueActual, NomeDaCategoria, NomeDaUnidade, ApelidoDaUnidade, DataExpiracao, " &
-        "CodigoModulo, CodigoTipoRetencao, TaxaRetencaoNaFonte, NomeRetencaoNaFonte, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) VALUES ('MC1', 'P1', 'Arroz', 'UN', 1, 1, 100, " &
+        "CodigoModulo, CodigoTipoRetencao, TaxaRetencaoNaFonte, NomeRetencaoNaFonte, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) VALUES ('MC1', 'P1', 'Arroz', '0', 1, 1, 100, " &
         "'', 1000, 5, '', 'FIFO', 'Fixo', 'Fixo', 25, '', 0, 500, '2026-01-05 08:00:00', 0, '%', 'NOR', 'NOR', 'M00', 14, 'Regime geral', 0, 'IVA 14%', 'IVA', 'P1', 10, " &
         "'Cereais', 'Unidade', 'Un', '2027-01-05 00:00:00', 'VD', 'Padrao', 0, 'Sem retenção', '', '');" &
         "INSERT INTO tb03ProdutosDoInventario (CodigoInventario, CodigoProduto, CodigoItemInventario, NomeProduto, EstoqueAnterior, QuantidadeAlterada, " &
@@ -78,8 +69,7 @@ Public Class FormsTests
         "PercentagemDaTaxa, MontanteDoImposto, MotivoDeIsencao, CodigoMotivoIsencao, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, " &
         "NumeroDaPrestacao, CodigoDoKilapiDado, ValorPagoDestaVez) VALUES ('D1', 'R1', '', 'FT A/1', '2026-01-05 08:00:00', 'Arroz', 0, 100, '40', '0', " &
         "14, 'IVA', 'AO', 'NOR', 14, 0, '', '', '2026-01-05 08:00:00', 'V1', 'RC', 1, 'K1', 40);" & vbLf & Base001.CLIENTES & vbLf &
-        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, Designacao, Apelido, CodigoSerieAplicacao, CodigoSerieManual, Excluido) VALUES ('NC', 'Nota de Crédito', 'NC', 'NC7026S44427N', 'Vazio', 0);" &
-        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Comentario, Conta, EhPadrao, VamosUsar, TaxaDesconto, Numeracao) VALUES ('NU', 'Numerário', '', 'Caixa', 1, 1, 0, 1);" &
+        Base001.DOCUMENTOS &
         "INSERT INTO tb03VendasMercadoria (CodigoVenda, CodigoCliente, NomeCliente, PrazoEmDias, Username, ValorLiquidoEntregue, TaxaJuros, NumeroDePrestacoes, EstadoDoDocumento, " &
         "ValorAdiantado, TipoDeEmissao, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, NomeCompletoDoUtilizador, QuatroDigitosDoHash, DataEnvioDaMercadoria, FormasDePagamento, " &
         "DataDaEntrega, EnderecoDeCargaXML, EnderecoDeDescargaXML, MoradaDoCliente, CodigoMoeda, TaxaDeCambio, AcordosXML, CodigoActividadeEconomicaAGT, LocalDeEntregaDosprodutos, " &
@@ -111,7 +101,7 @@ Public Class FormsTests
         "INSERT INTO tb03DetalheContraVendaMercadorias (CodigoContraVenda, CodigoProduto, PrecoUnitario, Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto, " &
         "DescontoComercial, TempoDeGarantia, MotivoDaIsensao, CodigoMotivo, CodigoDoImposto, NomeDoImposto, CodigoCategoriaImposto, CodigoVendaOrigem, TaxaDoDesconto, ValorDesconto) " &
         "VALUES ('NC1', 'P1', 1000, 1, 140, 14, 'Arroz', 0, '0', 'Nenhum', '0', 'NOR', 'IVA 14%', 'IVA', 'FR1', 0, 0);" &
-        "INSERT INTO tb100Moedas (Activo, CodigoMoeda, NomeDaMoeda, Padrao, TaxaDeCambio) VALUES (1, 'USD', 'Dólar', 0, 900);"
+        "UPDATE tb100Moedas SET TaxaDeCambio = 900 WHERE CodigoMoeda = 'USD';"
 
     ' Screens that are only created, not shown, because their Load needs a licence (none may be made):
     ' FrmActivaLicenca, FrmRegistoMAIS and FrmRegistoDeLicenca decrypt in Load the licence that their caller hands them

@@ -8,10 +8,7 @@ Imports Xunit
 Public Class AderirFETests
     <Fact>
     Public Sub GravarGuardaAsChavesEAdere()
-        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(
-            "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', 'Vazio'), ('ClientePubFE', 'Vazio');" & vbLf &
-            "INSERT INTO tbConfVariveisBoleanas (Nome, Valor) VALUES ('AderiuNaFE', 0);" & vbLf &
-            "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao) VALUES ('FR', 'ANTIGA');")
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'ANTIGA' WHERE CodigoTipoDocumento = 'FR';")
         Dim Par = BaseDeTeste.NOVO_PAR_DE_CHAVES()
         Dim Privada = BaseDeTeste.EM_PEM(Par.Private)
         Dim Tela As New Torvalor.AGT.FrmAdrirFE

@@ -15,8 +15,6 @@ Public Class ClienteServidorTests
         "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Contribuinte, Telefone1, Endereco, TipoDeContabilidade, Excluido) VALUES ('C02', 'Bruno', '5417000002', '923000002', 'Rua 2', 'G', 0);" & vbLf &
         "INSERT INTO tb01Clientes (CodigoCliente, Designacao, Excluido) VALUES ('C03', 'Antigo', 1);" & vbLf &
         "INSERT INTO tb03Produtos (CodigoProduto, Designacao, EstoqueActual, EhServico, PrecoDeVenda, TaxaRetencaoNaFonte, TaxaDoImposto, Excluido) VALUES ('P01', 'Caderno', 10, 0, 500, 0, 14, 0);" & vbLf &
-        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Conta, Numeracao, VamosUsar) VALUES ('NU', 'Numerário', 'Caixa', 1, 1);" & vbLf &
-        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Conta, Numeracao, VamosUsar) VALUES ('CH', 'Cheque', 'Banco', 2, 0);" & vbLf &
         "INSERT INTO tb03VendasMercadoria (CodigoVenda, CodigoCliente, NomeCliente) VALUES ('V01', 'C01', 'Ana');" & vbLf &
         "INSERT INTO tb03DetalheVendaMercadorias (CodigoItemVenda, CodigoVenda, CodigoProduto, DesignacaoDoProduto, Quantidade, PrecoUnitario, Numeracao) VALUES ('I01', 'V01', 'P01', 'Caderno', 2, 500, 1);"
 
@@ -81,7 +79,7 @@ Public Class ClienteServidorTests
             Assert.Equal("admin", Inicio("Username").ToString)
             Assert.Equal("C01", Inicio("CodigoCliente").ToString)
             Assert.Equal("V01", Tela.rodapeCodigoVenda.Text)
-            Assert.Equal({"Ana", "Bruno"}, Clientes.Items.Cast(Of String))
+            Assert.Equal({"Ana", "Bruno", "Consumidor Final"}, Clientes.Items.Cast(Of String))
             Assert.Equal({"Numerário"}, Formas.Items.Cast(Of String))
             Assert.Equal("Caderno", Produtos.Rows(0).Cells(2).Value)
         Finally

@@ -4,9 +4,7 @@ Imports Xunit
 Public Class MoedaTests
     <Fact>
     Public Sub GravaUmaMoedaEListaTodas()
-        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(
-            "INSERT INTO tb100Moedas (CodigoMoeda, NomeDaMoeda, TaxaDeCambio, Activo, Padrao) VALUES ('AOA', 'Kwanza', 1, 1, 1);" & vbLf &
-            "INSERT INTO tb100Moedas (CodigoMoeda, NomeDaMoeda, TaxaDeCambio, Activo, Padrao) VALUES ('USD', 'Dolar', 900, 0, 0);")
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
         Dim Moedas As New ValteRix.Moeda(St)
 
         Assert.True(Moedas.ACTUALIZAR("USD", "Dólar americano", 912.5))

@@ -4,7 +4,8 @@ Imports Xunit
 ' with the company's header.
 Public Class RelatoriosTests
     Private Const Empresa As String =
-        "INSERT INTO tb00ParametrosEmpresa (Designacao, Contribuinte, Sede, Gerente, Endereco, Email, Site, Telefone1, Telefone2, Provincia, NumeroINSS, EnderecoDoFacebook) VALUES ('Loja Teste', '5000000000', 'Luanda', 'Gerente', 'Rua 1', 'loja@teste.ao', '', '923000000', '', 'Luanda', '', '');" & vbLf &
+        "UPDATE tb00ParametrosEmpresa SET Designacao = 'Loja Teste', Contribuinte = '5000000000', Sede = 'Luanda', Gerente = 'Gerente', Endereco = 'Rua 1', Email = 'loja@teste.ao', " &
+        "Site = '', Telefone1 = '923000000', Telefone2 = '', Provincia = 'Luanda', NumeroINSS = '', EnderecoDoFacebook = '';" & vbLf &
         "INSERT INTO Tb00Utilizadores (NomeDeUsuario, NomeCompleto, Genero, EmailDoUsuario, TelefoneDoUsuario) VALUES ('admin', 'Administrador', 'M', '', '');" & vbLf
 
     Private Shared Function Venda(Codigo As String, Data As String, Username As String, Valor As Double, Iva As Double, Retencao As Double) As String

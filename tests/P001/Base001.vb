@@ -60,33 +60,16 @@ Public Module Base001
         Return Double.Parse(CONSULTAR(Sql50), Globalization.CultureInfo.InvariantCulture)
     End Function
 
+    ' The territory that the first-run setup (FrmTeritorioPadrao) keeps; the final consumer, the
+    ' categories "0" and the municipalities ship with the company (jalnevan-modelo.sql).
     Public Const CLIENTES As String =
-        "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Excluido, Numeracao) VALUES ('0', 'Geral', 0, 1);" & vbLf &
-        "INSERT INTO tb01CategoriaFornecedores (CodigoCategoriaFornecedor, Designacao, Excluido, Numeracao) VALUES ('0', 'Geral', 0, 1);" & vbLf &
-        "INSERT INTO Tb00Paises (CodigoPais, CodigoISO, Designacao, Excluido, Numeracao) VALUES ('AO', 'AO', 'Angola', 0, 1);" & vbLf &
-        "INSERT INTO Tb00Provincias (CodigoPais, CodigoProvincia, Designacao, Excluido, Numeracao) VALUES ('AO', 'LDA', 'Luanda', 0, 1);" & vbLf &
-        "INSERT INTO Tb00Municipios (CodigoProvincia, CodigoMunicipio, Designacao, Excluido, Numeracao) VALUES ('LDA', 'LDA01', 'Luanda', 0, 1);" & vbLf &
-        "INSERT INTO tbConfVariaveisstring (Nome, Valor) VALUES ('NomePaisPadrao', 'Angola');" & vbLf &
-        "INSERT INTO tbConfVariaveisstring (Nome, Valor) VALUES ('NomeProvinciaPadrao', 'Luanda');" & vbLf &
-        "INSERT INTO tb01Clientes (Numeracao, CodigoCliente, Designacao, CodigoCategoriaCliente, Endereco, Telefone1, Telefone2, Email, Site, Contribuinte, Comentario, Excluido, " &
-        "CodigoDeContas, NomeCidade, CodigoPostal, NumeroDoFax, IdAutoFacturacao, EnderecoDeExpedicao, EnderecoDeFacturacao, CodigoProvincia, CodigoMunicipio, CodigoPais, " &
-        "NomeDaRua, NumeroDaPorta, NomeDeContactoNaEmpresa, LimiteDeCredito, CompanyName, EnderecoPadraoXML, NumeroComprasDeProduto, NumeroComprasDeServicos, VolumeDeCompras, " &
-        "DataDaPrimeiraCompra, DataDaUltimaCompra, SaldoContacorrente, CanalDeNotificacao, DataRegisto, GeneroDoCliente, TipoDeContabilidade, FoiValidadoAGT) " &
-        "VALUES (1, '0', 'Consumidor Final', '0', 'Luanda', '', '', '', '', '999999999', '', 0, '', 'Luanda', '', '', '', 'Luanda', 'Luanda', 'LDA', 'LDA01', 'AO', " &
-        "'', '', '', 0, 'Consumidor Final', '', 0, 0, 0, '2026-01-01', '2026-01-01', 0, 'Email', '2026-01-01', 'Empresa', 'N', 0);"
+        "UPDATE tbConfVariaveisstring SET Valor = 'Angola' WHERE Nome = 'NomePaisPadrao';" & vbLf &
+        "UPDATE tbConfVariaveisstring SET Valor = 'Luanda' WHERE Nome = 'NomeProvinciaPadrao';"
 
-    Public Const IMPOSTOS As String =
-        "INSERT INTO tb100CategoriaImpostos (CodigoCategoriaImposto, Designacao) VALUES ('NOR', 'Normal');" & vbLf &
-        "INSERT INTO tb100Impostos (CodigoImposto, CodigoImpostoAGT, CodigoCategoriaImposto, PaisDoImposto, DescricaoDoImposto, DataDeFimDeVigencia, TaxaDoImposto, EhEstatico, MontanteDoImposto, Estado, Excluido) " &
-        "VALUES ('IVA14', 'IVA', 'NOR', 'AO', 'IVA 14%', '2099-12-31', 14, 0, 0, 'Activo', 0);"
-
+    ' The series of the e-invoicing join on the shipped document types (their taxes and payment
+    ' methods ship with the company).
     Public Const DOCUMENTOS As String =
-        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('FR', 'FR7026S44427N', 'Factura-Recibo', 0);" & vbLf &
-        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('FT', 'FT7026S44427N', 'Factura', 0);" & vbLf &
-        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('NC', 'NC7026S44427N', 'Nota de Crédito', 0);" & vbLf &
-        "INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('RC', 'RC7026S44427N', 'Recibo', 0);" & vbLf &
-        "INSERT INTO tb100FormasDePgmto (CodigoForma, Designacao, Comentario, Conta, EhPadrao, VamosUsar, TaxaDesconto, Numeracao) VALUES ('NU', 'Numerário', '', 'Caixa', 1, 1, 0, 1);" & vbLf &
-        IMPOSTOS
+        "UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = CodigoTipoDocumento || '7026S44427N' WHERE CodigoTipoDocumento IN ('FR', 'FT', 'NC', 'RC');"
 
     ''' <summary>
     ''' A product with a batch of Quantidade50 units, as the sale screen finds it.
@@ -96,8 +79,8 @@ Public Module Base001
                "EstoqueActual, EstoqueVirtual, Excluido, MetodoCusteio, CodigoMicroCategoriaProduto, CodigoUnidadeProduto, CodigoMotivo, CodigoTipoRetencao, TaxaRetencaoNaFonte, EssaCategoriaExpira, DataExpiracao, " &
                "QuantidadeGrossista, PrecoFixoDeCompra, DescontoDePromocao, DescontoDePromocaoUnidade, DesignacaoDoMotivo, TempoDeGarantia, CodigoCategoriaImpostoAGT, NomeDaUnidade, ApelidoDaUnidade, " &
                "NomeRetencaoNaFonte, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT, TaxaDeLucro) " &
-               "VALUES (" & Numero50 & ", '" & Codigo50 & "', '" & Nome50 & "', " & Preco50 & ", 'IVA14', 'IVA', 'IVA 14%', 14, 1, 0, " & Quantidade50 & ", " & Quantidade50 &
-               ", 0, 'FIFO', '0', '0', '0', 'Padrao', 0, 0, '2030-01-01', 1, " & Preco50 / 2 & ", 0, '%', 'Nenhum', 0, 'NOR', 'Unidade', 'Un', 'Sem retenção', 'NA', 'Sem retenção', '100');" & vbLf &
+               "VALUES (" & Numero50 & ", '" & Codigo50 & "', '" & Nome50 & "', " & Preco50 & ", 'NOR', 'NOR', 'IVA 14%', 14, 1, 0, " & Quantidade50 & ", " & Quantidade50 &
+               ", 0, 'FIFO', '0', '0', 'IVA', 'Padrao', 0, 0, '2030-01-01', 1, " & Preco50 / 2 & ", 0, '%', 'Sem isenção (sujeito a IVA)', 0, 'IVA', 'Unidade', 'Un', 'Sem retenção', 'NS', 'Sem retenção', '100');" & vbLf &
                "INSERT INTO tb03LoteProdutos (Numeracao, CodigoLote, NomeLote, CodigoProduto, PrecoCompra, PrecoCompraUnitario, QuantidadeInicial, Existencia, DataCompra, DataExpiracao, DataFabricacao, " &
                "DataRegistoDiario, LotePadrao, CodigoFornecedor, CustoAdicionalUnitario, CustoAdicionalTotal, CustosGeraisTotal, CustosDeArmazemTotal) VALUES (" & Numero50 & ", 'Lt" & Codigo50 & "', 'Lt" & Codigo50 & "', '" & Codigo50 & "', " & Preco50 / 2 & ", " & Preco50 / 2 & ", " &
                Quantidade50 & ", " & Quantidade50 & ", '2026-01-01', '2030-01-01', '2026-01-01', '2026-01-01', 'N', '0', 0, 0, 0, 0);"

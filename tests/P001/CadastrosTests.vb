@@ -21,7 +21,7 @@ Public Class CadastrosTests
         Dim St = Base001.INICIAR(Base001.CLIENTES)
         ' FrmCliente: a new client (code "Novo") in the default territory.
         Dim Cliente As New ClienteDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Ana Lda", .Codigo_Categoria = "0", .NIF = "5000123456",
-            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
         Dim Codigo = ClienteDaqui.ADICIONAR(St, Cliente)
         Assert.StartsWith("AAM", Codigo)
         ' An edit goes to the same row.
@@ -37,7 +37,7 @@ Public Class CadastrosTests
         Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
 
         Dim Fornecedor As New FornecedorDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Grossista SA", .Codigo_Categoria = "0", .NIF = "5400999999",
-            .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+            .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
         Dim CodigoFornecedor = FornecedorDaqui.ADICIONAR(St, Fornecedor)
         Assert.NotEqual("Vazio", CodigoFornecedor)
         Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
@@ -48,7 +48,7 @@ Public Class CadastrosTests
     ''' </summary>
     Private Shared Function GRAVAR_PRODUTO_COM_ESTOQUE(St50 As String, Quantidade50 As Integer) As String
         Dim Dados As New ProdutoCadastro27 With {.TipoDeItem = "Produto", .CodigoProduto = "Novo", .Designacao = "Oleo 1L", .Codigocategoria = "0", .PrecoDeVendaBruto = 1500,
-            .CodigoDoImposto = "IVA14", .CodigoMotivo = "0", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
+            .CodigoDoImposto = "NOR", .CodigoMotivo = "IVA", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
             .CodigoUnidadeProduto = "0", .CodigoModulo = "PS"}
         Dim Particular = ProdutoParticular27.Criar_Produto_Particular_para_PS("Novo")
         Particular.PrecoFixoDeCompra = 1000
@@ -60,14 +60,9 @@ Public Class CadastrosTests
         Return Codigo
     End Function
 
+    ' The product's category "0" (its tax, unit, withholding type and the category GERAL ship with the company).
     Private Const TABELAS_DO_PRODUTO As String =
-        Base001.IMPOSTOS & vbLf &
-        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT, Designacao, TaxaRetencao, Activo, Padrao, Numeracao) VALUES ('Padrao', 'NA', 'Sem retenção', 'Sem retenção', 0, 1, 1, 1);" & vbLf &
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', '', 'Un', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);"
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);"
 
     <Fact>
     Public Sub GravaUmProdutoComEstoqueInicial()

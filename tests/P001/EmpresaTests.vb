@@ -29,7 +29,7 @@ Public Class EmpresaTests
         Formulario.textoEmail.Text = "loja@nova.ao"
         Formulario.textoTelefone1.Text = "923111111"
         Formulario.comboRegime.Text = "Regime Geral"
-        Formulario.comboActividadeEconomica.Text = "Comercio"
+        Formulario.comboActividadeEconomica.Text = "Comércio a retalho"
     End Sub
 
     Private Shared Function GRAVAR_COM_NIF(Nif50 As String) As String

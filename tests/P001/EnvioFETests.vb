@@ -20,8 +20,8 @@ Public Class EnvioFETests
     ''' A sale not yet sent (V01) and one the portal validated (V02), with the keys and the portal settings.
     ''' </summary>
     Private Shared Sub PREPARAR()
-        Dim Chaves = "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf &
-                     "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf
+        Dim Chaves = "UPDATE tbConfVariaveisStringRich SET Valor = '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "' WHERE Nome = 'MinhaFE';" & vbLf &
+                     "UPDATE tbConfVariaveisStringRich SET Valor = '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "' WHERE Nome = 'ClientePrivFE';" & vbLf
         Base001.INICIAR(Base001.CLIENTES & vbLf & Chaves & VENDA("V01", "FT 2026A/1", "False", "") & VENDA("V02", "FT 2026A/2", "True", "V"))
         Base001.DEFINIR("NifDaEmpresa", "5000000001")
         Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))

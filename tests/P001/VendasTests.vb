@@ -124,7 +124,7 @@ Public Class VendasTests
     ''' A service invoice PS1 (FzMenuVendasPreFE's list) of two lines of 1000 plus 14% VAT.
     ''' </summary>
     Private Const FACTURA_DE_SERVICO As String =
-        "INSERT INTO tb100Moedas (Activo, CodigoMoeda, NomeDaMoeda, Padrao, TaxaDeCambio) VALUES (1, 'USD', 'Dólar', 0, 900);" & vbLf &
+        "UPDATE tb100Moedas SET TaxaDeCambio = 900 WHERE CodigoMoeda = 'USD';" & vbLf &
         "INSERT INTO tb011Servicos (CodigoServico, Designacao, TaxaDoImposto) VALUES ('S1', 'Reparação', 14);" & vbLf &
         "INSERT INTO tb011VendasServicos (CodigoVendaServico, CodigoCliente, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco, DescontoComercial, DescontoFinanceiro, " &
         "AnoEconomico, ImpostoDeConsumo, EstadoDoDocumento, TipoDeEmissao, ValorAindaNaoLiquidado, NifDoCliente, TelefoneDoCliente, CodigoDoDocumentoNoSaft, EnderecoDeCargaXML, EnderecoDeDescargaXML, " &

@@ -4,13 +4,9 @@ Imports Xunit
 ' 014: with one level of categories, a product category is saved under the default category GERAL.
 <Collection("Ecras")>
 Public Class CategoriaTests
-    Private Const Geral As String =
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', 'GERAL', '', 1);" & vbLf &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'GERAL', '', 1);"
-
     <Fact>
     Public Sub NovaCategoriaFicaNaCategoriaGeral()
-        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Geral)
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
         Using Ecra As New F02MicroCategoriaProdutoSoN1
             Ecra.rodapeStringDeConexao.Text = St
             Ecra.rodapeCodigoMicroCategoria.Text = "Novo"

@@ -5,9 +5,8 @@ Imports Xunit
 ' its name as the company's default method.
 <Collection("Ecras")>
 Public Class FormasDePagamentoTests
-    Private Const Dados As String =
-        "INSERT INTO tb100FormasDePgmto (Numeracao, CodigoForma, Designacao, EhPadrao, Comentario, VamosUsar, Conta, TaxaDesconto) VALUES (1, 'NU', 'Numerário', 1, '', 1, '', 0), (2, 'TB', 'Transferência', 0, '', 1, '', 0), (3, 'CC', 'Cartão', 0, '', 0, '', 0);" & vbLf &
-        "INSERT INTO tbConfVariaveisstring (Grupo, Nome, Valor) VALUES ('EMPRESA', 'EMPRESA_FormaPgmtoPadrao', 'Numerário');"
+    ' The shipped methods, with the bank transfer in use (CC stays off).
+    Private Const Dados As String = "UPDATE tb100FormasDePgmto SET VamosUsar = 1 WHERE CodigoForma = 'TB';"
 
     Private Shared Function PADRONIZAR(St50 As String, CodigoForma50 As String) As FormasDePagamentoBD
         Using Ecra As New FrmFormasPgmto
@@ -24,9 +23,9 @@ Public Class FormasDePagamentoTests
     Public Sub AFormaEscolhidaPassaASerAUnicaPadrao()
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Dados)
         Dim Formas = PADRONIZAR(St, "TB")
-        Assert.Equal("Transferência", Formas.BUSCAR_NOME_DA_FORMA_PADRAO())
+        Assert.Equal("Transferência Bancária", Formas.BUSCAR_NOME_DA_FORMA_PADRAO())
         Assert.Equal("TB", Ecras.LER(St, "SELECT group_concat(CodigoForma) FROM tb100FormasDePgmto WHERE EhPadrao"))
-        Assert.Equal("Transferência", Ecras.LER(St, "SELECT Valor FROM tbConfVariaveisstring WHERE Nome = 'EMPRESA_FormaPgmtoPadrao'"))
+        Assert.Equal("Transferência Bancária", Ecras.LER(St, "SELECT Valor FROM tbConfVariaveisstring WHERE Nome = 'EMPRESA_FormaPgmtoPadrao'"))
     End Sub
 
     <Fact>

@@ -4,19 +4,13 @@ Imports Xunit
 ' 011: saving a new product (001's FrmProdutoVDRG "Salvar") stores it under a new AAM code with
 ' the names and rates of its category, unit, tax and exemption reason; saving it again updates it.
 Public Class ProdutoTests
+    ' The product's category (the category GERAL, unit, taxes, exemption reasons and withholding type ship with the company).
     Private Const Tabelas As String =
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', 'GERAL', '', 1);" & vbLf &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Numeracao) VALUES ('0', '0', 'GERAL', '', 1);" & vbLf &
-        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('05', '0', 'Papelaria', '', 0, 5);" & vbLf &
-        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Numeracao) VALUES ('UN', 'Unidade', '', 'Un', 1);" & vbLf &
-        "INSERT INTO tb100CategoriaImpostos (CodigoCategoriaImposto, Designacao) VALUES ('IVA', 'Imposto sobre o valor acrescentado');" & vbLf &
-        "INSERT INTO tb100Impostos (CodigoCategoriaImposto, CodigoImposto, PaisDoImposto, CodigoImpostoAGT, DescricaoDoImposto, DataDeFimDeVigencia, TaxaDoImposto, EhEstatico, MontanteDoImposto, Estado) VALUES ('IVA', 'NOR', 'AO', 'NOR', 'IVA 14%', '2099-12-31 00:00:00', 14, 0, 0, 'A');" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Activo) VALUES ('IVA', 'M00', 'Regime geral', 'Regime geral', '', 1);" & vbLf &
-        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, Designacao, TaxaRetencao, Activo, Padrao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT) VALUES ('Padrao', 'Sem retenção', 0, 1, 1, '', '');"
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('05', '0', 'Papelaria', '', 0, 5);"
 
     Private Shared Function CADERNO(Codigo50 As String, Preco50 As Double) As ProdutoCadastro
         Return New ProdutoCadastro With {.TipoDeItem = "P", .Codigocategoria = "05", .CodigoProduto = Codigo50, .Designacao = "Caderno A4",
-            .CodigoUnidadeProduto = "UN", .Comentario = "", .PrecoDeVendaBruto = Preco50, .CaracterizacaoAduaneira = "", .NumeroOnu = "0",
+            .CodigoUnidadeProduto = "0", .Comentario = "", .PrecoDeVendaBruto = Preco50, .CaracterizacaoAduaneira = "", .NumeroOnu = "0",
             .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .CodigoDoImposto = "NOR", .CodigoMotivo = "M00", .TempoDeGarantia = "0",
             .CodigoCategoriaImpostoAGT = "IVA", .CodigoTipoRetencao = "", .CodigoModulo = "VD"}
     End Function
