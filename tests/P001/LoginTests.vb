@@ -8,7 +8,8 @@ Public Class LoginTests
 
     <Fact>
     Public Sub SenhaCertaCarregaASessao()
-        BaseDaEmpresa.ABRIR_EMPRESA()
+        ' The company's economic activity (the company form keeps its CAE as a text preference).
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(BaseDaEmpresa.ABRIR_EMPRESA(), "EMPRESA_CAE", "46900")
         Assert.True(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "123"))
 
         Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
@@ -18,6 +19,7 @@ Public Class LoginTests
         Assert.Equal("Administrador", Navegacao.NomeCategoriaUtilizaodr)
         Assert.Equal("Loja Teste", Navegacao.NomeEmpresa)
         Assert.Equal("5000000000", Navegacao.NifDaEmpresa)
+        Assert.Equal("46900", Navegacao.CodigoActividadeEconomicaAGT)
         Assert.Equal(CStr(Now.Year), Navegacao.CodigoAnoFiscal)
         Assert.Equal("Vazio", Navegacao.CodigoDiario)
         Assert.Equal("Vazio", Navegacao.CodigocaixaGaeral)
