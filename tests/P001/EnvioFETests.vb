@@ -21,8 +21,8 @@ Public Class EnvioFETests
     ''' The producer's and the company's private keys, as the program keeps them.
     ''' </summary>
     Friend Shared Function CHAVES() As String
-        Return "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('MinhaFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf &
-               "INSERT INTO tbConfVariaveisStringRich (Nome, Valor) VALUES ('ClientePrivFE', '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "');" & vbLf
+        Return "UPDATE tbConfVariaveisStringRich SET Valor = '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "' WHERE Nome = 'MinhaFE';" & vbLf &
+               "UPDATE tbConfVariaveisStringRich SET Valor = '" & BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private) & "' WHERE Nome = 'ClientePrivFE';" & vbLf
     End Function
 
     ''' <summary>
