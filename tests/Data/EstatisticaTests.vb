@@ -29,7 +29,8 @@ Public Class EstatisticaDoPainelTests
             Dim Estatistica = Painel.panelSalaCentral.Controls.OfType(Of JalviZa.FzClientesPorProvincia).Single()
             Estatistica.Button1.PerformClick()
             Dim Pontos = Estatistica.graficoDeClientes.Series("Resultados").Points
-            Assert.Equal({"BGO 1", "LDA 2"}, Pontos.Select(Function(p) p.AxisLabel & " " & p.YValue).OrderBy(Function(p) p))
+            ' With the final consumer that the company ships with, in Luanda.
+            Assert.Equal({"BGO 1", "LDA 3"}, Pontos.Select(Function(p) p.AxisLabel & " " & p.YValue).OrderBy(Function(p) p))
             Painel.Close()
         End Using
     End Sub

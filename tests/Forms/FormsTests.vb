@@ -15,7 +15,6 @@ Public Class FormsTests
 
     ' The producer's key pair that FrmConfigChavePRODUTOR's resources hold (not in this tree); it stores
     ' the pair for the company as it loads, and FrmSerieDocsAgtOnline signs with it.
-    Private Shared ReadOnly Produtor As Org.BouncyCastle.Crypto.AsymmetricCipherKeyPair = NOVO_PAR_DE_CHAVES()
     ' ModuloImprimirFactura's footer labels for the sale FR1 that the payment screen has just confirmed.
     Private Shared ReadOnly Impressao As String() = {"rodapeCodigoVendaJalnevan", "FR1", "rodapeCodigoVendaAGT", "FR FR7026S44427N/1", "rodapeCodigoTipoDocumento", "FR",
         "rodapeModelo", "A4-01", "rodapeCodigoTamanho", "A4", "rodapeCodigoCliente", "0", "rodapecaminhoPastaDados", "C:\Wimdows\System32\Dados", "rodapeUsername", "ana"}
@@ -35,7 +34,6 @@ Public Class FormsTests
         {"FzLinhaDoCexto", {"rodapePrecoUnitario", "25", "rodapeQuantidade", "4"}},
         {"FrmAddEstoque", {"rodapeCodigoProduto", "P1", "rodapeusername", "ana"}},
         {"FrmEstoqueAdd", {"rodapeCodigoProduto", "P1"}},
-        {"FrmConfigChavePRODUTOR", {"textoChavePrivada", EM_PEM(Produtor.Private), "textoChavePublica", EM_PEM(Produtor.Public)}},
         {"FrmInventarioREAL", {"rodapeCodigoInventario", "I1", "rodapeCodigoProduto", "P1"}},
         {"FrmConfigurarUtilizadorInicio", {"rodaoeNomeDeUsuario", "ana"}},
         {"FrmGerirNovasTabelas", {"rodapeStringDeConexao", Torvalor.JalviZa.Aplicacao.CRIAR_STRING_DE_CONEXAO_RAIZ()}},

@@ -2,10 +2,22 @@ Imports System.Reflection
 Imports Torvalor.JalviZa
 Imports Xunit
 
-' 009: the last step of the e-invoicing join wizard (FrmAdrirFE) keeps the company's key pair and
+' 009: the e-invoicing join wizard's first step (FrmConfigChavePRODUTOR) stores the producer's key pair
+' it holds and finds it in conformity; its last step (FrmAdrirFE) keeps the company's key pair and
 ' marks the company as joined.
 <Collection("Ecras")>
 Public Class AderirFETests
+    <Fact>
+    Public Sub OProdutorEstaEmConformidade()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
+        Using Tela As New Torvalor.AGT.FrmConfigChavePRODUTOR
+            Tela.rodapeConexao.Text = St
+            Tela.Show()
+            Assert.Equal("OS DADOS DO PRODUTOR ESTÃO EM CONFORMIDADE!", Tela.Controls.Find("Label3", True)(0).Text)
+        End Using
+        Assert.StartsWith("-----BEGIN RSA PRIVATE KEY-----", CStr(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(St, "MinhaFE")))
+    End Sub
+
     <Fact>
     Public Sub GravarGuardaAsChavesEAdere()
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'ANTIGA' WHERE CodigoTipoDocumento = 'FR';")

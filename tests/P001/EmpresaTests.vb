@@ -33,7 +33,6 @@ Public Class EmpresaTests
 
     Private Shared Function GRAVAR_COM_NIF(Nif50 As String) As String
         Dim StringDeConexao = BaseDaEmpresa.ABRIR_EMPRESA()
-        Ecras.LER(StringDeConexao, "INSERT INTO tbConfVariveisBoleanas (Grupo, Nome, Valor) VALUES ('GERAL', 'GERAL_EmpresaJaFoiConfigurada', 0); INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, Excluido) VALUES ('FT', 0)")
         Using Formulario As New F00Empresa1, Vigia As New Timer With {.Interval = 300}
             ' A message the form shows is closed, so that its modal loop returns.
             AddHandler Vigia.Tick, Sub()
@@ -53,7 +52,8 @@ Public Class EmpresaTests
     Public Sub GravarGuardaAEmpresa()
         Dim St = GRAVAR_COM_NIF("5417000000")
         Assert.Equal("Loja Nova Comercial", New Parametros(St).Designacao)
-        Assert.Equal("1|" & Now.Year, Ecras.LER(St, "SELECT P.Valor, T.CodigoSerieAplicacao FROM tbConfVariveisBoleanas P, tb100TiposDocAGT T"))
+        Assert.Equal("1", Ecras.LER(St, "SELECT Valor FROM tbConfVariveisBoleanas WHERE Nome = 'GERAL_EmpresaJaFoiConfigurada'"))
+        Assert.Equal(CStr(Now.Year), Ecras.LER(St, "SELECT CodigoSerieAplicacao FROM tb100TiposDocAGT WHERE CodigoTipoDocumento = 'FT'"))
     End Sub
 
     <Fact>

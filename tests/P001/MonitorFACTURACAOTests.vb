@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports System.Security.Cryptography
 Imports System.Threading.Tasks
 Imports System.Windows.Forms
 Imports Newtonsoft.Json.Linq
@@ -43,8 +42,7 @@ Public Class MonitorFACTURACAOTests
 
     <Fact>
     Public Sub VendaPeloBalcaoNoServidorDoPrograma()
-        Dim Chave = Path.Combine(Application.StartupPath, "privada.txt")
-        If Not File.Exists(Chave) Then File.WriteAllText(Chave, New RSACryptoServiceProvider(1024).ToXmlString(True))
+        VendasTests.PREPARAR_CHAVE()
         Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & "UPDATE tb03LoteProdutos SET CustoAdicionalUnitario = 0;" & vbLf &
             "UPDATE tb03Produtos SET PrecoFixoDeCompra = 500, QuantidadeGrossista = 0, DescontoDePromocao = 0, DescontoDePromocaoUnidade = 0, DesignacaoDoMotivo = '', TempoDeGarantia = 0, CodigoCategoriaImpostoAGT = 'NOR', NomeDaUnidade = 'Unidade', ApelidoDaUnidade = 'UN';" & vbLf &
             "UPDATE tb100FormasDePgmto SET Comentario = '', TaxaDesconto = 0;" & vbLf &
@@ -64,7 +62,7 @@ Public Class MonitorFACTURACAOTests
             Balcao.rodapeConexao.Text = "API"
             Balcao.rodapeUsername.Text = "admin"
             Balcao.rodapeCodigoCliente.Text = "0"
-            CType(Balcao.GetType().GetProperty("rodapeCodigoTipoDocumento", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Balcao), ToolStripItem).Text = "FR"
+            Balcao.rodapeCodigoTipoDocumento.Text = "FR"
             Balcao.Show()
             Dim Clientes = CType(Balcao.Controls.Find("comboClientes", True)(0), ComboBox)
             Dim Formas = CType(Balcao.Controls.Find("comboFormaPagamento", True)(0), ComboBox)

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Security.Cryptography
 Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
@@ -19,11 +18,11 @@ Public Class VendasTests
     End Sub
 
     ''' <summary>
-    ''' The SAF-T signing key that Navegacao.BUSCAR_CHAVE_PRIVADA reads beside the program.
+    ''' The SAF-T signing key that the build ships beside the program, where Navegacao.BUSCAR_CHAVE_PRIVADA
+    ''' reads it (the test runner's folder here).
     ''' </summary>
-    Private Shared Sub PREPARAR_CHAVE()
-        Dim Caminho = Path.Combine(Application.StartupPath, "privada.txt")
-        If Not File.Exists(Caminho) Then File.WriteAllText(Caminho, New RSACryptoServiceProvider(1024).ToXmlString(True))
+    Friend Shared Sub PREPARAR_CHAVE()
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(Venda).Assembly.Location), "privada.txt"), Path.Combine(Application.StartupPath, "privada.txt"), True)
     End Sub
 
     Private Shared Function ABRIR_TURNO() As String
