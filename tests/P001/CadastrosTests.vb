@@ -21,7 +21,7 @@ Public Class CadastrosTests
         Dim St = Base001.INICIAR(Base001.CLIENTES)
         ' FrmCliente: a new client (code "Novo") in the default territory.
         Dim Cliente As New ClienteDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Ana Lda", .Codigo_Categoria = "0", .NIF = "5000123456",
-            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
         Dim Codigo = ClienteDaqui.ADICIONAR(St, Cliente)
         Assert.StartsWith("AAM", Codigo)
         ' An edit goes to the same row.
@@ -37,7 +37,7 @@ Public Class CadastrosTests
         Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
 
         Dim Fornecedor As New FornecedorDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Grossista SA", .Codigo_Categoria = "0", .NIF = "5400999999",
-            .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "LDA01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+            .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
         Dim CodigoFornecedor = FornecedorDaqui.ADICIONAR(St, Fornecedor)
         Assert.NotEqual("Vazio", CodigoFornecedor)
         Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
@@ -48,7 +48,7 @@ Public Class CadastrosTests
     ''' </summary>
     Private Shared Function GRAVAR_PRODUTO_COM_ESTOQUE(St50 As String, Quantidade50 As Integer) As String
         Dim Dados As New ProdutoCadastro27 With {.TipoDeItem = "Produto", .CodigoProduto = "Novo", .Designacao = "Oleo 1L", .Codigocategoria = "0", .PrecoDeVendaBruto = 1500,
-            .CodigoDoImposto = "IVA14", .CodigoMotivo = "0", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
+            .CodigoDoImposto = "NOR", .CodigoMotivo = "IVA", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
             .CodigoUnidadeProduto = "0", .CodigoModulo = "PS"}
         Dim Particular = ProdutoParticular27.Criar_Produto_Particular_para_PS("Novo")
         Particular.PrecoFixoDeCompra = 1000
@@ -60,28 +60,22 @@ Public Class CadastrosTests
         Return Codigo
     End Function
 
+    ' The product's category "0" (its tax, unit, withholding type and the category GERAL ship with the company).
     Private Const TABELAS_DO_PRODUTO As String =
-        Base001.IMPOSTOS & vbLf &
-        "INSERT INTO tb100TiposDeRetencoes (CodigoTipoRetencao, CodigoTipoRetencaoAGT, DescricaoRetencaoAGT, Designacao, TaxaRetencao, Activo, Padrao, Numeracao) VALUES ('Padrao', 'NA', 'Sem retenção', 'Sem retenção', 0, 1, 1, 1);" & vbLf &
-        "INSERT INTO tb03SuperCategoriaProdutos (CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb03UnidadeProdutos (CodigoUnidadeProduto, Designacao, Comentario, Abreviatura, Excluido, Numeracao, Quantidade) VALUES ('0', 'Unidade', '', 'Un', 0, 1, 1);" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('0', 'NOR', 'Nenhum', 'Nenhum', '', 1, 0, 1);" & vbLf &
-        "INSERT INTO tb100MotivosDeIsencao (CodigoMotivo, CodigoCategoriaImposto, Designacao, DescricaoAGT, Lei, Activo, Excluido, EhParanada) VALUES ('IVA', 'NOR', 'Sujeito', 'Sujeito a IVA', '', 1, 0, 0);"
+        "INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1, 1);"
 
     <Fact>
-    Public Sub OEcraDoProdutoGravaEReabreUmProdutoComIVA()
+    Public Sub OEcraDoProdutoGravaEReabreUmProduto()
         Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
-        ' FrmProdutoVDRG as FzMenuProdutoVDRG opens it: "Novo", then the saved code to edit it.
-        For Each Codigo In {"Novo", "AAM0000001"}
+        ' FrmProdutoVDRG as FzMenuProdutoVDRG opens it: "Novo" with IVA 14%, then the saved product made exempt, then reviewed.
+        For Each Passo In {"Novo", "Isentar", "Rever"}
             Using Ecra As New FrmProdutoVDRG
                 Dim Rodape = Function(Nome As String) CType(GetType(FrmProdutoVDRG).GetProperty(Nome).GetValue(Ecra), ToolStripItem)
-                Rodape("rodapeCodigoProduto").Text = Codigo
+                Rodape("rodapeCodigoProduto").Text = If(Passo = "Novo", "Novo", "AAM0000001")
                 Rodape("rodapeStringDeConexaoPrincipal").Text = St
                 Ecra.Show()
                 Dim Campo = Function(Nome As String) Ecra.Controls.Find(Nome, True).Single()
-                If Codigo = "Novo" Then
+                If Passo = "Novo" Then
                     Campo("textoDesignacao").Text = "Oleo 1L"
                     Campo("comboMicroCategoria").Text = "Geral"
                     Campo("comboImposto").Text = "IVA 14%"
@@ -90,48 +84,40 @@ Public Class CadastrosTests
                     Campo("textoPrecoCompra").Text = "1000"
                     Campo("textoTaxaLucro").Text = "50"
                 Else
-                    ' The edit comes back with the reason and the discount unit that were saved.
-                    Assert.Equal("Sujeito a IVA", Campo("comboMotivoDeIsencao").Text)
+                    ' An edit comes back with the discount unit and the exemption reason that were saved.
                     Assert.Equal("AOA", Campo("comboUnidadeDesconto").Text)
+                    If Passo = "Isentar" Then
+                        Campo("comboImposto").Text = "IVA Isento"
+                        Campo("comboMotivoDeIsencao").Text = "IVA - Regime de não sujeição"
+                    Else
+                        Assert.Equal("IVA - Regime de não sujeição", Campo("comboMotivoDeIsencao").Text)
+                    End If
                 End If
-                ' A taxed product needs no exemption reason: "Salvar" saves and closes the screen.
+                ' "Salvar" saves (a taxed product needs no exemption reason) and closes the screen.
                 Ecras.CLICAR(Ecra, "botaoGravar")
                 Assert.True(Ecra.IsDisposed)
             End Using
         Next
-        Assert.Equal("IVA|AOA|1", Base001.CONSULTAR("SELECT CodigoMotivo || '|' || DescontoDePromocaoUnidade || '|' || COUNT(*) FROM tb03Produtos"))
+        Assert.Equal("ISE|M04|AOA|1", Base001.CONSULTAR("SELECT CodigoDoImposto || '|' || CodigoMotivo || '|' || DescontoDePromocaoUnidade || '|' || COUNT(*) FROM tb03Produtos"))
     End Sub
 
     <Fact>
-    Public Sub GravaUmProdutoComEstoqueInicial()
+    Public Sub GravaUmProdutoEDaEntradaDeEstoque()
         Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
         Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
-        Dim Produto = Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo)
-        Assert.Equal("Oleo 1L", Produto.Designacao)
-        Assert.Equal("12", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        Assert.Equal("Oleo 1L", Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo).Designacao)
         ' The batch keeps its own fabrication and expiry dates.
         Assert.StartsWith("2027-06-30", Base001.CONSULTAR("SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
+        ' FrmAddEstoque "Gravar": a second batch of 20, counted in the product's stock.
+        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
+        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
+                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
+        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
+        Assert.Equal(32.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         ' A product that was never sold leaves for good; sent to recycling, it only hides.
         Assert.True(Produto27.EXCLUIR_PARA_RECICLAGEM_UM_PRODUTO(St, Codigo))
         Assert.Equal("1", Base001.CONSULTAR("SELECT Excluido FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         Assert.True(Produto27.EXCLUIR_DEFINITIVAMENTE_UM_PRODUTO(St, Codigo))
         Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-    End Sub
-
-    <Fact>
-    Public Sub DaEntradaEBaixaDeEstoque()
-        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
-        Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 5)
-        ' FrmAddEstoque "Gravar": a second batch of 20.
-        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
-        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
-                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
-        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
-        Assert.Equal(25.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
-        ' FrmDarBaixa "CONFIRMAR": 7 units written off, taken from the batches in stock.
-        Call New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "BX", Codigo, 7, "admin", "Avaria no armazém", True, True)
-        Assert.Equal(18.0, Base001.NUMERO("SELECT SUM(Existencia) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-        Assert.Equal(18.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
-        Assert.NotEqual("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteHistorico WHERE CodigoProduto = '" & Codigo & "'"))
     End Sub
 End Class

@@ -2,8 +2,8 @@ Imports System.Windows.Forms
 Imports Xunit
 Imports JalviZa
 
-' Issue 14: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
-' refused.
+' 001: the company form (F00Empresa1) saves through its own GRAVAR button, and a wrong NIF is
+' refused; its first save marks the company configured and gives the documents the year's series.
 <Collection("Ecras")>
 Public Class EmpresaTests
 
@@ -25,11 +25,10 @@ Public Class EmpresaTests
         Formulario.textoNumeroDaPorta.Text = "10"
         Formulario.textoNomeDaRua.Text = "Rua Direita"
         Formulario.textoCodigoPostal.Text = "0000"
-        Formulario.textoEnderecoDetalhado.Text = "Rua Direita 10"
         Formulario.textoEmail.Text = "loja@nova.ao"
         Formulario.textoTelefone1.Text = "923111111"
         Formulario.comboRegime.Text = "Regime Geral"
-        Formulario.comboActividadeEconomica.Text = "Comercio"
+        Formulario.comboActividadeEconomica.Text = "Comércio a retalho"
     End Sub
 
     Private Shared Function GRAVAR_COM_NIF(Nif50 As String) As String
@@ -46,16 +45,19 @@ Public Class EmpresaTests
             PREENCHER(Formulario, Nif50)
             Formulario.botaoGravar.PerformClick()
         End Using
-        Return New Parametros(StringDeConexao).Designacao
+        Return StringDeConexao
     End Function
 
     <Fact>
     Public Sub GravarGuardaAEmpresa()
-        Assert.Equal("Loja Nova Comercial", GRAVAR_COM_NIF("5417000000"))
+        Dim St = GRAVAR_COM_NIF("5417000000")
+        Assert.Equal("Loja Nova Comercial", New Parametros(St).Designacao)
+        Assert.Equal("1", Ecras.LER(St, "SELECT Valor FROM tbConfVariveisBoleanas WHERE Nome = 'GERAL_EmpresaJaFoiConfigurada'"))
+        Assert.Equal(CStr(Now.Year), Ecras.LER(St, "SELECT CodigoSerieAplicacao FROM tb100TiposDocAGT WHERE CodigoTipoDocumento = 'FT'"))
     End Sub
 
     <Fact>
     Public Sub NifErradoERecusado()
-        Assert.Equal("Loja Teste", GRAVAR_COM_NIF("12AB"))
+        Assert.Equal("Loja Teste", New Parametros(GRAVAR_COM_NIF("12AB")).Designacao)
     End Sub
 End Class

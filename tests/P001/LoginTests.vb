@@ -1,16 +1,15 @@
 Imports Xunit
 Imports JalviZa
 
-' Issue 9: the login of FrmLOGIN (the check of user and password, then the session it loads).
+' 001: the login of FrmLOGIN (the check of user and password, then the session it loads).
 ' The session is the program's global state (Navegacao), so these run in one collection with the screens.
 <Collection("Ecras")>
 Public Class LoginTests
 
     <Fact>
     Public Sub SenhaCertaCarregaASessao()
-        Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
-        ' The company's activity code as its settings store it (not the fallback 47420).
-        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(St, "EMPRESA_CAE", "46900")
+        ' The company's economic activity (the company form keeps its CAE as a text preference).
+        Torvalor.JalviZa.ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING(BaseDaEmpresa.ABRIR_EMPRESA(), "EMPRESA_CAE", "46900")
         Assert.True(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "123"))
 
         Navegacao.CARREGAR_VARIAVEIS_COM_LOGIN2(False, "admin", "System32")
@@ -20,13 +19,12 @@ Public Class LoginTests
         Assert.Equal("Administrador", Navegacao.NomeCategoriaUtilizaodr)
         Assert.Equal("Loja Teste", Navegacao.NomeEmpresa)
         Assert.Equal("5000000000", Navegacao.NifDaEmpresa)
+        Assert.Equal("46900", Navegacao.CodigoActividadeEconomicaAGT)
         Assert.Equal(CStr(Now.Year), Navegacao.CodigoAnoFiscal)
         Assert.Equal("Vazio", Navegacao.CodigoDiario)
         Assert.Equal("Vazio", Navegacao.CodigocaixaGaeral)
         Assert.Equal("Nenhum", Navegacao.EstadoDaMinhaCaixaPT)
         Assert.Equal("System32", Navegacao.CaminhoWindows80)
-        ' The code that each sale of the session stores.
-        Assert.Equal("46900", Navegacao.CodigoActividadeEconomicaAGT)
     End Sub
 
     <Fact>
