@@ -77,6 +77,7 @@ Public Class FrmConfigChavePRODUTOR
         form.rodapeConexao.Text = Me.rodapeConexao.Text
         Me.Hide()
         form.ShowDialog()
+        Me.Close()
     End Sub
 
 End Class

@@ -43,9 +43,11 @@ Public Class FrmConfigLogoAGT
         Dim Novo As New FrmAdrirFE
         Novo.rodapeConexao.Text = rodapeConexao.Text
         Novo.rodapeCominhoLogoAGT.Text = rodapeCominhoLogoAGT.Text
-        ' This form is hidden, not closed, and stays hidden after the dialog returns.
+        ' Hidden while the next step runs, then closed, as Windows ends a hidden dialog (Mono
+        ' would leave its caller disabled).
         Me.Hide()
         Novo.ShowDialog()
+        Me.Close()
     End Sub
 
 End Class
