@@ -257,6 +257,10 @@ Public Class FrmProdutoVDRG
 
             legendaSemMotivoDeIsencao.Visible = False
             comboMotivoDeIsencao.Visible = True
+            ' The margin calculation reads all three price boxes, so a new product starts them at 0.
+            textoPrecoCompra.Text = "0"
+            textoPrecoDeVenda.Text = "0"
+            textoTaxaLucro.Text = "0"
             textoDescontoDePromocao.Text = "0"
             comboUnidadeDesconto.Text = "AOA"
 

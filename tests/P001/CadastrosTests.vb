@@ -80,9 +80,10 @@ Public Class CadastrosTests
                     Campo("comboMicroCategoria").Text = "Geral"
                     Campo("comboImposto").Text = "IVA 14%"
                     Campo("comboMetordoCusteio").Text = "FIFO"
-                    Campo("textoPrecoDeVenda").Text = "1500"
+                    ' Typed as in the margin mode that the screen starts in: the sale price follows.
                     Campo("textoPrecoCompra").Text = "1000"
                     Campo("textoTaxaLucro").Text = "50"
+                    Assert.Equal("1500", Campo("textoPrecoDeVenda").Text)
                 Else
                     ' An edit comes back with the discount unit and the exemption reason that were saved.
                     Assert.Equal("AOA", Campo("comboUnidadeDesconto").Text)
