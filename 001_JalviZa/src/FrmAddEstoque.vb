@@ -261,7 +261,10 @@ Public Class FrmAddEstoque
         IR_PARA_NOVO_REGISTO()
     End Sub
 
-    Private Sub comboUnidades_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboUnidades.SelectedIndexChanged
+    ''' <summary>
+    ''' The prices shown, and saved from the footer, follow the unit, the quantity and the purchase price.
+    ''' </summary>
+    Private Sub comboUnidades_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboUnidades.SelectedIndexChanged, textoQuantidade.TextChanged, textoPrecoCompra.TextChanged
         CALCULAR_PRECOS()
     End Sub
 

@@ -114,6 +114,17 @@ Public Class CadastrosTests
         Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
                                                                                         20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
         Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
+        ' Typed on the screen, the quantity and the purchase price give the total that Gravar saves.
+        Using Ecra As New FrmAddEstoque
+            Dim Rodape = Function(Nome As String) CType(GetType(FrmAddEstoque).GetProperty(Nome, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Ecra), ToolStripItem)
+            Rodape("rodapeCodigoProduto").Text = Codigo
+            Rodape("rodapeStringConexao").Text = St
+            Rodape("rodapeusername").Text = "admin"
+            Ecra.Show()
+            Ecra.Controls.Find("textoQuantidade", True).Single().Text = "20"
+            Ecra.Controls.Find("textoPrecoCompra", True).Single().Text = "900"
+            Assert.Equal("18000", Rodape("rodapePrecoDeCompraTotal").Text)
+        End Using
         Assert.Equal(32.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         ' A product that was never sold leaves for good; sent to recycling, it only hides.
         Assert.True(Produto27.EXCLUIR_PARA_RECICLAGEM_UM_PRODUTO(St, Codigo))
