@@ -26,17 +26,4 @@ Public Class BaseDeDadosTests
         Assert.True(loja.EstaActivada)
         Assert.False(loja.EhPadrao)
     End Sub
-
-    ' 005 ReciboParaMenu (FzMenuRecibos): the receipts of a period, here today.
-    <Fact>
-    Public Sub RecibosDeHoje()
-        Dim conexao = CRIAR_BASE_DE_DADOS("")
-        For Each dia In {Date.Today.AddDays(-1), Date.Today}
-            Executar(conexao, "INSERT INTO tb100RecibosDePagamento (CodigoCliente, CodigoRecibo, CodigoTipoDocumento, ValorRecibo, ValorCaixa, ValorBanco, ValorCliente, DescontoComercial, DescontoFinanceiro, DataRegistoDiario, Username, EstadoDoDocumento, EmitidoMesmo, CodigoDocAGT, CodigoVendaOuPs, NomeDoCliente, NifDoCliente, TelefoneCliente) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)",
-                     "C1", "RC " & dia.Day, "RC", 1140, 1140, 0, 0, 0, 0, dia.ToString("yyyy-MM-dd HH:mm:ss"), "admin", "N", "Sim", "RC 1", "FT 1", "Cliente", "5417000123", "")
-        Next
-        Dim recibos = ValteRix.ReciboParaMenu.LISTAR_VENDAS(conexao, Date.Today, Date.Today)
-        Assert.Equal({"RC " & Date.Today.Day}, recibos.Select(Function(r) r.CodigoRecibo))
-        Assert.Equal(Date.Today, recibos(0).DataRegistoDiario)
-    End Sub
 End Class

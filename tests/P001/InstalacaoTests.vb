@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issues 19 and 22: installing a new company (Instalacao.CRIAR_SERVIDOR, as the multi-company manager
+' Installing a new company (Instalacao.CRIAR_SERVIDOR, as the multi-company manager
 ' calls it) from the package that 001's build makes leaves its database with the default administrator.
 <Collection("Ecras")>
 Public Class InstalacaoTests
