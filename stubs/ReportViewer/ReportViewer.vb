@@ -160,7 +160,7 @@ Namespace Microsoft.Reporting.WinForms
                 For Each row In rows
                     grid.Rows.Add(row)
                 Next
-                grid.Height = grid.ColumnHeadersHeight + Math.Max(1, Math.Min(rows.Count, 20)) * grid.RowTemplate.Height + 4
+                grid.Height = grid.ColumnHeadersHeight + Math.Max(1, Math.Min(rows.Count, 20)) * grid.RowTemplate.Height + SystemInformation.HorizontalScrollBarHeight + 4
                 _pages.Controls.Add(grid)
             Next
             _pages.ResumeLayout()
