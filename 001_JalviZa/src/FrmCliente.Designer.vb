@@ -53,6 +53,9 @@ Partial Class FrmCliente
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.rodapeCodigoCliente = New System.Windows.Forms.ToolStripStatusLabel()
         Me.rodapeUsernameAPI = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.rodapeaPInif = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.rodapeUsernamePortal = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.rodapeSenha = New System.Windows.Forms.ToolStripStatusLabel()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -285,7 +288,7 @@ Partial Class FrmCliente
         '
         'StatusStrip1
         '
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.rodapeCodigoCliente, Me.rodapeUsernameAPI})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.rodapeCodigoCliente, Me.rodapeUsernameAPI, Me.rodapeaPInif, Me.rodapeUsernamePortal, Me.rodapeSenha})
         Me.StatusStrip1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.StatusStrip1.Visible = False
         Me.StatusStrip1.Name = "StatusStrip1"
@@ -299,6 +302,21 @@ Partial Class FrmCliente
         '
         Me.rodapeUsernameAPI.Name = "rodapeUsernameAPI"
         Me.rodapeUsernameAPI.Text = "Vazio"
+        '
+        'rodapeaPInif
+        '
+        Me.rodapeaPInif.Name = "rodapeaPInif"
+        Me.rodapeaPInif.Text = "Vazio"
+        '
+        'rodapeUsernamePortal
+        '
+        Me.rodapeUsernamePortal.Name = "rodapeUsernamePortal"
+        Me.rodapeUsernamePortal.Text = "Vazio"
+        '
+        'rodapeSenha
+        '
+        Me.rodapeSenha.Name = "rodapeSenha"
+        Me.rodapeSenha.Text = "Vazio"
         '
         'FrmCliente
         '
@@ -374,4 +392,7 @@ Partial Class FrmCliente
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents rodapeCodigoCliente As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents rodapeUsernameAPI As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents rodapeaPInif As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents rodapeUsernamePortal As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents rodapeSenha As System.Windows.Forms.ToolStripStatusLabel
 End Class

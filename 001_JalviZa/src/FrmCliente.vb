@@ -72,12 +72,26 @@ Public Class FrmCliente
         Return If(Codigo Is Nothing OrElse IsDBNull(Codigo), "0", Codigo.ToString)
     End Function
 
+    ''' <summary>
+    ''' With the NIF service handed by the caller, asks it for the NIF: its answer with no taxpayer
+    ''' refuses it; with no answer (no network), the NIF's form alone counts.
+    ''' </summary>
+    Private Function NIF_RECUSADO_PELA_AGT() As Boolean
+        If rodapeaPInif.Text = "Vazio" Then Return False
+        Dim Resposta As String = FacturacaoElectronica.ConsultaDeNif.ConsultarNIF(rodapeaPInif.Text, "NIF", Trim(textoNIF.Text), rodapeUsernamePortal.Text, rodapeSenha.Text)
+        Return FacturacaoElectronica.ConsultaDeNif.CONVERTER_JSON_PARA_CONSULTA_NIF(Resposta).numeroNIF = "API"
+    End Function
+
     Private Function VALIDAR() As Boolean
         Dim Mensagem As String = ""
         If Trim(textoNome.Text) = "" Then
             Mensagem = "Por favor, informe o nome!"
         ElseIf comboCategoria.Text = "" Then
             Mensagem = "Por favor, seleccione a categoria!"
+        ElseIf Not Torvalor.JalviZa.Validar.NUMERO_DE_CONTRIBUINTE_GERAL(Trim(textoNIF.Text)) Then
+            Mensagem = "O NIF não é válido!"
+        ElseIf NIF_RECUSADO_PELA_AGT() Then
+            Mensagem = "O NIF não foi encontrado na AGT!"
         ElseIf Trim(textoLimiteDeCredito.Text) <> "" And Not IsNumeric(textoLimiteDeCredito.Text) Then
             Mensagem = "O limite de crédito deve ser um número!"
         End If

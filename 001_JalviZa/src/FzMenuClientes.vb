@@ -46,6 +46,9 @@ Public Class FzMenuClientes
         Dim Formulario As FrmCliente = If(EhFornecedor, New FrmFornecedor, New FrmCliente)
         Formulario.rodapeCodigoCliente.Text = CodigoCliente50
         Formulario.rodapeUsernameAPI.Text = rodapeUsernameLogado.Text
+        Formulario.rodapeaPInif.Text = rodapeaPInif.Text
+        Formulario.rodapeUsernamePortal.Text = rodapeUsernamePortal.Text
+        Formulario.rodapeSenha.Text = rodapeSenha.Text
         Formulario.ShowDialog()
         LISTAR_TODOS()
     End Sub

@@ -200,7 +200,7 @@ Public Class ProdutosDoInventario
             Dim IdTrabalhador11 As Object = 0
             Dim ValorAPagar2 As Double = 0
             Dim Fatura As New LoteEstoque(String_de_conexao_local80)
-            Dim Resulta As String = CStr(Fatura.ACTUALIZAR_DADOS_DO_LOTE11(IdProduto50, Novo_Iddivida, CStr(PrecoCompra50), Data_operacao, CInt(Quantidade_na_ficha), OBS, Iddividall, Novo_CustoDelote, ValorPorPagar2, IVA2, IdInventario11, IdTrabalhador11, ValorAPagar2))
+            Dim Resulta As String = CStr(Fatura.ACTUALIZAR_DADOS_DO_LOTE11(IdProduto50, Novo_Iddivida, CStr(PrecoCompra50), DataExpiracao50, CInt(Quantidade_na_ficha), OBS, Iddividall, Novo_CustoDelote, ValorPorPagar2, IVA2, IdInventario11, IdTrabalhador11, ValorAPagar2))
             If CBool(Resulta) = True Then
 
             Else

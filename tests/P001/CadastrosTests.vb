@@ -43,6 +43,30 @@ Public Class CadastrosTests
         Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
     End Sub
 
+    <Fact>
+    Public Sub OEcraDoClienteVerificaONIF()
+        Base001.INICIAR(Base001.CLIENTES & vbLf & "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Comentario, Excluido, Numeracao) VALUES ('1', 'Empresas', '', 0, 2);")
+        ' The NIF service, user and password that the menus hand FzMenuClientes (Navegacao.cyvatix), on stubs/AgtFE.
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
+        Dim Chave As New FacturacaoElectronica.Chave(True, True)
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
+        For Each Caso In {({"12AB", "O NIF não é válido!"}), ({"5000000099", "O NIF não foi encontrado na AGT!"}), ({"5000000001", ""})}
+            Using Ecra As New FrmCliente
+                Ecra.rodapeCodigoCliente.Text = "Novo"
+                Ecra.rodapeaPInif.Text = Chave.Caminho_ConsultaDeNIF
+                Ecra.rodapeUsernamePortal.Text = Chave.User80
+                Ecra.rodapeSenha.Text = Chave.Senha80
+                Ecra.Show()
+                Ecra.textoNome.Text = "Ana Lda"
+                Ecra.comboCategoria.Text = "Empresas"
+                Ecra.textoNIF.Text = Caso(0)
+                Ecras.CLICAR(Ecra, "botaoGravar")
+                Assert.Equal(Caso(1), Ecra.legendaValidacao.Text)
+            End Using
+        Next
+        Assert.Equal("5000000001", Base001.CONSULTAR("SELECT Contribuinte FROM tb01Clientes WHERE CodigoCliente <> '0'"))
+    End Sub
+
     ''' <summary>
     ''' FrmProdutoVDRG "Salvar": the product, then its first batch with the initial stock.
     ''' </summary>

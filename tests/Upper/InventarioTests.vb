@@ -33,5 +33,6 @@ Public Class InventarioTests
     Public Sub OExcessoAbreUmLoteNovo()
         Dim St = CONTAR(13)
         Assert.Equal("Lt01|10|10" & vbLf & "Lt02|3|3", Ecras.LER(St, "SELECT CodigoLote, QuantidadeInicial, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
+        Assert.Equal(#1/1/2028#, CDate(Ecras.LER(St, "SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoLote = 'Lt02'")))
     End Sub
 End Class
