@@ -152,7 +152,8 @@ Public Class FrmEnviaDocumentoNaFE
             Estado.rodapeCodigoRequisicao.Text = Linha.Cells(3).Value
             Estado.ShowDialog()
         Else
-            ENVIAR_UM(Linha.Cells(1).Value, Linha.Cells(2).Value, Linha.Cells(8).Value = "REENVIAR")
+            VendasAGT.ENVIAR_NA_AGT(Linha.Cells(1).Value, Linha.Cells(2).Value, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE,
+                                    Linha.Cells(8).Value = "REENVIAR")
         End If
         LISTAR_TODAS_VENDAS()
     End Sub
@@ -166,16 +167,9 @@ Public Class FrmEnviaDocumentoNaFE
     ''' </summary>
     Private Sub IR_PARA_ENVIAR_TODOS_ATE_20()
         For Each Venda In VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Where(Function(V) V.AccaoNecessaaria = "ENVIAR").Take(20)
-            ENVIAR_UM(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, False)
+            VendasAGT.ENVIAR_NA_AGT(Venda.CodigoVendaSige, Venda.CodigoVendaAGT, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE, False)
         Next
         LISTAR_TODAS_VENDAS()
-    End Sub
-    Private Sub ENVIAR_UM(IdVenda50 As String, IdVendaAGT50 As String, EhReenvio50 As Boolean)
-        Dim listadasVendas As New List(Of String) From {IdVendaAGT50}
-        Dim StringJson As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa, listadasVendas,
-            MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_PROGRAMADOR_FE, MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE, EhReenvio50, Navegacao.EstamosEmModoDiagnostico)
-        Dim StringfromResposeEnvio As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(StringJson, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
-        VendasAGT.ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50, IdVendaAGT50, StringfromResposeEnvio, EhReenvio50)
     End Sub
     Private Sub botaorecarregar_Click(sender As Object, e As EventArgs) Handles botaorecarregar.Click
         LISTAR_TODAS_VENDAS()

@@ -98,13 +98,21 @@ Public Class VendasAGT
             ' The document is built from the sale's row, which gets its code, total and payments here.
             BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET CodigoDoDocumentoNoSaft = ?, GlobalValorLiquidoComImposto = ?, FormasDePagamento = ? WHERE CodigoVenda = ?",
                                  Resposta.CodigoVendaAGT, TotalBruto50 - DescontoComercial50 + Imposto50, Venda50.FormaDepagamentoXML, Venda50.CodigoVendaSIGE)
-            Dim Ficheiro As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa,
-                New List(Of String) From {Resposta.CodigoVendaAGT}, ChavePrivadaDoProgramador50, ChavePrivadaDoCliente50, False, Navegacao.EstamosEmModoDiagnostico)
-            Dim RespostaJSON As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(Ficheiro, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
-            Resposta.CodigoRequisicao = ACTUALIZAR_REQUISICAO_COM_JSON28(Venda50.CodigoVendaSIGE, Resposta.CodigoVendaAGT, RespostaJSON, False)
+            Resposta.CodigoRequisicao = ENVIAR_NA_AGT(Venda50.CodigoVendaSIGE, Resposta.CodigoVendaAGT, ChavePrivadaDoProgramador50, ChavePrivadaDoCliente50, False)
             Resposta.FoiSubmetidoNaFe = CStr(Resposta.CodigoRequisicao <> "Vazio")
         End If
         Return Resposta
+    End Function
+
+    ''' <summary>
+    ''' Sends one document to the portal (registarFactura) signed with the PEM keys, as
+    ''' FzMenuVendasGestaoFE's send does, and stores the reply. Returns its requestID or "Vazio".
+    ''' </summary>
+    Public Shared Function ENVIAR_NA_AGT(IdVenda50 As String, IdVendaAGT50 As String, ChavePrivadaDoProgramador50 As String, ChavePrivadaDoCliente50 As String, EhReenvio50 As Boolean) As String
+        Dim Ficheiro As String = FacturacaoElectronica.FicheiroFE.CRIAR_JSON_FICHEIRO1(Navegacao.EstamosEmTeste, Navegacao.BUSCAR_STRING_DE_CONEXAO, Navegacao.NifDaEmpresa,
+            New List(Of String) From {IdVendaAGT50}, ChavePrivadaDoProgramador50, ChavePrivadaDoCliente50, EhReenvio50, Navegacao.EstamosEmModoDiagnostico)
+        Dim RespostaJSON As String = FacturacaoElectronica.SolicitarSerie.ENVIAR_FACTURAS_NA_AGT(Ficheiro, Navegacao.cyvatix.Caminho_RegistarFactura, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
+        Return ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50, IdVendaAGT50, RespostaJSON, EhReenvio50)
     End Function
 
     ''' <summary>
