@@ -47,9 +47,8 @@ Public Class CadastrosTests
     Public Sub OEcraDoClienteVerificaONIF()
         Base001.INICIAR(Base001.CLIENTES & vbLf & "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Comentario, Excluido, Numeracao) VALUES ('1', 'Empresas', '', 0, 2);")
         ' The NIF service, user and password that the menus hand FzMenuClientes (Navegacao.cyvatix), on stubs/AgtFE.
-        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
-        Dim Chave As New FacturacaoElectronica.Chave(True, True)
-        Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
+        EnvioFETests.LIGAR_AO_PORTAL()
+        Dim Chave = Navegacao.cyvatix
         For Each Caso In {({"12AB", "O NIF não é válido!"}), ({"5000000099", "O NIF não foi encontrado na AGT!"}), ({"5000000001", ""})}
             Using Ecra As New FrmCliente
                 Ecra.rodapeCodigoCliente.Text = "Novo"
