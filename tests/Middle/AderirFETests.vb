@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Torvalor.JalviZa
 Imports Xunit
 
@@ -25,19 +24,11 @@ Public Class AderirFETests
         Dim Privada = BaseDeTeste.EM_PEM(Par.Private)
         Dim Tela As New Torvalor.AGT.FrmAdrirFE
         Tela.rodapeConexao.Text = St
+        Tela.Show()
+        Tela.Controls.Find("textoChavePrivada", True)(0).Text = Privada
+        Tela.Controls.Find("textoChavePublica", True)(0).Text = BaseDeTeste.EM_PEM(Par.Public)
         ' The message that the save shows is closed, so that its modal loop returns.
-        Using Vigia As New Timer With {.Interval = 200}
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Tela).ToList()
-                                           Outra.Close()
-                                       Next
-                                   End Sub
-            Vigia.Start()
-            Tela.Show()
-            Tela.Controls.Find("textoChavePrivada", True)(0).Text = Privada
-            Tela.Controls.Find("textoChavePublica", True)(0).Text = BaseDeTeste.EM_PEM(Par.Public)
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Tela.Controls.Find("botaoGravar", True)(0), {EventArgs.Empty})
-        End Using
+        Ecras.CLICAR(Tela, "botaoGravar")
 
         Assert.True(Tela.IsDisposed)
         Assert.Equal(Privada, CStr(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(St, "ClientePrivFE")))

@@ -50,20 +50,12 @@ Public Class EnvioFETests
     Private Shared Sub NA_GESTAO(Accao50 As Action(Of FzMenuVendasGestaoFE))
         Dim Tela As New FzMenuVendasGestaoFE, Janela As New Form
         Janela.Controls.Add(Tela)
-        Using Vigia As New Timer With {.Interval = 300}
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Outra In Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList()
-                                           Outra.Close()
-                                       Next
-                                   End Sub
-            Try
-                Janela.Show()
-                Vigia.Start()
-                Accao50(Tela)
-            Finally
-                Janela.Close()
-            End Try
-        End Using
+        Try
+            Janela.Show()
+            Ecras.FECHAR_DIALOGOS(Sub() Accao50(Tela))
+        Finally
+            Janela.Close()
+        End Try
     End Sub
 
     ' FrmEnviaDocumentoNaFE's own button on a row ("Reenviar" for the rejected sale) sends that sale alone.

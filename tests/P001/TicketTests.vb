@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Windows.Forms
 Imports Xunit
 
 ' 001 FrmNovoTICKET's "Finalizar" (Ticket): the company's database, the one the program opens, and the
@@ -11,16 +10,9 @@ Public Class TicketTests
         Base001.INICIAR("")
         Dim Pasta As String = Base001.LER("CaminhoLocal80")
         ' The folder chooser is cancelled: no zip is written, and the staged files stay until APAGAR_PASTA_TIKET.
-        Dim Abertas As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
-        Using Vigia As New Timer With {.Interval = 200}
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) Not Abertas.Contains(f)).ToList()
-                                           Dialogo.Close()
-                                       Next
-                                   End Sub
-            Vigia.Start()
-            Assert.True(JalviZa.Ticket.ZIPAR_PASTA(Pasta, "5000000000", "O relatório não abre."))
-        End Using
+        Dim Zipado As Boolean
+        Ecras.FECHAR_DIALOGOS(Sub() Zipado = JalviZa.Ticket.ZIPAR_PASTA(Pasta, "5000000000", "O relatório não abre."))
+        Assert.True(Zipado)
         Dim Copia = Path.Combine(Pasta, "Tiket", "50000000002026")
         Assert.Equal(New FileInfo(Base001.Ficheiro).Length, New FileInfo(Path.Combine(Copia, "jalnevan.accdb")).Length)
         Assert.Equal("O relatório não abre.", File.ReadAllText(Path.Combine(Copia, "Explicacao.txt")))

@@ -9,6 +9,15 @@ Public Module Ecras
     ''' as soon as they show, so that their modal loops return.
     ''' </summary>
     Public Sub CLICAR(Ecra As Form, NomeDoControlo As String)
+        Dim Controlo = Ecra.Controls.Find(NomeDoControlo, True).Single()
+        FECHAR_DIALOGOS(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Controlo, {EventArgs.Empty}))
+    End Sub
+
+    ''' <summary>
+    ''' Runs Accao50; the screens and message boxes that open meanwhile are closed as soon as they
+    ''' show, so that their modal loops return.
+    ''' </summary>
+    Public Sub FECHAR_DIALOGOS(Accao50 As Action)
         Dim Abertas As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Using Vigia As New Timer With {.Interval = 100}
             AddHandler Vigia.Tick, Sub()
@@ -17,8 +26,7 @@ Public Module Ecras
                                        Next
                                    End Sub
             Vigia.Start()
-            Dim Controlo = Ecra.Controls.Find(NomeDoControlo, True).Single()
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Controlo, {EventArgs.Empty})
+            Accao50()
         End Using
     End Sub
 
