@@ -11,7 +11,7 @@ Public Class GestaoTests
 
     Private Shared Function EMPRESA_NOVA() As String
         Dim Pasta = Path.GetDirectoryName(GetType(GestaoTests).Assembly.Location)
-        Return BaseDeTeste.CRIAR_BASE_DE_DADOS(File.ReadAllText(Path.Combine(Pasta, "jalnevan-modelo.sql")) & vbLf & File.ReadAllText(Path.Combine(Pasta, "jalnevan-admin.sql")))
+        Return BaseDeTeste.CRIAR_BASE_DE_DADOS(File.ReadAllText(Path.Combine(Pasta, "jalnevan-admin.sql")))
     End Function
 
     Private Shared Function CONTROLO(Ecra As Form, Nome50 As String) As Control

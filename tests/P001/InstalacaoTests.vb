@@ -9,8 +9,7 @@ Public Class InstalacaoTests
 
     <Fact>
     Public Sub NovaEmpresaTemOAdministrador()
-        Dim Modelo = File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(InstalacaoTests).Assembly.Location), "jalnevan-modelo.sql"))
-        Dim Base = Text.RegularExpressions.Regex.Match(CRIAR_BASE_DE_DADOS(Modelo), "Data Source='([^']*)'").Groups(1).Value
+        Dim Base = Text.RegularExpressions.Regex.Match(CRIAR_BASE_DE_DADOS(""), "Data Source='([^']*)'").Groups(1).Value
         Dim Pasta = Path.GetDirectoryName(Base)
         Dim Pacote = Path.Combine(Pasta, "PacoteJalnevan.zip")
         Using Zip As New Ionic.Zip.ZipFile
