@@ -154,16 +154,14 @@ Public Class VendasTests
     Public Sub ConverteUmaProformaEmFacturaRecibo()
         INICIAR_VENDAS("INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('PP', 'PP7026S44427N', 'Factura Pró-forma', 0);")
         Dim Proforma = VENDER_DOIS_PRODUTOS("PP", 0)
-        Using Janela As New Form, Menu As New FzMenuProformas With {.Dock = DockStyle.Fill}, Vigia As New Timer With {.Interval = 200}
-            ' FrmTelaVendaCVT opens with the new invoice-receipt and its lines; the payment is another test's.
-            AddHandler Vigia.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(F) F IsNot Janela).ToList().ForEach(Sub(F) F.Close())
+        Using Janela As New Form, Menu As New FzMenuProformas With {.Dock = DockStyle.Fill}
             Menu.rodapeTipoItem.Text = "P"
             Janela.Controls.Add(Menu)
             Janela.Show()
             Assert.Equal(Proforma, Assert.Single(Menu.tabelaProformas.Rows.Cast(Of DataGridViewRow)).Cells(1).Value)
             Menu.tabelaProformas.Rows(0).Selected = True
-            Vigia.Start()
-            Menu.botaoConverterFR.PerformClick()
+            ' FrmTelaVendaCVT opens with the new invoice-receipt and its lines, and is closed; the payment is another test's.
+            Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoConverterFR.PerformClick)
         End Using
         Dim Factura = Base001.CONSULTAR("SELECT CodigoVenda FROM tb03VendasMercadoria WHERE TipoDeEmissao = 'FR' AND CodigoDaPreFactura = '" & Proforma & "'")
         Assert.NotEqual("", Factura)
