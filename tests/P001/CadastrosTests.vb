@@ -127,27 +127,26 @@ Public Class CadastrosTests
 
     <Fact>
     Public Sub GravaUmProdutoEDaEntradaDeEstoque()
-        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO)
+        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO & vbLf & "INSERT INTO tb01Fornecedores (CodigoFornecedor, Designacao, Excluido, Numeracao) VALUES ('F1', 'Grossista SA', 0, 1);")
         Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
         Assert.Equal("Oleo 1L", Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo).Designacao)
         ' The batch keeps its own fabrication and expiry dates.
         Assert.StartsWith("2027-06-30", Base001.CONSULTAR("SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
-        ' FrmAddEstoque "Gravar": a second batch of 20, counted in the product's stock.
-        Dim Lote = New CustosAdicionaisDoLote27(St).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
-        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St, Codigo, Lote, "900", New Date(2026, 2, 1), New Date(2028, 1, 31),
-                                                                                        20, "Compra", "0", 18000, 0, 0, "F-12", 0, 0)))
-        Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_ESTATISTICA23(St, Codigo)
-        ' Typed on the screen, the quantity and the purchase price give the total that Gravar saves.
+        ' FrmAddEstoque "Gravar": a second batch, 20 at 900 from a supplier, counted in the product's stock.
         Using Ecra As New FrmAddEstoque
-            Dim Rodape = Function(Nome As String) CType(GetType(FrmAddEstoque).GetProperty(Nome, Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Ecra), ToolStripItem)
-            Rodape("rodapeCodigoProduto").Text = Codigo
-            Rodape("rodapeStringConexao").Text = St
-            Rodape("rodapeusername").Text = "admin"
+            Ecra.rodapeCodigoProduto.Text = Codigo
+            Ecra.rodapeStringConexao.Text = St
+            Ecra.rodapeusername.Text = "admin"
             Ecra.Show()
-            Ecra.Controls.Find("textoQuantidade", True).Single().Text = "20"
-            Ecra.Controls.Find("textoPrecoCompra", True).Single().Text = "900"
-            Assert.Equal("18000", Rodape("rodapePrecoDeCompraTotal").Text)
+            Dim Campo = Function(Nome As String) Ecra.Controls.Find(Nome, True).Single()
+            Campo("comboFornecedor").Text = "Grossista SA"
+            Campo("textoQuantidade").Text = "20"
+            Campo("textoPrecoCompra").Text = "900"
+            CType(Campo("textoDataExpiracao"), DateTimePicker).Value = Now.Date.AddYears(1)
+            Ecras.CLICAR(Ecra, "botaoGravar")
+            Assert.True(Ecra.IsDisposed)
         End Using
+        Assert.Equal(18000.0, Base001.NUMERO("SELECT PrecoCompraTotal FROM tb03LoteProdutos WHERE CodigoFornecedor = 'F1'"))
         Assert.Equal(32.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = '" & Codigo & "'"))
         ' A product that was never sold leaves for good; sent to recycling, it only hides.
         Assert.True(Produto27.EXCLUIR_PARA_RECICLAGEM_UM_PRODUTO(St, Codigo))
