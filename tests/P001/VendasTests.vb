@@ -152,7 +152,7 @@ Public Class VendasTests
 
     <Fact>
     Public Sub ConverteUmaProformaEmFacturaRecibo()
-        INICIAR_VENDAS("INSERT INTO tb100TiposDocAGT (CodigoTipoDocumento, CodigoSerieAplicacao, Designacao, Excluido) VALUES ('PP', 'PP7026S44427N', 'Factura Pró-forma', 0);")
+        INICIAR_VENDAS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'PP7026S44427N' WHERE CodigoTipoDocumento = 'PP';")
         Dim Proforma = VENDER_DOIS_PRODUTOS("PP", 0)
         Using Janela As New Form, Menu As New FzMenuProformas With {.Dock = DockStyle.Fill}
             Menu.rodapeTipoItem.Text = "P"
