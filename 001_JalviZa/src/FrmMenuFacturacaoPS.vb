@@ -157,19 +157,6 @@ Public Class FrmMenuFacturacaoPS
         panelSalaCentral.Controls.Add(uc)
     End Sub
 
-    Private Sub IR_PARA_ESTATISTICA()
-
-        panelSalaCentral.Controls.Clear()
-        Dim uc As New FzClientesPorProvincia
-        uc.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(uc)
-
-    End Sub
-
-    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
-        IR_PARA_ESTATISTICA()
-    End Sub
-
     Private Sub FrmMenuFacturacaoPS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' UCase makes the match ignore case, so "admin" and "Admin" also enable the control panel.

@@ -162,19 +162,6 @@ Public Class FrmMenuFacturacaoVD
 
     End Sub
 
-    Private Sub IR_PARA_ESTATISTICA()
-
-        panelSalaCentral.Controls.Clear()
-        Dim estatistica As New FzClientesPorProvincia
-        estatistica.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(estatistica)
-
-    End Sub
-
-    Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
-        IR_PARA_ESTATISTICA()
-    End Sub
-
     Private Sub FrmMenuFacturacao_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The comparison ignores case, so "admin" and "Admin" also unlock the control panel.
