@@ -117,8 +117,8 @@ Public Class FrmProdutoVDRG
         Vr.NomeProduto = textoDesignacao
         Vr.Categoria50 = comboMicroCategoria
         Vr.Imposto50 = comboImposto
-        ' A taxed product shows "Não aplicável" in place of the exemption reason, so none is asked.
-        If CDbl(rodapeTaxaIVA.Text) = 0 Then Vr.TipoIsencao50 = comboMotivoDeIsencao
+        Vr.TipoIsencao50 = comboMotivoDeIsencao
+        Vr.TaxaIVA50 = rodapeTaxaIVA.Text
         Vr.MetodoCusteio50 = comboMetordoCusteio
         Vr.PrecoCompra50 = textoPrecoCompra
         Vr.MargemDelucro50 = textoTaxaLucro

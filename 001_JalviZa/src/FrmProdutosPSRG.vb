@@ -52,8 +52,8 @@ Public Class FrmProdutosPSRG
         Dados_a_Validar.NomeServico = textoDesignacao
         Dados_a_Validar.Categoria50 = comboMicroCategoria
         Dados_a_Validar.Imposto50 = comboImposto
-        ' A taxed service shows "Não aplicável" in place of the exemption reason, so none is asked.
-        If CDbl(rodapeTaxaIVA.Text) = 0 Then Dados_a_Validar.TipoIsencao50 = comboMotivoDeIsencao
+        Dados_a_Validar.TipoIsencao50 = comboMotivoDeIsencao
+        Dados_a_Validar.TaxaIVA50 = rodapeTaxaIVA.Text
         Dados_a_Validar.Tiporetencao50 = comboRetencaoNaFonte
         Dados_a_Validar.TempoGarantia50 = textoTempoDeGarantia
         Dados_a_Validar.Precovenda50 = textoPrecoDeVenda

@@ -97,6 +97,8 @@ Public Class ProdutoValidaFormulario
     Public Property Categoria50 As Control
     Public Property Imposto50 As Control
     Public Property TipoIsencao50 As Control
+    ' The tax rate: a taxed item shows "Não aplicável" in place of the exemption reason, which is then not asked.
+    Public Property TaxaIVA50 As Double
     Public Property MetodoCusteio50 As Control
     Public Property PrecoCompra50 As Control
     Public Property MargemDelucro50 As Control
@@ -112,7 +114,7 @@ Public Class ProdutoValidaFormulario
                 {.NomeProduto, "Por favor, informe o nome do produto!", False},
                 {.Categoria50, "Por favor, seleccione a categoria!", False},
                 {.Imposto50, "Por favor, seleccione o imposto!", False},
-                {.TipoIsencao50, "Por favor, seleccione o motivo de isenção!", False},
+                {If(.TaxaIVA50 = 0, .TipoIsencao50, Nothing), "Por favor, seleccione o motivo de isenção!", False},
                 {.MetodoCusteio50, "Por favor, seleccione o método de custeio!", False},
                 {.PrecoCompra50, "O preço de compra deve ser um número!", True},
                 {.MargemDelucro50, "A margem de lucro deve ser um número!", True},
@@ -131,6 +133,8 @@ Public Class ServicoValidaFormulario
     Public Property Categoria50 As Control
     Public Property Imposto50 As Control
     Public Property TipoIsencao50 As Control
+    ' The tax rate: a taxed item shows "Não aplicável" in place of the exemption reason, which is then not asked.
+    Public Property TaxaIVA50 As Double
     Public Property Tiporetencao50 As Control
     Public Property TempoGarantia50 As Control
     Public Property Precovenda50 As Control
@@ -144,7 +148,7 @@ Public Class ServicoValidaFormulario
                 {.NomeServico, "Por favor, informe o nome do serviço!", False},
                 {.Categoria50, "Por favor, seleccione a categoria!", False},
                 {.Imposto50, "Por favor, seleccione o imposto!", False},
-                {.TipoIsencao50, "Por favor, seleccione o motivo de isenção!", False},
+                {If(.TaxaIVA50 = 0, .TipoIsencao50, Nothing), "Por favor, seleccione o motivo de isenção!", False},
                 {.Tiporetencao50, "Por favor, seleccione o tipo de retenção!", False},
                 {.Precovenda50, "O preço de venda deve ser um número!", True},
                 {.DescontoProdmocao, "O desconto de promoção deve ser um número!", True},
