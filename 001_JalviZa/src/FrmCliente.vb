@@ -73,7 +73,8 @@ Public Class FrmCliente
     End Function
 
     ''' <summary>
-    ''' With the NIF service handed by the caller, asks it for the NIF: its answer with no taxpayer
+    ''' With the NIF service handed by the caller, asks it for the NIF: any HTTP error in reply (which
+    ''' ConsultaDeNif tags "API": an unknown NIF, but also refused credentials or a fault of the service)
     ''' refuses it; with no answer (no network), the NIF's form alone counts.
     ''' </summary>
     Private Function NIF_RECUSADO_PELA_AGT() As Boolean

@@ -86,8 +86,8 @@ INSERT INTO tb100FormasDePgmto (Numeracao, CodigoForma, Designacao, Comentario, 
 INSERT INTO tb100Moedas (CodigoMoeda, NomeDaMoeda, TaxaDeCambio, Activo, Padrao) VALUES ('AOA', 'Kwanza', 1, 1, 1), ('USD', 'Dólar', 1, 0, 0);
 -- The signer that the inventory's and write-off's prints read (DCO), as the installer leaves it (VARIAVEIS_ASSINANTES).
 INSERT INTO tbConfVariaveisAssinantes (CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero, Numeroordem) VALUES ('DCO', 'Director Comercial', 'Director Comercial', 'Sr', 'Admin', 'M', 1);
--- The modules whose licence the sales menus look up (VD, PS), as the installer leaves them (ESVAZIAR_REGISTOS):
--- the demo serial and no key, its demo time long run out; the licence code decides the rest.
+-- The modules whose licence the sales menus look up (VD, PS): the demo serial and no key, installed and registered
+-- on 2000-01-01, so no demo time is left; the licence code decides the rest.
 INSERT INTO tb00Registos (CodigoDoModulo, NomeDoModulo, Serial, DataInstalacao, DataRegisto, DataUltimaActualizacao, NomeDoComputador, EstadoDeActividade, NsabiVersion, LastKeyTime, ParceiroKey)
   VALUES ('VD', 'Vendas', 'Demo', '2000-01-01 00:00:00', '2000-01-01 00:00:00', '2000-01-01 00:00:00', 'PC', 0, '0', '0', 'Nenhuma'),
   ('PS', 'Prestação de Serviços', 'Demo', '2000-01-01 00:00:00', '2000-01-01 00:00:00', '2000-01-01 00:00:00', 'PC', 0, '0', '0', 'Nenhuma');
