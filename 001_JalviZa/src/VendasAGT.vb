@@ -81,9 +81,10 @@ Public Class VendasAGT
 
     ''' <summary>
     ''' Numbers and signs the sale in its type's series with the software's SAF-T key (the one the
-    ''' credit note signs with). When the company is in e-invoicing, the document then goes to the
-    ''' portal as FzMenuVendasGestaoFE's send does, signed with the PEM keys, and the reply's request
-    ''' comes back; otherwise it leaves here not submitted.
+    ''' credit note signs with). When the company is in e-invoicing and not in contingency, the
+    ''' document then goes to the portal as FzMenuVendasGestaoFE's send does, signed with the PEM
+    ''' keys, and the reply's request comes back; otherwise, or when no request comes back (the
+    ''' portal unreachable), it leaves here not submitted, for ENVIO - F. E to send later.
     ''' </summary>
     Public Shared Function ADICIONAR_VENDA(Venda50 As ConcluirVenda, TotalBruto50 As Double, DescontoComercial50 As Double, DescontoTotal50 As Double,
                                            Imposto50 As Double, Cliente50 As ClienteResumoParaVendaDaqui, TipoDeEmissao50 As String, CAE50 As String,
@@ -94,7 +95,7 @@ Public Class VendasAGT
         Dim Resposta As New VendaRespostaAGT
         Resposta.CodigoVendaAGT = Assinatura.Codigo_do_documentoAgt
         Resposta.QuatroDigitos = Assinatura.Quatro_caracteres
-        If Navegacao.EstamosNaFE Then
+        If Navegacao.EstamosNaFE And Not Navegacao.EstamosEmContingenciaVoluntaria Then
             ' The document is built from the sale's row, which gets its code, total and payments here.
             BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET CodigoDoDocumentoNoSaft = ?, GlobalValorLiquidoComImposto = ?, FormasDePagamento = ? WHERE CodigoVenda = ?",
                                  Resposta.CodigoVendaAGT, TotalBruto50 - DescontoComercial50 + Imposto50, Venda50.FormaDepagamentoXML, Venda50.CodigoVendaSIGE)

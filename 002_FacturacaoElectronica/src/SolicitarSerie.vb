@@ -130,12 +130,11 @@ Public Class SolicitarSerie
 
         request.ContentLength = byteArray.Length
 
-        Using dataStream = request.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-        End Using
-
         Dim Resposta As String
         Try
+            Using dataStream = request.GetRequestStream()
+                dataStream.Write(byteArray, 0, byteArray.Length)
+            End Using
             Using response = DirectCast(request.GetResponse(), HttpWebResponse)
                 Using reader = New StreamReader(response.GetResponseStream())
                     Resposta = reader.ReadToEnd()

@@ -26,11 +26,12 @@ Public Class EnvioFETests
     End Function
 
     ''' <summary>
-    ''' The company's NIF and the portal's settings in the session, the portal being the stand-in.
+    ''' The company's NIF and the portal's settings in the session, the portal being the stand-in
+    ''' (or what listens on Porta50).
     ''' </summary>
-    Friend Shared Sub LIGAR_AO_PORTAL()
+    Friend Shared Sub LIGAR_AO_PORTAL(Optional Porta50 As String = Nothing)
         Base001.DEFINIR("NifDaEmpresa", "5000000001")
-        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381"))
+        Environment.SetEnvironmentVariable("AGT_URL_BASE", "http://127.0.0.1:" & If(Porta50, If(Environment.GetEnvironmentVariable("AGT_FE_PORTA"), "8381")))
         Base001.DEFINIR("cyvatix", New FacturacaoElectronica.Chave(True, True))
         Environment.SetEnvironmentVariable("AGT_URL_BASE", Nothing)
     End Sub

@@ -114,6 +114,27 @@ Public Class VendasTests
         End Try
     End Sub
 
+    ' The portal unreachable (a closed port) when the sale is confirmed: the sale is confirmed under one
+    ' document, not submitted, and ENVIO - F. E (FrmEnviaDocumentoNaFE, "Enviar múltiplos") sends it later.
+    <Fact>
+    Public Sub UmaVendaNaFESemPortalFicaParaOEnvio()
+        INICIAR_VENDAS(EnvioFETests.CHAVES())
+        EnvioFETests.LIGAR_AO_PORTAL("1")
+        Base001.DEFINIR("EstamosNaFE", True)
+        Try
+            Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+            Assert.Equal("1|0|1", Base001.CONSULTAR("SELECT Confirmada || '|' || AgtFoiSubmetidoNaFE || '|' || (SELECT COUNT(*) FROM tb100DocumentosSaft) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+            EnvioFETests.LIGAR_AO_PORTAL()
+            Using Tela As New FrmEnviaDocumentoNaFE
+                Tela.Show()
+                Tela.botaoNotaDeCredito2.PerformClick()
+            End Using
+            Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Finally
+            Base001.DEFINIR("EstamosNaFE", False)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ImprimeAVendaEmPdf()
         ' The company and the seller that the invoice's header reads.
