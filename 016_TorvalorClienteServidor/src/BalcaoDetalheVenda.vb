@@ -33,6 +33,7 @@ Public Class BalcaoDetalheVendaCompleto
     Property NomeProduto As String
     Property Quantidade As Double
     Property PrecoUnitario As Double
+    Property TaxaIva As Double
 
     Public Shared Function CONVERTER_DE_JSON_PARA_LISTA(Json50 As String) As List(Of BalcaoDetalheVendaCompleto)
         Return DE_JSON(Of List(Of BalcaoDetalheVendaCompleto))(Json50)

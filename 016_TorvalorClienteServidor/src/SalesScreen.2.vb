@@ -200,6 +200,16 @@ Partial Public Class SalesScreen
 
             Me.tabelaPRODUTOSDOCEXTO.Rows.Add(contagem, codigoProduto, nomeProduto, preco, quantidade1, codigoItem)
         Next
+        ' The totals that IR_PARA_CONCLUIR_A_VENDA reads, in kwanza, from these lines (the counter gives no discount).
+        Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
+        Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario * P.TaxaIva / 100)
+        Me.rodapeTotalSemDesconto.Text = Bruto
+        Me.rodapeTotalComDescontoSemIva.Text = Bruto
+        Me.rodapeTotalIVA.Text = Iva
+        Me.rodapeTotalComDescontoComIVA.Text = Bruto + Iva
+        Me.rodapeValorFinalmente.Text = Bruto + Iva
+        Me.rodapeCodigoMoeda.Text = "AOA"
+        Me.rodapeTaxaMoeda.Text = "1"
 
 
     End Sub

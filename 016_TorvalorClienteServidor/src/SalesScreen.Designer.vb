@@ -74,7 +74,7 @@ Partial Class SalesScreen
     Friend WithEvents ToolStripStatusLabel32 As ToolStripStatusLabel
     Friend WithEvents StatusStrip1 As StatusStrip
     Friend WithEvents ToolStripStatusLabel2 As ToolStripStatusLabel
-    Public WithEvents rodapeCodigoTipoDocumento As ToolStripStatusLabel
+    Friend WithEvents rodapeCodigoTipoDocumento As ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel19 As ToolStripStatusLabel
     Friend WithEvents rodapeCodigoMoeda As ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel21 As ToolStripStatusLabel

@@ -17,9 +17,9 @@ Partial Public Class SalesScreen
     ''' <summary>
     ''' Every footer label read below as a number must hold text that converts under the current
     ''' culture. Empty text or text that is not a number throws InvalidCastException and stops
-    ''' the method.
+    ''' the method. The sale goes to the server's /finalizarvenda, whose answer comes back.
     ''' </summary>
-    Private Sub IR_PARA_CONCLUIR_A_VENDA()
+    Private Async Function IR_PARA_CONCLUIR_A_VENDA() As Task(Of String)
         Dim FORMA_DEPAGAMENTO = comboFormaPagamento.Text
         Dim ESTADO_FIANCEIRO_DO_DOCUMETO = "NU"
         Dim codigo_da_venda = rodapeCodigoVenda.Text
@@ -151,7 +151,12 @@ Partial Public Class SalesScreen
         Dim codjason As String = "Vazio"
         Dim docXMl As String = "Vazio"
 
-    End Sub
+        ' The fields of the server's ConcluirVendaAPI.
+        Dim Pedido As String = Newtonsoft.Json.JsonConvert.SerializeObject(New Dictionary(Of String, String) From {
+            {"CodigoVenda", codigo_da_venda}, {"CodigoTipoDocumento", ObjConcluirVenda.CodigoTipoDocumento}, {"NomeFormapagamento", FORMA_DEPAGAMENTO}, {"ValorEntregue", CStr(VALOR_FINAL)},
+            {"CodigoMoeda", ObjConcluirVenda.CodigoMoeda}, {"DataEnvio", DATA_ENVIO.ToString("yyyy-MM-dd")}, {"DescontoFinanceiro", CStr(ObjConcluirVenda.dESCONTOfINANCEIRO)}})
+        Return Await EnviarDadosAsync("http://localhost:8080/finalizarvenda", Pedido)
+    End Function
 
     Private Sub LISTAR_ITENS()
 
@@ -264,10 +269,19 @@ Partial Public Class SalesScreen
         BUSCAR_E_ESCREVER_UMA_FORMA_DE_PAGAMENTO()
     End Sub
 
-    Private Sub botaoConcluir_Click(sender As Object, e As EventArgs) Handles botaoConcluir.Click
+    ''' <summary>
+    ''' The server answers the confirmed sale's invoice (JSON) or "Vazio"; an empty answer is a
+    ''' failure that EnviarDadosAsync has already shown.
+    ''' </summary>
+    Private Async Sub botaoConcluir_Click(sender As Object, e As EventArgs) Handles botaoConcluir.Click
         Dim codigoVenda = rodapeCodigoVenda.Text
-        MessageBox.Show("A VENDA FOI FINALIZADA COM SUCESSO. sEM FACTURA")
-        Me.Close()
+        Dim Factura As String = Await IR_PARA_CONCLUIR_A_VENDA()
+        If Factura.StartsWith("{") Then
+            MessageBox.Show("A VENDA FOI FINALIZADA COM SUCESSO: " & Newtonsoft.Json.Linq.JObject.Parse(Factura)("CodigoDocumentoAGT").ToString)
+            Me.Close()
+        ElseIf Factura <> "" Then
+            MessageBox.Show("A VENDA " & codigoVenda & " NÃO FOI FINALIZADA.")
+        End If
     End Sub
 
     ''' <summary>

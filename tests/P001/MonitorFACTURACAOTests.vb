@@ -7,7 +7,8 @@ Imports Xunit
 Imports JalviZa
 
 ' 001 FrmMonitorFACTURACAO: the program's own sales server on port 8080, answering from the session's
-' database; the counter (016 SalesScreen) starts a sale on it, fills its lists from it and adds an item.
+' database; the counter (016 SalesScreen) starts a sale on it, fills its lists from it, adds an item,
+' puts a client on the sale and concludes it.
 <Collection("Ecras")>
 Public Class MonitorFACTURACAOTests
 
@@ -62,7 +63,7 @@ Public Class MonitorFACTURACAOTests
             Balcao.rodapeConexao.Text = "API"
             Balcao.rodapeUsername.Text = "admin"
             Balcao.rodapeCodigoCliente.Text = "0"
-            Balcao.rodapeCodigoTipoDocumento.Text = "FR"
+            CType(Balcao.Controls.Find("StatusStrip1", True)(0), StatusStrip).Items("rodapeCodigoTipoDocumento").Text = "FR"
             Balcao.Show()
             Dim Clientes = CType(Balcao.Controls.Find("comboClientes", True)(0), ComboBox)
             Dim Formas = CType(Balcao.Controls.Find("comboFormaPagamento", True)(0), ComboBox)
@@ -83,12 +84,25 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("1.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.Equal("9", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
             Assert.Equal("9.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+            ' The footer's total, which CONCLUIR sends, follows the basket.
+            Assert.Equal("1140", CType(Balcao.Controls.Find("StatusStrip4", True)(0), StatusStrip).Items("rodapeValorFinalmente").Text)
 
-            Dim Factura = PEDIR("finalizarvenda", ConcluirVendaAPI.CRIAR_JSON_PARA_INICIALIZAR_VENDA(CodigoVenda, "Numerário", "FR", "AOA", 1140, "0", Now.Date.ToString("yyyy-MM-dd")))
+            ' The client that FrmEscolherCliente puts on the sale: a known one, then an unknown one, which fails.
+            For Each Cliente In {"0|Sucesso", "C99|Falha"}
+                Dim Pedido = Torvalor.ClienteServidor.EnvioPadrao.CRIAR_RESPOSTA_JSON(Cliente.Split("|"c)(0), "", CodigoVenda)
+                Assert.Equal(Cliente.Split("|"c)(1), JObject.Parse(PEDIR("actualizarclientenavenda", Pedido))("Resposta").ToString)
+            Next
+
+            ' CONCLUIR paid "Numerário": the counter shows the document (its message closed) and closes.
+            Formas.SelectedItem = "Numerário"
+            Ecras.FECHAR_DIALOGOS(Sub()
+                                      Ecras.CLICAR(Balcao, "botaoConcluir")
+                                      ESPERAR(Function() Balcao.IsDisposed)
+                                  End Sub)
+            Assert.True(Balcao.IsDisposed)
             ' The sale is confirmed under its signed SAF-T document, with its tax table, and the client's movement is kept.
             Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
             Assert.Equal("FR FR7026S44427N/1", Documento)
-            Assert.Contains(Documento, Factura)
             Assert.Contains("""IncidenciaIva"":""1000"",""ValorIva"":""140""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '1140.00'"))
             Assert.Equal("1140.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
