@@ -15,4 +15,13 @@ Public Class ValidarTests
         Assert.True(Eldatix.Validar.Email("a.b@c-d.ao"))
         Assert.False(Eldatix.Validar.Email("a@b"))
     End Sub
+
+    ' 012 Validar.SERIE_DE_DOCUMENTOS, as the sale screens call it with Navegacao.EstamosNaFE: the
+    ' series of the year that the company form gives outside e-invoicing, and the one the portal grants.
+    <Fact>
+    Public Sub SerieDaFacturacaoElectronicaSoNaFE()
+        Assert.True(Torvalor.JalviZa.Validar.SERIE_DE_DOCUMENTOS("FR", "2026", False))
+        Assert.False(Torvalor.JalviZa.Validar.SERIE_DE_DOCUMENTOS("FT", "2026", True))
+        Assert.True(Torvalor.JalviZa.Validar.SERIE_DE_DOCUMENTOS("FT", "FT202601N", True))
+    End Sub
 End Class

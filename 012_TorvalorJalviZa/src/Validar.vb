@@ -3,7 +3,8 @@ Imports System.Text.RegularExpressions
 Public Class Validar
 
     ''' <summary>
-    ''' AderiuNaFE50 is never read.
+    ''' Outside e-invoicing (AderiuNaFE50 not "True") any series but "Vazio" passes; inside it,
+    ''' the series must have the form of the e-invoicing join.
     ''' </summary>
     Public Shared Function SERIE_DE_DOCUMENTOS(IdTipoDoc50 As String, Serie50 As String, AderiuNaFE50 As String) As Boolean
 
@@ -11,6 +12,7 @@ Public Class Validar
         ' here.
         If UCase(Serie50) = "VAZIO" Then Return False
         Serie50 = Serie50.Trim   'elinar espacio em baixo
+        If UCase(AderiuNaFE50) <> "TRUE" Then Return True
 
         'indada mais de 9 
         If (Serie50.Length < 9) Then Return False
