@@ -8,9 +8,10 @@ Partial Public Class Controlo
 
     ''' <summary>
     ''' Opens the screen for the document type: FT, FR and PP go to FrmTelaVenda, NC to
-    ''' FrmTelaDeNotaDeCredito against the sale IdVendaOriginal50, or for a service item ("S") to
-    ''' FrmTelaDeNC against that service invoice. As with receipts, an open sale is resumed first,
-    ''' and nothing is issued without an open shift and a valid series.
+    ''' FrmTelaDeNotaDeCredito against the sale IdVendaOriginal50 of tb03VendasMercadoria (products,
+    ''' and the services sold from the SERVIÇOS menu), or, for a service item ("S") whose sale is not
+    ''' there, to FrmTelaDeNC against that service invoice of tb011VendasServicos. As with receipts,
+    ''' an open sale is resumed first, and nothing is issued without an open shift and a valid series.
     ''' </summary>
     Public Shared Sub IR_PARA_TELA_DE_VENDA(TipoItem50 As String, TipoDocumento50 As String, CodigoDocumentoOrigem50 As String, IdVendaOriginal50 As String)
         Dim VendaPorConcluir As String = UCase(VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
@@ -40,7 +41,8 @@ Partial Public Class Controlo
             Case "FT", "FR", "PP"
                 ABRIR_TELA_DE_VENDA("Novo", "Novo", BUSCAR_CODIGO_DO_CONSUMIDOR_FINAL(), TipoDocumento50, TipoItem50)
             Case "NC"
-                If UCase(TipoItem50) = "S" Then
+                Dim Origem As VendaAberta = VendaAberta.BUSCAR_VENDA_ABERTA(IdVendaOriginal50)
+                If UCase(TipoItem50) = "S" AndAlso Origem.CodigoVenda Is Nothing Then
                     ' A service invoice (PS) gets the fuller note screen, which loads it from tb011.
                     Dim NotaPS As New FrmTelaDeNC
                     NotaPS.rodapeActividade.Text = "PS"
@@ -48,7 +50,6 @@ Partial Public Class Controlo
                     NotaPS.ShowDialog()
                     Exit Sub
                 End If
-                Dim Origem As VendaAberta = VendaAberta.BUSCAR_VENDA_ABERTA(IdVendaOriginal50)
                 Dim Nota As New FrmTelaDeNotaDeCredito
                 Nota.rodapeCodigoVenda.Text = IdVendaOriginal50
                 Nota.rodapeCodigoCliente.Text = Origem.CodigoCliente

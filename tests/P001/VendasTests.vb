@@ -53,11 +53,11 @@ Public Class VendasTests
     ''' The sale screen's steps: the open sale, each product taken from stock into the basket, then
     ''' the payment screen's confirmation. Returns the sale's code.
     ''' </summary>
-    Private Shared Function VENDER_DOIS_PRODUTOS(TipoDocumento50 As String, ValorPago50 As Double) As String
+    Private Shared Function VENDER_DOIS_PRODUTOS(TipoDocumento50 As String, ValorPago50 As Double, Optional TipoItem50 As String = "P") As String
         Dim St = Navegacao_St()
-        Dim Codigo = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), TipoDocumento50, "Vazio", "Vazio")
+        Dim Codigo = Venda.INICIALIZAR_VENDA1(TipoItem50, "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), TipoDocumento50, "Vazio", "Vazio")
         For Each CodigoProduto In {"P1", "P2"}
-            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", TipoDocumento50, CodigoProduto, 1, "admin", "Durante a venda", True, True)
+            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, TipoItem50, TipoDocumento50, CodigoProduto, 1, "admin", "Durante a venda", True, True)
             DetalheDevenda.ADICIONAR1(Codigo, False, CodigoProduto, 1, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
         Next
         Dim Pagamento As New Pagamentos With {.Numeracao = "1", .CodigoFormaPagamento = "NU", .NomeForma = "Numerário", .Valor = CStr(ValorPago50)}
@@ -214,6 +214,40 @@ Public Class VendasTests
         Assert.StartsWith("NC ", Confirmacao.CodigoVendaAGT)
         Assert.Equal("1", Base001.CONSULTAR("SELECT FoiRectificada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Assert.Equal("1", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Nota & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub NotaDeCreditoDeUmaFacturaDeServicosPeloMenu()
+        ' Two services sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the products' sales.
+        INICIAR_VENDAS(BaseDaEmpresa.DADOS & vbLf & "UPDATE tb03Produtos SET EhServico = 1;")
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280, "S")
+        ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito"; on the note screen both lines go to the note, then
+        ' CONFIRMAR; the printout and other dialogs are closed.
+        Dim Confirmada = False
+        Using Janela As New Form, Menu As New FzMenuVendas, Vigia As New Timer With {.Interval = 200}
+            Menu.rodapeTipoItem.Text = "S"
+            Janela.Controls.Add(Menu)
+            Janela.Show()
+            Menu.tabelaVendas.ClearSelection()
+            Menu.tabelaVendas.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Codigo).Selected = True
+            AddHandler Vigia.Tick, Sub()
+                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Janela).ToList()
+                                           Dim Nota = TryCast(Dialogo, FrmTelaDeNotaDeCredito)
+                                           If Nota Is Nothing Then
+                                               Dialogo.Close()
+                                           ElseIf Nota.tabelaFACTURA.Rows.Count > 0 Then
+                                               GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Nota.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
+                                           ElseIf Not Confirmada Then
+                                               Confirmada = True
+                                               Nota.BeginInvoke(New Action(AddressOf Nota.Button2.PerformClick))
+                                           End If
+                                       Next
+                                   End Sub
+            Vigia.Start()
+            Menu.botaoNotaDeCredito.PerformClick()
+        End Using
+        Assert.Equal("1", Base001.CONSULTAR("SELECT FoiRectificada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+        Assert.Equal("NC|2", Base001.CONSULTAR("SELECT V.TipoDeEmissao || '|' || COUNT(*) FROM tb03VendasMercadoria AS V, tb03DetalheVendaMercadorias AS D WHERE D.CodigoVenda = V.CodigoVenda AND V.TipoDeEmissao = 'NC' AND V.Confirmada = 1"))
     End Sub
 
     ''' <summary>
