@@ -75,9 +75,10 @@ Public Class CaixaIndividual
 
     ''' <summary>
     ''' Opens the operator's shift for the day with the amount in the drawer. Returns its code,
-    ''' or "Vazio" when the day has no till.
+    ''' or "Vazio" when the amount is no number or the day has no till.
     ''' </summary>
     Public Shared Function ADICIONAR1(Username50 As String, Data50 As Date, ValorInicial50 As String) As String
+        If Not IsNumeric(ValorInicial50) Then Return "Vazio"
         Dim ValorInicial As Double = CDbl(ValorInicial50)
         Dim CodigoCaixaGeral As String = Caixa.BUSCAR_CODIGO_DA_CAIXA_DO_DIA(Data50)
         If UCase(CodigoCaixaGeral) = "VAZIO" Then Return "Vazio"

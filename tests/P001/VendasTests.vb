@@ -31,6 +31,20 @@ Public Class VendasTests
     End Function
 
     <Fact>
+    Public Sub UmValorInicialQueNaoEhNumeroNaoAbreOTurno()
+        Base001.INICIAR("")
+        Assert.True(Diario.ADICIONAR_DIARIO_INCLUIR_CAIXA_GERAL1("admin", Now.Date, False))
+        ' FrmCaixaAbertura: "abc", then "Iniciar"; its message is closed and the screen stays open.
+        Using Tela As New FrmCaixaAbertura
+            Tela.Show()
+            Tela.textoValorInicial.Text = "abc"
+            Ecras.CLICAR(Tela, "botaoLancarPS")
+            Assert.False(Tela.IsDisposed)
+        End Using
+        Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb05CaixaIndividual"))
+    End Sub
+
+    <Fact>
     Public Sub AbreEFechaUmTurno()
         ' A cash sale of 2500 in the first shift of the day (codes are numbered from CI0000000001).
         Base001.INICIAR("INSERT INTO tb03VendasMercadoria (CodigoVenda, EstadoDoDocumento, TipoDeEmissao, CodigoCaixaIndividual, ValorCaixa, ValorBanco, ValorCliente) " &
