@@ -90,7 +90,13 @@ Partial Public Class F00Empresa1
             If Navegacao.EstamosNaFE Then
                 Dim Resposta As String = ConsultaDeNif.ConsultarNIF(Navegacao.cyvatix.Caminho_ConsultaDeNIF, "NIF", textoNIF.Text, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
                 Dim DadoNIF As ConsultaDeNif = ConsultaDeNif.CONVERTER_JSON_PARA_CONSULTA_NIF(Resposta)
-                legendavalidar.Text = DadoNIF.nome & " - " & DadoNIF.estadoContribuinte
+                If DadoNIF.numeroNIF = "API" Then
+                    ' The portal's answer with no taxpayer refuses the NIF, as FrmCliente does.
+                    legendavalidar.Text = "O NIF não foi encontrado na AGT!"
+                    legendavalidar.ForeColor = Color.Red
+                Else
+                    legendavalidar.Text = DadoNIF.nome & " - " & DadoNIF.estadoContribuinte
+                End If
             End If
         Else
             legendavalidar.Text = "NIF inválido"
