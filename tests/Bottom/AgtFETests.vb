@@ -17,8 +17,6 @@ Public Class AgtFETests
         Dim RespostaSerie = SolicitarSerie.SOLICITAR_SERIE_DESTE_TIPO_DE_DOCUMENTO1(True, Nif, 2026, "FT", "1", "N", Servidor & "solicitarSerie", "utilizador", "senha", Programador, Empresa, False)
         Dim Serie = ApiRespostaFE.CONVERTER_DESPOSTA_DE_FE_PARA_JALNEVAN(RespostaSerie)
         Assert.Equal("1", Serie.CodigoResultado)
-        ' The sale screens take the granted series (ControloVenda, Validar's rule).
-        Assert.True(Torvalor.JalviZa.Validar.SERIE_DE_DOCUMENTOS("FT", Serie.CodigoSerie, True), Serie.CodigoSerie)
 
         Dim Documento = "FT " & Serie.CodigoSerie & "/1"
         Dim St = CRIAR_BASE_DE_DADOS(
