@@ -151,10 +151,8 @@ Partial Public Class SalesScreen
         Dim codjason As String = "Vazio"
         Dim docXMl As String = "Vazio"
 
-        ' The fields of the server's ConcluirVendaAPI.
-        Dim Pedido As String = Newtonsoft.Json.JsonConvert.SerializeObject(New Dictionary(Of String, String) From {
-            {"CodigoVenda", codigo_da_venda}, {"CodigoTipoDocumento", ObjConcluirVenda.CodigoTipoDocumento}, {"NomeFormapagamento", FORMA_DEPAGAMENTO}, {"ValorEntregue", CStr(VALOR_FINAL)},
-            {"CodigoMoeda", ObjConcluirVenda.CodigoMoeda}, {"DataEnvio", DATA_ENVIO.ToString("yyyy-MM-dd")}, {"DescontoFinanceiro", CStr(ObjConcluirVenda.dESCONTOfINANCEIRO)}})
+        Dim Pedido As String = ConcluirVendaAPI.CRIAR_JSON_PARA_INICIALIZAR_VENDA(codigo_da_venda, FORMA_DEPAGAMENTO, ObjConcluirVenda.CodigoTipoDocumento, ObjConcluirVenda.CodigoMoeda,
+                                                                                VALOR_FINAL, CStr(ObjConcluirVenda.dESCONTOfINANCEIRO), DATA_ENVIO.ToString("yyyy-MM-dd"))
         Return Await EnviarDadosAsync("http://localhost:8080/finalizarvenda", Pedido)
     End Function
 
