@@ -208,24 +208,21 @@ Public Class VendasTests
         INICIAR_VENDAS()
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
         ' FzMenuVendas: the sale's row, "Anular", then FrmAnularDOCUMENTO's reason and "Confirmar"; other dialogs are closed.
-        Using Janela As New Form, Menu As New FzMenuVendas, Vigia As New Timer With {.Interval = 100}
+        Using Janela As New Form, Menu As New FzMenuVendas
             Janela.Controls.Add(Menu)
             Janela.Show()
             Dim Tabela = CType(Menu.Controls.Find("tabelaVendas", True).Single(), DataGridView)
             Tabela.ClearSelection()
             Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Codigo).Selected = True
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Janela).ToList()
-                                           If TypeOf Dialogo Is FrmAnularDOCUMENTO AndAlso Dialogo.Controls.Find("textoMotivo", True).Single().Text = "" Then
-                                               Dialogo.Controls.Find("textoMotivo", True).Single().Text = "Cliente desistiu"
-                                               Dialogo.BeginInvoke(New Action(Sub() Ecras.CLICAR(Dialogo, "botaoCorrigir")))
-                                           ElseIf Not TypeOf Dialogo Is FrmAnularDOCUMENTO Then
-                                               Dialogo.Close()
-                                           End If
-                                       Next
-                                   End Sub
-            Vigia.Start()
-            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Menu.Controls.Find("notaoAnular", True).Single(), {EventArgs.Empty})
+            Ecras.FECHAR_DIALOGOS(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Menu.Controls.Find("notaoAnular", True).Single(), {EventArgs.Empty}),
+                Function(Dialogo)
+                    If Not TypeOf Dialogo Is FrmAnularDOCUMENTO Then Return False
+                    If Dialogo.Controls.Find("textoMotivo", True).Single().Text = "" Then
+                        Dialogo.Controls.Find("textoMotivo", True).Single().Text = "Cliente desistiu"
+                        Dialogo.BeginInvoke(New Action(Sub() Ecras.CLICAR(Dialogo, "botaoCorrigir")))
+                    End If
+                    Return True
+                End Function)
         End Using
         Assert.Equal("A|Cliente desistiu|admin", Base001.CONSULTAR("SELECT EstadoDoDocumento || '|' || MotivoDaAlteracaoDoEstado || '|' || UsernameDoModificador FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         ' Its SAF-T document too.
@@ -259,27 +256,24 @@ Public Class VendasTests
         ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito"; on the note screen both lines go to the note, then
         ' CONFIRMAR; the printout and other dialogs are closed.
         Dim Confirmada = False
-        Using Janela As New Form, Menu As New FzMenuVendas, Vigia As New Timer With {.Interval = 200}
+        Using Janela As New Form, Menu As New FzMenuVendas
             Menu.rodapeTipoItem.Text = "S"
             Janela.Controls.Add(Menu)
             Janela.Show()
             Menu.tabelaVendas.ClearSelection()
             Menu.tabelaVendas.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Codigo).Selected = True
-            AddHandler Vigia.Tick, Sub()
-                                       For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot Janela).ToList()
-                                           Dim Nota = TryCast(Dialogo, FrmTelaDeNotaDeCredito)
-                                           If Nota Is Nothing Then
-                                               Dialogo.Close()
-                                           ElseIf Nota.tabelaFACTURA.Rows.Count > 0 Then
-                                               GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Nota.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
-                                           ElseIf Not Confirmada Then
-                                               Confirmada = True
-                                               Nota.BeginInvoke(New Action(AddressOf Nota.Button2.PerformClick))
-                                           End If
-                                       Next
-                                   End Sub
-            Vigia.Start()
-            Menu.botaoNotaDeCredito.PerformClick()
+            Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoNotaDeCredito.PerformClick,
+                Function(Dialogo)
+                    Dim Nota = TryCast(Dialogo, FrmTelaDeNotaDeCredito)
+                    If Nota Is Nothing Then Return False
+                    If Nota.tabelaFACTURA.Rows.Count > 0 Then
+                        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Nota.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
+                    ElseIf Not Confirmada Then
+                        Confirmada = True
+                        Nota.BeginInvoke(New Action(AddressOf Nota.Button2.PerformClick))
+                    End If
+                    Return True
+                End Function)
         End Using
         Assert.Equal("1", Base001.CONSULTAR("SELECT FoiRectificada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Assert.Equal("NC|2", Base001.CONSULTAR("SELECT V.TipoDeEmissao || '|' || COUNT(*) FROM tb03VendasMercadoria AS V, tb03DetalheVendaMercadorias AS D WHERE D.CodigoVenda = V.CodigoVenda AND V.TipoDeEmissao = 'NC' AND V.Confirmada = 1"))

@@ -15,14 +15,15 @@ Public Module Ecras
 
     ''' <summary>
     ''' Runs Accao50; the screens and message boxes that open meanwhile are closed as soon as they
-    ''' show, so that their modal loops return.
+    ''' show, so that their modal loops return. Tratar50, when given, sees each of them first, and
+    ''' one that it answers True for is left open (it drives that screen itself).
     ''' </summary>
-    Public Sub FECHAR_DIALOGOS(Accao50 As Action)
+    Public Sub FECHAR_DIALOGOS(Accao50 As Action, Optional Tratar50 As Func(Of Form, Boolean) = Nothing)
         Dim Abertas As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form))
         Using Vigia As New Timer With {.Interval = 100}
             AddHandler Vigia.Tick, Sub()
                                        For Each Dialogo In Application.OpenForms.Cast(Of Form).Where(Function(f) Not Abertas.Contains(f)).ToList()
-                                           Dialogo.Close()
+                                           If Tratar50 Is Nothing OrElse Not Tratar50(Dialogo) Then Dialogo.Close()
                                        Next
                                    End Sub
             Vigia.Start()
