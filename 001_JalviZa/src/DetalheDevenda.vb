@@ -321,10 +321,11 @@ Public Class DetalheDevenda
     ''' <summary>
     ''' Copies every line of the proforma onto the invoice through ADICIONAR1. Each invoice line
     ''' therefore takes the current product prices and taxes, not the proforma's. Lines of the same
-    ''' product merge into one invoice line with their quantities summed. Returns a summary built
-    ''' from the proforma lines read.
+    ''' product merge into one invoice line with their quantities summed. A product line's quantity
+    ''' is taken out of stock for the new document type, as the sale screen does, and its CMV and
+    ''' batches go with it. Returns a summary built from the proforma lines read.
     ''' </summary>
-    Public Shared Function ADICIONAR_TODOS_DETALHES_DA_PP_PARA_FT(ByVal CodigoProforma50 As String, ByVal CodigoVenda50 As String) As List(Of DetalheVendaResumo)
+    Public Shared Function ADICIONAR_TODOS_DETALHES_DA_PP_PARA_FT(ByVal CodigoProforma50 As String, ByVal CodigoVenda50 As String, ByVal TipoItem50 As String, ByVal TipoDocumento50 As String) As List(Of DetalheVendaResumo)
         Dim Connection As New System.Data.OleDb.OleDbConnection
         Dim com As New System.Data.OleDb.OleDbCommand
 
@@ -382,12 +383,11 @@ Public Class DetalheDevenda
 
             Yah.Add(DetalheMomento)
             Dim TemRetencao As Boolean = False
-            Dim CmvVazio As Double = 0
             Dim Data As Date = Now.Date
-            Dim Lotes As New List(Of Torvalor.EmpresaGERAL.ItemDetalhe)
+            Dim Lotes As List(Of Torvalor.EmpresaGERAL.ItemDetalhe) = New Torvalor.EmpresaGERAL.Estoque(BUSCAR_STRING_DE_CONEXAO).REDUZIR_PRODUTOS_NO_STOCK(BUSCAR_STRING_DE_CONEXAO, TipoItem50, TipoDocumento50, Codigo_Produto, CInt(Quantidade), UsernameLogado, "Durante a venda", True, True)
+            Dim CmvVazio As Double = New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV
 
 
-            ' Each copied line gets CMV "0", today's date and no lots.
             Dim IdDetalhe As String = ADICIONAR1(CodigoVenda50, TemRetencao, Codigo_Produto, Quantidade, CmvVazio, Data, Lotes)
             Contador = Contador + 1
         End While

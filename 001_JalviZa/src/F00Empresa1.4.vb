@@ -91,7 +91,8 @@ Partial Public Class F00Empresa1
                 Dim Resposta As String = ConsultaDeNif.ConsultarNIF(Navegacao.cyvatix.Caminho_ConsultaDeNIF, "NIF", textoNIF.Text, Navegacao.cyvatix.User80, Navegacao.cyvatix.Senha80)
                 Dim DadoNIF As ConsultaDeNif = ConsultaDeNif.CONVERTER_JSON_PARA_CONSULTA_NIF(Resposta)
                 If DadoNIF.numeroNIF = "API" Then
-                    ' The portal's answer with no taxpayer refuses the NIF, as FrmCliente does.
+                    ' Any HTTP error in reply (ConsultaDeNif tags it "API": an unknown NIF, but also refused
+                    ' credentials or a fault of the service) refuses the NIF, as FrmCliente does.
                     legendavalidar.Text = "O NIF não foi encontrado na AGT!"
                     legendavalidar.ForeColor = Color.Red
                 Else

@@ -12,7 +12,7 @@ Public Class FrmLicencaPreActivacao
         Dim licencaOLine As New LicencaOnLine
         licencaOLine = LicencaOnLine.BUSCAR_UMA_LIECNCA(nifDoCliente, numeroDaFatura, tipoDeLicenca)
 
-        Dim codigoDeLicensaAchado As String = "Vazio"
+        Dim codigoDeLicensaAchado As String = UCase(licencaOLine.CodigoLicenca)
 
         If codigoDeLicensaAchado <> "VAZIO" And codigoDeLicensaAchado <> "VAZIO" Then
 

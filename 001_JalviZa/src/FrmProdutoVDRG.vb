@@ -164,6 +164,7 @@ Public Class FrmProdutoVDRG
             Particular.CodigoDeBarras = textoCodigoDeBarras.Text
             Particular.DataFabricacao = textodataFabricacao.Value.Date
             Particular.DataExpiracao = textoDataExpiracao.Value.Date
+            Particular.MetodoCusteio = comboMetordoCusteio.Text
 
             'Códigos Comuns
             Dim Resultado As String

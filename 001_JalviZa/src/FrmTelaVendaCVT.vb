@@ -1,5 +1,7 @@
 Imports Torvalor.JalviZa
 Public Class FrmTelaVendaCVT
+    ' Each product's stock before the conversion took the pro-forma's quantities out of it.
+    Private EstoqueAntesDaConversao As New Dictionary(Of String, Integer)
     Private Sub IR_PARA_CALCULO_DOS_TOTAIS(Idvenda80 As String)
 
 
@@ -40,7 +42,7 @@ Public Class FrmTelaVendaCVT
             Dim Quantidade As Double = Elemento.Quantidade
             Dim QuantidadeCliente As String = Quantidade & " Un"
             Dim PrecoTotalComDescontoComIVA As Double = Elemento.PrecoTotalComDescontoComIVA
-            Dim STOCK As Integer = 77
+            Dim STOCK As Integer = EstoqueAntesDaConversao(CodigoProduto)
             Dim StockCliente As String = STOCK & " Un"
             Dim EhServico As Boolean = False
 
@@ -109,8 +111,11 @@ Public Class FrmTelaVendaCVT
         Dim IdNovaFactura As String = Venda.INICIALIZAR_VENDA1(tipoItemParaConverter, codigoActividEconomica, ClienteId, UsernameLogado, codigoCaixa, codigoCaixaIndividual, codigo_tipo_item, IdProformaOriginalNoSis, IdProformaOriginalNoAGT)
         rodapeCodigoFactura.Text = IdNovaFactura
         'BUSCA TUDO PRODUTOS DA PP
+        For Each Linha In DetalheVendaResumo.LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA(rodapeCodigoProforma.Text)
+            EstoqueAntesDaConversao(Linha.CodigoProduto) = Torvalor.EmpresaGERAL.LoteEstoque27.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(Navegacao.BUSCAR_STRING_DE_CONEXAO, Linha.CodigoProduto)
+        Next
 
-        DetalheDevenda.ADICIONAR_TODOS_DETALHES_DA_PP_PARA_FT(rodapeCodigoProforma.Text, IdNovaFactura)
+        DetalheDevenda.ADICIONAR_TODOS_DETALHES_DA_PP_PARA_FT(rodapeCodigoProforma.Text, IdNovaFactura, tipoItemParaConverter, codigo_tipo_item)
         LISTAR_TODOS_PRODUTO_NO_CEXTO(IdNovaFactura)
 
         '*********************INDO PARA O CALCULO DOS TOTAIS********************'

@@ -157,6 +157,7 @@ Public Class VendasAGT
 
     ''' <summary>
     ''' Stores the portal's reply to registarFactura, a refusal's reasons in AgtDescricaoMotivoEstado.
+    ''' A requestID puts the authority's state back at "P", as a new sale starts, until it is asked.
     ''' Returns the requestID when the portal gave one, otherwise "Vazio".
     ''' </summary>
     Public Shared Function ACTUALIZAR_REQUISICAO_COM_JSON28(IdVenda50 As String, IdVendaAGT50 As String, RespostaJSON50 As String, FacturacaoRetroactiva50 As Boolean) As String
@@ -177,6 +178,7 @@ Public Class VendasAGT
         Dim Submetido As Boolean = UCase(Requisicao) <> "VAZIO"
         Dim Sql As String = "UPDATE tb03VendasMercadoria SET AgtFoiSubmetidoNaFE = ?, AgtCodigoRequisicaoNaFE = ?, AgtEstadoJalnevanNaFE = ?, AgtDescricaoMotivoEstado = ? WHERE CodigoVenda = ?"
         BaseDaCaixa.EXECUTAR(Sql, CStr(Submetido), Requisicao, If(Submetido, "Submetido", "Rejeitado"), If(Erros = "", "Vazio", Erros), IdVenda50)
+        If Submetido Then BaseDaCaixa.EXECUTAR("UPDATE tb03VendasMercadoria SET AgtEstadoAgtNaFE = ? WHERE CodigoVenda = ?", "P", IdVenda50)
         Return Requisicao
     End Function
 

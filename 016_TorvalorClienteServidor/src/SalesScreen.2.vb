@@ -200,7 +200,7 @@ Partial Public Class SalesScreen
 
             Me.tabelaPRODUTOSDOCEXTO.Rows.Add(contagem, codigoProduto, nomeProduto, preco, quantidade1, codigoItem)
         Next
-        ' The totals that IR_PARA_CONCLUIR_A_VENDA reads, in kwanza, from these lines (the counter gives no discount).
+        ' The totals that IR_PARA_CONCLUIR_A_VENDA reads and the panel shows, in kwanza, from these lines (the counter gives no discount).
         Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
         Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario * P.TaxaIva / 100)
         Me.rodapeTotalSemDesconto.Text = Bruto
@@ -210,6 +210,10 @@ Partial Public Class SalesScreen
         Me.rodapeValorFinalmente.Text = Bruto + Iva
         Me.rodapeCodigoMoeda.Text = "AOA"
         Me.rodapeTaxaMoeda.Text = "1"
+        Me.legendaTotalBruto.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto, False, "AOA", 4)
+        Me.legendaIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Iva, False, "AOA", 4)
+        Me.legendaTotalAteIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto + Iva, False, "AOA", 4)
+        Me.legendaTotalPorPagar.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto + Iva, False, "AOA", 4)
 
 
     End Sub

@@ -108,8 +108,9 @@ Public Class CadastrosTests
                     Campo("textoTaxaLucro").Text = "50"
                     Assert.Equal("1500", Campo("textoPrecoDeVenda").Text)
                 Else
-                    ' An edit comes back with the discount unit and the exemption reason that were saved.
+                    ' An edit comes back with the discount unit, the costing method and the exemption reason that were saved.
                     Assert.Equal("AOA", Campo("comboUnidadeDesconto").Text)
+                    Assert.Equal("FIFO", Campo("comboMetordoCusteio").Text)
                     If Passo = "Isentar" Then
                         Campo("comboImposto").Text = "IVA Isento"
                         Campo("comboMotivoDeIsencao").Text = "IVA - Regime de não sujeição"

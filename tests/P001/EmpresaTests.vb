@@ -60,4 +60,23 @@ Public Class EmpresaTests
     Public Sub NifErradoERecusado()
         Assert.Equal("Loja Teste", New Parametros(GRAVAR_COM_NIF("12AB")).Designacao)
     End Sub
+
+    ' "Validar NIF" of a company in e-invoicing asks the portal (stubs/AgtFE), which does not know this NIF.
+    <Fact>
+    Public Sub ValidarNifNaFERecusaUmNifDesconhecido()
+        BaseDaEmpresa.ABRIR_EMPRESA()
+        EnvioFETests.LIGAR_AO_PORTAL()
+        Base001.DEFINIR("EstamosNaFE", True)
+        Try
+            Using Formulario As New F00Empresa1
+                Formulario.Show()
+                Formulario.textoNIF.Text = "5417000123"
+                Ecras.CLICAR(Formulario, "botaoValidarNIF")
+                Assert.Equal("O NIF não foi encontrado na AGT!", Formulario.legendavalidar.Text)
+                Assert.Equal(Drawing.Color.Red, Formulario.legendavalidar.ForeColor)
+            End Using
+        Finally
+            Base001.DEFINIR("EstamosNaFE", False)
+        End Try
+    End Sub
 End Class

@@ -75,6 +75,8 @@ Public Class EnvioFETests
 
         Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+        ' The new request waits to be asked: the row offers "Consultar Estado", no longer "Reenviar".
+        Assert.Equal("CONSULTAR", VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Single(Function(V) V.CodigoVendaSige = "V03").AccaoNecessaaria)
     End Sub
 
     ' FzMenuVendasGestaoFE "Enviar todos documentos pendentes": each one goes alone, and the state the

@@ -84,8 +84,8 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("1.0", Base001.CONSULTAR("SELECT Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.Equal("9", Base001.CONSULTAR("SELECT Existencia FROM tb03LoteProdutos WHERE CodigoProduto = 'P1'"))
             Assert.Equal("9.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
-            ' The footer's total, which CONCLUIR sends, follows the basket.
-            Assert.Equal("1140", CType(Balcao.Controls.Find("StatusStrip4", True)(0), StatusStrip).Items("rodapeValorFinalmente").Text)
+            ' The panel's TOTAL À PAGAR follows the basket.
+            Assert.Equal("1.140,00", Balcao.Controls.Find("legendaTotalPorPagar", True)(0).Text)
 
             ' The client that FrmEscolherCliente puts on the sale: a known one, then an unknown one, which fails.
             For Each Cliente In {"0|Sucesso", "C99|Falha"}

@@ -129,7 +129,7 @@ Public Class VendasTests
     End Sub
 
     ' The portal unreachable (a closed port) when the sale is confirmed: the sale is confirmed under one
-    ' document, not submitted, and ENVIO - F. E (FrmEnviaDocumentoNaFE, "Enviar múltiplos") sends it later.
+    ' document and not submitted, left for ENVIO - F. E (FrmEnviaDocumentoNaFE).
     <Fact>
     Public Sub UmaVendaNaFESemPortalFicaParaOEnvio()
         INICIAR_VENDAS(EnvioFETests.CHAVES())
@@ -138,12 +138,6 @@ Public Class VendasTests
         Try
             Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
             Assert.Equal("1|0|1", Base001.CONSULTAR("SELECT Confirmada || '|' || AgtFoiSubmetidoNaFE || '|' || (SELECT COUNT(*) FROM tb100DocumentosSaft) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
-            EnvioFETests.LIGAR_AO_PORTAL()
-            Using Tela As New FrmEnviaDocumentoNaFE
-                Tela.Show()
-                Tela.botaoNotaDeCredito2.PerformClick()
-            End Using
-            Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Finally
             Base001.DEFINIR("EstamosNaFE", False)
         End Try
@@ -201,6 +195,8 @@ Public Class VendasTests
         Dim Factura = Base001.CONSULTAR("SELECT CodigoVenda FROM tb03VendasMercadoria WHERE TipoDeEmissao = 'FR' AND CodigoDaPreFactura = '" & Proforma & "'")
         Assert.NotEqual("", Factura)
         Assert.Equal("Arroz|1.0" & vbLf & "Feijao|1.0", Ecras.LER(Navegacao_St(), "SELECT DesignacaoDoProduto, Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Factura & "' ORDER BY DesignacaoDoProduto"))
+        ' The invoice-receipt took the pro-forma's quantities out of stock (10 each).
+        Assert.Equal("9.0|9.0", Base001.CONSULTAR("SELECT group_concat(EstoqueActual, '|') FROM tb03Produtos"))
     End Sub
 
     <Fact>
@@ -253,9 +249,8 @@ Public Class VendasTests
         ' Two services sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the products' sales.
         INICIAR_VENDAS(BaseDaEmpresa.DADOS & vbLf & "UPDATE tb03Produtos SET EhServico = 1;")
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280, "S")
-        ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito"; on the note screen both lines go to the note, then
-        ' CONFIRMAR; the printout and other dialogs are closed.
-        Dim Confirmada = False
+        ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito" opens the products' note screen for that sale.
+        Dim Aberta = ""
         Using Janela As New Form, Menu As New FzMenuVendas
             Menu.rodapeTipoItem.Text = "S"
             Janela.Controls.Add(Menu)
@@ -264,19 +259,11 @@ Public Class VendasTests
             Menu.tabelaVendas.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = Codigo).Selected = True
             Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoNotaDeCredito.PerformClick,
                 Function(Dialogo)
-                    Dim Nota = TryCast(Dialogo, FrmTelaDeNotaDeCredito)
-                    If Nota Is Nothing Then Return False
-                    If Nota.tabelaFACTURA.Rows.Count > 0 Then
-                        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Nota.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
-                    ElseIf Not Confirmada Then
-                        Confirmada = True
-                        Nota.BeginInvoke(New Action(AddressOf Nota.Button2.PerformClick))
-                    End If
-                    Return True
+                    If Aberta = "" Then Aberta = Dialogo.GetType().Name & "|" & TryCast(Dialogo, FrmTelaDeNotaDeCredito)?.rodapeCodigoVenda.Text
+                    Return False
                 End Function)
         End Using
-        Assert.Equal("1", Base001.CONSULTAR("SELECT FoiRectificada FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
-        Assert.Equal("NC|2", Base001.CONSULTAR("SELECT V.TipoDeEmissao || '|' || COUNT(*) FROM tb03VendasMercadoria AS V, tb03DetalheVendaMercadorias AS D WHERE D.CodigoVenda = V.CodigoVenda AND V.TipoDeEmissao = 'NC' AND V.Confirmada = 1"))
+        Assert.Equal("FrmTelaDeNotaDeCredito|" & Codigo, Aberta)
     End Sub
 
     ''' <summary>

@@ -54,7 +54,7 @@ Public Class ServidoresTests
 
     ' FzMenuVendasOnLine (a panel of FrmPainelCONTROLO) lists the vendor's invoices to this company;
     ' one invoice's JSON is fetched as its link does; a licence request (AM000_ENTIDADES_ENTIDADES_ENTIDADES's
-    ' Button39) is refused.
+    ' Button39) is refused, and the licence server (MariaDB) has none for that invoice (FrmLicencaPreActivacao).
     <Fact>
     Public Sub VendasDoFornecedorListadasELicencaRecusada()
         Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
@@ -81,6 +81,17 @@ Public Class ServidoresTests
                 CLICAR(Janela, "Licenca")
             End Using
             Assert.False(Resposta.ComSucesso)
+
+            JalviZa.My.MySettings.Default.ServidorMySqlLicencas = "127.0.0.1"
+            JalviZa.My.MySettings.Default.UtilizadorMySqlLicencas = "root"
+            JalviZa.My.MySettings.Default.SenhaMySqlLicencas = ""
+            JalviZa.Inicializacao.InicializaConexaoMySQL1(False)
+            Using Tela As New FrmLicencaPreActivacao
+                Tela.Show()
+                Tela.textoFacturaPesquisa.Text = "FT FT202601/1"
+                Tela.botaoPesquisar.PerformClick()
+                Assert.Equal("NÃO EXISTE LICENÇA PARA ESTA FACTURA!", Tela.legendaLicencaNaoEncontrada.Text)
+            End Using
         Finally
             Base001.REPOR_CULTURA()
         End Try
