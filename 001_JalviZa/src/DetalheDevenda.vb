@@ -385,10 +385,10 @@ Public Class DetalheDevenda
             Dim TemRetencao As Boolean = False
             Dim Data As Date = Now.Date
             Dim Lotes As List(Of Torvalor.EmpresaGERAL.ItemDetalhe) = New Torvalor.EmpresaGERAL.Estoque(BUSCAR_STRING_DE_CONEXAO).REDUZIR_PRODUTOS_NO_STOCK(BUSCAR_STRING_DE_CONEXAO, TipoItem50, TipoDocumento50, Codigo_Produto, CInt(Quantidade), UsernameLogado, "Durante a venda", True, True)
-            Dim CmvVazio As Double = New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV
+            Dim CustoMercadoriaVendida As Double = New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV
 
 
-            Dim IdDetalhe As String = ADICIONAR1(CodigoVenda50, TemRetencao, Codigo_Produto, Quantidade, CmvVazio, Data, Lotes)
+            Dim IdDetalhe As String = ADICIONAR1(CodigoVenda50, TemRetencao, Codigo_Produto, Quantidade, CustoMercadoriaVendida, Data, Lotes)
             Contador = Contador + 1
         End While
         Connection.Close()
