@@ -203,17 +203,18 @@ Partial Public Class SalesScreen
         ' The totals that IR_PARA_CONCLUIR_A_VENDA reads and the panel shows, in kwanza, from these lines (the counter gives no discount).
         Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
         Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario * P.TaxaIva / 100)
+        Dim Total As Double = Bruto + Iva
         Me.rodapeTotalSemDesconto.Text = Bruto
         Me.rodapeTotalComDescontoSemIva.Text = Bruto
         Me.rodapeTotalIVA.Text = Iva
-        Me.rodapeTotalComDescontoComIVA.Text = Bruto + Iva
-        Me.rodapeValorFinalmente.Text = Bruto + Iva
+        Me.rodapeTotalComDescontoComIVA.Text = Total
+        Me.rodapeValorFinalmente.Text = Total
         Me.rodapeCodigoMoeda.Text = "AOA"
         Me.rodapeTaxaMoeda.Text = "1"
         Me.legendaTotalBruto.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto, False, "AOA", 4)
         Me.legendaIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Iva, False, "AOA", 4)
-        Me.legendaTotalAteIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto + Iva, False, "AOA", 4)
-        Me.legendaTotalPorPagar.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto + Iva, False, "AOA", 4)
+        Me.legendaTotalAteIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
+        Me.legendaTotalPorPagar.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
 
 
     End Sub
