@@ -9,11 +9,8 @@ dotnet build JalviZa.slnx -nologo -v q -clp:ErrorsOnly
 RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 OUT="$(mktemp -d)"
 set +e
-if [ -n "${DISPLAY:-}" ]; then
-  timeout 2400 mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
-else
-  timeout 2400 xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
-fi
+# Always under a display of its own: a DISPLAY inherited from the machine may name no server.
+timeout 2400 xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 rc=$?
 set -e
 python3 - "$OUT/r.xml" <<'PY'
