@@ -81,7 +81,7 @@ Partial Public Class F00Empresa1
 
     ''' <summary>
     ''' Checks the NIF with the program's rules; once the company is in e-invoicing, the tax
-    ''' authority's NIF service is asked too and its answer shown.
+    ''' authority's NIF service is asked too and its answer shown, when it answers.
     ''' </summary>
     Private Sub botaoValidarNIF_Click(sender As Object, e As EventArgs) Handles botaoValidarNIF.Click
         If Validar.Num_ContribuinteEmpresarial(textoNIF.Text) Or Validar.Num_ContribuintePessoal(textoNIF.Text) Then
@@ -95,7 +95,8 @@ Partial Public Class F00Empresa1
                     ' credentials or a fault of the service) refuses the NIF, as FrmCliente does.
                     legendavalidar.Text = "O NIF não foi encontrado na AGT!"
                     legendavalidar.ForeColor = Color.Red
-                Else
+                ElseIf DadoNIF.numeroNIF <> "INTERNET" And DadoNIF.numeroNIF <> "ANGOGESTAO" Then
+                    ' With no reply (tagged "INTERNET" or "ANGOGESTAO") the local verdict stands, as in FrmCliente.
                     legendavalidar.Text = DadoNIF.nome & " - " & DadoNIF.estadoContribuinte
                 End If
             End If

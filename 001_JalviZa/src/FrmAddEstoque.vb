@@ -235,7 +235,12 @@ Public Class FrmAddEstoque
     End Sub
 
     Private Sub BOTAOsALVAR_Click(sender As Object, e As EventArgs) Handles BOTAOsALVAR.Click
-        Me.Close()
+        ' Cancelling deletes the batch opened at load, as FrmEstoqueAdd does.
+        If New LoteEstoque27(rodapeStringConexao.Text).EXCLUIR_ESTE_LOTE(rodapeCodigoLote.Text) Then
+            Me.Close()
+        Else
+            MessageBox.Show("Não foi possível calcelar a operação!" & vbNewLine & "Tente novamente.", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
     Private Sub IR_PARA_NOVO_REGISTO()
         ' "Vazio" marks that nothing was created. A changed code after the dialog closes means a

@@ -85,7 +85,7 @@ Public Class FrmCriarInventario
 
                 If Confirmado = False Then
 
-                    TotalNaoActualizados = TotalNaoActualizados + 1
+                    TotalActualizado = TotalActualizado + 1
 
                     Dim BICHO As New FrmInventarioREAL
 
@@ -118,8 +118,8 @@ Public Class FrmCriarInventario
 
         Dim NormalText As String = "==============================================" + vbNewLine
         Dim TotalText As String = "Total processados: " & TotalProcessados & vbNewLine
-        Dim ConcluidosText As String = "Total Actualizados: " & TotalProcessados & vbNewLine
-        Dim RestantesText As String = "Total não actualizados: " & TotalProcessados & vbNewLine
+        Dim ConcluidosText As String = "Total Actualizados: " & TotalActualizado & vbNewLine
+        Dim RestantesText As String = "Total não actualizados: " & TotalNaoActualizados & vbNewLine
         Dim RMText As String = "=============================================="
 
         Dim AvisoText As String = "O PROCESSO FOI CONCLUÍDO COM SUCESSO" + vbNewLine

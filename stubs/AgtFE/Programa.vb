@@ -161,7 +161,8 @@ Module Programa
             Estados.Add(New JObject(New JProperty("documentNo", Numero), New JProperty("documentStatus", If(ErrosDoc.Count = 0, "V", "E")),
                                     New JProperty("errorList", ErrosDoc), New JProperty("document", Documento)))
         Next
-        Dim IdPedido = Guid.NewGuid().ToString()
+        ' A request number of 17 digits, as the portal's (the time and the order of the request).
+        Dim IdPedido = Now.ToString("yyMMddHHmmss") & (Pedidos.Count + 1).ToString("D5")
         Pedidos(IdPedido) = New JObject(New JProperty("nif", Nif), New JProperty("documents", Estados))
         Return New JObject(New JProperty("requestID", IdPedido), New JProperty("errorList", New JArray()))
     End Function

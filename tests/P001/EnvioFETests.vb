@@ -73,7 +73,7 @@ Public Class EnvioFETests
             Tela.Close()
         End Try
 
-        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
+        Assert.Matches("^\d{10,17}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
         ' The new request waits to be asked: the row offers "Consultar Estado", no longer "Reenviar".
         Assert.Equal("CONSULTAR", VendaSoftwareEnvio.LISTAR_VENDAS_PARA_REENVIO().Single(Function(V) V.CodigoVendaSige = "V03").AccaoNecessaaria)
@@ -86,7 +86,7 @@ Public Class EnvioFETests
         PREPARAR()
         NA_GESTAO(Sub(Tela) Tela.EnviarTodosDocumentosPendentesToolStripMenuItem.PerformClick())
 
-        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
+        Assert.Matches("^\d{10,17}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V01'"))
         ' The validated sale is not sent again.
         Assert.Equal("", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V02'"))
         ' The portal's verdict on it (rejected: its series was never granted) is kept on the sale.
@@ -104,7 +104,7 @@ Public Class EnvioFETests
                   End Sub)
 
         Assert.Equal("999999999", Base001.CONSULTAR("SELECT NifDoCliente FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
-        Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
+        Assert.Matches("^\d{10,17}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
         ' The resend's verdict is read back and kept (the series is still not granted).
         Assert.Equal("E", Base001.CONSULTAR("SELECT AgtEstadoAgtNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = 'V03'"))
     End Sub

@@ -122,7 +122,7 @@ Public Class VendasTests
         Try
             Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
             Assert.Equal("1", Base001.CONSULTAR("SELECT AgtFoiSubmetidoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
-            Assert.Matches("^[0-9a-f-]{36}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+            Assert.Matches("^\d{10,17}$", Base001.CONSULTAR("SELECT AgtCodigoRequisicaoNaFE FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
         Finally
             Base001.DEFINIR("EstamosNaFE", False)
         End Try
