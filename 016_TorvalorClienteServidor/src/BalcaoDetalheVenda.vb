@@ -34,6 +34,7 @@ Public Class BalcaoDetalheVendaCompleto
     Property Quantidade As Double
     Property PrecoUnitario As Double
     Property TaxaIva As Double
+    Property ValorUnitarioRetencao As Double
 
     Public Shared Function CONVERTER_DE_JSON_PARA_LISTA(Json50 As String) As List(Of BalcaoDetalheVendaCompleto)
         Return DE_JSON(Of List(Of BalcaoDetalheVendaCompleto))(Json50)

@@ -204,17 +204,21 @@ Partial Public Class SalesScreen
         Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
         Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario * P.TaxaIva / 100)
         Dim Total As Double = Bruto + Iva
+        ' Withholding only above 20000, as in 001's DetalheVendaResumo27.
+        Dim Retencao As Double = If(Total > 20000, PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.ValorUnitarioRetencao), 0)
         Me.rodapeTotalSemDesconto.Text = Bruto
         Me.rodapeTotalComDescontoSemIva.Text = Bruto
         Me.rodapeTotalIVA.Text = Iva
         Me.rodapeTotalComDescontoComIVA.Text = Total
-        Me.rodapeValorFinalmente.Text = Total
+        Me.rodapeRetencao.Text = Retencao
+        Me.rodapeValorFinalmente.Text = Total - Retencao
         Me.rodapeCodigoMoeda.Text = "AOA"
         Me.rodapeTaxaMoeda.Text = "1"
         Me.legendaTotalBruto.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto, False, "AOA", 4)
         Me.legendaIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Iva, False, "AOA", 4)
         Me.legendaTotalAteIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
-        Me.legendaTotalPorPagar.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
+        Me.legendaretencaoNaFonte.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Retencao, False, "AOA", 4)
+        Me.legendaTotalPorPagar.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total - Retencao, False, "AOA", 4)
 
 
     End Sub
