@@ -42,7 +42,7 @@ Public Class FrmEditaQuantidade
                 ' Runs whatever the return step reported.
                 DetalheDevenda.ZERRAR_ITEM_DE_VENDA(DetalheV)
                 If SENTENCIAEXCLUIR Then
-
+                    ITENS_DETALHE.EXCLUIR_ITEM(DetalheV)
 
                     Dim txt = "Durante a venda"
 

@@ -202,7 +202,7 @@ Public Class VendasDetalhes
             ' The same user value fills both user arguments.
             If IT.DEVOLVER_UM_ITEM_NO_ESTOQUE(CodigoProduto50, Id_Item_Venda80, User50, User50,
                                               Controlar_sock50, Historico50) Then
-
+                IT.EXCLUIR_ITEM(Id_Item_Venda80)
             End If
         ElseIf UCase(TipoDeItem_P_ou_S50) = "S" Or UCase(TipoDeItem_P_ou_S50) = "PS" Or UCase(TipoDeItem_P_ou_S50) = "SERVICO" Then
             '-----não faz nada aqui

@@ -180,6 +180,35 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub UmaLinhaExcluidaDoCextoDevolveSoOQueTirou()
+        ' The rest of Arroz's record, as FrmProdutoVDRG saves it, that FrmEditaQuantidade reads.
+        INICIAR_VENDAS("INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1);" & vbLf &
+            "UPDATE tb03Produtos SET StockMinimo = 0, StockMaximo = 0, Comentario = '', LimitePreventivo = 0, CodigoDeBarras = '', CriterioDoPreco = 'Fixo', CodigoCriterioDoPreco = 'Fixo', " &
+            "CaracterizacaoAduaneira = '', NumeroOnu = 0, DataRegisto = '2026-01-01', CodigoProdutoExterno = CodigoProduto, NomeDaCategoria = 'Geral', CodigoModulo = 'VD';")
+        Dim St = Navegacao_St()
+        Dim Codigo = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), "FR", "Vazio", "Vazio")
+        Dim Estoque = "SELECT P.EstoqueActual || '|' || L.Existencia FROM tb03Produtos AS P, tb03LoteProdutos AS L WHERE P.CodigoProduto = 'P1' AND L.CodigoProduto = 'P1'"
+        ' FrmTelaVenda puts Arroz in the basket and FzLinhaDoCexto's "Excluir" takes the line out, twice (the second line gets
+        ' the first one's code); then 2 put in, made 3 in FrmEditaQuantidade, and taken out.
+        For Each Quantidade In {1, 1, 2}
+            Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "FR", "P1", Quantidade, "admin", "Durante a venda", True, True)
+            Dim Linha = DetalheDevenda.ADICIONAR1(Codigo, False, "P1", Quantidade, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
+            If Quantidade = 2 Then
+                Using Tela As New FrmEditaQuantidade
+                    Tela.rodapeCodigoProduto.Text = "P1" : Tela.rodapeDetalheVenda.Text = Linha : Tela.rodapeVenda.Text = Codigo : Tela.rodapeQuantidadeAntiga.Text = "2"
+                    Tela.rodapeTipoItem.Text = "P" : Tela.rodapeCodigoTipoDocumento.Text = "FR" : Tela.rodapeTemRetencao.Text = "False"
+                    Tela.Show()
+                    Tela.TextBox1.Text = "3"
+                    Ecras.FECHAR_DIALOGOS(AddressOf Tela.Button3.PerformClick)
+                End Using
+                Assert.Equal("7.0|7", Base001.CONSULTAR(Estoque))
+            End If
+            Ecras.FECHAR_DIALOGOS(Sub() Call New VendasDetalhes(St).EXCLUIR_ITEM1("P", Codigo, "P1", Linha, "admin", True, "Devolução durante a venda nº: " & Codigo))
+            Assert.Equal("10.0|10", Base001.CONSULTAR(Estoque))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ConverteUmaProformaEmFacturaRecibo()
         INICIAR_VENDAS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'PP7026S44427N' WHERE CodigoTipoDocumento = 'PP';")
         Dim Proforma = VENDER_DOIS_PRODUTOS("PP", 0)
