@@ -44,7 +44,7 @@ Public Class FrmTelaVendaCVT
             Dim PrecoTotalComDescontoComIVA As Double = Elemento.PrecoTotalComDescontoComIVA
             Dim STOCK As Integer = EstoqueAntesDaConversao(CodigoProduto)
             Dim StockCliente As String = STOCK & " Un"
-            Dim EhServico As Boolean = False
+            Dim EhServico As Boolean = ProdutoResumo.BUSCAR_UM_PRODUTO(CodigoProduto).EhServico
 
             ' Values go in the designer's column order: the visible columns get formatted text,
             ' and the hidden ones keep the raw price, quantity, stock, product id and service
@@ -53,7 +53,7 @@ Public Class FrmTelaVendaCVT
 
 
             'VERIFICA SE O ITEM NAO TEM STOCK SAFITACORIO
-            If Quantidade > STOCK And rodapeCodigoTipoItem.Text = "P" Then
+            If Quantidade > STOCK And rodapeCodigoTipoItem.Text = "P" And EhServico = False Then
                 itens_stock_insatisfactorio += 1
 
             End If

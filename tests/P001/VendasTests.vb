@@ -210,8 +210,11 @@ Public Class VendasTests
 
     <Fact>
     Public Sub ConverteUmaProformaEmFacturaRecibo()
-        INICIAR_VENDAS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'PP7026S44427N' WHERE CodigoTipoDocumento = 'PP';")
+        ' Feijao is a service, with no batch.
+        INICIAR_VENDAS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'PP7026S44427N' WHERE CodigoTipoDocumento = 'PP';" & vbLf &
+                       "UPDATE tb03Produtos SET EhServico = 1 WHERE CodigoProduto = 'P2'; DELETE FROM tb03LoteProdutos WHERE CodigoProduto = 'P2';")
         Dim Proforma = VENDER_DOIS_PRODUTOS("PP", 0)
+        Dim SemEstoque = ""
         Using Janela As New Form, Menu As New FzMenuProformas With {.Dock = DockStyle.Fill}
             Menu.rodapeTipoItem.Text = "P"
             Janela.Controls.Add(Menu)
@@ -219,13 +222,19 @@ Public Class VendasTests
             Assert.Equal(Proforma, Assert.Single(Menu.tabelaProformas.Rows.Cast(Of DataGridViewRow)).Cells(1).Value)
             Menu.tabelaProformas.Rows(0).Selected = True
             ' FrmTelaVendaCVT opens with the new invoice-receipt and its lines, and is closed; the payment is another test's.
-            Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoConverterFR.PerformClick)
+            Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoConverterFR.PerformClick,
+                Function(Dialogo)
+                    If TypeOf Dialogo Is FrmTelaVendaCVT Then SemEstoque = CType(Dialogo, FrmTelaVendaCVT).rodapeTotalSemEstoque.Text
+                    Return False
+                End Function)
         End Using
+        ' The service is not counted short, so CONTINUAR goes on to the payment.
+        Assert.Equal("0", SemEstoque)
         Dim Factura = Base001.CONSULTAR("SELECT CodigoVenda FROM tb03VendasMercadoria WHERE TipoDeEmissao = 'FR' AND CodigoDaPreFactura = '" & Proforma & "'")
         Assert.NotEqual("", Factura)
         Assert.Equal("Arroz|1.0" & vbLf & "Feijao|1.0", Ecras.LER(Navegacao_St(), "SELECT DesignacaoDoProduto, Quantidade FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = '" & Factura & "' ORDER BY DesignacaoDoProduto"))
-        ' The invoice-receipt took the pro-forma's quantities out of stock (10 each).
-        Assert.Equal("9.0|9.0", Base001.CONSULTAR("SELECT group_concat(EstoqueActual, '|') FROM tb03Produtos"))
+        ' The invoice-receipt took the pro-forma's product out of stock (10).
+        Assert.Equal("9.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
     End Sub
 
     <Fact>
