@@ -2,7 +2,7 @@
 ''' Splits a customer movement into debit and credit by its document type. An invoice (FT and the
 ''' rest) debits its value and credits what was paid in advance; an invoice-receipt (FR) is paid at
 ''' once, so it debits and credits its value; a receipt (RC, RE, RG) or a credit note (NC) credits
-''' its value.
+''' its value; a pro-forma (PP) is no debt, so it debits and credits nothing.
 ''' </summary>
 Public Class AnalizaDebitoCredito
 
@@ -18,6 +18,9 @@ Public Class AnalizaDebitoCredito
             Case "RC", "RE", "RG", "NC"
                 ValorDebito = 0
                 ValorCrdito = Valor
+            Case "PP"
+                ValorDebito = 0
+                ValorCrdito = 0
             Case Else
                 ValorDebito = Valor
                 ValorCrdito = ValorAdiantamento50

@@ -351,6 +351,8 @@ Public Class VendasTests
     <Fact>
     Public Sub UmReciboLiquidaAFacturaACredito()
         INICIAR_VENDAS()
+        ' A pro-forma beside the invoice is no debt: the statement below ends at zero all the same.
+        VENDER_DOIS_PRODUTOS("PP", 0)
         Dim Codigo = VENDER_DOIS_PRODUTOS("FT", 0)
         Dim Divida = Base001.CONSULTAR("SELECT CodigoKilapiDado FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'")
         Assert.Equal("2280", Base001.CONSULTAR("SELECT ValorResidual FROM tb08KilapiDado WHERE CodigoKilapiDado = '" & Divida & "'").Split("."c)(0))
