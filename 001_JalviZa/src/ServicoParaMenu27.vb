@@ -68,10 +68,10 @@ Public Class ServicoParaMenu27
         'Verificando se o Desconto é Monetário ou Percentual para calcular o Preço Líquido de Venda
         Dim PercentagemDesconto As Double, ValorMonetarioDesconto As Double
         If Desconto > 0 Then
-            ' Any unit other than "%" is a fixed amount. The ratio is then a fraction: 50 off 1000
-            ' gives 0.05.
+            ' Any unit other than "%" is a fixed amount. The ratio is then in percent: 50 off 1000
+            ' gives 5.
             If TipoDeDesconto <> "%" Then
-                PercentagemDesconto = Desconto / Produto.PrecoDeVenda
+                PercentagemDesconto = Desconto / Produto.PrecoDeVenda * 100
                 ValorMonetarioDesconto = Desconto
             Else
                 PercentagemDesconto = Desconto
@@ -81,9 +81,9 @@ Public Class ServicoParaMenu27
             PercentagemDesconto = 0
             ValorMonetarioDesconto = 0
         End If
-        ' DescontoUnidade holds column 5, the tax rate, so tax is added on the full price. For
-        ' example, 1000 with 10% off and 14% tax gives 1000 - 100 + 140 = 1040.
-        Dim PrecoLiquidoDeVenda = Produto.PrecoDeVenda - ValorMonetarioDesconto + ((Produto.PrecoDeVenda * DescontoUnidade) / 100)
+        ' DescontoUnidade holds column 5, the tax rate, so tax is added on the discounted price, as
+        ' the product form does. For example, 1000 with 10% off and 14% tax gives 900 + 126 = 1026.
+        Dim PrecoLiquidoDeVenda = Produto.PrecoDeVenda - ValorMonetarioDesconto + (((Produto.PrecoDeVenda - ValorMonetarioDesconto) * DescontoUnidade) / 100)
         Produto.TaxaDescontoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDesconto, True, "%", 4)
         Produto.TaxaDoImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(DescontoUnidade, True, "%", 4)
         Produto.TaxaRetencaoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PercentagemDaRetencao, True, "%", 4)

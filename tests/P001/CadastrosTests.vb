@@ -71,7 +71,7 @@ Public Class CadastrosTests
     ''' </summary>
     Private Shared Function GRAVAR_PRODUTO_COM_ESTOQUE(St50 As String, Quantidade50 As Integer) As String
         Dim Dados As New ProdutoCadastro27 With {.TipoDeItem = "Produto", .CodigoProduto = "Novo", .Designacao = "Oleo 1L", .Codigocategoria = "0", .PrecoDeVendaBruto = 1500,
-            .CodigoDoImposto = "NOR", .CodigoMotivo = "IVA", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "0", .DescontoDePromocaoUnidade = "%", .TempoDeGarantia = "0",
+            .CodigoDoImposto = "NOR", .CodigoMotivo = "IVA", .CodigoTipoRetencao = "Padrao", .DescontoDePromocao = "150", .DescontoDePromocaoUnidade = "AOA", .TempoDeGarantia = "0",
             .CodigoUnidadeProduto = "0", .CodigoModulo = "PS"}
         Dim Particular = ProdutoParticular27.Criar_Produto_Particular_para_PS("Novo")
         Particular.PrecoFixoDeCompra = 1000
@@ -131,6 +131,10 @@ Public Class CadastrosTests
         Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO & vbLf & "INSERT INTO tb01Fornecedores (CodigoFornecedor, Designacao, Excluido, Numeracao) VALUES ('F1', 'Grossista SA', 0, 1);")
         Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
         Assert.Equal("Oleo 1L", Produto27.BUSCAR_UM_PRODUTO_POR_CODIGO(St, Codigo).Designacao)
+        ' FzMenuProdutoVDRG's list: 150 off 1500 is 10%, and IVA 14% on the 1350 left, as the product form shows.
+        Dim Linha = ServicoParaMenu27.LISTAR_TODOS_PRODUTOS(St, "P", New TextBox, New ComboBox).Single
+        Assert.Equal("10,00%", Linha.TaxaDescontoTexto.Replace(" ", ""))
+        Assert.Equal(1539.0, CDbl(Linha.PrecoLiquidoTexto))
         ' The batch keeps its own fabrication and expiry dates.
         Assert.StartsWith("2027-06-30", Base001.CONSULTAR("SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
         ' FrmAddEstoque "Gravar": a second batch, 20 at 900 from a supplier, counted in the product's stock.
