@@ -221,6 +221,7 @@ Public Class FzMenuProdutoVDRG
                 ' The quantity read here is handed to the dialog as text.
                 FrmAFazerBaixa.rodapeExistencia.Text = NumeroDeItensEmStock
                 FrmAFazerBaixa.rodapeCaminho.Text = BUSCAR_STRING_DE_CONEXAO()
+                FrmAFazerBaixa.rodapeusername.Text = rodapeUsername.Text
                 FrmAFazerBaixa.ShowDialog()
 
                 Me.LISTAR_TODOS_SERVICOS()

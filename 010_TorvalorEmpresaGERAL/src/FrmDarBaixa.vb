@@ -21,7 +21,7 @@ Public Class FrmDarBaixa
         Dim Entidade As String = "P"
         Dim TipoDocumento As String = "FT"
         Dim Regime As Boolean = True
-        Dim CaminhoLogo As String = Me.rodapecaminhoLogo.Text
+        Dim Utilizador As String = Me.rodapeusername.Text
         Dim ProdutoId As String = Me.rodapeIdProduto.Text
         Dim Motivo As String = Me.textoMotivo.Text
         Dim QTDDescontada As Integer = If(IsNumeric(Me.rodapeQuantidadeDescontada.Text), CInt(Me.rodapeQuantidadeDescontada.Text), 0)
@@ -43,7 +43,7 @@ Public Class FrmDarBaixa
                     If EXISTENCIA_ACTUAL >= QTD_A_SER_DESCONTADA Then
 
                         Dim E As New Estoque(Me.rodapeCaminho.Text)
-                        E.REDUZIR_PRODUTOS_NO_STOCK(OperadorActual, Entidade, TipoDocumento, ProdutoId, QTD_A_SER_DESCONTADA, CaminhoLogo, Motivo, True, Regime)
+                        E.REDUZIR_PRODUTOS_NO_STOCK(OperadorActual, Entidade, TipoDocumento, ProdutoId, QTD_A_SER_DESCONTADA, Utilizador, Motivo, True, Regime)
                         Dim men = "O ESTOQUE FOI ALTERADO!"
                         MessageBox.Show(men, "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' The form closes only on this path, after the stock change and the

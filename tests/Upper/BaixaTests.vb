@@ -18,6 +18,7 @@ Public Class BaixaTests
             Ecra.rodapeIdProduto.Text = "P01"
             Ecra.rodapeExistencia.Text = "12"
             Ecra.rodapeCaminho.Text = St
+            Ecra.rodapeusername.Text = "admin"
             Ecra.Show()
             Ecra.Controls.Find("textoQuantidade", True).Single().Text = "6"
             Ecra.Controls.Find("textoMotivo", True).Single().Text = "Caixa molhada"
@@ -25,7 +26,7 @@ Public Class BaixaTests
         End Using
 
         Assert.Equal("Lt01|0" & vbLf & "Lt02|6", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
-        Assert.Equal("Lt01|4|1" & vbLf & "Lt02|2|1", Ecras.LER(St, "SELECT CodigoLote, CAST(Descontado AS INT), EhBaixa FROM tb03LoteHistorico ORDER BY CodigoLote"))
+        Assert.Equal("Lt01|4|1|admin" & vbLf & "Lt02|2|1|admin", Ecras.LER(St, "SELECT CodigoLote, CAST(Descontado AS INT), EhBaixa, Username FROM tb03LoteHistorico ORDER BY CodigoLote"))
         Assert.Equal("6", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
     End Sub
 End Class
