@@ -25,7 +25,7 @@ Public Class AgRetencao
         Dim Dr As OleDbDataReader
         'Configuracao das Colunas
         Dim Colunas As String = "DescricaoRetencaoAGT, TaxaRetencao, ValorUnitarioRetencao, Quantidade,"
-        Dim Colunas1 As String = "ValorUnitarioRetencao"
+        Dim Colunas1 As String = "PrecoUnitario, DescontoComercial"
         Dim ColunasFinal As String = Colunas & Colunas1
         'Configuração do Where
         Dim Where As String = " WHERE CodigoVenda = ?"
@@ -60,13 +60,12 @@ Public Class AgRetencao
             DescRet = Dr("DescricaoRetencaoAGT")
             TinRet = Dr("TaxaRetencao")
             Qtd = Dr("Quantidade")
-            ' The base uses ValorUnitarioRetencao, not the line's unit price.
-            PrecoUnit = Dr("ValorUnitarioRetencao")
+            ' The base is the line's discounted unit price; ValorUnitarioRetencao already holds the
+            ' unit withholding: price 200, discount 0, quantity 3 and 13 a unit give 600 and 39.
+            PrecoUnit = Dr("PrecoUnitario") - Dr("DescontoComercial")
             PTot = (PrecoUnit * Qtd)
             IpuMer = (PTot)
-            ' The rate is a percentage: unit value 200, quantity 3 and rate 6.5 give a base of 600
-            ' and a withholding of 39.
-            ValorRet = (IpuMer * TinRet / 100)
+            ValorRet = (Dr("ValorUnitarioRetencao") * Qtd)
 
 
             cls.DescricaoIpu = DescRet

@@ -111,6 +111,8 @@ Public Class MonitorFACTURACAOTests
             Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
             Assert.Equal("FR FR7026S44427N/1", Documento)
             Assert.Contains("""IncidenciaIva"":""1000"",""ValorIva"":""140""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            ' Its withholding table: Cimento's base and the 1300 withheld on it.
+            Assert.Contains("""IncidenciaIpu"":""20000"",""ValorIpu"":""1300""", Base001.CONSULTAR("SELECT QuadroDeRetencoesJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '23940.00'"))
             Assert.Equal("23940.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
         Finally
