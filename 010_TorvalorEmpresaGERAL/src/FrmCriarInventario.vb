@@ -85,15 +85,19 @@ Public Class FrmCriarInventario
 
                 If Confirmado = False Then
 
-                    TotalActualizado = TotalActualizado + 1
-
                     Dim BICHO As New FrmInventarioREAL
 
                     BICHO.rodapeCodigoInventario.Text = rodapeCodigoInventario.Text
                     BICHO.rodapeCodigoProduto.Text = IDPRODUTO
                     BICHO.rodapeCaminho.Text = rodapeCaminho.Text
                     BICHO.rodapeCodigoItem.Text = ID
-                    BICHO.ShowDialog()
+                    BICHO.rodapeUsername.Text = rodapeusername.Text
+                    ' The dialog answers OK only when it saved a new count.
+                    If BICHO.ShowDialog() = DialogResult.OK Then
+                        TotalActualizado = TotalActualizado + 1
+                    Else
+                        TotalNaoActualizados = TotalNaoActualizados + 1
+                    End If
 
 
                 Else

@@ -54,10 +54,10 @@ Public Class FrmInventarioREAL
             Dim prod As New ProdutosDoInventario(rodapeCaminho.Text)
             '9. Inserir os valores quantidade anterior e nova na base de dados, por via do Metodo ACTUALIZAR_STOCK do objecto prod.
             Dim resultado As Boolean = prod.ACTUALIZAR_STOCK(rodapeCaminho.Text, codigoInventario, codigoProduto, codigoIem, precoDeCompra, dataExpiracao, quantidadeAntiga, quantidadeNova, CODIGO_CADASTRADO_NO_SISTEMA)
-            ' The dialog closes only when the update succeeds. On failure it stays open so the
-            ' user can try again.
+            ' The dialog closes, answering OK, only when the update succeeds. On failure it stays
+            ' open so the user can try again.
             If resultado Then
-                Me.Close()
+                Me.DialogResult = DialogResult.OK
             Else
                 MessageBox.Show("Falha ao actualizar")
             End If

@@ -82,7 +82,7 @@ Public Class Fz01Inventario
             Dim X05 As Integer = CInt(F.TaxaExecussao)
             Dim X08 As Boolean = F.Confirmado
             Dim X09 As Boolean = F.Confirmado
-            Dim X06 As String = F.TaxaExecussao & "%"
+            Dim X06 As String = COLOCAR_NO_FORMATO_CLIENTE(F.TaxaExecussao, True, "%", 4)
             Dim X10 As String = F.Historico
 
             ' The argument order matches the column order, not the variable numbering: the rate

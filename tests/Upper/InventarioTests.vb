@@ -1,8 +1,11 @@
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Torvalor.EmpresaGERAL
 Imports Xunit
 
 ' 010: an inventory count lists every product with its stock; confirming a counted quantity takes
 ' the shortage out of the batches, or opens a new batch for the surplus.
+<Collection("Ecras")>
 Public Class InventarioTests
     Private Const Produto As String =
         "INSERT INTO tb03Produtos (CodigoProduto, Designacao, MetodoCusteio, EstoqueActual, PrecoFixoDeCompra, DataExpiracao, EhServico, Excluido) VALUES ('P01', 'Caderno', 'FIFO', 10, 50, '2028-01-01 00:00:00', 0, 0);" & vbLf &
@@ -34,5 +37,38 @@ Public Class InventarioTests
         Dim St = CONTAR(13)
         Assert.Equal("Lt01|10|10" & vbLf & "Lt02|3|3", Ecras.LER(St, "SELECT CodigoLote, QuantidadeInicial, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
         Assert.Equal(#1/1/2028#, CDate(Ecras.LER(St, "SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoLote = 'Lt02'")))
+    End Sub
+
+    ''' <summary>
+    ''' EXECUTAR opens each product's count in turn: the first is counted (7) and saved, the second
+    ''' cancelled. The summary counts one of each, and the count is the screen's user's.
+    ''' </summary>
+    <Fact>
+    Public Sub OExecutarContaSoOQueFoiGuardadoEComOUtilizador()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto & vbLf & "INSERT INTO tb03Produtos (CodigoProduto, Designacao, MetodoCusteio, EstoqueActual, PrecoFixoDeCompra, DataExpiracao, EhServico, Excluido) VALUES ('P02', 'Lápis', 'FIFO', 5, 20, '2028-01-01 00:00:00', 0, 0);")
+        Dim CodigoInventario = New Inventario(St).ADICIONAR23(Now, "Inventário anual", "N", "admin")
+        Dim Vistos As New HashSet(Of Form), Resumo = ""
+        Using Ecra As New FrmCriarInventario
+            CType(Ecra.Controls.Find("rodape4", True).Single(), StatusStrip).Items("rodapeCodigoInventario").Text = CodigoInventario
+            Ecra.rodapeCaminho.Text = St
+            Ecra.rodapeusername.Text = "admin"
+            Ecra.Show()
+            Ecra.GetType().GetMethod("CARREGAR_PRODUTOS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ecra, Nothing)
+            Ecras.FECHAR_DIALOGOS(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ecra.Controls.Find("botaoNovo", True).Single(), {EventArgs.Empty}),
+                Function(Dialogo)
+                    If Not TypeOf Dialogo Is FrmInventarioREAL Then
+                        Dim Texto = CStr(Dialogo.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(Dialogo))
+                        If Texto IsNot Nothing AndAlso Texto.Contains("processados") Then Resumo = Texto
+                        Return False
+                    End If
+                    If Vistos.Add(Dialogo) AndAlso Vistos.Count = 1 Then
+                        Dialogo.Controls.Find("textoQuantidadeActual", True).Single().Text = "7"
+                        Dialogo.BeginInvoke(New Action(Sub() Ecras.CLICAR(Dialogo, "botaoConcluir")))
+                    End If
+                    Return Vistos.Count = 1
+                End Function)
+        End Using
+        Assert.Contains("Total processados: 2" & vbNewLine & "Total Actualizados: 1" & vbNewLine & "Total não actualizados: 1", Resumo)
+        Assert.Equal("1|admin", Ecras.LER(St, "SELECT COUNT(*), Username FROM tb03LoteHistorico"))
     End Sub
 End Class
