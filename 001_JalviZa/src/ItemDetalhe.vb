@@ -217,7 +217,7 @@ Public Class ItemDetalhe
     End Function
 
     ''' <summary>
-    ''' Deletes all batch rows of a sale item and reports the count to the user. It does not put
+    ''' Deletes all batch rows of a sale item, with no message; its callers tell the user. It does not put
     ''' stock back into the batches; DEVOLVER_UM_ITEM_NO_ESTOQUE does that.
     ''' </summary>
     Sub EXCLUIR_ITEM(Id_Item_Venda80 As String)
@@ -235,11 +235,6 @@ Public Class ItemDetalhe
         Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader()
 
         Selected_Rows = dr.RecordsAffected
-        If Selected_Rows >= 1 Then
-            MessageBox.Show(Selected_Rows & " item foi excluído do cexto!")
-        Else
-            MessageBox.Show("Não foi possível excluir o item do cexto!")
-        End If
 
         cn.Close()
     End Sub

@@ -211,7 +211,7 @@ Public Class ItemDetalhe
         End If
     End Function
     ''' <summary>
-    ''' Deletes every batch row of a sale line and shows the count. Batch quantities are not
+    ''' Deletes every batch row of a sale line, with no message. Batch quantities are not
     ''' returned here. DEVOLVER_UM_ITEM_NO_ESTOQUE reads these rows to return them, so it must run
     ''' before this delete, or there is nothing left to return.
     ''' </summary>
@@ -228,12 +228,6 @@ Public Class ItemDetalhe
         cmd.Parameters.AddWithValue("?", If(Id_Item_Venda80, ""))
         dtr = cmd.ExecuteReader
         Dim recordaffected As Integer = dtr.RecordsAffected
-        If recordaffected >= 1 Then
-            MessageBox.Show(recordaffected & " item foi excluído do cexto!")
-
-        Else
-            MessageBox.Show("Não foi possível excluir o item do cexto!")
-        End If
 
         conn.Close()
     End Sub
