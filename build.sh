@@ -9,9 +9,14 @@ dotnet build JalviZa.slnx -nologo -v q -clp:ErrorsOnly
 RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 OUT="$(mktemp -d)"
 set +e
-# Always under a display of its own: a DISPLAY inherited from the machine may name no server.
-timeout 2400 xvfb-run -a -s "-screen 0 1366x768x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
+# Always under a display of its own: a DISPLAY inherited from the machine may name no server. Xvfb
+# picks a free number itself (-displayfd): xvfb-run -a, run twice at once, can hand both the same one.
+Xvfb -displayfd 3 -screen 0 1366x768x24 -nolisten tcp 3>"$OUT/display" 2>"$OUT/xvfb.log" &
+XVFB=$!
+for _ in $(seq 100); do [ -s "$OUT/display" ] && break; sleep 0.1; done
+DISPLAY=":$(head -1 "$OUT/display")" timeout 2400 mono "$RUNNER" tests/bin/Debug/net48/Tests.dll -noappdomain -xml "$OUT/r.xml"
 rc=$?
+kill $XVFB
 set -e
 python3 - "$OUT/r.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
