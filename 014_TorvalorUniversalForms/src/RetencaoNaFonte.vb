@@ -118,8 +118,8 @@ Public Class RetencaoNaFonte
         objFu.TaxaIPU = LeitorDeDados.Item(2)
         objFu.Activo = LeitorDeDados.Item(3)
         objFu.Padrao = LeitorDeDados.Item(4)
-        objFu.CodigoTipoRetencaoAGT = LeitorDeDados.Item(5)
-        objFu.DescricaoRetencaoAGT = LeitorDeDados.Item(6)
+        objFu.CodigoTipoRetencaoAGT = LeitorDeDados.Item(5).ToString
+        objFu.DescricaoRetencaoAGT = LeitorDeDados.Item(6).ToString
         Conexao.Close()
         Return objFu
     End Function
@@ -152,8 +152,8 @@ Public Class RetencaoNaFonte
         objFu.TaxaIPU = LeitorDeDados.Item(2)
         objFu.Activo = LeitorDeDados.Item(3)
         objFu.Padrao = LeitorDeDados.Item(4)
-        objFu.CodigoTipoRetencaoAGT = LeitorDeDados.Item(5)
-        objFu.DescricaoRetencaoAGT = LeitorDeDados.Item(6)
+        objFu.CodigoTipoRetencaoAGT = LeitorDeDados.Item(5).ToString
+        objFu.DescricaoRetencaoAGT = LeitorDeDados.Item(6).ToString
         Conexao.Close()
         Return objFu
     End Function
