@@ -22,7 +22,7 @@ Public Class AgImposto
         Dim Colunas As String
         ' The trailing comma lets Colunas2 be appended directly.
         Colunas = "NomeDoImposto, TaxaDoImpostoDeConsumo, ValorUnitarioRetencao, Quantidade,"
-        Dim Colunas2 = "PrecoUnitario"
+        Dim Colunas2 = "PrecoUnitario, DescontoComercial"
 
         Dim SelectColunas As String
         SelectColunas = Colunas & Colunas2
@@ -51,9 +51,9 @@ Public Class AgImposto
             ' stops the whole listing.
             Dim TxImposto As Double = CDbl(Dr("TaxaDoImpostoDeConsumo"))
             Dim Quantidade As Double = CDbl(Dr("Quantidade"))
-            Dim PrecoSemIva As Double = CDbl(Dr("PrecoUnitario"))
-            ' Example: price 100, quantity 3, rate 14 gives incidence 300 and tax 300 * 14 / 100 =
-            ' 42.
+            Dim PrecoSemIva As Double = CDbl(Dr("PrecoUnitario")) - CDbl(Dr("DescontoComercial"))
+            ' Example: price 100, discount 10, quantity 3, rate 14 gives incidence 270 and tax
+            ' 270 * 14 / 100 = 37.8.
             Dim BaseRetencao As Double = PrecoSemIva * Quantidade
             Dim Incidencia As Double = BaseRetencao
             Dim ValorIva As Double = Incidencia * TxImposto / 100

@@ -35,6 +35,7 @@ Public Class BalcaoDetalheVendaCompleto
     Property PrecoUnitario As Double
     Property TaxaIva As Double
     Property ValorUnitarioRetencao As Double
+    Property DescontoComercial As Double
 
     Public Shared Function CONVERTER_DE_JSON_PARA_LISTA(Json50 As String) As List(Of BalcaoDetalheVendaCompleto)
         Return DE_JSON(Of List(Of BalcaoDetalheVendaCompleto))(Json50)

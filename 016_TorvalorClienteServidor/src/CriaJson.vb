@@ -18,8 +18,8 @@ Public Class CriaJson
 
     Public Shared Function CRIAR_LISTA_DE_DETALHES(St50 As String, CodigoVenda50 As String) As String
         Dim Lista As New List(Of BalcaoDetalheVendaCompleto)
-        For Each L In LER(St50, 7, "SELECT CodigoItemVenda, CodigoProduto, DesignacaoDoProduto, Quantidade, PrecoUnitario, TaxaDoImpostoDeConsumo, ValorUnitarioRetencao FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = ? ORDER BY Numeracao", CodigoVenda50)
-            Lista.Add(New BalcaoDetalheVendaCompleto With {.CodigoItemVenda = L(0), .CodigoProduto = L(1), .NomeProduto = L(2), .Quantidade = L(3), .PrecoUnitario = L(4), .TaxaIva = L(5), .ValorUnitarioRetencao = L(6)})
+        For Each L In LER(St50, 8, "SELECT CodigoItemVenda, CodigoProduto, DesignacaoDoProduto, Quantidade, PrecoUnitario, TaxaDoImpostoDeConsumo, ValorUnitarioRetencao, DescontoComercial FROM tb03DetalheVendaMercadorias WHERE CodigoVenda = ? ORDER BY Numeracao", CodigoVenda50)
+            Lista.Add(New BalcaoDetalheVendaCompleto With {.CodigoItemVenda = L(0), .CodigoProduto = L(1), .NomeProduto = L(2), .Quantidade = L(3), .PrecoUnitario = L(4), .TaxaIva = L(5), .ValorUnitarioRetencao = L(6), .DescontoComercial = L(7)})
         Next
         Return JsonConvert.SerializeObject(Lista)
     End Function

@@ -200,14 +200,16 @@ Partial Public Class SalesScreen
 
             Me.tabelaPRODUTOSDOCEXTO.Rows.Add(contagem, codigoProduto, nomeProduto, preco, quantidade1, codigoItem)
         Next
-        ' The totals that IR_PARA_CONCLUIR_A_VENDA reads and the panel shows, in kwanza, from these lines (the counter gives no discount).
+        ' The totals that IR_PARA_CONCLUIR_A_VENDA reads and the panel shows, in kwanza, from these lines and their unit commercial discount.
         Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
-        Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario * P.TaxaIva / 100)
-        Dim Total As Double = Bruto + Iva
+        Dim Desconto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.DescontoComercial)
+        Dim Iva As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * (P.PrecoUnitario - P.DescontoComercial) * P.TaxaIva / 100)
+        Dim Total As Double = Bruto - Desconto + Iva
         ' Withholding only above 20000, as in 001's DetalheVendaResumo27.
         Dim Retencao As Double = If(Total > 20000, PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.ValorUnitarioRetencao), 0)
         Me.rodapeTotalSemDesconto.Text = Bruto
-        Me.rodapeTotalComDescontoSemIva.Text = Bruto
+        Me.rodapeDescontoComercial.Text = Desconto
+        Me.rodapeTotalComDescontoSemIva.Text = Bruto - Desconto
         Me.rodapeTotalIVA.Text = Iva
         Me.rodapeTotalComDescontoComIVA.Text = Total
         Me.rodapeRetencao.Text = Retencao
@@ -215,6 +217,7 @@ Partial Public Class SalesScreen
         Me.rodapeCodigoMoeda.Text = "AOA"
         Me.rodapeTaxaMoeda.Text = "1"
         Me.legendaTotalBruto.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Bruto, False, "AOA", 4)
+        Me.legendaDescontoComercial.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Desconto, False, "AOA", 4)
         Me.legendaIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Iva, False, "AOA", 4)
         Me.legendaTotalAteIVA.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Total, False, "AOA", 4)
         Me.legendaretencaoNaFonte.Text = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Retencao, False, "AOA", 4)

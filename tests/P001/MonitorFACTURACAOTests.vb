@@ -47,6 +47,7 @@ Public Class MonitorFACTURACAOTests
         Base001.INICIAR(Base001.CLIENTES & vbLf & Base001.DOCUMENTOS & vbLf & Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Cimento", 20000, 10) & vbLf &
             "UPDATE tb03Produtos SET TaxaRetencaoNaFonte = 6.5 WHERE CodigoProduto = 'P2';" & vbLf & "UPDATE tb03LoteProdutos SET CustoAdicionalUnitario = 0;" & vbLf &
             "UPDATE tb03Produtos SET PrecoFixoDeCompra = 500, QuantidadeGrossista = 0, DescontoDePromocao = 0, DescontoDePromocaoUnidade = 0, DesignacaoDoMotivo = '', TempoDeGarantia = 0, CodigoCategoriaImpostoAGT = 'NOR', NomeDaUnidade = 'Unidade', ApelidoDaUnidade = 'UN';" & vbLf &
+            "UPDATE tb03Produtos SET DescontoDePromocao = 10 WHERE CodigoProduto = 'P2';" & vbLf &
             "UPDATE tb100FormasDePgmto SET Comentario = '', TaxaDesconto = 0;" & vbLf &
             "UPDATE tb01Clientes SET Endereco = 'Luanda', Telefone2 = '', Email = '', Site = '', Comentario = '', CodigoDeContas = '', NomeCidade = 'Luanda', CodigoPostal = '', NumeroDoFax = '', " &
             "IdAutoFacturacao = '', EnderecoDeExpedicao = '', EnderecoDeFacturacao = '', NomeDaRua = '', NumeroDaPorta = '', NomeDeContactoNaEmpresa = '', LimiteDeCredito = 0, CompanyName = '', " &
@@ -87,12 +88,12 @@ Public Class MonitorFACTURACAOTests
             Assert.Equal("9.0", Base001.CONSULTAR("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
             ' The panel's TOTAL À PAGAR follows the basket.
             Assert.Equal("1.140,00", Balcao.Controls.Find("legendaTotalPorPagar", True)(0).Text)
-            ' Cimento withholds 6.5%: above 20000 the withholding (1300) leaves the total to pay.
+            ' Cimento, 10% off, withholds 6.5%: 18000 + IVA; above 20000 the withholding (1170) leaves the total to pay.
             Produtos.ClearSelection()
             Produtos.Rows(1).Selected = True
             Ecras.CLICAR(Balcao, "Button1")
             ESPERAR(Function() Cesto.Rows.Count > 1)
-            Assert.Equal("22.640,00", Balcao.Controls.Find("legendaTotalPorPagar", True)(0).Text)
+            Assert.Equal("20.490,00", Balcao.Controls.Find("legendaTotalPorPagar", True)(0).Text)
 
             ' The client that FrmEscolherCliente puts on the sale: a known one, then an unknown one, which fails.
             For Each Cliente In {"0|Sucesso", "C99|Falha"}
@@ -110,11 +111,11 @@ Public Class MonitorFACTURACAOTests
             ' The sale is confirmed under its signed SAF-T document, with its tax table, and the client's movement is kept.
             Dim Documento = Base001.CONSULTAR("SELECT CodigoDoDocumentoNoSaft FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "' AND Confirmada")
             Assert.Equal("FR FR7026S44427N/1", Documento)
-            Assert.Contains("""IncidenciaIva"":""1000"",""ValorIva"":""140""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
-            ' Its withholding table: Cimento's base and the 1300 withheld on it.
-            Assert.Contains("""IncidenciaIpu"":""20000"",""ValorIpu"":""1300""", Base001.CONSULTAR("SELECT QuadroDeRetencoesJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
-            Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '23940.00'"))
-            Assert.Equal("23940.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
+            Assert.Contains("""IncidenciaIva"":""18000"",""ValorIva"":""2520""", Base001.CONSULTAR("SELECT QuadroDeImpostosJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            ' Its withholding table: Cimento's discounted base and the 1170 withheld on it.
+            Assert.Contains("""IncidenciaIpu"":""18000"",""ValorIpu"":""1170""", Base001.CONSULTAR("SELECT QuadroDeRetencoesJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
+            Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '21660.00'"))
+            Assert.Equal("21660.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
         Finally
             ' The screen's "Parar" button stops the server; closing the screen leaves it running.
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
