@@ -25,7 +25,7 @@ Public Class AgRetencao
         Dim Dr As OleDbDataReader
         'Configuracao das Colunas
         Dim Colunas As String = "DescricaoRetencaoAGT, TaxaRetencao, ValorUnitarioRetencao, Quantidade,"
-        Dim Colunas1 As String = "PrecoUnitario, DescontoComercial"
+        Dim Colunas1 As String = "PrecoUnitario, DescontoComercial, ImpostoDeConsumo"
         Dim ColunasFinal As String = Colunas & Colunas1
         'Configuração do Where
         Dim Where As String = " WHERE CodigoVenda = ?"
@@ -47,6 +47,7 @@ Public Class AgRetencao
 
         'Ciclo
         Dim cls As New AgRetencao
+        Dim TotalDaVenda As Double = 0
 
         While Dr.Read
             Dim DescRet As String
@@ -66,6 +67,7 @@ Public Class AgRetencao
             PTot = (PrecoUnit * Qtd)
             IpuMer = (PTot)
             ValorRet = (Dr("ValorUnitarioRetencao") * Qtd)
+            TotalDaVenda = TotalDaVenda + (PrecoUnit + Dr("ImpostoDeConsumo")) * Qtd
 
 
             cls.DescricaoIpu = DescRet
@@ -77,6 +79,9 @@ Public Class AgRetencao
             ' A new instance is made after each Add so entries do not share one object.
             cls = New AgRetencao
         End While
+
+        ' As DetalheVendaResumo27: nothing is withheld unless the sale's total is above 20000.
+        If TotalDaVenda <= 20000 Then Retorno.ForEach(Sub(r) r.ValorIpu = "0")
 
         'Fechar ligação 
         Conn.Close()

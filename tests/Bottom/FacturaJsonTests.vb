@@ -22,6 +22,8 @@ Public Class FacturaJsonTests
         Assert.Equal(228, Documento.TotaisDocumento.GlobalValorLiquidoPorPagar)
         Assert.Equal("Caneta", Documento.Produtos.Single().Descricao)
         Assert.Equal(28, CDbl(Documento.Impostos.Single().ValorIva))
+        ' A sale of 228 is not above 20000: its withholding table withholds nothing.
+        Assert.Equal("0", Documento.Retencoes.Single().ValorIpu)
         Assert.Equal("NU", Documento.FormasdePagamento.Single().CodigoFormaPagamento)
         Assert.Equal("AO06 0000", Documento.CoordenadasBancarias.Single().Iban)
     End Sub
