@@ -11,7 +11,7 @@ Public Class FrmTelaDeNotaDeCredito
         Dim CALCULO As New DetalheVendaResumoNC27(IdVenda50, IdContraVenda50, DescontoFinanceiro50)
 
         legendaTotalBruto.Text = COLOCAR_NO_FORMATO_CLIENTE(CALCULO.Total_Bruto77, True, "AOA", 4)
-        legendaDescontoComercial.Text = COLOCAR_NO_FORMATO_CLIENTE(CALCULO.Total_com_desconto_comericial77, True, "AOA", 4)
+        legendaDescontoComercial.Text = COLOCAR_NO_FORMATO_CLIENTE(CALCULO.Total_Desconto_Comercial77, True, "AOA", 4)
         legendaImposto.Text = COLOCAR_NO_FORMATO_CLIENTE(CALCULO.Total_Imposto77, True, "AOA", 4)
         legendaDescontoFinanceiro.Text = COLOCAR_NO_FORMATO_CLIENTE(CALCULO.Total_Desconto_Financeiro, True, "AOA", 4)
 

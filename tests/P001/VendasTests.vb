@@ -287,8 +287,9 @@ Public Class VendasTests
         ' Two services sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the products' sales.
         INICIAR_VENDAS(BaseDaEmpresa.DADOS & vbLf & "UPDATE tb03Produtos SET EhServico = 1;")
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280, "S")
-        ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito" opens the products' note screen for that sale.
-        Dim Aberta = ""
+        ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito" opens the products' note screen for that sale; the
+        ' first line's ACÇÃO moves it to the note, whose DESCONTO COMERCIAL is its discount (none).
+        Dim Aberta = "", Desconto = ""
         Using Janela As New Form, Menu As New FzMenuVendas
             Menu.rodapeTipoItem.Text = "S"
             Janela.Controls.Add(Menu)
@@ -298,10 +299,16 @@ Public Class VendasTests
             Ecras.FECHAR_DIALOGOS(AddressOf Menu.botaoNotaDeCredito.PerformClick,
                 Function(Dialogo)
                     If Aberta = "" Then Aberta = Dialogo.GetType().Name & "|" & TryCast(Dialogo, FrmTelaDeNotaDeCredito)?.rodapeCodigoVenda.Text
+                    If TypeOf Dialogo Is FrmTelaDeNotaDeCredito AndAlso Desconto = "" Then
+                        Dim Tela = CType(Dialogo, FrmTelaDeNotaDeCredito)
+                        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
+                        Desconto = Tela.legendaDescontoComercial.Text
+                    End If
                     Return False
                 End Function)
         End Using
         Assert.Equal("FrmTelaDeNotaDeCredito|" & Codigo, Aberta)
+        Assert.Equal("0,00 AOA", Desconto)
     End Sub
 
     ''' <summary>
