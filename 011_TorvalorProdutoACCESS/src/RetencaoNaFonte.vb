@@ -103,8 +103,8 @@ Public Class RetencaoNaFonte
         Funcao.TaxaIPU = dr(2)
         Funcao.Activo = dr(3)
         Funcao.Padrao = dr(4)
-        Funcao.CodigoTipoRetencaoAGT = dr(5)
-        Funcao.DescricaoRetencaoAGT = dr(6)
+        Funcao.CodigoTipoRetencaoAGT = dr(5).ToString
+        Funcao.DescricaoRetencaoAGT = dr(6).ToString
 
         'ENCERRAR A LEITURA DA TABELA
         cn.Close()
@@ -148,8 +148,8 @@ Public Class RetencaoNaFonte
         Funcao.TaxaIPU = dr(2)
         Funcao.Activo = dr(3)
         Funcao.Padrao = dr(4)
-        Funcao.CodigoTipoRetencaoAGT = dr(5)
-        Funcao.DescricaoRetencaoAGT = dr(6)
+        Funcao.CodigoTipoRetencaoAGT = dr(5).ToString
+        Funcao.DescricaoRetencaoAGT = dr(6).ToString
 
         'ENCERRAR A LEITURA DA TABELA
         cn.Close()

@@ -24,7 +24,11 @@ Public Class ProdutoTests
         Assert.Equal("AAM0000001", Codigo)
         Assert.Equal("AAM0000001|Caderno A4|Papelaria|Unidade|Un|IVA 14%|14|1|0", Ecras.LER(St, "SELECT CodigoDeBarras, Designacao, NomeDaCategoria, NomeDaUnidade, ApelidoDaUnidade, NomeDoImposto, CAST(TaxaDoImposto AS INT), ValeIVA, EhServico FROM tb03Produtos"))
 
-        Assert.Equal(Codigo, ProdutoCadastro.GRAVAR_DADOS(St, CADERNO(Codigo, 650), Particular))
-        Assert.Equal("1|650", Ecras.LER(St, "SELECT COUNT(*), CAST(MAX(PrecoDeVenda) AS INT) FROM tb03Produtos"))
+        ' Updated as a service, with a withholding type added as 014's FrmMenuRetencao adds it (no AGT code).
+        Dim Editado = CADERNO(Codigo, 650)
+        Editado.TipoDeItem = "S"
+        Editado.CodigoTipoRetencao = Torvalor.UniversalForms.RetencaoNaFonte.ADICIONAR(St, "Retencao 6,5%", 6.5)
+        Assert.Equal(Codigo, ProdutoCadastro.GRAVAR_DADOS(St, Editado, Particular))
+        Assert.Equal("1|650|6.5", Ecras.LER(St, "SELECT COUNT(*), CAST(MAX(PrecoDeVenda) AS INT), MAX(TaxaRetencaoNaFonte) FROM tb03Produtos"))
     End Sub
 End Class
