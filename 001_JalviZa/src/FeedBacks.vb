@@ -333,8 +333,11 @@ Public Class DetalheVendaResumoNC27
         'Soma o total com imposto onde somo o imposto dos itens de facto ao preco unitario venda
         Total_Liquido_da_Venda = Total_com_desconto_comericial77 + Total_Imposto77
 
-        'total da RETENCAO 
-        Total_retencao = TotalValorRetencao
+        Total_retencao = 0
+        ' Withholding applies only strictly above 20000, so a sale of exactly 20000 has none.
+        If Total_Liquido_da_Venda > 20000 Then
+            Total_retencao = TotalValorRetencao
+        End If
 
         'A Retencao extra pode ser usada para aneixar no
         RetencaoExtra = 0
@@ -348,8 +351,8 @@ Public Class DetalheVendaResumoNC27
         'Descontamos o valor de desconto financeiro 
         Total_Desconto_Financeiro = DescontoFinanceiro50
 
-        'Aqui estou a subtrair o Desconto Financeiro e os outros valores
-        Total_Liquido_a_Pagar = (Total_Liquido_da_Venda + Total_retencao) - Total_Adiantamento - Total_Desconto_Financeiro
+        'Aqui estou a subtrair a retencao, o Desconto Financeiro e os outros valores
+        Total_Liquido_a_Pagar = Total_Liquido_da_Venda - Total_retencao - Total_Adiantamento - Total_Desconto_Financeiro
 
         'TOTAL DO IMPOSTO EXTRAS
         TotalImpostoExtra77 = 0

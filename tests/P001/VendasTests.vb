@@ -284,12 +284,15 @@ Public Class VendasTests
 
     <Fact>
     Public Sub NotaDeCreditoDeUmaFacturaDeServicosPeloMenu()
-        ' Two services sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the products' sales.
-        INICIAR_VENDAS(BaseDaEmpresa.DADOS & vbLf & "UPDATE tb03Produtos SET EhServico = 1;")
+        ' Two services with 10% withheld sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the
+        ' products' sales: Arroz at 1000, Feijao at 20000.
+        INICIAR_VENDAS(BaseDaEmpresa.DADOS & vbLf & "UPDATE tb03Produtos SET EhServico = 1, TaxaRetencaoNaFonte = 10;" & vbLf &
+                       "UPDATE tb03Produtos SET PrecoDeVenda = 20000 WHERE CodigoProduto = 'P2';")
         Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280, "S")
         ' FzMenuVendas of SERVIÇOS: the sale's row, "N. Crédito" opens the products' note screen for that sale; the
-        ' first line's ACÇÃO moves it to the note, whose DESCONTO COMERCIAL is its discount (none).
-        Dim Aberta = "", Desconto = ""
+        ' first line's ACÇÃO moves it to the note, whose DESCONTO COMERCIAL is its discount (none). Arroz alone
+        ' (1140) is not above 20000, so nothing is withheld; with Feijao (23940) 2100 is, and taken from TOTAL LÍQUIDO.
+        Dim Aberta = "", Desconto = "", Totais = ""
         Using Janela As New Form, Menu As New FzMenuVendas
             Menu.rodapeTipoItem.Text = "S"
             Janela.Controls.Add(Menu)
@@ -301,14 +304,18 @@ Public Class VendasTests
                     If Aberta = "" Then Aberta = Dialogo.GetType().Name & "|" & TryCast(Dialogo, FrmTelaDeNotaDeCredito)?.rodapeCodigoVenda.Text
                     If TypeOf Dialogo Is FrmTelaDeNotaDeCredito AndAlso Desconto = "" Then
                         Dim Tela = CType(Dialogo, FrmTelaDeNotaDeCredito)
-                        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
-                        Desconto = Tela.legendaDescontoComercial.Text
+                        For Each Linha In {"Arroz", "Feijao"}
+                            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.tabelaFACTURA, {New DataGridViewCellEventArgs(6, 0)})
+                            Totais &= "|" & Tela.legendaRetencaoNafonte.Text & "|" & Tela.legendaTotalLiquido.Text
+                            If Desconto = "" Then Desconto = Tela.legendaDescontoComercial.Text
+                        Next
                     End If
                     Return False
                 End Function)
         End Using
         Assert.Equal("FrmTelaDeNotaDeCredito|" & Codigo, Aberta)
         Assert.Equal("0,00 AOA", Desconto)
+        Assert.Equal("|0,00 AOA|1.140,00 AOA|2.100,00 AOA|21.840,00 AOA", Totais.Replace(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator, "."))
     End Sub
 
     ''' <summary>
