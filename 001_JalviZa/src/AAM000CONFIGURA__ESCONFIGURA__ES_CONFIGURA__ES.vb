@@ -18,6 +18,9 @@ Public Class AAM000CONFIGURAÇÕESCONFIGURAÇÕES_CONFIGURAÇÕES
     Private Sub IR_PARA_DEFINICOES_DE_FACTURAS()
 
 
+        For i As Integer = panelSalaCentral.Controls.Count - 1 To 0 Step -1
+            panelSalaCentral.Controls(i).Dispose()
+        Next
         panelSalaCentral.Controls.Clear()
 
         Dim mFrm As New FzDefinicoesDefacturas
@@ -84,7 +87,7 @@ Public Class AAM000CONFIGURAÇÕESCONFIGURAÇÕES_CONFIGURAÇÕES
         textoCodigoDiario.Text = Navegacao.CodigoDiario
         textoCodigoCaixaGeral.Text = Navegacao.CodigocaixaGaeral
         CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
-        legendaUsername.Text = Navegacao.CodigoDiario 'Valor  da minha caixa que está aberta num dia que está aberto!!
+        legendaUsername.Text = Navegacao.UsernameLogado
 
         'ESTADO DA CAIXA SELECIONADA.
         textoEstadoCaixaIndividual.Text = Navegacao.EstadoDaCaixaEN  'estado da caixa individual da caixinha do dia
@@ -147,6 +150,7 @@ Public Class AAM000CONFIGURAÇÕESCONFIGURAÇÕES_CONFIGURAÇÕES
         Dim Frm As New FrmMenuFacturacaoVD
         Frm.rodapeTipoDeItem.Text = "P"
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
@@ -154,6 +158,7 @@ Public Class AAM000CONFIGURAÇÕESCONFIGURAÇÕES_CONFIGURAÇÕES
         Dim Frm As New FrmMenuFacturacaoPS
         Frm.rodapeTipoDeItem.Text = "S"
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub Button34_Click(sender As Object, e As EventArgs) Handles Button34.Click
@@ -161,6 +166,7 @@ Public Class AAM000CONFIGURAÇÕESCONFIGURAÇÕES_CONFIGURAÇÕES
 
         Dim Frm As New FrmMenuFacturacaoMEGA
         Frm.ShowDialog()
+        Frm.Dispose()
 
     End Sub
 
