@@ -446,7 +446,7 @@ Public Class AM0000000000_FACTURACAO_ELECTRONICA
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Dim ChavePrivadaProgramadorPEM As String = MinhasChaves.BUSCALR_CHAVE_PRIVADA_PEM_DO_CLIENTE_FE
         Dim palavra1 = textoChavePrivadaCliente.Text
-        Dim RESPOSTA = String.Equals(palavra1.Trim, palavra1.Trim, StringComparison.Ordinal)
+        Dim RESPOSTA = String.Equals(palavra1.Trim, ChavePrivadaProgramadorPEM.Trim, StringComparison.Ordinal)
         MessageBox.Show(RESPOSTA)
     End Sub
 
