@@ -1,7 +1,8 @@
 Public Class AM0000000000_INSTALACAO_INSTALACAO_INSTALACAO
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
-        Dim formularioA As New FrmInstalacaoPrimeiraVezA
-        formularioA.ShowDialog()
+        Using formularioA As New FrmInstalacaoPrimeiraVezA
+            formularioA.ShowDialog()
+        End Using
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
