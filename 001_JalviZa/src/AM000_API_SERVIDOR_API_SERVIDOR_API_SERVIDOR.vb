@@ -27,7 +27,7 @@ Public Class AM000_API_SERVIDOR_API_SERVIDOR_API_SERVIDOR
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
         CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
-        legendaUsername.Text = CodigoDiario
+        legendaUsername.Text = textoUsername.Text
         textoEstadoCaixaIndividual.Text = EstadoDaCaixaEN
         textoEstadoPT.Text = EstadoDaMinhaCaixaPT
     End Sub
