@@ -21,16 +21,25 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
         CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
-        legendaUsername.Text = CodigoDiario
+        legendaUsername.Text = UsernameLogado
         textoEstadoCaixaIndividual.Text = EstadoDaCaixaEN
         textoEstadoPT.Text() = EstadoDaMinhaCaixaPT
 
     End Sub
 
+    Private Sub LIMPAR_PAINEL_CENTRAL()
+        Dim Anteriores(panelSalaCentral.Controls.Count - 1) As Control
+        panelSalaCentral.Controls.CopyTo(Anteriores, 0)
+        panelSalaCentral.Controls.Clear()
+        For Each Anterior As Control In Anteriores
+            Anterior.Dispose()
+        Next
+    End Sub
+
     Private Sub IR_PARA_LISTAR_PRODUTOS()
         ' Clearing first keeps only one view in the central panel. Without it, each click would
         ' stack another docked view on top.
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim [Interface] As New FzMenuProdutoVDRG
         ' Fill docking makes the view take the whole central panel and resize with it.
         [Interface].Dock = DockStyle.Fill
@@ -39,14 +48,14 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
         panelSalaCentral.Controls.Add([Interface])
     End Sub
     Private Sub IR_PARA_LISTAR_SERVICOS()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim [Interface] As New FzMenuProdutoPSRG
         [Interface].Dock = DockStyle.Fill
         [Interface].rodapeConexaoPrincipal.Text = St80
         panelSalaCentral.Controls.Add([Interface])
     End Sub
     Private Sub IR_PARA_LISTAR_SERIVICOS_EXTERNOS()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim [Interface] As New FzMenuProdutoPSRG
         ' Same view type as IR_PARA_LISTAR_SERVICOS, but it fetches the connection string at call
         ' time instead of reading St80.
@@ -55,7 +64,7 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
         panelSalaCentral.Controls.Add([Interface])
     End Sub
     Private Sub IR_PARA_INVENTARIO_DE_PRODUTOS()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim Formulario As New Fz01Inventario
         Formulario.rodapeCaminho.Text = BUSCAR_STRING_DE_CONEXAO()
         Formulario.rodapeusername.Text = UsernameLogado
@@ -65,7 +74,7 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
         panelSalaCentral.Controls.Add(Formulario)
     End Sub
     Private Sub IR_PARA_LISTAR_CLIENTES()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim [Interface] As New FzMenuClientes
         [Interface].rodapeConexaoPrincipal.Text = BUSCAR_STRING_DE_CONEXAO()
 
@@ -81,7 +90,7 @@ Public Class AM000_ENTIDADES_ENTIDADES_ENTIDADES
     End Sub
 
     Private Sub IR_PARA_LISTAR_fornecedores()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_PAINEL_CENTRAL()
         Dim [Interface] As New FzMenuFornecedores
         [Interface].rodapeConexaoPrincipal.Text = BUSCAR_STRING_DE_CONEXAO()
 
