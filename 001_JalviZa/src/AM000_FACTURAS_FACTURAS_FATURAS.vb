@@ -7,7 +7,7 @@ Public Class AM000_FACTURAS_FACTURAS_FATURAS
         textoCodigoDiario.Text = Navegacao.CodigoDiario
         textoCodigoCaixaGeral.Text = Navegacao.CodigocaixaGaeral
         CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
-        legendaUsername.Text = Navegacao.CodigoDiario
+        legendaUsername.Text = Navegacao.UsernameLogado
 
         textoEstadoCaixaIndividual.Text = Navegacao.EstadoDaCaixaEN
         textoEstadoPT.Text = Navegacao.EstadoDaMinhaCaixaPT
