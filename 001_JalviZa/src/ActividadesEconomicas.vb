@@ -77,6 +77,8 @@ Public Class ActividadesEconomicas
         DR = CMD.ExecuteReader()
         Dim contador As Integer = DR.RecordsAffected
 
+        Conn.Close()
+
         'pode passar a funcao
         If contador = 1 Then
             Return True
@@ -106,6 +108,8 @@ Public Class ActividadesEconomicas
         'executar o comando
         DR = CMD.ExecuteReader()
         Dim contador As Integer = DR.RecordsAffected
+
+        Conn.Close()
 
         'pode passar a funcao
         If contador = 1 Then
@@ -170,14 +174,16 @@ Public Class ActividadesEconomicas
         'executar o comando
         DR = CMD.ExecuteReader()
 
-        DR.Read()
         Dim ActividadesEconomicas50 As New ActividadesEconomicas(String_de_conexao_local80)
-        ' The code is copied from the argument, not read back from the table.
-        ActividadesEconomicas50.Codigo_CAE = Codigo50
-        ActividadesEconomicas50.Designacao = DR.GetString(0)
-        ActividadesEconomicas50.Foi_excluido = DR.GetBoolean(1)
-
-        Conn.Close()
+        Try
+            DR.Read()
+            ' The code is copied from the argument, not read back from the table.
+            ActividadesEconomicas50.Codigo_CAE = Codigo50
+            ActividadesEconomicas50.Designacao = DR.GetString(0)
+            ActividadesEconomicas50.Foi_excluido = DR.GetBoolean(1)
+        Finally
+            Conn.Close()
+        End Try
 
         'pode passar a funcao
         Return ActividadesEconomicas50
@@ -281,11 +287,14 @@ Public Class ActividadesEconomicas
         'executar o comando
         DR = CMD.ExecuteReader()
 
-        DR.Read()
+        Dim codigo_da_unidade50 As String = Nothing
+        Try
+            DR.Read()
 
-        Dim codigo_da_unidade50 As String = DR.GetString(0)
-
-        Conn.Close()
+            codigo_da_unidade50 = DR.GetString(0)
+        Finally
+            Conn.Close()
+        End Try
 
         'pode passar a funcao
         Return codigo_da_unidade50
