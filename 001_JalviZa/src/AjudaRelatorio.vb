@@ -247,7 +247,8 @@ Public Class AjudaRelatorio
 
         ConexaoBD.ConnectionString = St50
         ConexaoBD.Open()
-        Dim lerDaTabela As OleDbDataReader
+        Dim lerDaTabela As OleDbDataReader = Nothing
+        Try
         Dim SqlTexto As String
         SqlTexto = "SELECT tb12Bancos.CodigoDoBanco, tb12Bancos.Designacao, tb12Bancos.Abreviatura, tb12ContasBancarias.NumeroDeConta, tb12ContasBancarias.Iban FROM tb12ContasBancarias INNER JOIN tb12Bancos ON tb12Bancos.CodigoDoBanco = tb12ContasBancarias.CodigoDoBanco"
         Selector.CommandText = SqlTexto
@@ -271,9 +272,14 @@ Public Class AjudaRelatorio
             primeira += 1
         End While
         JSON.Append("]")
-        ConexaoBD.Close()
 
         Return JSON.ToString()
+        Finally
+            If lerDaTabela IsNot Nothing Then lerDaTabela.Close()
+            Selector.Dispose()
+            ConexaoBD.Close()
+            ConexaoBD.Dispose()
+        End Try
     End Function
 
 End Class
