@@ -83,6 +83,7 @@ Public Class BalcaoVendaParaMenu
         Dim Cmd As New OleDbCommand
         Con.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Con.Open()
+        Try
         Dim Reader As OleDbDataReader
         Dim CamposBancoString1 As String
         Dim CampBan2 As String
@@ -212,9 +213,12 @@ Public Class BalcaoVendaParaMenu
 
             ListaDadosJS.Add(Venda)
         Loop
-        Con.Close()
+        Reader.Close()
 
         Return ListaDadosJS
+        Finally
+            Con.Close()
+        End Try
 
     End Function
     ''' <summary>
