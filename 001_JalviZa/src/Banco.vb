@@ -182,7 +182,7 @@ Public Class Banco
 
 
         Dim Campos_actualizar_local As String
-        ' Listar_Todos_Bancos and LISTAR_NOME_DE_BANCOS skip these rows. The lookups by code or
+        ' The listings and the search by name skip these rows. The lookups of one bank by code or
         ' name do not filter on Excluido, so deleted banks still resolve there.
         Campos_actualizar_local = "Excluido = True"
         Dim Valor_de_busca_local As String
@@ -248,6 +248,7 @@ Public Class Banco
 
         Conex_local.ConnectionString = String_de_conexao_local80
         Conex_local.Open()
+        Try
 
         Dim Campos_retornado_local As String
         Campos_retornado_local = "CodigoDoBanco, Designacao, Abreviatura"
@@ -278,7 +279,9 @@ Public Class Banco
         Leitor_local = Cmd_local.ExecuteReader
 
         ' Preencher os atributos do Banco que vai ser devolvido
-        Leitor_local.Read()
+        If Not Leitor_local.Read() Then
+            Return Nothing
+        End If
 
         ' The returned object gets the same connection string, so its own methods work on the same
         ' database.
@@ -289,8 +292,10 @@ Public Class Banco
         Banco_devolvido_local.Designacao = Leitor_local.GetString(1)
         Banco_devolvido_local.Abreviatura = Leitor_local.GetString(2)
 
-        Conex_local.Close()
         Return Banco_devolvido_local
+        Finally
+            Conex_local.Close()
+        End Try
 
     End Function
 
@@ -334,7 +339,10 @@ Public Class Banco
         Leitor_local = Cmd_local.ExecuteReader
 
         ' Ir Buscar o valor da Designacao
-        Leitor_local.Read()
+        If Not Leitor_local.Read() Then
+            Conex_local.Close()
+            Return Nothing
+        End If
 
         Dim Nome_Banco_encontrado_local As String
         Nome_Banco_encontrado_local = Leitor_local.GetString(0)
@@ -393,7 +401,10 @@ Public Class Banco
         Leitor_local = Cmd_local.ExecuteReader
 
         ' Ir Buscar o valor do CodigoDoBanco
-        Leitor_local.Read()
+        If Not Leitor_local.Read() Then
+            Conex_local.Close()
+            Return Nothing
+        End If
 
         Dim Codigo_Banco_encontrado_local As String
         Codigo_Banco_encontrado_local = Leitor_local.GetString(0)
@@ -504,13 +515,13 @@ Public Class Banco
         Tabela_local = "tb12Bancos"
         Dim Campos_de_busca_local As String
         ' There are two markers, so the same pattern is added twice below, in this order.
-        Campos_de_busca_local = "Designacao" & " LIKE " & "?" & " or Abreviatura LIKE " & "?"
+        Campos_de_busca_local = "(" & "Designacao" & " LIKE " & "?" & " or Abreviatura LIKE " & "?" & ")" & " AND Excluido = False"
 
         ' Formulação do Comando Sql
 
         Dim Comando_Sql_local As String
-        ' Unlike Listar_Todos_Bancos, there is no Excluido filter and no ORDER BY. Deleted banks
-        ' appear, and row order is whatever the provider returns.
+        ' Unlike Listar_Todos_Bancos, there is no ORDER BY, so row order is whatever the provider
+        ' returns.
         Comando_Sql_local = "SELECT " & Campos_retornado_local & " FROM " & Tabela_local & " WHERE " & Campos_de_busca_local
 
         ' Qual é comando SQL que o oleDbComand vai executar

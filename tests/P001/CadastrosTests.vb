@@ -35,6 +35,11 @@ Public Class CadastrosTests
         Assert.Equal("924000000", Lista.Single.Telefone)
         Assert.Equal(1, ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox, New ComboBox).Count)
         Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
+        ' FrmBancos: a bank sent to the bin stays out of the search by name.
+        Dim Bancos As New Banco(St)
+        Bancos.ADICIONAR("Banco Solar", "BSO")
+        Bancos.EXCLUIR(Bancos.ADICIONAR("Banco Sol", "BSOL"))
+        Assert.Equal("Banco Solar", Bancos.Listar_Todos_Bnacos_Por_Nome_Aproximado("Sol").Single.Designacao1)
 
         Dim Fornecedor As New FornecedorDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Grossista SA", .Codigo_Categoria = "0", .NIF = "5400999999",
             .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
