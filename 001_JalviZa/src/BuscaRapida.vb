@@ -21,8 +21,13 @@ Public Class BuscaRapida
         CM1.CommandType = CommandType.Text
         CM1.Connection = CD1
 
-        DR1 = CM1.ExecuteReader
-        DR1.Read()
+        Try
+            DR1 = CM1.ExecuteReader
+            DR1.Read()
+        Catch
+            CD1.Close()
+            Throw
+        End Try
 
         Dim Novo_Numero As Integer
 
@@ -57,8 +62,13 @@ Public Class BuscaRapida
         CM1.CommandType = CommandType.Text
         CM1.Connection = CD1
 
-        DR1 = CM1.ExecuteReader
-        DR1.Read()
+        Try
+            DR1 = CM1.ExecuteReader
+            DR1.Read()
+        Catch
+            CD1.Close()
+            Throw
+        End Try
 
         Dim Novo_Numero As Integer
 
@@ -90,8 +100,13 @@ Public Class BuscaRapida
         CM1.CommandType = CommandType.Text
         CM1.Connection = CD1
 
-        DR1 = CM1.ExecuteReader
-        DR1.Read()
+        Try
+            DR1 = CM1.ExecuteReader
+            DR1.Read()
+        Catch
+            CD1.Close()
+            Throw
+        End Try
 
         Dim Novo_Numero As Integer
 
