@@ -7,7 +7,7 @@ Public Class BuscasMySql
     Public Shared Function BUSCAR_NOVA_NUMERACAO(Tabela50 As String, NomeAtributoInteiro50 As String) As Integer
         Dim Resultado As Integer = 0
         Dim strconn As String = ConectorAccess.CRIAR_STRING_DE_CONEXAO()
-        Dim conn As New MySqlConnection(strconn)
+        Using conn As New MySqlConnection(strconn)
         conn.Open()
         Dim sqlquery As String
         sqlquery = "MAX(" & NomeAtributoInteiro50 & ")" & " AS MaiorNumeracao"
@@ -27,6 +27,7 @@ Public Class BuscasMySql
             Resultado = 1
         End If
         conn.Close()
+        End Using
         Return Resultado
     End Function
 
