@@ -35,7 +35,7 @@ Public Class CartaDeIntencaoDaqui
         Try
             ' Criar diretório se não existir
             Dim diretorioCompleto = Path.GetDirectoryName(caminhoArquivo)
-            If Not Directory.Exists(diretorioCompleto) Then
+            If Not String.IsNullOrEmpty(diretorioCompleto) AndAlso Not Directory.Exists(diretorioCompleto) Then
                 Directory.CreateDirectory(diretorioCompleto)
             End If
 
@@ -46,7 +46,7 @@ Public Class CartaDeIntencaoDaqui
             PdfWriter = PdfWriter.GetInstance(Pagina, FileStream)
 
             ' Adicionar evento de paginação
-            PdfWriter.PageEvent = New PaginacaoEvent
+            PdfWriter.PageEvent = New PaginacaoEvent.c
 
 
             ' Abrir o documento
@@ -246,19 +246,19 @@ Public Class CartaDeIntencaoDaqui
     ''' </summary>
     Public Shared Function CriarPrimeiroParagrafo() As Object
         Dim Arte1 As String
-        Arte1 = "EXEMPLAR – SOLUÇÕES TECNOLÓGICAS (SU), LDA é uma Empresa de direito angolano, registada com o NIF"
+        Arte1 = "EXEMPLAR – SOLUÇÕES TECNOLÓGICAS (SU), LDA é uma Empresa de direito angolano, registada com o NIF "
         Dim Arte2 As String
-        Arte2 = "nº 5000000000, apoiada no desenvolvimento do nosso país."
+        Arte2 = "nº 5000000000, apoiada no desenvolvimento do nosso país. "
         Dim Arte3 As String
-        Arte3 = "estamos vocacionados na criação de serviços e produtos tecnológicos que visam simplificar a vida do gestor,"
+        Arte3 = "estamos vocacionados na criação de serviços e produtos tecnológicos que visam simplificar a vida do gestor, "
         Dim Arte4 As String
-        Arte4 = "tanto em empresas, como instituições públicas e privadas."
+        Arte4 = "tanto em empresas, como instituições públicas e privadas. "
         Dim Arte5 As String
         Arte5 = "Somos parceiros sociais do Estado angolano, no que tange à nossa vocação. Desta feita demos também o "
         Dim Arte6 As String
-        Arte6 = "nosso contributo numa das grandes premissas do Estado angolano, o fomento de emprego,"
+        Arte6 = "nosso contributo numa das grandes premissas do Estado angolano, o fomento de emprego, "
         Dim Arte7 As String
-        Arte7 = "com a criação de postos de trabalho, proporcionando assim o desenvolvimento e a diversificação da economia angolana,"
+        Arte7 = "com a criação de postos de trabalho, proporcionando assim o desenvolvimento e a diversificação da economia angolana, "
         Dim Arte8 As String
         Arte8 = "para mais qualidade e dignidade à vida humana."
         Dim St1 As String
@@ -268,15 +268,15 @@ Public Class CartaDeIntencaoDaqui
     End Function
     Public Shared Function CriarSegundoParagrafo() As Object
         Dim Arte1 As String
-        Arte1 = "A nossa empresa sentir-se-á honrada em fazer parte da lista de empresas prestadoras de serviços"
+        Arte1 = "A nossa empresa sentir-se-á honrada em fazer parte da lista de empresas prestadoras de serviços "
         Dim Arte2 As String
-        Arte2 = "na vossa instituição. Desde já colocamo-nos à disposição de Vossas Excelências"
+        Arte2 = "na vossa instituição. Desde já colocamo-nos à disposição de Vossas Excelências "
         Dim Arte3 As String
-        Arte3 = "para servi-los e dar qualquer esclarecimento adicional."
+        Arte3 = "para servi-los e dar qualquer esclarecimento adicional. "
         Dim Arte4 As String
-        Arte4 = "Almejando vossa decisão positiva e na certeza de servirmos com rigor e profissionalismo,"
+        Arte4 = "Almejando vossa decisão positiva e na certeza de servirmos com rigor e profissionalismo, "
         Dim Arte5 As String
-        Arte5 = "a confiança que depositarem à nossa empresa."
+        Arte5 = "a confiança que depositarem à nossa empresa. "
         Dim Arte6 As String
         Arte6 = "Aproveitamos desde já, desejar-lhes saudações laborais."
         Dim Arte7 As String
@@ -315,7 +315,8 @@ Public Class CartaDeIntencaoDaqui
     End Function
     Public Shared Function CriarDataAssinatura() As Object
         Dim Arte1 As String
-        Arte1 = "ÚÍGE, AOS 21 DE AGOSTO DE 2025"
+        Dim Hoje As Date = Date.Now
+        Arte1 = "ÚÍGE, AOS " & Hoje.Day & " DE " & Hoje.ToString("MMMM", New System.Globalization.CultureInfo("pt-PT")).ToUpper() & " DE " & Hoje.Year
 
         Return Arte1
     End Function
@@ -340,11 +341,13 @@ Public Class PaginacaoEvent
 
         ' Variável para armazenar o total de páginas
         Private totalPaginas As Integer = 0
+        Private modeloTotal As PdfTemplate
 
         Public Overrides Sub OnOpenDocument(writer As PdfWriter, document As Document)
             MyBase.OnOpenDocument(writer, document)
             ' Inicializar contador de páginas
             totalPaginas = 0
+            modeloTotal = writer.DirectContent.CreateTemplate(30, 12)
         End Sub
 
         Public Overrides Sub OnEndPage(writer As PdfWriter, document As Document)
@@ -360,6 +363,7 @@ Public Class PaginacaoEvent
             ' Criar tabela para layout do rodapé
             Dim rodapeTable As New PdfPTable(2)
             rodapeTable.WidthPercentage = 100
+            rodapeTable.TotalWidth = document.PageSize.Width - document.LeftMargin - document.RightMargin
             ' Column widths are relative: 70 for the message and 30 for the page numbering.
             rodapeTable.SetWidths(New Single() {70, 30}) ' 70% para mensagem, 30% para paginação
 
@@ -371,7 +375,8 @@ Public Class PaginacaoEvent
             rodapeTable.AddCell(cellMensagem)
 
             ' Adicionar célula com numeração à direita
-            Dim paginacao As New Paragraph($"Página {writer.PageNumber} de {totalPaginas}", fonteRodape)
+            Dim paginacao As New Paragraph($"Página {writer.PageNumber} de ", fonteRodape)
+            paginacao.Add(New Chunk(iTextSharp.text.Image.GetInstance(modeloTotal), 0, 0))
             paginacao.Alignment = Element.ALIGN_RIGHT
 
             Dim cellPaginacao As New PdfPCell(paginacao)
@@ -386,6 +391,7 @@ Public Class PaginacaoEvent
 
         Public Overrides Sub OnCloseDocument(writer As PdfWriter, document As Document)
             MyBase.OnCloseDocument(writer, document)
+            ColumnText.ShowTextAligned(modeloTotal, Element.ALIGN_LEFT, New Phrase(totalPaginas.ToString(), fonteRodape), 0, 0, 0)
             totalPaginas = writer.PageNumber
         End Sub
     End Class
