@@ -48,8 +48,11 @@ Public Class CategoriaServico
         ComandoL.Parameters.AddWithValue("?", If(Designacao50, ""))
         ComandoL.Parameters.AddWithValue("?", If(Comentario50, ""))
 
-        DataReaderL = ComandoL.ExecuteReader()
-        ConexaoL.Close()
+        Try
+            DataReaderL = ComandoL.ExecuteReader()
+        Finally
+            ConexaoL.Close()
+        End Try
 
         Return CodigoCategoria
     End Function
@@ -158,9 +161,8 @@ Public Class CategoriaServico
         ComandoL.Connection = ConexaoL
         ComandoL.Parameters.AddWithValue("?", If(CodigoCategoria50, ""))
         DataReaderL = ComandoL.ExecuteReader()
-        DataReaderL.Read()
-
-        Dim NomeTipo = DataReaderL.GetString(0)
+        Dim NomeTipo = ""
+        If DataReaderL.Read() Then NomeTipo = DataReaderL.GetString(0)
         ConexaoL.Close()
 
         Return NomeTipo
@@ -184,9 +186,8 @@ Public Class CategoriaServico
         DataReaderL = ComandoL.ExecuteReader()
         ' There is no ORDER BY and no Excluido filter, so if several rows share this name, deleted
         ' ones included, whichever row the reader returns first is used.
-        DataReaderL.Read()
-
-        Dim Codigo = DataReaderL.GetString(0)
+        Dim Codigo = ""
+        If DataReaderL.Read() Then Codigo = DataReaderL.GetString(0)
 
         ConexaoL.Close()
 
