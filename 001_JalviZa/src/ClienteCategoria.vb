@@ -94,8 +94,7 @@ Public Class ClienteCategoria
     End Function
 
     ''' <summary>
-    ''' Removes the category row outright. The result is True in every case, including when no row
-    ''' matched.
+    ''' Removes the category row outright. The result is True only when one row was removed.
     ''' </summary>
     Public Shared Function EXCLUIR11(St50 As String, Codigo_Categoria_Cliente50 As String) As Boolean
         Dim Mysql3 As String
@@ -119,7 +118,7 @@ Public Class ClienteCategoria
         If n = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -179,11 +178,14 @@ Public Class ClienteCategoria
         cm.Connection = cn
         reader = cm.ExecuteReader()
 
-        reader.Read()
+        Dim Idcomprador As String = Nothing
+        Try
+            reader.Read()
 
-        Dim Idcomprador As String = reader.GetString(0)
-
-        cn.Close()
+            Idcomprador = reader.GetString(0)
+        Finally
+            cn.Close()
+        End Try
 
         Return Idcomprador
     End Function
@@ -238,7 +240,7 @@ Public Class ClienteCategoria
         Dim QT As Integer = reader.GetInt32(0)
         cn.Close()
 
-        If QT > 1 Then Return True Else Return False
+        If QT > 0 Then Return True Else Return False
     End Function
 
     ''' <summary>

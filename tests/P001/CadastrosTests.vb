@@ -35,6 +35,8 @@ Public Class CadastrosTests
         Assert.Equal("924000000", Lista.Single.Telefone)
         Assert.Equal(1, ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox, New ComboBox).Count)
         Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
+        ' FrmCategoriaCLIENTE: a new category may not take the name of the existing "Geral".
+        Assert.True(ClienteCategoria.EXISTE_JA_UMA_CATEGORIA_ALEM_DESTA(St, "Novo", "Geral"))
         ' FrmBancos: a bank sent to the bin stays out of the search by name.
         Dim Bancos As New Banco(St)
         Bancos.ADICIONAR("Banco Solar", "BSO")
