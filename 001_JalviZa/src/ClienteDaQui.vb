@@ -161,6 +161,7 @@ Public Class ClienteDaqui
         'ABRIR CONEXAO
         Cnn.ConnectionString = StringDeConexao50
         Cnn.Open()
+        Try
         'Abrir a linha de comando
         Dim Dados01 As String = "E.CodigoCliente, E.Designacao, E.CodigoCategoriaCliente,"
         Dim Dados02 As String = " E.Endereco, E.Telefone1, E.Telefone2, E.Email,"
@@ -226,7 +227,7 @@ Public Class ClienteDaqui
         Cliente50.NomeDeContactoNaEmpresa = Rd1.GetString(23)
         Cliente50.LimiteDeCredito = Rd1(24)
         Cliente50.CompanyName = Rd1(25)
-        Dim SemUso As String = Rd1.GetString(26)
+        Cliente50.EnderecoPadraoXML = Rd1.GetString(26)
         Cliente50.NumeroComprasDeProduto = Rd1(27)
         Cliente50.NumeroComprasDeServicos = Rd1(28)
         Cliente50.VolumeDeCompras = Rd1(29)
@@ -248,8 +249,10 @@ Public Class ClienteDaqui
         Cliente50.NomeProvincia = Rd1.GetString(40)
         Cliente50.NomeMunicipio = Rd1.GetString(41)
         'Fechar Ligação
-        Cnn.Close()
         Return Cliente50
+        Finally
+            Cnn.Close()
+        End Try
     End Function
 
     Public Shared Function LISTAR_CLINTES(ByVal StringDeConexao50 As String) As List(Of ClienteDaqui)
@@ -259,6 +262,7 @@ Public Class ClienteDaqui
         'ABRIR CONEXAO
         Cnn.ConnectionString = StringDeConexao50
         Cnn.Open()
+        Try
         'From
         Dim Origem01 As String = "tb01Clientes as E, tb01CategoriaClientes as C"
         'Where 
@@ -279,8 +283,10 @@ Public Class ClienteDaqui
             Lista.Add(Cliente50)
         End While
         'Fechar Ligação
-        Cnn.Close()
         Return Lista
+        Finally
+            Cnn.Close()
+        End Try
     End Function
     Public Shared Function EXCLUIR_ESTE_CLIENTE_PARA_RECICLAGEM(ByVal st50 As String, ByVal IdCliente50 As String) As Boolean
         Dim Cnn = New OleDb.OleDbConnection
@@ -305,7 +311,7 @@ Public Class ClienteDaqui
         If Resposta99 = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     Public Shared Function CRIAR_ENDERECO_COMPLETO(ByVal Cidade50 As String, ByVal Rua50 As String, ByVal NumeroPorta50 As String) As String
