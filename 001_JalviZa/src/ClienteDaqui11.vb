@@ -170,8 +170,11 @@ Public Class ClienteDaqui11
         ComandoDeDados.CommandText = ComandoSqlcontendoCodigoEValores
         ComandoDeDados.CommandType = CommandType.Text
         ComandoDeDados.Connection = ConexaoComBaseDeDados
-        DadosRetornados = ComandoDeDados.ExecuteReader
-        ConexaoComBaseDeDados.Close()
+        Try
+            DadosRetornados = ComandoDeDados.ExecuteReader
+        Finally
+            ConexaoComBaseDeDados.Close()
+        End Try
 
         Return NovoCodigoComPrefixo
     End Function
@@ -342,6 +345,7 @@ Public Class ClienteDaqui11
         ComandoDeDados.CommandText = "" & TabelasAIntervir1 & ""
         ComandoDeDados.CommandType = CommandType.Text
         ComandoDeDados.Connection = ConexaoComBaseDeDados
+        Try
         DadosRetornados = ComandoDeDados.ExecuteReader
         DadosRetornados.Read()
 
@@ -379,6 +383,7 @@ Public Class ClienteDaqui11
         ClienteComInformacao.LimiteDeCredito = DadosRetornados(24)
         ClienteComInformacao.CompanyName = DadosRetornados(25)
         Dim CampoEnderecoPadraoXML As String = DadosRetornados.GetString(26)
+        ClienteComInformacao.EnderecoPadraoXML = CampoEnderecoPadraoXML
         ClienteComInformacao.NumeroComprasDeProduto = DadosRetornados(27)
         ClienteComInformacao.NumeroComprasDeServicos = DadosRetornados(28)
         ClienteComInformacao.VolumeDeCompras = DadosRetornados(29)
@@ -395,9 +400,10 @@ Public Class ClienteDaqui11
         ClienteComInformacao.NomeProvincia = DadosRetornados.GetString(37)
         ClienteComInformacao.NomeMunicipio = DadosRetornados.GetString(38)
 
-        ConexaoComBaseDeDados.Close()
-
         Return ClienteComInformacao
+        Finally
+            ConexaoComBaseDeDados.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -435,13 +441,15 @@ Public Class ClienteDaqui11
         ' Each code triggers a separate BUSCAR_UM_CLIENTE_POR_CODIGO call with its own connection
         ' while this reader stays open. For 100 customers that means 101 queries. A customer that
         ' fails the lookup's join raises an exception and stops the whole list.
+        Try
         Do While DadosRetornados.Read
             Cliente50 = New JalviZa.ClienteDaqui11
             Cliente50 = JalviZa.ClienteDaqui11.BUSCAR_UM_CLIENTE_POR_CODIGO(DadosRetornados(0))
             ListaDeClientes.Add(Cliente50)
         Loop
-
-        ConexaoComBaseDeDados.Close()
+        Finally
+            ConexaoComBaseDeDados.Close()
+        End Try
 
         Return ListaDeClientes
     End Function
