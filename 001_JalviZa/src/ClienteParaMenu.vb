@@ -61,7 +61,7 @@ Public Class ClienteParaMenu
         Resultado.NomeCidade = dr0.Item(4)
         ' A null accounting type defaults to "O".
         Resultado.TipoContabilidade = If(IsDBNull(dr0.Item("TipoDeContabilidade")), "O", dr0.Item("TipoDeContabilidade").ToString())
-        Resultado.IdAutoFacturacao = UCase(dr0.Item(6))
+        Resultado.IdAutoFacturacao = UCase(dr0.Item(6).ToString())
         ' Index 8 is T.Designacao, the category name, because the select list has nine columns
         ' from C then T. Reordering Parte01 to Parte04 shifts these indexes.
         Resultado.NomeCategoria = dr0.Item(8)
@@ -117,6 +117,7 @@ Public Class ClienteParaMenu
         Cn0.ConnectionString = StPrincipal50
 
         Cn0.Open()
+        Try
 
         FRASE = "SELECT C.CodigoCliente FROM tb01Clientes as C, tb01CategoriaClientes as T" & ParteCondicao50
         cmd.CommandText = FRASE
@@ -138,7 +139,9 @@ Public Class ClienteParaMenu
 
         Loop
 
-        Cn0.Close()
+        Finally
+            Cn0.Close()
+        End Try
 
 
         Return ResultadoLista
