@@ -32,6 +32,7 @@ Public Class ClienteParaMenuBalcao
 
         cn.ConnectionString = StPrincipal50
         cn.Open()
+        Try
 
 
         Dim F1 As String = "C.CodigoCliente, C.Designacao, C.Telefone1,"
@@ -59,20 +60,21 @@ Public Class ClienteParaMenuBalcao
         ' Positional indexes follow the SELECT list: 0-4 come from F1 and F2, 5 is the accounting
         ' type, 6 the self-billing id and 7 the category name. Reordering the F strings shifts
         ' them.
-        Objecto.CodigoCliente = reader(0)
-        Objecto.NomeCliente = reader(1)
-        Objecto.Telefone = reader(2)
-        Objecto.NIF = reader(3)
-        Objecto.NomeCidade = reader(4)
+        Objecto.CodigoCliente = reader(0).ToString()
+        Objecto.NomeCliente = reader(1).ToString()
+        Objecto.Telefone = reader(2).ToString()
+        Objecto.NIF = reader(3).ToString()
+        Objecto.NomeCidade = reader(4).ToString()
         ' A null accounting type is read as "O".
         Objecto.TipoContabilidade = If(IsDBNull(reader.Item("TipoDeContabilidade")), "O", reader.Item("TipoDeContabilidade").ToString())
-        Objecto.IdAutoFacturacao = UCase(reader(6))
-        Objecto.NomeCategoria = reader(7)
+        Objecto.IdAutoFacturacao = UCase(reader(6).ToString())
+        Objecto.NomeCategoria = reader(7).ToString()
         Objecto.Estado = "Normal"
 
-        cn.Close()
-
         Return Objecto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
