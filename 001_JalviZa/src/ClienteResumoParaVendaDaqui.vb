@@ -15,7 +15,8 @@ Public Class ClienteResumoParaVendaDaqui
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
         Conexao.Open()
-        Dim Resub As OleDb.OleDbDataReader
+        Dim Resub As OleDb.OleDbDataReader = Nothing
+        Try
 
         Dim Select0, Select1, Select2, Select3, Select4 As String
         Dim P1, P2, P3, P4 As String
@@ -70,7 +71,7 @@ Public Class ClienteResumoParaVendaDaqui
         Comando.Parameters.AddWithValue("@CodigoCliente", If(CodigoCliente50, ""))
 
         Resub = Comando.ExecuteReader
-        Resub.Read()
+        If Not Resub.Read() Then Return Nothing
         Dim CodigoBusca As New ClienteResumoParaVendaDaqui
 
         ' GetString and GetBoolean need non-null values of the matching type in these columns.
@@ -102,7 +103,7 @@ Public Class ClienteResumoParaVendaDaqui
         CodigoBusca.NomeDeContactoNaEmpresa = Resub.GetString(23)
         CodigoBusca.LimiteDeCredito = Resub.Item(24)
         CodigoBusca.CompanyName = Resub.Item(25)
-        Dim EnderecoPadraoXMlAtual = Resub.GetString(26)
+        CodigoBusca.EnderecoPadraoXML = Resub.GetString(26)
         CodigoBusca.NumeroComprasDeProduto = Resub.Item(27)
         CodigoBusca.NumeroComprasDeServicos = Resub.Item(28)
         CodigoBusca.VolumeDeCompras = Resub.Item(29)
@@ -132,9 +133,11 @@ Public Class ClienteResumoParaVendaDaqui
             CodigoBusca.EnderecoDeFacturacao = ClienteDaqui.CRIAR_ENDERECO_COMPLETO(CodigoBusca.NomeMunicipio, CodigoBusca.NomeRua, CodigoBusca.NumeroPorta)
         End If
 
-        Conexao.Close()
-
         Return CodigoBusca
+        Finally
+            If Resub IsNot Nothing Then Resub.Close()
+            Conexao.Close()
+        End Try
     End Function
 
     Public Property Codigo_Cliente As String
