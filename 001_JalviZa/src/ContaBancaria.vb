@@ -28,6 +28,7 @@ Public Class ContaBancaria
         Dim Comando As New OleDb.OleDbCommand
         Ligacao_bd.ConnectionString = String_de_conexao_local80
         Ligacao_bd.Open()
+        Try
         Dim RegistosBD_RegistosDoUserTB As OleDb.OleDbDataReader
         Dim CamposQueVoPreencher, ValoresCorrespondentes, operacao_SQL, CamposEValores As String
         CamposQueVoPreencher = "Numeracao, CodigoDoBanco, CodigoContaBancaria, NumeroDeConta, Iban, ApareceNaFactura"
@@ -49,7 +50,9 @@ Public Class ContaBancaria
         RegistosBD_RegistosDoUserTB = Comando.ExecuteReader
         ' Shown whenever the INSERT does not throw. The row count is not checked.
         MessageBox.Show("CONTA BANCÁRIA REGISTADA COM SUCESSO!", "Confirmação", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+        Finally
         Ligacao_bd.Close()
+        End Try
     End Sub
     Sub ACTUALIZAR(Codigo_Conta_Bancaria50 As String, Codigo_Banco50 As String, Num_Conta50 As String, IBan50 As String, Aparecer_na_Factura50 As Boolean)
         Dim Ligacao_bd As New OleDb.OleDbConnection
@@ -126,6 +129,7 @@ Public Class ContaBancaria
         Dim Comando As New OleDb.OleDbCommand
         Ligacao_bd.ConnectionString = String_de_conexao_local80
         Ligacao_bd.Open()
+        Try
         Dim RegistosBD_RegistosDoUserTB As OleDb.OleDbDataReader
         Dim ComparaScaoEntreTabelas, Camposdesejados50, Camposdesejados60, Camposdesejados, operacao_SQL, WHERE_SQL As String
         ' The bank name and abbreviation come from tb12Bancos, joined on CodigoDoBanco.
@@ -161,8 +165,10 @@ Public Class ContaBancaria
             UMA_CONTA_BANCARIA_A_DEVOLVER.Aparecer_na_FacturaPTBR = "Não"
         End If
 
-        Ligacao_bd.Close()
         Return UMA_CONTA_BANCARIA_A_DEVOLVER
+        Finally
+        Ligacao_bd.Close()
+        End Try
     End Function
 
     Function LISTAR_TODAS_CONTAS_DESTA_EMPRESA() As List(Of JalviZa.ContaBancaria)
@@ -170,6 +176,7 @@ Public Class ContaBancaria
         Dim Comando As New OleDb.OleDbCommand
         Ligacao_bd.ConnectionString = String_de_conexao_local80
         Ligacao_bd.Open()
+        Try
         Dim RegistosBD_RegistosDoUserTB As OleDb.OleDbDataReader
 
         ' Only rows with Excluido = False are listed, in Numeracao order.
@@ -190,8 +197,10 @@ Public Class ContaBancaria
             conta_temporaria = BUSCAR_UMA_CONTA_BANCARIA_POR_CODIGO_CONTA(CodigoContaBancaria20)
             LISTA_DE_CONTAS.Add(conta_temporaria)
         End While
-        Ligacao_bd.Close()
         Return LISTA_DE_CONTAS
+        Finally
+        Ligacao_bd.Close()
+        End Try
     End Function
 
 End Class
