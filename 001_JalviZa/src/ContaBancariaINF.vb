@@ -29,7 +29,7 @@ Public Class ContaBancariaINF
     ''' list is empty when no account matches.
     ''' </summary>
     Public Function LISTAR_BANCOS() As List(Of ContaBancariaINF)
-        Dim ConexaoLocal50 As New OleDb.OleDbConnection
+        Using ConexaoLocal50 As New OleDb.OleDbConnection
         Dim Comando50 As New OleDb.OleDbCommand
         Dim DR As OleDb.OleDbDataReader
 
@@ -46,6 +46,7 @@ Public Class ContaBancariaINF
         Comando50.CommandType = CommandType.Text
         Comando50.Connection = ConexaoLocal50
         DR = Comando50.ExecuteReader
+        Using DR
 
 
         Dim contador As Integer = 0
@@ -71,6 +72,8 @@ Public Class ContaBancariaINF
         End While
 
         LISTAR_BANCOS = ListaDeContas
+        End Using
+        End Using
 
     End Function
 
@@ -79,7 +82,7 @@ Public Class ContaBancariaINF
     ''' account read. With no match, DadosDasContas is "" and the other properties stay unset.
     ''' </summary>
     Public Function buscar() As ContaBancariaINF
-        Dim ConexaoLocal50 As New OleDb.OleDbConnection
+        Using ConexaoLocal50 As New OleDb.OleDbConnection
         Dim Comando50 As New OleDb.OleDbCommand
         Dim DR As OleDb.OleDbDataReader
 
@@ -99,6 +102,7 @@ Public Class ContaBancariaINF
         Comando50.CommandType = CommandType.Text
         Comando50.Connection = ConexaoLocal50
         DR = Comando50.ExecuteReader
+        Using DR
 
         Dim ListaInforamcaoBancaria As String = ""
         Dim contador As Integer = 0
@@ -133,6 +137,8 @@ Public Class ContaBancariaINF
         End While
         IncrementarInf.DadosDasContas = ListaInforamcaoBancaria
         buscar = IncrementarInf
+        End Using
+        End Using
     End Function
 
 End Class

@@ -5,6 +5,7 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Friend Class OleDbDataReader
+        Implements IDisposable
 
         Private ReadOnly Leitor As SqliteDataReader
         Private ReadOnly Consulta As Boolean
@@ -72,6 +73,10 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             Leitor.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 End Namespace
