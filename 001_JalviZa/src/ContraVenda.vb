@@ -416,8 +416,11 @@ Public Class ContraVenda
             Comando1.Parameters.AddWithValue("?", Tipo_de_Nota50 & "")
             Comando1.Parameters.AddWithValue("?", UsuarioMemo50 & "")
             Comando1.Parameters.AddWithValue("?", CodigoCaixaInd50 & "")
-            Dim Leitor1 = Comando1.ExecuteReader
-            Conexao1.Close()
+            Try
+                Dim Leitor1 = Comando1.ExecuteReader
+            Finally
+                Conexao1.Close()
+            End Try
 
             '23/08/202
             Dim ObjVendasDetalhes2 As New ContraVendaVendasAGT(BUSCAR_STRING_DE_CONEXAO)
@@ -1152,6 +1155,7 @@ Public Class ContraVenda
         Comando1.Connection = Conexao1
         Comando1.Parameters.AddWithValue("?", Codigo_da_Venda50 & "")
 
+        Try
         Leitor1 = Comando1.ExecuteReader()
         ' With no matching row, Read returns False and the first GetValue throws. A Null in any
         ' column assigned to a typed property also throws.
@@ -1240,13 +1244,15 @@ Public Class ContraVenda
 
         '----------
         'Fim do codigo
-        Conexao1.Close()
 
 
         'Finalmente
         'retornando o codigo
 
         Return venda_de_mercadoria1
+        Finally
+            Conexao1.Close()
+        End Try
 
     End Function
 
@@ -2025,8 +2031,8 @@ Public Class ContraVenda
 
         X1 = " WHERE CodigoEncomenda = ?"
 
-        ' COUNT(CodigoVenda) leaves out rows whose CodigoVenda is Null.
-        QUERY1 = "SELECT COUNT(CodigoVenda)" &
+        ' COUNT(CodigoContraVenda) leaves out rows whose CodigoContraVenda is Null.
+        QUERY1 = "SELECT COUNT(CodigoContraVenda)" &
                      " FROM tb03ContraVendasMercadoria" & X1 & ""
 
         Comando1.CommandText = QUERY1
@@ -2060,8 +2066,8 @@ Public Class ContraVenda
 
         Dim QUERY1 As String
 
-        ' COUNT(CodigoVenda) leaves out rows whose CodigoVenda is Null.
-        QUERY1 = "SELECT COUNT(CodigoVenda)" &
+        ' COUNT(CodigoContraVenda) leaves out rows whose CodigoContraVenda is Null.
+        QUERY1 = "SELECT COUNT(CodigoContraVenda)" &
          " FROM tb03ContraVendasMercadoria"
 
         Comando1.CommandText = QUERY1
