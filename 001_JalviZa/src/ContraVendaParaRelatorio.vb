@@ -79,7 +79,8 @@ Public Class ContraVendaParaRelatorio
         Ligação.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Ligação.Open()
 
-        Dim Selector As OleDbDataReader
+        Dim Selector As OleDbDataReader = Nothing
+        Try
 
         ' The reader is read by position, so the order of these columns must match the
         ' Selector.Item indexes below. Inserting or moving a column shifts every later assignment.
@@ -101,7 +102,7 @@ Public Class ContraVendaParaRelatorio
         ' one "?" in the WHERE clause.
         comand.Parameters.AddWithValue("@CodigoContraVenda", CodigoVenda50)
         Selector = comand.ExecuteReader
-        Selector.Read()
+        If Not Selector.Read() Then Return Nothing
 
         Dim Venda As New ContraVendaParaRelatorio
 
@@ -221,13 +222,17 @@ Public Class ContraVendaParaRelatorio
 
         Dim NumeroPorExtenso As New Torvalor.NumeroPorExtenso
 
-        ' The words are built from the total with tax before discounts, not from
-        ' Valor_Liquido_Com_imposto, so the two differ whenever a discount exists.
-        Venda.Valor_Liquido_Extenso = NumeroPorExtenso.CONVERTER_PARA_EXTENSO_AOA(Venda.Valor_Total_Com_imposto)
+        ' The words are built from the net amount with tax, Valor_Liquido_Com_imposto, after
+        ' discounts.
+        Venda.Valor_Liquido_Extenso = NumeroPorExtenso.CONVERTER_PARA_EXTENSO_AOA(Venda.Valor_Liquido_Com_imposto)
 
 
-        Ligação.Close()
         Return Venda
+        Finally
+            If Selector IsNot Nothing Then Selector.Close()
+            comand.Dispose()
+            Ligação.Close()
+        End Try
     End Function
 
     ''' <summary>
