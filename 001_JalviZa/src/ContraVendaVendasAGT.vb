@@ -759,20 +759,20 @@ Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao
             End If
 
 
-            ' The element order here is the order in the output. Text values are inserted exactly
-            ' as read.
+            ' The element order here is the order in the output. Designation and unit text are
+            ' XML-escaped.
             Dim itens_SAFT_Gerados As String = ("<Line>" _
                         & "<LineNumber>" & NºDaLinha & "</LineNumber>" _
                         & Column_A2 _
                         & "<ProductCode>" & CodigoDoProduto & "</ProductCode>" _
-                        & "<ProductDescription>" & DesignacaoDoArtigo & "</ProductDescription>" _
+                        & "<ProductDescription>" & System.Security.SecurityElement.Escape(DesignacaoDoArtigo) & "</ProductDescription>" _
                         & "<Quantity>" & Converter.COLOCAR_NO_FORMATO_AGT(QuantidadeVendida) & "</Quantity>" _
-                        & "<UnitOfMeasure>" & Campo_UnidadeProduto & "</UnitOfMeasure>" _
+                        & "<UnitOfMeasure>" & System.Security.SecurityElement.Escape(Campo_UnidadeProduto) & "</UnitOfMeasure>" _
                         & "<UnitPrice>" & Converter.COLOCAR_NO_FORMATO_AGT(DescontoComercial) & "</UnitPrice>" _
                         & Column_B _
                         & "<TaxPointDate>" & DataHoraDoConhecimento & "</TaxPointDate>" _
                         & Column_A3 _
-                        & "<Description>" & DescricaoDoPagamento & "</Description>" _
+                        & "<Description>" & System.Security.SecurityElement.Escape(DescricaoDoPagamento) & "</Description>" _
                         & DebitAmount_OU_CreditAmount _
                         & "<Tax>" _
                         & "<TaxType>" & D_CodigoCategoriaImposto & "</TaxType>" _
