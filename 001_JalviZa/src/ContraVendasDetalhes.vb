@@ -181,6 +181,7 @@ Public Class ContraVendasDetalhes
 
             Objecto50.DescontoUnitario = Dr.GetDouble(7)
             Objecto50.NomeUnidade = Dr.GetString(8)
+            Objecto50.NomeDoProduto = Dr.GetString(9)
             ' Example: PU 100, IVA 14, quantity 3 gives PU with tax 114, Iva_Total 42, PT without
             ' tax 300 and PT with tax 342. The discount is not applied to any of these.
             Objecto50.PU_Comm_Imposto = (Objecto50.PU_Sem_Imposto + Objecto50.IVA_Unitario)
