@@ -50,12 +50,12 @@ Public Class DetalheDetalhado
             Dim HUITreceDigitos = Torvalor.Converter.COLOCAR_NO_FORMATO_AGT(ItemDaVEnda3.Credito) 'este modulo que vai receber o valor e ira dar formal ao valor 0.00
 
             ' SettlementAmount comes from the financial discount and CreditAmount from the credit.
-            ' Values are inserted exactly as received.
+            ' The description is XML-escaped.
             Dim Amalgamar = "<Line>" &
                   "<LineNumber>" & aIndice_item & "</LineNumber>" &
                   "<SourceDocumentID><OriginatingON>" & ItemDaVEnda3.IdInvoiceDeOrigemAGT & "</OriginatingON>" &
                   "<InvoiceDate>" & Torvalor.Converter.FORMATAR_DATA_AAAA_MM_DD(ItemDaVEnda3.DataDocOrigem) & "</InvoiceDate>" &
-                  "<Description>" & ItemDaVEnda3.DescricaoDaLinha & "</Description></SourceDocumentID>" &
+                  "<Description>" & System.Security.SecurityElement.Escape(ItemDaVEnda3.DescricaoDaLinha) & "</Description></SourceDocumentID>" &
                   "<SettlementAmount>" & Torvalor.Converter.COLOCAR_NO_FORMATO_AGT(ItemDaVEnda3.DescontoFinanceiro) & "</SettlementAmount>" &
                   "<CreditAmount>" & HUITreceDigitos & "</CreditAmount>" &
                   "</Line>"
@@ -110,7 +110,7 @@ Public Class DetalheDetalhado
         SituacaoDoDocumento =
             "<DocumentStatus><PaymentStatus>" & Estado50 & "</PaymentStatus>" &
             "<PaymentStatusDate>" & Data_Estado_Comprida_AGT50 & "</PaymentStatusDate>" &
-            "<Reason>" & Razao50 & "</Reason>" &
+            "<Reason>" & System.Security.SecurityElement.Escape(Razao50) & "</Reason>" &
             "<SourceID>" & Username50 & "</SourceID>" &
             "<SourcePayment>" & Origem_do_Docomento50 & "</SourcePayment>" &
         "</DocumentStatus>"
