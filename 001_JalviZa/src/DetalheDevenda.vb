@@ -49,6 +49,7 @@ Public Class DetalheDevenda
             Dim com As New System.Data.OleDb.OleDbCommand
             Connection.ConnectionString = ConStr1
             Connection.Open()
+            Try
 
             Dim Str1 As String = "Numeracao, CodigoItemVenda, CodigoVenda, CodigoProduto,"
             Dim Str2 As String = "PrecoUnitario, Quantidade, CMV, ImpostoDeConsumo,TaxaDoImpostoDeConsumo, DataRegistoDiario, "
@@ -102,7 +103,9 @@ Public Class DetalheDevenda
             ADICIONAR_PARAMETRO(com, ProdutoRe.CodigoTipoRetencao)
             Dim DADOS As System.Data.OleDb.OleDbDataReader = com.ExecuteReader
 
-            Connection.Close()
+            Finally
+                Connection.Close()
+            End Try
         Else
             ' Only reached when the product is already on the sale, so the lookup finds a row.
             IdDetalhe = DetalheDevenda.BUSCAR_CODIGO_ITEM_DESTE_PRODUTO_E_DESTA_VENDA(IdVenda50, IdProduto50)
@@ -112,6 +115,7 @@ Public Class DetalheDevenda
             Dim com3 As New System.Data.OleDb.OleDbCommand
             Connection3.ConnectionString = ConStr3
             Connection3.Open()
+            Try
 
             Dim Str23 As String
             Dim Str21 As String = "Quantidade = Quantidade + '" & Quantidade50 & "', CMV = CMV + ?"
@@ -140,7 +144,9 @@ Public Class DetalheDevenda
             End If
 
 
-            Connection3.Close()
+            Finally
+                Connection3.Close()
+            End Try
         End If
 
 
@@ -362,6 +368,7 @@ Public Class DetalheDevenda
             Dim Codigo_Produto As String = dados(2)
             DetalheMomento.PrecoUnitarioSemDescontoSemIva = dados(3)
             Dim Quantidade As Double = dados(4)
+            DetalheMomento.Quantidade = Quantidade
             DetalheMomento.ImpostoUnitario = dados(5)
             DetalheMomento.NomeProduto = dados(6)
 
@@ -437,6 +444,7 @@ Public Class DetalheDevenda
             Dim Codigo_Produto As String = dados(2)
             DetalheMomento.PrecoUnitarioSemDescontoSemIva = dados(3)
             Dim Quantidade As Double = dados(4)
+            DetalheMomento.Quantidade = Quantidade
             DetalheMomento.ImpostoUnitario = dados(5)
             DetalheMomento.NomeProduto = dados(6)
 
