@@ -31,6 +31,7 @@ Public Class DetalheVendaParaNC
         Dim Comando As New OleDb.OleDbCommand
         X.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         X.Open()
+        Try
         Dim R As OleDb.OleDbDataReader
         ' Each piece ends with a comma so the pieces join into one field list. The last piece must
         ' not end with one.
@@ -86,8 +87,10 @@ Public Class DetalheVendaParaNC
             Actual = New DetalheVendaParaNC
 
         End While
-        X.Close()
         Return Lista80
+        Finally
+        X.Close()
+        End Try
     End Function
 
 
