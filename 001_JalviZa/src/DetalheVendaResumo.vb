@@ -34,7 +34,8 @@ Public Class DetalheVendaResumo
         Dim Comando As New OleDb.OleDbCommand
         Conecta.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
         Conecta.Open()
-        Dim Leitor As OleDb.OleDbDataReader
+        Dim Leitor As OleDb.OleDbDataReader = Nothing
+        Try
 
         ' Each column's position here is the index read by Leitor.Item below, so reordering or
         ' inserting a column shifts every mapped field.
@@ -80,9 +81,11 @@ Public Class DetalheVendaResumo
 
 
 
-        Conecta.Close()
-
         Return DV
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conecta.Close()
+        End Try
 
     End Function
 
@@ -97,7 +100,8 @@ Public Class DetalheVendaResumo
         Dim Comando As New OleDb.OleDbCommand
         Conecta.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
         Conecta.Open()
-        Dim Leitor As OleDb.OleDbDataReader
+        Dim Leitor As OleDb.OleDbDataReader = Nothing
+        Try
 
         Dim Colunas = "CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario," _
                          & "Quantidade, ImpostoDeConsumo, DesignacaoDoProduto," _
@@ -144,9 +148,12 @@ Public Class DetalheVendaResumo
             Contador = Contador + 1
 
         Loop
-        Conecta.Close()
 
         Return ListaVendas
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conecta.Close()
+        End Try
 
     End Function
 
