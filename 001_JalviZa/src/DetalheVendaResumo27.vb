@@ -50,6 +50,7 @@ Public Class DetalheVendaResumo27
         Dim SomaRetencao As Double = 0
         Dim TotalItens As Double = 0
         ' Each row counts as one item, whatever its quantity.
+        Try
         While dr8.Read()
             TotalItens = TotalItens + 1
             ' A DBNull in any of these columns cannot convert to Double and throws.
@@ -78,8 +79,9 @@ Public Class DetalheVendaResumo27
             SomaRetencao = SomaRetencao + Total_Retencao_uni
 
         End While
-
-        conex8.Close()
+        Finally
+            conex8.Close()
+        End Try
 
         TotalItens77 = TotalItens
 
