@@ -23,6 +23,7 @@ Module Diagnostico
 
             ' Modal, so the caller waits until this window closes.
             FormularioComoAssinamosCertificado.ShowDialog()
+            FormularioComoAssinamosCertificado.Dispose()
 
         End If
 
