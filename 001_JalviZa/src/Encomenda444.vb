@@ -299,7 +299,7 @@ Public Class Encomenda444
 
         ' Each call inserts a new row and nothing here checks EXISTE_VENDA_PADRAO first. Repeated
         ' calls leave several rows with CodigoVenda "0".
-        Novo_Codigo_da_venda1 = VendaPadrao.ADICIONAR_VENDA_INICIALIZADA(IdCx50, IdCaixaInd50, Ano_Economico, Numeracao50, NomeFunc50, DataVendaActual, Estado50, Nif_Cli, Telefone_Cli, origemDoDocumento, EnderecoXML90, EnderecoXML99, Username50, Username50, NomeFunc50, Quatro_dig_AAA, NomeDoCliente)
+        Novo_Codigo_da_venda1 = VendaPadrao.ADICIONAR_VENDA_INICIALIZADA(IdCx50, IdCaixaInd50, Ano_Economico, CodigoCliente, NomeDoCliente, DataVendaActual, Estado50, Nif_Cli, Telefone_Cli, origemDoDocumento, EnderecoXML90, EnderecoXML99, Username50, Username50, NomeFunc50, Quatro_dig_AAA, NomeDoCliente)
 
         Return Novo_Codigo_da_venda1
     End Function
@@ -414,7 +414,7 @@ Public Class Encomenda444
         ' the credit amount set at confirmation.
         SQL_Collumns &= "ValorCliente = '" & Valor_a_pagar_a_Prazo50 & "', ValorCaixa = '" & Valor_pago_na_Caixa50 & "',"
         SQL_Collumns &= "ValorBanco = '" & Valor_pago_no_Banco50 & "', DescontoComercial = '" & Desconto_Comercial50 & "', DescontoFinanceiro = '" & Desconto_financeiro50 & "', ValorLiquidoEntregue = '" & Valor_Entregue50 & "',"
-        SQL_Collumns &= "TaxaJuros = " & Taxa_de_Juros50 & ", NumeroDePrestacoes = " & Numero_de_prestacoes50 & ", "
+        SQL_Collumns &= "TaxaJuros = " & Taxa_de_Juros50.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", NumeroDePrestacoes = " & Numero_de_prestacoes50 & ", "
         SQL_Collumns &= "Confirmada = True, CMV = '" & CMV50 & "', ImpostoDeConsumo = '" & Imposto_de_consumo50 & "', Hora = " & Hora & ","
         SQL_Collumns &= "Minuto = " & Minuto & ", ValorAdiantado = '" & VValor_Pago_Na_Caixa_e_Banco_para_confirmar & "', DataDaUltimaModificacao = '" & Tempo_Actual & "',"
         SQL_Collumns &= "MotivoDaAlteracaoDoEstado = '" & Descricao_Alteracao & "', UsernameDoModificador = ?,"
@@ -638,7 +638,12 @@ Public Class Encomenda444
 
         ' A column name cannot be sent as an OleDb parameter, so it is checked against the table
         ' schema before it goes into the SQL text.
-        TodasAsColunas5 = "SELECT " & NOME_DE_COLUNA_EXISTENTE(agente1_Oleconex, Coluna50) & " FROM tb03Encomendas"
+        Try
+            TodasAsColunas5 = "SELECT " & NOME_DE_COLUNA_EXISTENTE(agente1_Oleconex, Coluna50) & " FROM tb03Encomendas"
+        Catch
+            agente1_Oleconex.Close()
+            Throw
+        End Try
 
         Verificacao5 = TodasAsColunas5 & " WHERE CodigoVenda = ?"
 
@@ -1030,6 +1035,7 @@ Public Class Encomenda444
         agente1_Olecoman.Connection = agente1_Oleconex
         agente1_Olecoman.Parameters.AddWithValue("?", If(Codigo_da_Venda50, ""))
 
+        Try
         Leitor1_product = agente1_Olecoman.ExecuteReader
 
         Leitor1_product.Read()
@@ -1106,9 +1112,9 @@ Public Class Encomenda444
         ' written.
         Esta_encomenda_Pronta.EstadoDeRectificacao = UCase(Leitor1_product.Item(45))
 
-        Esta_encomenda_Pronta.Foi_Confirmada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
+        Esta_encomenda_Pronta.Foi_Rectificada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
 
-
+        Esta_encomenda_Pronta.Valor_Liquido = Esta_encomenda_Pronta.Valor_a_caixa + Esta_encomenda_Pronta.Valor_a_banco
         Esta_encomenda_Pronta.Valor_Troco = Esta_encomenda_Pronta.Valor_Entregue - Esta_encomenda_Pronta.Valor_Liquido
 
         Dim Numero_extenso As New Torvalor.NumeroPorExtenso
@@ -1117,9 +1123,10 @@ Public Class Encomenda444
         Esta_encomenda_Pronta.Valor_Liquido_Extenso = Numero_extenso.CONVERTER_PARA_EXTENSO_AOA(Esta_encomenda_Pronta.Valor_Total_Com_imposto)
 
 
-        agente1_Oleconex.Close()
-
         Return Esta_encomenda_Pronta
+        Finally
+            agente1_Oleconex.Close()
+        End Try
 
 
     End Function
@@ -1238,9 +1245,9 @@ Public Class Encomenda444
         Esta_encomenda_Pronta.CodigoCAE = Leitor1_product.Item(44)
         Esta_encomenda_Pronta.EstadoDeRectificacao = UCase(Leitor1_product.Item(45))
 
-        Esta_encomenda_Pronta.Foi_Confirmada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
+        Esta_encomenda_Pronta.Foi_Rectificada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
 
-
+        Esta_encomenda_Pronta.Valor_Liquido = Esta_encomenda_Pronta.Valor_a_caixa + Esta_encomenda_Pronta.Valor_a_banco
         Esta_encomenda_Pronta.Valor_Troco = Esta_encomenda_Pronta.Valor_Entregue - Esta_encomenda_Pronta.Valor_Liquido
 
         Dim Numero_extenso As New Torvalor.NumeroPorExtenso
@@ -1374,9 +1381,9 @@ Public Class Encomenda444
             Esta_encomenda_Pronta.CodigoCAE = Leitor1_product.Item(44)
             Esta_encomenda_Pronta.EstadoDeRectificacao = UCase(Leitor1_product.Item(45))
 
-            Esta_encomenda_Pronta.Foi_Confirmada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
+            Esta_encomenda_Pronta.Foi_Rectificada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
 
-
+            Esta_encomenda_Pronta.Valor_Liquido = Esta_encomenda_Pronta.Valor_a_caixa + Esta_encomenda_Pronta.Valor_a_banco
             Esta_encomenda_Pronta.Valor_Troco = Esta_encomenda_Pronta.Valor_Entregue - Esta_encomenda_Pronta.Valor_Liquido
 
             Dim Numero_extenso As New Torvalor.NumeroPorExtenso
@@ -1464,9 +1471,9 @@ Public Class Encomenda444
         Esta_encomenda_Pronta.TaxaMoeda = 1
         Esta_encomenda_Pronta.CodigoCAE = "0"
         Esta_encomenda_Pronta.EstadoDeRectificacao = "N"
-        Esta_encomenda_Pronta.Foi_Confirmada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
+        Esta_encomenda_Pronta.Foi_Rectificada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
 
-
+        Esta_encomenda_Pronta.Valor_Liquido = Esta_encomenda_Pronta.Valor_a_caixa + Esta_encomenda_Pronta.Valor_a_banco
         Esta_encomenda_Pronta.Valor_Troco = Esta_encomenda_Pronta.Valor_Entregue - Esta_encomenda_Pronta.Valor_Liquido
 
         Dim Numero_extenso As New Torvalor.NumeroPorExtenso
@@ -1595,9 +1602,9 @@ Public Class Encomenda444
             Esta_encomenda_Pronta.CodigoCAE = Leitor1_product.Item(44)
             Esta_encomenda_Pronta.EstadoDeRectificacao = UCase(Leitor1_product.Item(45))
 
-            Esta_encomenda_Pronta.Foi_Confirmada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
+            Esta_encomenda_Pronta.Foi_Rectificada = UCase(Esta_encomenda_Pronta.EstadoDeRectificacao) = "T"
 
-
+            Esta_encomenda_Pronta.Valor_Liquido = Esta_encomenda_Pronta.Valor_a_caixa + Esta_encomenda_Pronta.Valor_a_banco
             Esta_encomenda_Pronta.Valor_Troco = Esta_encomenda_Pronta.Valor_Entregue - Esta_encomenda_Pronta.Valor_Liquido
 
             Dim Numero_extenso As New Torvalor.NumeroPorExtenso
@@ -1725,7 +1732,7 @@ Public Class Encomenda444
     End Function
 
     ''' <summary>
-    ''' Returns the UsuarioMesmo column of the sale, upper-cased. A NULL value fails in GetString.
+    ''' Returns the EstadoDeRectificacaoPorNC column of the sale, upper-cased. A NULL value fails in GetString.
     ''' </summary>
     Public Function buscar_estado_de_rectificacao_string(CodigoVenda50 As String) As String
 
@@ -1737,7 +1744,7 @@ Public Class Encomenda444
         agente1_Oleconex.ConnectionString = String_de_conexao_local80
         agente1_Oleconex.Open()
 
-        TodasAsColunas5 = "SELECT UsuarioMesmo FROM tb03Encomendas"
+        TodasAsColunas5 = "SELECT EstadoDeRectificacaoPorNC FROM tb03Encomendas"
 
         Verificacao5 = TodasAsColunas5 & " WHERE CodigoVenda = ?"
 
