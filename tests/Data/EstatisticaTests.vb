@@ -11,6 +11,7 @@ Public Class EstatisticaTests
             Executar(conexao, "INSERT INTO tb01Clientes (CodigoCliente, CodigoProvincia) VALUES (?, ?)", "C" & provincia, provincia)
         Next
         Assert.Equal(2, JalviZa.EstatisticaClientes.LISTAR(Date.Today, Date.Today, 2).Count)
+        Assert.Equal("LDA", JalviZa.EstatisticaClientes.LISTAR(Date.Today, Date.Today, 1).Single.NomroProvincia)
     End Sub
 End Class
 
