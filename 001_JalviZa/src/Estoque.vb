@@ -139,11 +139,14 @@ Public Class Estoque
         ComEstoque.CommandType = CommandType.Text
         ComEstoque.Connection = ConEstoque
         Dim DarEstoque As OleDbDataReader
-        DarEstoque = ComEstoque.ExecuteReader()
-        DarEstoque.Read()
-        Dim produto_existe = DarEstoque.GetInt32(0)
-        ConEstoque.Close()
-        Return produto_existe
+        Try
+            DarEstoque = ComEstoque.ExecuteReader()
+            DarEstoque.Read()
+            Dim produto_existe = DarEstoque.GetInt32(0)
+            Return produto_existe
+        Finally
+            ConEstoque.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Same lookup pattern for EstoqueVirtual. An unknown product code throws at GetInt32.
@@ -160,11 +163,14 @@ Public Class Estoque
         ComEstoque.CommandType = CommandType.Text
         ComEstoque.Connection = ConEstoque
         Dim DarEstoque As OleDbDataReader
-        DarEstoque = ComEstoque.ExecuteReader()
-        DarEstoque.Read()
-        Dim produto_existe = DarEstoque.GetInt32(0)
-        ConEstoque.Close()
-        Return produto_existe
+        Try
+            DarEstoque = ComEstoque.ExecuteReader()
+            DarEstoque.Read()
+            Dim produto_existe = DarEstoque.GetInt32(0)
+            Return produto_existe
+        Finally
+            ConEstoque.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Same lookup pattern for StockMinimo. An unknown product code throws at GetInt32.
@@ -181,11 +187,14 @@ Public Class Estoque
         ComEstoque.CommandType = CommandType.Text
         ComEstoque.Connection = ConEstoque
         Dim DarEstoque As OleDbDataReader
-        DarEstoque = ComEstoque.ExecuteReader()
-        DarEstoque.Read()
-        Dim produto_existe = DarEstoque.GetInt32(0)
-        ConEstoque.Close()
-        Return produto_existe
+        Try
+            DarEstoque = ComEstoque.ExecuteReader()
+            DarEstoque.Read()
+            Dim produto_existe = DarEstoque.GetInt32(0)
+            Return produto_existe
+        Finally
+            ConEstoque.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Same lookup pattern for LimitePreventivo. An unknown product code throws at GetInt32.
@@ -202,11 +211,14 @@ Public Class Estoque
         ComEstoque.CommandType = CommandType.Text
         ComEstoque.Connection = ConEstoque
         Dim DarEstoque As OleDbDataReader
-        DarEstoque = ComEstoque.ExecuteReader()
-        DarEstoque.Read()
-        Dim produto_existe = DarEstoque.GetInt32(0)
-        ConEstoque.Close()
-        Return produto_existe
+        Try
+            DarEstoque = ComEstoque.ExecuteReader()
+            DarEstoque.Read()
+            Dim produto_existe = DarEstoque.GetInt32(0)
+            Return produto_existe
+        Finally
+            ConEstoque.Close()
+        End Try
     End Function
     Public Function CRIAR_TABELA_DE_ESTOQUE(StCon50 As String, Data1 As Date, Data2 As Date, Codigo_do_Produto50 As String) As PdfPTable
         ' Every row added to this table must have exactly 12 cells: the header, each day row and
@@ -365,6 +377,7 @@ Public Class Estoque
         ' existing file of that name.
         Dim Arquivo As New FileStream("Torvalor.pdf", FileMode.Create)
         Dim Mundo As New Document
+        Try
         Dim Pdf3 As iTextSharp.text.Rectangle = iTextSharp.text.PageSize.A4.Rotate
         Mundo.SetPageSize(Pdf3)
         Dim Escritor As PdfWriter = PdfWriter.GetInstance(Mundo, Arquivo)
@@ -374,7 +387,7 @@ Public Class Estoque
         Dim Fonte_das_letras As Font = FontFactory.GetFont("Consolas", 16, iTextSharp.text.Font.BOLD, Cor_da_fonte)
         Dim Cor_da_fonte3 As New BaseColor(Color.Black)
         Dim Fonte_das_letras3 As Font = FontFactory.GetFont("Consolas", 12, Cor_da_fonte3)
-        Dim Titulo As New Phrase("FICHA DE STOCK AO PERIODO DE (01-08-2016 à 30-08-2016)", Fonte_das_letras)
+        Dim Titulo As New Phrase("FICHA DE STOCK AO PERIODO DE (" & Data1.ToString("dd-MM-yyyy") & " à " & data2.ToString("dd-MM-yyyy") & ")", Fonte_das_letras)
 
         Dim Paragrafo As New Paragraph
         Paragrafo.Add(Titulo)
@@ -410,7 +423,7 @@ Public Class Estoque
         ' With the width locked, TotalWidth is used and WidthPercentage is ignored.
         Linker.LockedWidth = True
         'FONTE DA TABELA
-        Const Stock As Integer = 777
+        Dim Stock As Integer = Total_Existente_no_Estoque80
         Dim Titulo_de_stock As New Phrase("Stock: " & Stock, Fonte_das_letras)
         Dim syl As New Paragraph
         syl.Add(Titulo_de_stock)
@@ -422,6 +435,10 @@ Public Class Estoque
         ' is opened below, or the viewer may get an incomplete file.
         Mundo.Close()
         Arquivo.Close()
+        Finally
+            If Mundo.IsOpen() Then Mundo.Close()
+            Arquivo.Close()
+        End Try
         MessageBox.Show("RELATÓRIO GERADO COM SUCESSO!")
         ' The shell opens the file with its associated application. Windows file names ignore
         ' case, so this is the same file created above.
