@@ -40,18 +40,21 @@ Public Class EsvaziarTabelaNormal
         Dim MyConnection1 As OleDbConnection = New OleDbConnection
         Dim MyCommand1 As OleDbCommand = New OleDbCommand
         MyConnection1.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
-        MyConnection1.Open()
-
-        Dim MyData1 As OleDbDataReader
-        Dim Str1 As String
-        Str1 = ("DELETE FROM " & NomeDaTabela50) & ""
-        MyCommand1.CommandText = Str1
-        MyCommand1.CommandType = CommandType.Text
-        MyCommand1.Connection = MyConnection1
-        MyData1 = MyCommand1.ExecuteReader
         Dim RecordAffected As Integer
-        RecordAffected = MyData1.RecordsAffected
-        MyConnection1.Close()
+        MyConnection1.Open()
+        Try
+            Dim MyData1 As OleDbDataReader
+            Dim Str1 As String
+            Str1 = ("DELETE FROM " & NomeDaTabela50) & ""
+            MyCommand1.CommandText = Str1
+            MyCommand1.CommandType = CommandType.Text
+            MyCommand1.Connection = MyConnection1
+            MyData1 = MyCommand1.ExecuteReader
+            RecordAffected = MyData1.RecordsAffected
+            MyData1.Close()
+        Finally
+            MyConnection1.Close()
+        End Try
         If RecordAffected >= 0 Then
             Return True
         Else
@@ -68,22 +71,25 @@ Public Class EsvaziarTabelaNormal
         Dim MyConnection1 As OleDbConnection = New OleDbConnection
         Dim MyCommand1 As OleDbCommand = New OleDbCommand
         MyConnection1.ConnectionString = StringDeConexao50
-        MyConnection1.Open()
-
-        Dim MyData1 As OleDbDataReader
-        Dim Str1 As String
-        Str1 = ("select count(" & NomeDaChave50 & ") FROM " & NomeDaTabela50) & ""
-        MyCommand1.CommandText = Str1
-        MyCommand1.CommandType = CommandType.Text
-        MyCommand1.Connection = MyConnection1
-        MyData1 = MyCommand1.ExecuteReader
         Dim IDRegistos As Integer
+        MyConnection1.Open()
+        Try
+            Dim MyData1 As OleDbDataReader
+            Dim Str1 As String
+            Str1 = ("select count(" & NomeDaChave50 & ") FROM " & NomeDaTabela50) & ""
+            MyCommand1.CommandText = Str1
+            MyCommand1.CommandType = CommandType.Text
+            MyCommand1.Connection = MyConnection1
+            MyData1 = MyCommand1.ExecuteReader
 
-        ' COUNT always returns exactly one row, so Read succeeds on an empty table and the result
-        ' is 0.
-        MyData1.Read()
-        IDRegistos = CInt(MyData1(0))
-        MyConnection1.Close()
+            ' COUNT always returns exactly one row, so Read succeeds on an empty table and the result
+            ' is 0.
+            MyData1.Read()
+            IDRegistos = CInt(MyData1(0))
+            MyData1.Close()
+        Finally
+            MyConnection1.Close()
+        End Try
         Return IDRegistos
     End Function
 #End Region
