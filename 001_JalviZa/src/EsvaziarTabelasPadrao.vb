@@ -21,6 +21,7 @@ Public Class EsvaziarTabelasPadrao
         Dim MyCommand1 As OleDbCommand = New OleDbCommand
         MyConnection1.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         MyConnection1.Open()
+        Try
 
         Dim MyData1 As OleDbDataReader
         Dim Str1 As String
@@ -34,12 +35,14 @@ Public Class EsvaziarTabelasPadrao
         MyData1 = MyCommand1.ExecuteReader
         Dim RecordAffected As Integer
         RecordAffected = MyData1.RecordsAffected
-        MyConnection1.Close()
         If RecordAffected >= 0 Then
             Return True
         Else
             Return False
         End If
+        Finally
+            MyConnection1.Close()
+        End Try
     End Function
 
     Public Shared Function ESVAZIAR_DIARIOS() As Boolean
@@ -47,6 +50,7 @@ Public Class EsvaziarTabelasPadrao
         Dim MyCommand1 As OleDbCommand = New OleDbCommand
         MyConnection1.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         MyConnection1.Open()
+        Try
 
         Dim MyData1 As OleDbDataReader
         Dim Str1 As String
@@ -57,12 +61,14 @@ Public Class EsvaziarTabelasPadrao
         MyData1 = MyCommand1.ExecuteReader
         Dim RecordAffected As Integer
         RecordAffected = MyData1.RecordsAffected
-        MyConnection1.Close()
         If RecordAffected >= 0 Then
             Return True
         Else
             Return False
         End If
+        Finally
+            MyConnection1.Close()
+        End Try
     End Function
 
     Public Shared Function ESVAZIAR_REGISTOS() As Boolean
