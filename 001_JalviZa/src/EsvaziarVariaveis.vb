@@ -92,24 +92,29 @@ Public Class EsvaziarVariaveis
         MyConnection1.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         MyConnection1.Open()
 
-        Dim MyData1 As OleDbDataReader
+        Dim MyData1 As OleDbDataReader = Nothing
         Dim Str1 As String
 
-        ' There is no WHERE clause, so every signatory row gets these defaults. With no rows at
-        ' all the count is 0 and the result is still True.
-        Str1 = "UPDATE tbConfVariaveisAssinantes SET NomeDoAssinante = 'Admin', Genero = 'M', TituloHonorifico = 'Sr'"
-        MyCommand1.CommandText = Str1
-        MyCommand1.CommandType = CommandType.Text
-        MyCommand1.Connection = MyConnection1
-        MyData1 = MyCommand1.ExecuteReader
-        Dim RecordAffected As Integer
-        RecordAffected = MyData1.RecordsAffected
-        MyConnection1.Close()
-        If RecordAffected >= 0 Then
-            Return True
-        Else
-            Return False
-        End If
+        Try
+            ' There is no WHERE clause, so every signatory row gets these defaults. With no rows at
+            ' all the count is 0 and the result is still True.
+            Str1 = "UPDATE tbConfVariaveisAssinantes SET NomeDoAssinante = 'Admin', Genero = 'M', TituloHonorifico = 'Sr'"
+            MyCommand1.CommandText = Str1
+            MyCommand1.CommandType = CommandType.Text
+            MyCommand1.Connection = MyConnection1
+            MyData1 = MyCommand1.ExecuteReader
+            Dim RecordAffected As Integer
+            RecordAffected = MyData1.RecordsAffected
+            If RecordAffected >= 0 Then
+                Return True
+            Else
+                Return False
+            End If
+        Finally
+            If MyData1 IsNot Nothing Then MyData1.Close()
+            MyCommand1.Dispose()
+            MyConnection1.Close()
+        End Try
     End Function
 
 End Class
