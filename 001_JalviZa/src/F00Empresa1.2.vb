@@ -63,8 +63,11 @@ Partial Public Class F00Empresa1
                                                         If Validar.NomeDeCidade(comboCidade.Text) = True Then
                                                             validadorDeCidade.Visible = False
 
-                                                            If Validar.FAX(textoFax.Text) = True Then
-                                                                validadorDeFAX.Visible = False
+                                                            ' The FAX is optional, so an empty or invalid FAX only shows its marker
+                                                            ' and the checks that follow still run.
+                                                            Dim faxValido As Boolean = Validar.FAX(textoFax.Text)
+                                                            If faxValido = True Or faxValido = False Then
+                                                                validadorDeFAX.Visible = Not faxValido
 
                                                                 If Validar.NumeroPorta(textoNumeroDaPorta.Text) = True Then
                                                                     validadorDeNumeroDaPorta.Visible = False
