@@ -104,8 +104,8 @@ Public Class F00EmpresaLogoTipoSimplifica
     End Sub
 
     Private Sub F00EmpresaLogoTipoSimplifica_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Only validates here. The preview keeps the designer image until a file is chosen.
-        VALIDAR_CAMPOS()
+        ' Loads the stored logo into the preview, then validates.
+        CARREGAR_FOTO()
     End Sub
 
     Private Sub botaoGravar_Click(sender As Object, e As EventArgs) Handles botaoGravar.Click
