@@ -35,6 +35,9 @@ Public Class Factura
         cn.ConnectionString = St50
         cn.Open()
 
+        Dim Factura As New Factura
+        Try
+
         With cmm
 
             Dim st1 As String = "D.Designacao, D.Contribuinte, D.Sede, D.Endereco, D.Email,"
@@ -59,12 +62,10 @@ Public Class Factura
         dr = cmm.ExecuteReader
         dr.Read()
 
-        Dim Factura As New Factura
-
         Factura.NomeEmpresa = dr(0)
         Factura.NIF = dr(1)
-        Factura.Endereco = dr(2)
-        Factura.Sede = dr(3)
+        Factura.Endereco = dr(3)
+        Factura.Sede = dr(2)
         Factura.Emai = dr(4)
         Factura.Site = dr(5)
 
@@ -79,8 +80,10 @@ Public Class Factura
         Factura.NumeroINSS = dr(10)
         Factura.Telefone = Torvalor.JalviZa.Formatar.TELEFONES_PARA_CABECALHO(Telefone1, Telefone2, Telefone3)
 
-        ' The connection is closed before the customer lookup, which opens its own connection.
-        cn.Close()
+        Finally
+            ' The connection is closed before the customer lookup, which opens its own connection.
+            cn.Close()
+        End Try
 
         ' The country in the company header is fixed. Only the province comes from the database.
         Dim Pais50 As String = "Angola"

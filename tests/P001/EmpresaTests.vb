@@ -61,6 +61,13 @@ Public Class EmpresaTests
         Assert.Equal("Loja Teste", New Parametros(GRAVAR_COM_NIF("12AB")).Designacao)
     End Sub
 
+    ' The invoice header (Factura, as FrmFacturaA4 prints it) shows the company's address, not its seat.
+    <Fact>
+    Public Sub CabecalhoDaFacturaMostraOEndereco()
+        Dim Empresa = JalviZa.Factura.BUSCAR_A_MINHA_EMPRESA11(BaseDaEmpresa.ABRIR_EMPRESA(), "", "0", "admin")
+        Assert.Contains("ENDEREÇO: Rua 1" & vbNewLine, Empresa.CabecalhoDaEmpresa)
+    End Sub
+
     ' "Validar NIF" of a company in e-invoicing asks the portal (stubs/AgtFE), which does not know this NIF.
     <Fact>
     Public Sub ValidarNifNaFERecusaUmNifDesconhecido()
