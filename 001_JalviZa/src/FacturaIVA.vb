@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports Newtonsoft.Json.Linq
 Imports Torvalor.Converter
 
@@ -19,14 +20,15 @@ Public Class FacturaIVA
         Dim ValorIvaList As New List(Of String)
 
         Dim arr As JArray
-        ' Any parse or conversion error is caught. The constructor still finishes, joining
-        ' whatever lines were gathered before the error.
+        ' Any parse or conversion error is caught and traced. An entry that fails is left out
+        ' of every column, and the constructor still finishes, joining the lines gathered.
         Try
 
             arr = JArray.Parse(Json50)
 
             For Each obj As JObject In arr
-                DescricaoIvaList.Add(obj("DescricaoIva").ToString)
+              Try
+                Dim DescricaoIva_ As String = obj("DescricaoIva").ToString
 
                 ' The token goes through String to Double using the current culture, so an
                 ' empty value throws. Rates are formatted with "%", amounts with "AOA", and
@@ -34,20 +36,24 @@ Public Class FacturaIVA
                 Dim ValorAConverter As String = obj("TaxaIva")
                 Dim Valor_ As Double = ValorAConverter
                 Dim valor_NoFormatoCliente As String = COLOCAR_NO_FORMATO_CLIENTE(Valor_, False, "%", 4)
-                TaxaIvaList.Add(valor_NoFormatoCliente)
 
                 Dim ValorAConverter1 As String = obj("IncidenciaIva")
                 Dim Valor_1 As Double = ValorAConverter1
                 Dim valor_NoFormatoCliente1 As String = COLOCAR_NO_FORMATO_CLIENTE(Valor_1, False, "AOA", 4)
-                IncidenciaIvaList.Add(valor_NoFormatoCliente1)
 
                 Dim ValorAConverter2 As String = obj("ValorIva")
                 Dim Valor_2 As Double = ValorAConverter2
                 Dim valor_NoFormatoCliente2 As String = COLOCAR_NO_FORMATO_CLIENTE(Valor_2, False, "AOA", 4)
+                DescricaoIvaList.Add(DescricaoIva_)
+                TaxaIvaList.Add(valor_NoFormatoCliente)
+                IncidenciaIvaList.Add(valor_NoFormatoCliente1)
                 ValorIvaList.Add(valor_NoFormatoCliente2)
+              Catch exEntrada As Exception
+                Trace.TraceError("FacturaIVA: " & exEntrada.ToString)
+              End Try
             Next
         Catch ex As Exception
-
+            Trace.TraceError("FacturaIVA: " & ex.ToString)
         End Try
 
         DescricaoIva = String.Join(vbCrLf, DescricaoIvaList)
