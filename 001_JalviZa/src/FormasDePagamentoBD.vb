@@ -59,9 +59,9 @@ Public Class FormasDePagamentoBD
             local52.CodigoAGT = ComandoOleDB(1)
             local52.Designacao = ComandoOleDB(2)
             local52.EhPadrao = ComandoOleDB(3)
-            local52.Comentario = ComandoOleDB(4)
+            local52.Comentario = If(ComandoOleDB.IsDBNull(4), Nothing, CStr(ComandoOleDB(4)))
             local52.EmUso = ComandoOleDB(5)
-            local52.ContaRelacionada = ComandoOleDB(6)
+            local52.ContaRelacionada = If(ComandoOleDB.IsDBNull(6), Nothing, CStr(ComandoOleDB(6)))
             local52.TaxaDesconto = ComandoOleDB(7)
             ' These text copies of the two flags hold "Sim" or "Não". They are set only here and
             ' in the single-row lookups.
@@ -135,6 +135,7 @@ Public Class FormasDePagamentoBD
 
         ' Only the first matching row is used. If no row matches, reading ComandoOleDB(0) below
         ' throws instead of returning Nothing.
+        Try
         ComandoOleDB.Read()
 
         Dim resultadoList As New FormasDePagamentoBD(String_de_conexao_local80)
@@ -158,8 +159,10 @@ Public Class FormasDePagamentoBD
             resultadoList.EhPadraoPortugues = "Não"
         End If
 
-        local50.Close()
         Return resultadoList
+        Finally
+            local50.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Same query and mapping as BUSCAR_TIPO_DE_PAGAMENTO_EM_STRING_POR_DESIGNACAO.
@@ -228,12 +231,15 @@ Public Class FormasDePagamentoBD
 
         ' With no matching name, the read below throws. With duplicate names, the first row's code
         ' is returned.
-        ComandoOleDB.Read()
+        Try
+            ComandoOleDB.Read()
 
-        Dim resultado As String = ComandoOleDB(0)
+            Dim resultado As String = ComandoOleDB(0)
 
-        local50.Close()
-        Return resultado
+            Return resultado
+        Finally
+            local50.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns True only when exactly one row is active. Zero or two or more give False. The 'MF'
@@ -286,12 +292,15 @@ Public Class FormasDePagamentoBD
         ComandoOleDB = local51.ExecuteReader()
 
         ' With no row for the code, the read below throws.
-        ComandoOleDB.Read()
+        Try
+            ComandoOleDB.Read()
 
-        Dim resultado As String = ComandoOleDB(0)
+            Dim resultado As String = ComandoOleDB(0)
 
-        local50.Close()
-        Return resultado
+            Return resultado
+        Finally
+            local50.Close()
+        End Try
     End Function
     Public Function BUSCAR_NOME_DA_FORMA_PADRAO() As String
         Dim local50 As New OleDbConnection
@@ -312,12 +321,15 @@ Public Class FormasDePagamentoBD
         local51.Connection = local50
         ComandoOleDB = local51.ExecuteReader()
 
-        ComandoOleDB.Read()
+        Try
+            ComandoOleDB.Read()
 
-        Dim resultado As String = ComandoOleDB(0)
+            Dim resultado As String = ComandoOleDB(0)
 
-        local50.Close()
-        Return resultado
+            Return resultado
+        Finally
+            local50.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Clears the default mark on every row, 'MF' included. Returns True if any row was touched, so
