@@ -31,6 +31,7 @@ Public Class FormasDepagamento27
 		Dim CampoSelect As String = CamposSelect1 & CamposSelect2
 
 
+		Try
 		' OLE DB binds ? placeholders by position, not by name. The "@CodigoForma" name is
 		' ignored, so the order of added parameters must match the placeholders.
 		Dim WHERE As String = " WHERE CodigoForma = ?"
@@ -56,9 +57,10 @@ Public Class FormasDepagamento27
 		novo.Conta = DR.Item(5)
 		novo.TaxaDesconto = DR.Item(6)
 
-		CON.Close()
-
 		Return novo
+		Finally
+		CON.Close()
+		End Try
 
 	End Function
 
@@ -75,6 +77,7 @@ Public Class FormasDepagamento27
 		Dim CampoSelect As String = CamposSelect1 & CamposSelect2
 
 
+		Try
 		' Same positional binding as the code lookup: the single ? takes the one added
 		' parameter.
 		Dim WHERE As String = " WHERE Designacao = ?"
@@ -97,9 +100,10 @@ Public Class FormasDepagamento27
 		novo.Conta = DR.Item(5)
 		novo.TaxaDesconto = DR.Item(6)
 
-		CON.Close()
-
 		Return novo
+		Finally
+		CON.Close()
+		End Try
 
 	End Function
 
@@ -119,6 +123,7 @@ Public Class FormasDepagamento27
 		Dim CampoSelect As String = CamposSelect1 & CamposSelect2
 
 
+		Try
 		' If several rows have EhPadrao set, only the first row the provider returns is used.
 		Dim WHERE As String = " WHERE EhPadrao = True"
 		Dim SQL As String = "SELECT " & CampoSelect & " FROM tb100FormasDePgmto" & WHERE & ""
@@ -139,9 +144,10 @@ Public Class FormasDepagamento27
 		novo.Conta = DR.Item(5)
 		novo.TaxaDesconto = DR.Item(6)
 
-		CON.Close()
-
 		Return novo
+		Finally
+		CON.Close()
+		End Try
 
 	End Function
 
@@ -157,6 +163,7 @@ Public Class FormasDepagamento27
            Dim CamposSelect2 As String = ""
            Dim CampoSelect As String = CamposSelect1 & CamposSelect2
 
+           Try
            ' Only rows flagged VamosUsar are listed. With no ORDER BY the order is whatever the
            ' provider returns, and no matching rows give an empty list.
            Dim WHERE As String = " WHERE VamosUsar = True"
@@ -175,9 +182,10 @@ Public Class FormasDepagamento27
 
            Loop
 
-           CON.Close()
-
            Return novo
+           Finally
+           CON.Close()
+           End Try
 
        End Function
 
@@ -189,6 +197,7 @@ Public Class FormasDepagamento27
            CON.ConnectionString = St50
            CON.Open()
 
+           Try
            Dim WHERE As String = " WHERE Designacao = ?"
            Dim SQL As String = "SELECT CodigoForma FROM tb100FormasDePgmto" & WHERE & ""
            CMD.CommandText = SQL
@@ -202,9 +211,10 @@ Public Class FormasDepagamento27
 
            Dim novo As String = DR.Item(0)
 
-           CON.Close()
-
            Return novo
+           Finally
+           CON.Close()
+           End Try
 
        End Function
 
@@ -216,6 +226,7 @@ Public Class FormasDepagamento27
 		CON.ConnectionString = St50
 		CON.Open()
 
+		Try
 		Dim WHERE As String = " WHERE Designacao = ?"
 		Dim SQL As String = "SELECT Conta FROM tb100FormasDePgmto" & WHERE & ""
 		CMD.CommandText = SQL
@@ -228,9 +239,10 @@ Public Class FormasDepagamento27
 
 		Dim novo As String = DR.Item(0)
 
-		CON.Close()
-
 		Return novo
+		Finally
+		CON.Close()
+		End Try
 
 	End Function
 
