@@ -33,6 +33,7 @@ Public Class FormasDepagamentoLocal
         Cmd.Connection = Db
         ' OLE DB matches "?" placeholders by position, not by name. A null code is sent as an
         ' empty string.
+        Try
         Cmd.Parameters.AddWithValue("@CodigoForma", If(Codigo50, ""))
         Rder = Cmd.ExecuteReader
         Rder.Read()
@@ -46,8 +47,10 @@ Public Class FormasDepagamentoLocal
         Forma.VamosUsar = Rder(4)
         Forma.Conta = Rder(5)
         Forma.TaxaDesconto = Rder(6)
-        Db.Close()
         Return Forma
+        Finally
+            Db.Close()
+        End Try
     End Function
     Public Shared Function BUSCAR_UMA_FORMA_POR_NOME(NomeForma50 As String) As FormasDepagamentoLocal
         Dim Db As New OleDbConnection
@@ -63,6 +66,7 @@ Public Class FormasDepagamentoLocal
         Cmd.CommandText = ComandoSQl
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Db
+        Try
         Cmd.Parameters.AddWithValue("@Designacao", If(NomeForma50, ""))
         Rder = Cmd.ExecuteReader
         Rder.Read()
@@ -74,8 +78,10 @@ Public Class FormasDepagamentoLocal
         Forma.VamosUsar = Rder(4)
         Forma.Conta = Rder(5)
         Forma.TaxaDesconto = Rder(6)
-        Db.Close()
         Return Forma
+        Finally
+            Db.Close()
+        End Try
     End Function
     Public Shared Function BUSCAR_FORMA_PADRAO() As FormasDepagamentoLocal
         Dim Db As New OleDbConnection
@@ -87,6 +93,7 @@ Public Class FormasDepagamentoLocal
         Dim Campos2 = "Comentario, VamosUsar, Conta, TaxaDesconto"
         Dim TodosOsCampos = Campos & Campos2
         ' If several rows are marked as default, only the first one returned is used.
+        Try
         Dim Parametro = " WHERE EhPadrao = True"
         Dim ComandoSQl = "SELECT " & TodosOsCampos & " FROM tb100FormasDePgmto" & Parametro & ""
         Cmd.CommandText = ComandoSQl
@@ -102,8 +109,10 @@ Public Class FormasDepagamentoLocal
         Forma.VamosUsar = Rder(4)
         Forma.Conta = Rder(5)
         Forma.TaxaDesconto = Rder(6)
-        Db.Close()
         Return Forma
+        Finally
+            Db.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Only methods with VamosUsar set are listed, in the order the database returns them.
@@ -141,6 +150,7 @@ Public Class FormasDepagamentoLocal
         Db.Open()
         Dim Rder As OleDbDataReader
         Dim Parametro = " WHERE Designacao = ?"
+        Try
         Dim ComandoSQl = "SELECT CodigoForma FROM tb100FormasDePgmto" & Parametro & ""
         Cmd.CommandText = ComandoSQl
         Cmd.CommandType = CommandType.Text
@@ -149,8 +159,10 @@ Public Class FormasDepagamentoLocal
         Rder = Cmd.ExecuteReader
         Rder.Read()
         Dim Resultado As String = Rder(0)
-        Db.Close()
         Return Resultado
+        Finally
+            Db.Close()
+        End Try
     End Function
     Public Shared Function BUSCAR_CONTA_DE_DESTINO_POR_NOME(Nome50 As String) As String
         Dim Db As New OleDbConnection
@@ -159,6 +171,7 @@ Public Class FormasDepagamentoLocal
         Db.Open()
         Dim Rder As OleDbDataReader
         Dim Parametro = " WHERE Designacao = ?"
+        Try
         Dim ComandoSQl = "SELECT Conta FROM tb100FormasDePgmto" & Parametro & ""
         Cmd.CommandText = ComandoSQl
         Cmd.CommandType = CommandType.Text
@@ -167,8 +180,10 @@ Public Class FormasDepagamentoLocal
         Rder = Cmd.ExecuteReader
         Rder.Read()
         Dim Resultado As String = Rder(0)
-        Db.Close()
         Return Resultado
+        Finally
+            Db.Close()
+        End Try
     End Function
     ''' <summary>
     ''' All four values are written as JSON strings, numbers included. For example, ("1", "Cash",
