@@ -47,7 +47,7 @@ Public Class FornecedorCategoria
             ' OleDb binds "?" markers by position, not by name. The two AddWithValue calls must
             ' stay in the same order as the placeholders: Designacao first, then Comentario.
             MeuCom.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
-            MeuCom.Parameters.AddWithValue("@Comentario", If(Comentario50, ""))
+            MeuCom.Parameters.AddWithValue("@Comentario", COMENTARIO)
             MeuResultado = MeuCom.ExecuteReader
             MeuCon.Close()
             Return Codigo40
@@ -116,7 +116,7 @@ Public Class FornecedorCategoria
         If uContar = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -139,6 +139,7 @@ Public Class FornecedorCategoria
         ' The return value of Read is not checked. If no row has this code, the GetString calls
         ' below throw. A NULL in Designacao or Comentario also throws, rather than giving an empty
         ' string.
+        Try
         MeuResultado.Read()
         ' ------------------------------------------- 02 - Vou-me a transportadora buscar os dados do meu interessese ------------------------------------------------------------
 
@@ -148,8 +149,10 @@ Public Class FornecedorCategoria
             .Designacao = MeuResultado.GetString(1),
             .Comentario = MeuResultado.GetString(2)
             }
-        MeuCon.Close()
         Return MinhaVariavel
+        Finally
+        MeuCon.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_CODIGO_DE_UMA_CATEGORIA_DE_CLIENTES(St50 As String, Designacao50 As String) As String
@@ -170,11 +173,14 @@ Public Class FornecedorCategoria
         MeuResultado = MeuCom.ExecuteReader
         ' When several categories share the same Designacao, the code of whichever row the reader
         ' returns first is used. When none match, GetString throws.
+        Try
         MeuResultado.Read()
         ' ------------------------------------------- 02 - Vou-me a transportadora buscar os dados do meu interessese ------------------------------------------------------------
         Dim Codigo20 As String = MeuResultado.GetString(0)
-        MeuCon.Close()
         Return Codigo20
+        Finally
+        MeuCon.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_NOME_DE_UMA_CATEGORIA_DE_CLIENTES(St50 As String, Id50 As String) As String
@@ -193,11 +199,14 @@ Public Class FornecedorCategoria
         MeuResultado = MeuCom.ExecuteReader
         ' When no row has this code, or its Designacao is NULL, GetString throws instead of
         ' returning an empty string.
+        Try
         MeuResultado.Read()
         ' ------------------------------------------- 02 - Vou-me a transportadora buscar os dados do meu interessese ------------------------------------------------------------
         Dim Codigo20 As String = MeuResultado.GetString(0)
-        MeuCon.Close()
         Return Codigo20
+        Finally
+        MeuCon.Close()
+        End Try
     End Function
 
     Public Shared Function EXISTE_JA_UMA_CATEGORIA_ALEM_DESTA(St50 As String, IdCat50 As String, Nome80 As String) As Boolean
