@@ -243,6 +243,7 @@ Public Class FornecedorDaqui
         'Fazer leitura
         RW = cmd.ExecuteReader
 
+        Try
         RW.Read()
 
         Dim Cliente As New FornecedorDaqui
@@ -275,7 +276,7 @@ Public Class FornecedorDaqui
         Cliente.NomeDeContactoNaEmpresa = RW.GetString(23)
         Cliente.LimiteDeCredito = RW.Item(24)
         Cliente.CompanyName = RW.Item(25)
-        Dim ENDERECO_PADRAO As String = RW.GetString(26)
+        Cliente.EnderecoPadraoXML = RW.GetString(26)
         Cliente.NumeroComprasDeProduto = RW.Item(27)
         Cliente.NumeroComprasDeServicos = RW.Item(28)
         Cliente.VolumeDeCompras = RW.Item(29)
@@ -296,12 +297,14 @@ Public Class FornecedorDaqui
         Cliente.NomePais = RW.Item(38)
         Cliente.NomeProvincia = RW.Item(39)
         Cliente.NomeMunicipio = RW.Item(40)
-        Cn.Close()
         Return Cliente
+        Finally
+        Cn.Close()
+        End Try
     End Function
 
     ''' <summary>
-    ''' Codes are taken from tb01Clientes, skipping code '0' and 'Consumidor Final'. Each code is
+    ''' Codes are taken from tb01Fornecedores, skipping code '0' and 'Consumidor Final'. Each code is
     ''' then loaded through the supplier lookup, so it must match a CodigoFornecedor that passes
     ''' that lookup's joins. Each lookup opens its own connection while this reader is still open.
     ''' </summary>
@@ -315,9 +318,9 @@ Public Class FornecedorDaqui
         Dim COMANDO As String
         Dim RW As OleDb.OleDbDataReader
 
-        Dim condicao As String = " WHERE CodigoCliente <>'0' and Designacao <>'Consumidor Final'"
+        Dim condicao As String = " WHERE CodigoFornecedor <>'0' and Designacao <>'Consumidor Final'"
         Dim TABELAS As String = "tb01Clientes as E, tb01CategoriaClientes as C"
-        COMANDO = "SELECT CodigoCliente FROM tb01Clientes" & condicao & ""
+        COMANDO = "SELECT CodigoFornecedor FROM tb01Fornecedores" & condicao & ""
         cmd.CommandText = COMANDO
         cmd.CommandType = CommandType.Text
         cmd.Connection = Cn
