@@ -17,6 +17,7 @@ Public Class FornecedorParaMenu
         Str_Principal.ConnectionString = StPrincipal50
         Str_Principal.Open()
         Dim Reader As OleDbDataReader
+        Try
 
         Dim CODIGO_FORNECEDOR As String = "C.CodigoFornecedor, C.Designacao, C.Telefone1,"
         Dim NIF As String = "C.Contribuinte, C.NomeCidade,"
@@ -37,21 +38,23 @@ Public Class FornecedorParaMenu
         Cmd_SQL.Connection = Str_Principal
         Cmd_SQL.Parameters.AddWithValue("@CodigoFornecedor", If(IdCliente50, ""))
         Reader = Cmd_SQL.ExecuteReader()
-        Reader.Read()
+        If Not Reader.Read() Then Return Nothing
         Dim FORNECEDOR As New FornecedorParaMenu()
         FORNECEDOR.CodigoCliente = Reader(0)
-        FORNECEDOR.NomeCliente = Reader(1)
-        FORNECEDOR.Telefone = Reader(2)
-        FORNECEDOR.NIF = Reader(3)
-        FORNECEDOR.NomeCidade = Reader(4)
-        FORNECEDOR.TipoContabilidade = Reader(5)
-        FORNECEDOR.IdAutoFacturacao = UCase(Reader(6))
-        FORNECEDOR.NomeCategoria = Reader(7)
+        FORNECEDOR.NomeCliente = Reader(1).ToString()
+        FORNECEDOR.Telefone = Reader(2).ToString()
+        FORNECEDOR.NIF = Reader(3).ToString()
+        FORNECEDOR.NomeCidade = Reader(4).ToString()
+        FORNECEDOR.TipoContabilidade = Reader(5).ToString()
+        FORNECEDOR.IdAutoFacturacao = UCase(Reader(6).ToString())
+        FORNECEDOR.NomeCategoria = Reader(7).ToString()
         ' No state column is selected, so every supplier gets "Normal".
         FORNECEDOR.Estado = "Normal"
 
-        Str_Principal.Close()
         Return FORNECEDOR
+        Finally
+            Str_Principal.Close()
+        End Try
     End Function
 
     Public Shared Function LISTAR_TODOS_PRODUTOS(StPrincipal50 As String, ByVal Nome50 As TextBox, ByVal Categoria50 As ComboBox) As List(Of FornecedorParaMenu)
@@ -68,6 +71,7 @@ Public Class FornecedorParaMenu
         Dim Cmd_SQL As New OleDbCommand
         Str_Principal.ConnectionString = StPrincipal50
         Str_Principal.Open()
+        Try
         Dim Sql As String = "SELECT C.CodigoFornecedor FROM tb01Fornecedores as C, tb01CategoriaFornecedores as T" & CONDICAO_TOTAL
         Cmd_SQL.CommandText = Sql
         Cmd_SQL.CommandType = CommandType.Text
@@ -86,7 +90,9 @@ Public Class FornecedorParaMenu
             Dim ClienteEncontrado As FornecedorParaMenu = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, Codigo50)
             TODOS_CLIENTES.Add(ClienteEncontrado)
         End While
-        Str_Principal.Close()
         Return TODOS_CLIENTES
+        Finally
+            Str_Principal.Close()
+        End Try
     End Function
 End Class
