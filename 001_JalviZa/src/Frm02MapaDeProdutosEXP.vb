@@ -46,13 +46,14 @@ Public Class Frm02MapaDeProdutosEXP
             MessageBox.Show("Não foi informado o modelo correcto!")
             ' Any other model text shows the warning and then falls back to the near-expiry list.
             listaRELATORIO = bancoRELATORIO.LISTAR_PRODUTOS_QUASE_A_EXPIRAR(DIAS_ANTES_VENCIMENTO_PERMITIDOS, Com_Cores)
+            Modelo_selecionado = "MODELO01"
         End If
 
         ' A count of zero hides the viewer and shows the notice, but the report is still bound
         ' below.
         VISIBILIDADE_INTELIGENTE(listaRELATORIO.Count)
 
-        ' The resource and dataset names use the footer text as typed, while the branch above
+        ' The resource and dataset names use the footer text as typed (MODELO01 after the fallback), while the branch above
         ' ignores case. "MODELO01" gives "MapaProdutoExpMODELO01.rdlc" and
         ' "DsMapaProdutoExpMODELO01".
         Dim rdlcName = "MapaProdutoExp" & Modelo_selecionado & ".rdlc"
