@@ -56,6 +56,7 @@ Public Class FrmAddEstoque
             iGrassista = 1
         End If
         Dim TotalAdicional0 As Integer = (iQuantidade * iGrassista)
+        CALCULAR_PRECOS()
 
         ' These values are read back from the footer as CALCULAR_PRECOS last wrote them. Each
         ' label must hold numeric text, or the conversion throws.
@@ -187,7 +188,7 @@ Public Class FrmAddEstoque
     Private Sub botaoGravar_Click(sender As Object, e As EventArgs) Handles botaoGravar.Click
         If comboFornecedor.Text <> "" Then
 
-            If textoQuantidade.Text <> "" Then
+            If IsNumeric(textoQuantidade.Text) Then
                 If textoPrecoCompra.Text <> "" Then
 
                     Dim eExpira As Boolean = False
