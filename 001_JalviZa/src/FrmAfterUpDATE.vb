@@ -278,8 +278,8 @@ Public Class FrmAfterUpDATE
         IR_ACTUALIZAR_VALORES()
         IR_ACTUALIZAR_SERIES()
         IR_ADICIONAR_NOVAS_VARIAVEIS()
-        ' Always True when the steps return, whatever they reported. The failure branch in
-        ' RunWorkerCompleted is reached only when e.Result is False.
+        ' Always True when the steps return, whatever they reported. A step that throws reaches
+        ' the failure branch in RunWorkerCompleted through e.Error.
         e.Result = True
     End Sub
 
@@ -290,7 +290,7 @@ Public Class FrmAfterUpDATE
         ' Style 0 is Blocks. Marquee ignores Value, so the style must change before Value is set
         ' to 100.
         ProgressBar1.Style = 0
-        If CBool(e.Result) Then
+        If e.Error Is Nothing AndAlso CBool(e.Result) Then
             ProgressBar1.Value = 100
             Me.Label4.ForeColor = Color.Green
             Me.Label4.Text = "ACTUALIZAÇÃO CONCLUÍDA COM ÊXITO"
