@@ -68,6 +68,7 @@ Public Class FrmAnoFiscal
                 ' not numeric.
                 Dim codigo As Integer = textoAno.Text
                 Dim VERIFICACAO_023 As Integer = AnoEconomico.ADICIONAR23(codigo)
+                AnoEconomico.ACTUALIZAR(codigo, GDesignacao)
             Else
                 Dim AnoFoiActualizada As Boolean = AnoEconomico.ACTUALIZAR(CInt(textoAno.Text), GDesignacao)
 
