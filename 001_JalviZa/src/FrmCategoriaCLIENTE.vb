@@ -185,6 +185,10 @@ Public Class FrmCategoriaCLIENTE
         ' text is sent as the record code.
         Codigo = rodapeCodigo.Text
         Designacao = TEXTOnOME.Text
+        If String.IsNullOrWhiteSpace(Designacao) Then
+            MessageBox.Show("Por favor, informe o nome da categoria!", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Comentario = "Sem comentário"
         Dim Resultado2 As String = ClienteCategoria.GRVAR(Navegacao.BUSCAR_STRING_DE_CONEXAO, Codigo, Designacao, Comentario)
         ' Only a returned string of two or more characters counts as success, and that string is
@@ -236,10 +240,10 @@ Public Class FrmCategoriaCLIENTE
         If Validar.Nao_existem_Caracteres_estranhos(termo) = True Then
             CARREGAR_TABELA_POR_NOME(termo)
             legendaValidacao.Text = "Pesquisa concluída!"
-            legendaValidacao.Visible = False
+            Panel2.Visible = False
         Else
             legendaValidacao.Text = "Digitou caracteres que não são permitidos!"
-            legendaValidacao.Visible = False
+            Panel2.Visible = True
         End If
     End Sub
 
