@@ -199,6 +199,10 @@ Public Class FrmCategoriaFORNECEDOR
         Dim BASE_DE_DADOS As String = BUSCAR_STRING_DE_CONEXAO()
         Dim LER_ID_SELECIONADO = rodapeCodigo.Text
         Dim LER_NOME_CATEGORIA = TEXTOnOME.Text
+        If String.IsNullOrWhiteSpace(LER_NOME_CATEGORIA) Then
+            MessageBox.Show("Por favor, informe o nome da categoria!", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         Dim BUSCAR_ID_RETORNADO As String = FornecedorCategoria.GRVAR_DADOS(BASE_DE_DADOS, LER_ID_SELECIONADO, LER_NOME_CATEGORIA, "Sem comentário")
 
