@@ -202,10 +202,10 @@ Public Class FrmConfigurarUtilizadorInicio
                              "Se cancelar, o programa será encerrado."
         Dim MsgP As String = "Deseja mesmo sair do programa?"
         Dim MsgTudo As String = MsgB & vbNewLine & vbNewLine & MsgP
-        ' Set first so the FormClosing that Application.Exit raises on this form is not cancelled,
-        ' which would abort the exit.
-        PeloBotao80 = True
         If MessageBox.Show(MsgTudo, "Confirmação de saída do sistema!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            ' Set first so the FormClosing that Application.Exit raises on this form is not cancelled,
+            ' which would abort the exit.
+            PeloBotao80 = True
             Application.Exit()
         End If
     End Sub
