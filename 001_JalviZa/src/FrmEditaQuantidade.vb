@@ -16,11 +16,11 @@ Public Class FrmEditaQuantidade
         Dim QttExistenciaMAISQuantidadeAntiga = Quantidade_ANTIGA + QtdeExistente
         Dim CodigoTIpoDocumento = rodapeCodigoTipoDocumento.Text
 
-        ' Only the typed text is checked; zero or negative numbers pass.
-        If IsNumeric(Me.TextBox1.Text) Then
+        ' The typed text must be a number greater than zero.
+        If IsNumeric(Me.TextBox1.Text) AndAlso CDbl(Me.TextBox1.Text) > 0 Then
 
             validaQuantidade.Visible = False
-            Dim Quantidade = CDbl(TEXTOeXISTENCIA.Text)
+            Dim Quantidade = CDbl(Me.TextBox1.Text)
             Dim CodigoP = rodapeCodigoProduto.Text
             Dim DetalheV = rodapeDetalheVenda.Text
             Dim Venda = rodapeVenda.Text
@@ -39,9 +39,9 @@ Public Class FrmEditaQuantidade
                 Dim SENTENCIAEXCLUIR As Boolean
                 Dim ITENS_DETALHE As New Torvalor.EmpresaGERAL.ItemDetalhe(Navegacao.BUSCAR_STRING_DE_CONEXAO)
                 SENTENCIAEXCLUIR = ITENS_DETALHE.DEVOLVER_UM_ITEM_NO_ESTOQUE(CodigoP, DetalheV, usuario, usuario, HouveDevolucao, txtObs)
-                ' Runs whatever the return step reported.
-                DetalheDevenda.ZERRAR_ITEM_DE_VENDA(DetalheV)
                 If SENTENCIAEXCLUIR Then
+                    ' Runs only when the return step succeeded.
+                    DetalheDevenda.ZERRAR_ITEM_DE_VENDA(DetalheV)
                     ITENS_DETALHE.EXCLUIR_ITEM(DetalheV)
 
                     Dim txt = "Durante a venda"
