@@ -1,8 +1,9 @@
 Public Class FrmErroMAC
     Private Sub botaoVerDetalhes_Click(sender As Object, e As EventArgs) Handles botaoVerDetalhes.Click
-        Dim frmDetalhe As New FrmDetalheErroMAC
-        ' Modal: returns only after the details window closes.
-        frmDetalhe.ShowDialog()
+        Using frmDetalhe As New FrmDetalheErroMAC
+            ' Modal: returns only after the details window closes.
+            frmDetalhe.ShowDialog()
+        End Using
 
     End Sub
 
