@@ -19,7 +19,7 @@ Public Class FrmEstoqueAdd
         rodapeCodigoCriterioPreco.Text = ClassePorduto.CriterioDoPreco
         rodapeTaxaDeLucro.Text = FormatNumber(ClassePorduto.TaxaDeLucro, 2)
         rodapePrecoDeCompraAntigo.Text = FormatNumber(ClassePorduto.PrecoFixoDeCompra, 2)
-        rodapePrecoDeVendaAntigo.Text = FormatNumber(ClassePorduto.PrecoFixoDeCompra + ClassePorduto.DescontoDePromocao, 2)
+        rodapePrecoDeVendaAntigo.Text = FormatNumber(ClassePorduto.PrecoDeVendaComDescontoComIVA, 2)
         rodapePrecoArbitrario.Text = FormatNumber(ClassePorduto.PrecoDeVendaComDescontoComIVA, 2)
         rodapeAutoActualizacao.Text = ClassePorduto.AutoActualizarPrecoCoEstoque.ToString
         rodapeExpira.Text = ClassePorduto.EssaCategoriaExpira.ToString
@@ -105,6 +105,10 @@ Public Class FrmEstoqueAdd
         Dim comentario As String = "Sem comentário"
         ' The quantity text must convert to an Integer. botaoGravar only checks that it is not
         ' empty.
+        If Not IsNumeric(textoQuantidade.Text) Then
+            MessageBox.Show("Por favor informe a quantidade!", "Validação de campos", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
         Dim Quantidade As Integer = textoQuantidade.Text
         Dim Fator_conversao As Integer = rodapeQuantidadeGrassista.Text
         Dim Unidade_Secundaria As String
@@ -115,12 +119,13 @@ Public Class FrmEstoqueAdd
         ' The lot is saved in single units, not in the unit chosen in the combo.
         Dim Quantidade_de_unidades As Integer = Quantidade * Fator_conversao
         ''''dados sem inserção
+        CALCULAR_PRECOS()
 
         Dim Rodape_preco_de_compra_un As Double = rodapePrecoDeCompraUnitario.Text
         Dim Rodape_preco_de_compra_Total As Double = rodapePrecoDeCompraTotal.Text
 
         ' These values come from the footer labels that CALCULAR_PRECOS writes, so the saved
-        ' prices and costs are those of its last run, not the current text boxes.
+        ' prices and costs are those of its run just above, from the current text boxes.
         Dim Rodape_custos_adicionais_un As Double = rodapeCustoAdicionalUnitario.Text
         Dim Rodape_custos_gerais As Double = rodapeCustosGerais.Text
 
@@ -290,19 +295,19 @@ Public Class FrmEstoqueAdd
                     '' VALIDAÇÃO PARA NÃO PERMITIR DATA DE EXPIRACAO MENOR QUE O , HOJE
                     Dim Expira As Boolean
                     Expira = False
+                    Try
+                        ' Expira comes from the "True"/"False" text written by
+                        ' BUSCAR_E_ESCREVER. If the text does not convert, Expira stays False
+                        ' and the date is not checked.
+                        Expira = rodapeExpira.Text
+                    Catch ex As Exception
+
+                    End Try
                     Dim d_expira As Date = textoDataExpiracao.Value
                     Dim DD As Date = Now.Date
 
                     If d_expira > DD Or Expira = False Then
 
-                        Try
-                            ' Expira comes from the "True"/"False" text written by
-                            ' BUSCAR_E_ESCREVER. If the text does not convert, Expira stays False
-                            ' and the date is not checked.
-                            Expira = rodapeExpira.Text
-                        Catch ex As Exception
-
-                        End Try
                         Dim expira_em_numero As Integer = 7
                         ' When the category expires, the batch is saved only if more than 7 days
                         ' remain. For example, 5 days left blocks the save and 8 days allows it.
