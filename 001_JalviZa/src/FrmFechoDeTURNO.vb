@@ -45,6 +45,7 @@ Public Class FrmFechoDeTURNO
 
         ' Modal, so the exit check below runs only after the report window is closed.
         newForms.ShowDialog() ' modal
+        newForms.Dispose()
         ''Fechar o app
         If Me.selectorFecharApp.Checked = True Then
             ' The close-app box starts checked, so by default confirming ends the whole
