@@ -278,7 +278,7 @@ Public Class FrmInstalacaoMulti
                 If UCase(Codigo50) = "NOVO" Then
 
                     ' The new company's server is created from the NIF. If this fails, the record
-                    ' stays saved and the edit panel stays open.
+                    ' stays saved and the edit panel is closed.
                     Dim resultadoDaCriacao = Instalacao.CRIAR_SERVIDOR(Codigo52, True)
 
                     If resultadoDaCriacao = True Then
@@ -324,6 +324,10 @@ Public Class FrmInstalacaoMulti
                             "Tente novamente."
 
                         MessageBox.Show(mensagemOperacao, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+                        MOSTRAR_ESCONDER(False)
+
+                        LISTAR_TODOS_REGISTO()
 
                     End If
 
