@@ -47,7 +47,7 @@ Public Class FrmInstalacaoPrimeiraVezA
     Private Sub trabalhadorEscondido_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles trabalhadorEscondido.RunWorkerCompleted
         ' Blocks style first, since a marquee bar ignores Value.
         ProgressBar1.Style = ProgressBarStyle.Blocks
-        Dim resultado As Boolean = CBool(e.Result)
+        Dim resultado As Boolean = e.Error Is Nothing AndAlso CBool(e.Result)
         If resultado Then
             ' 100 is the default Maximum of the bar.
             ProgressBar1.Value = 100
