@@ -23,6 +23,10 @@ Public Class FrmLOGIN_TESTE
         Dim user As String = textoUsernameParaLogin.Text
         Dim varsCarregadas As Boolean = CARREGAR_VARIAVEIS_COM_LOGIN2(NOS_ESTAMOS_EM_TESTES(), user, "System32")
 
+        If Not varsCarregadas Then
+            Exit Sub
+        End If
+
         Dim F As New FrmMenuTESTES
         F.ShowDialog()
 
