@@ -47,12 +47,16 @@ Public Class FrmMenuAdministrador2
     End Sub
 
     Private Sub menuEstatistica_Click(sender As Object, e As EventArgs) Handles menuEstatistica.Click
-        ' The menu is hidden and taken off the taskbar before the statistics dialog opens. Nothing
-        ' here shows it again after that dialog closes.
+        ' The menu is hidden and taken off the taskbar before the statistics dialog opens, and is
+        ' shown again after that dialog closes.
         Dim MENU As New FrmMenuAdministrador
         Me.ShowInTaskbar = False
         Me.Hide()
         MENU.ShowDialog()
+        If Not Me.IsDisposed Then
+            Me.ShowInTaskbar = True
+            Me.Show()
+        End If
     End Sub
 
     Private Sub menuLicencas_Click(sender As Object, e As EventArgs) Handles menuLicencas.Click
