@@ -103,8 +103,8 @@ Public Class FrmMenuExpiracao
 
         Dim TOTAL_LINHAS_SELECIONADA = Tabela.SelectedCells.Count
 
-        ' Every cell click comes here, but only a single selected cell in the button column (index
-        ' 8) opens the batches.
+        ' A click in the button column (index 8) comes here, and only a single selected cell opens
+        ' the batches.
         If TOTAL_LINHAS_SELECIONADA = 1 Then
             Dim LINHA_CLICADA As Integer = Tabela.SelectedCells(0).RowIndex
             Dim LINHA_CLICADA_2 As Integer = 8
@@ -160,7 +160,7 @@ Public Class FrmMenuExpiracao
 
     Private Sub Tabela_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles Tabela.CellClick
 
-        VER_LOTES_EXPIRADOS()
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = 8 Then VER_LOTES_EXPIRADOS()
     End Sub
 
     Private Sub botaoIgnorar_Click(sender As Object, e As EventArgs) Handles botaoIgnorar.Click
