@@ -67,6 +67,7 @@ Public Class FrmMenuFacturacaoMEGA
         Me.Hide()
         frmVENDA.rodapeTipoDeItem.Text = "P"
         frmVENDA.ShowDialog()
+        frmVENDA.Dispose()
     End Sub
 
 
@@ -77,6 +78,7 @@ Public Class FrmMenuFacturacaoMEGA
         Me.Hide()
         frmVendaSERVICOS.rodapeTipoDeItem.Text = "S"
         frmVendaSERVICOS.ShowDialog()
+        frmVendaSERVICOS.Dispose()
     End Sub
 
     Private Sub menuSair_Click(sender As Object, e As EventArgs) Handles menuSair.Click
