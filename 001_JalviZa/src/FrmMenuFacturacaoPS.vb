@@ -49,10 +49,19 @@ Public Class FrmMenuFacturacaoPS
 
     End Sub
 
+    Private Sub LIMPAR_SALA_CENTRAL()
+        Dim antigos(panelSalaCentral.Controls.Count - 1) As Control
+        panelSalaCentral.Controls.CopyTo(antigos, 0)
+        panelSalaCentral.Controls.Clear()
+        For Each c As Control In antigos
+            c.Dispose()
+        Next
+    End Sub
+
     Private Sub IR_PARA_LISTAR_VENDAS()
         ' Each IR_PARA_ method clears the centre panel first, so exactly one view fills it at a
         ' time.
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim MenuVendas = New FzMenuVendas
 
         ' Passes on the footer label's current text, which the designer sets to "Vazio".
@@ -63,7 +72,7 @@ Public Class FrmMenuFacturacaoPS
     End Sub
 
     Private Sub IR_PARA_INICIO_DE_FACTURACAO()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim PginicialDeFacturacao = New FzInicioFacturacao
         PginicialDeFacturacao.Dock = DockStyle.Fill
         panelSalaCentral.Controls.Add(PginicialDeFacturacao)
@@ -87,7 +96,7 @@ Public Class FrmMenuFacturacaoPS
 
     End Sub
     Private Sub IR_PARA_LISTAR_SERIVICOS()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim Menuprodutos As New FzMenuProdutoPSRG
         Menuprodutos.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
         Menuprodutos.rodapeCodigoCliente.Text = "S"
@@ -97,7 +106,7 @@ Public Class FrmMenuFacturacaoPS
         panelSalaCentral.Controls.Add(Menuprodutos)
     End Sub
     Private Sub IR_PARA_GERIR_FORNECEDORES()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim mf As New FzMenuFornecedores
         mf.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
         mf.rodapeaPInif.Text = Navegacao.cyvatix.Caminho_ConsultaDeNIF
@@ -108,7 +117,7 @@ Public Class FrmMenuFacturacaoPS
     End Sub
 
     Private Sub IR_PARA_GERIR_CLIENTES()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim mc As New FzMenuClientes
         mc.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
         mc.rodapeaPInif.Text = Navegacao.cyvatix.Caminho_ConsultaDeNIF
@@ -122,7 +131,7 @@ Public Class FrmMenuFacturacaoPS
     End Sub
 
     Private Sub IR_PARA_LISTAR_GESTAO_FE()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim uc = New FzMenuVendasGestaoFE
         uc.rodapeTipoItem.Text = "T"
 
@@ -130,7 +139,7 @@ Public Class FrmMenuFacturacaoPS
         panelSalaCentral.Controls.Add(uc)
     End Sub
     Private Sub IR_PARA_LISTAR_proformas()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim uc = New FzMenuProformas
         uc.rodapeTipoItem.Text = "P"
 
@@ -139,7 +148,7 @@ Public Class FrmMenuFacturacaoPS
     End Sub
 
     Private Sub IR_PARA_LISTAR_VENDAS_PRE_FE()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim uc = New FzMenuVendasPreFE
         uc.rodapeTipoItem.Text = "S"
 
@@ -147,7 +156,7 @@ Public Class FrmMenuFacturacaoPS
         panelSalaCentral.Controls.Add(uc)
     End Sub
     Private Sub IR_PARA_MENU_RECIBOS2()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim uc = New FzMenuRecibos
 
         uc.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
@@ -252,6 +261,8 @@ Public Class FrmMenuFacturacaoPS
         ' meanwhile.
         Me.Hide()
         NovoMenu.ShowDialog()
+        NovoMenu.Dispose()
+        Me.Close()
 
     End Sub
 
