@@ -39,11 +39,20 @@ Public Class FrmMenuFacturacaoVD
         Controlo.CONTROLO_DE_LICENCA(dadosDaLicencaNoArquivoBD.Data_Registo_Serial, dadosDaLicencaNoArquivoBD.Data_Instalacao, dadosDaLicencaNoArquivoBD.Data_Instalacao)
     End Sub
 
+    Private Sub LIMPAR_SALA_CENTRAL()
+        Dim anteriores(panelSalaCentral.Controls.Count - 1) As Control
+        panelSalaCentral.Controls.CopyTo(anteriores, 0)
+        panelSalaCentral.Controls.Clear()
+        For Each anterior As Control In anteriores
+            anterior.Dispose()
+        Next
+    End Sub
+
     Private Sub IR_PARA_LISTAR_VENDAS()
 
-        ' Controls.Clear detaches the previous screen without disposing it. Every navigation
+        ' The previous screen is detached and disposed. Every navigation
         ' builds a fresh instance.
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
 
         Dim listaEnFR As New FzMenuVendas
         listaEnFR.rodapeTipoItem.Text = "P"
@@ -55,7 +64,7 @@ Public Class FrmMenuFacturacaoVD
 
     Private Sub IR_PARA_LISTAR_GESTAO_FE()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
 
         Dim paraGestaoDeFE As New FzMenuVendasGestaoFE
         paraGestaoDeFE.rodapeTipoItem.Text = "T"
@@ -67,7 +76,7 @@ Public Class FrmMenuFacturacaoVD
 
     Private Sub IR_PARA_INICIO_DE_FACTURACAO()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
 
         Dim inicioDeFacturacao As New FzInicioFacturacao
         inicioDeFacturacao.Dock = DockStyle.Fill
@@ -99,7 +108,7 @@ Public Class FrmMenuFacturacaoVD
     End Sub
     Private Sub IR_PARA_GERIR_PRODUTOS()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim menuGeralProduto As New FzMenuProdutoVDRG
 
         menuGeralProduto.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
@@ -115,7 +124,7 @@ Public Class FrmMenuFacturacaoVD
 
     Private Sub IR_PARA_GERIR_FORNECEDORES()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim menuGeralProduto As New FzMenuFornecedores()
 
         menuGeralProduto.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
@@ -127,7 +136,7 @@ Public Class FrmMenuFacturacaoVD
 
     End Sub
     Private Sub IR_PARA_MENU_RECIBOS2()
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim menuRecibos As New FzMenuRecibos
         menuRecibos.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
         menuRecibos.rodapeUsername.Text = Navegacao.UsernameLogado
@@ -136,7 +145,7 @@ Public Class FrmMenuFacturacaoVD
     End Sub
     Private Sub IR_PARA_GERIR_CLIENTES()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim menuGeralClientes As New FzMenuClientes
 
         menuGeralClientes.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
@@ -153,7 +162,7 @@ Public Class FrmMenuFacturacaoVD
 
     Private Sub IR_PARA_LISTAR_proformas()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
 
         Dim listaEnFR As New FzMenuProformas
         listaEnFR.rodapeTipoItem.Text = "P"
@@ -260,9 +269,11 @@ Public Class FrmMenuFacturacaoVD
 
     Private Sub VoltarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VoltarToolStripMenuItem.Click
         Dim newMenuInterior As New FrmMenuFacturacaoMEGA
-        ' After the dialog closes this form stays hidden. Nothing here shows it again.
+        ' After the dialog closes this form is closed too.
         Me.Hide()
         newMenuInterior.ShowDialog()
+        newMenuInterior.Dispose()
+        Me.Close()
 
     End Sub
 
