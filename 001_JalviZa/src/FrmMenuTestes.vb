@@ -6,8 +6,9 @@ Public Class FrmMenuTESTES
 
         ' ShowDialog blocks here until the invoicing menu is closed, and this screen stays open
         ' behind it.
-        Dim FRMMENUFACIL As New FrmMenuFacturacaoVD
-        FRMMENUFACIL.ShowDialog()
+        Using FRMMENUFACIL As New FrmMenuFacturacaoVD
+            FRMMENUFACIL.ShowDialog()
+        End Using
     End Sub
 
     ''' <summary>
