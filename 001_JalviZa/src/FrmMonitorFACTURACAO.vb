@@ -67,6 +67,7 @@ Public Class FrmMonitorFACTURACAO
             End If
 
 
+            Try
             Select Case rota
 
                 Case "/listarprodutos"
@@ -274,15 +275,21 @@ Public Class FrmMonitorFACTURACAO
                     resposta = "{""erro"":""Rota não encontrada""}"
 
             End Select
+            Catch ex As Exception
+                resposta = "{""erro"":""" & ex.Message.Replace("""", "'") & """}"
+            End Try
 
             ' Resposta
-            Dim buffer As Byte() = Encoding.UTF8.GetBytes(resposta)
-            response.ContentType = "application/json"
-            response.ContentEncoding = Encoding.UTF8
-            response.ContentLength64 = buffer.Length
-            If response.StatusCode = 0 Then response.StatusCode = 200
-            response.OutputStream.Write(buffer, 0, buffer.Length)
-            response.OutputStream.Close()
+            Try
+                Dim buffer As Byte() = Encoding.UTF8.GetBytes(resposta)
+                response.ContentType = "application/json"
+                response.ContentEncoding = Encoding.UTF8
+                response.ContentLength64 = buffer.Length
+                If response.StatusCode = 0 Then response.StatusCode = 200
+                response.OutputStream.Write(buffer, 0, buffer.Length)
+                response.OutputStream.Close()
+            Catch ex As Exception
+            End Try
 
             ' Log no servidor
             Invoke(Sub()
@@ -362,7 +369,7 @@ Public Class FrmMonitorFACTURACAO
             CodigoVendaAGTConfirmado = VENDA_FACTURA_JSON
         Else
             Dim MSG As String = "Não foi possível Concluir a Venda!" + ""
-            MessageBox.Show(MSG, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            BeginInvoke(Sub() MessageBox.Show(MSG, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error))
         End If
         Return CodigoVendaAGTConfirmado
     End Function
