@@ -139,9 +139,11 @@ Public Class Ticket
             Dim Msg As String = "O TICKET FOI CRIADO, EM:" & vbCrLf & caminhoZipFinal
             MessageBox.Show(Msg, "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+        Else
+            Return False
         End If
 
-        ' A failure above throws an exception instead of returning False.
+        ' A failure above throws an exception; a cancelled folder choice returns False.
         Return True
 
     End Function

@@ -9,10 +9,10 @@ Public Class TicketTests
     Public Sub TicketLevaABaseEADescricao()
         Base001.INICIAR("")
         Dim Pasta As String = Base001.LER("CaminhoLocal80")
-        ' The folder chooser is cancelled: no zip is written, and the staged files stay until APAGAR_PASTA_TIKET.
+        ' The folder chooser is cancelled: no zip is written, ZIPAR_PASTA says so, and the staged files stay until APAGAR_PASTA_TIKET.
         Dim Zipado As Boolean
         Ecras.FECHAR_DIALOGOS(Sub() Zipado = JalviZa.Ticket.ZIPAR_PASTA(Pasta, "5000000000", "O relatório não abre."))
-        Assert.True(Zipado)
+        Assert.False(Zipado)
         Dim Copia = Path.Combine(Pasta, "Tiket", "50000000002026")
         Assert.Equal(New FileInfo(Base001.Ficheiro).Length, New FileInfo(Path.Combine(Copia, "jalnevan.accdb")).Length)
         Assert.Equal("O relatório não abre.", File.ReadAllText(Path.Combine(Copia, "Explicacao.txt")))
