@@ -42,7 +42,7 @@ Public Class FrmObterEstadoDaFT
         Dim dataInicio As DateTime = Now.Date.AddDays(-20)
         Dim dataFim As DateTime = Now.Date.AddDays(1)
         Dim tipoDocunentoFE As String = "FT"
-        Dim anoFiscal As String = CStr(2026)
+        Dim anoFiscal As String = CStr(Now.Year)
         Dim pesguisarAPENASrascunho As String = "N"
         Dim localLamento As String = "SEDE"
         ' Each query gets a new UUID.
