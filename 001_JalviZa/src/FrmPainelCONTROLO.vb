@@ -38,11 +38,23 @@ Public Class FrmPainelCONTROLO
     End Sub
 
 
+    Private Sub LIMPAR_SALA_CENTRAL()
+
+        Dim antigos(panelSalaCentral.Controls.Count - 1) As Control
+        panelSalaCentral.Controls.CopyTo(antigos, 0)
+        panelSalaCentral.Controls.Clear()
+        For Each antigo As Control In antigos
+            antigo.Dispose()
+        Next
+
+    End Sub
+
+
     Private Sub IR_PARA_LISTAR_GESTAO_FE()
 
         ' Each view procedure clears the central panel and adds a new docked instance, so only one
         ' view is shown at a time.
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzMenuVendasGestaoFE
 
         ' The list views differ by this one letter ("T" here, "P" and "S" in the others). It is
@@ -56,7 +68,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_DEFINICOES_DE_FACTURAS()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzDefinicoesDefacturas
 
         painel.Dock = DockStyle.Fill
@@ -66,7 +78,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_INVENTARIO_DE_PRODUTOS()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New Torvalor.EmpresaGERAL.Fz01Inventario
 
         painel.rodapeCaminho.Text = BUSCAR_STRING_DE_CONEXAO()
@@ -82,7 +94,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_GERIR_CLIENTES()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzMenuClientes
 
         painel.rodapeConexaoPrincipal.Text = BUSCAR_STRING_DE_CONEXAO()
@@ -231,7 +243,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_LISTAR_COMPRAS_NA_AG()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzMenuVendasOnLine
 
         painel.rodapeTipoItem.Text = "P"
@@ -243,7 +255,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_LISTAR_VENDAS_PRE_FE()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzMenuVendasPreFE
 
         painel.rodapeTipoItem.Text = "S"
@@ -254,7 +266,7 @@ Public Class FrmPainelCONTROLO
 
     Private Sub IR_PARA_ESTATISTICA()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
         Dim painel As New FzClientesPorProvincia
         painel.Dock = DockStyle.Fill
         panelSalaCentral.Controls.Add(painel)
