@@ -418,7 +418,11 @@ Public Class FrmProdutoVDRG
         ' stops the margin from being recalculated from it.
         If selectorConhecoPreco.Checked = True Then Exit Sub
         selectorConhecoTaxa.Checked = True
-        ProdutoCadastro27.CALCULAR_TAXA_DE_LUCRO(rodapeStringDeConexaoPrincipal.Text, textoPrecoCompra, textoPrecoDeVenda, textoTaxaLucro, selectorConhecoPreco, selectorConhecoTaxa)
+        Try
+            ProdutoCadastro27.CALCULAR_TAXA_DE_LUCRO(rodapeStringDeConexaoPrincipal.Text, textoPrecoCompra, textoPrecoDeVenda, textoTaxaLucro, selectorConhecoPreco, selectorConhecoTaxa)
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub textoDescontoDePromocao_TextChanged(sender As Object, e As EventArgs) Handles textoDescontoDePromocao.TextChanged

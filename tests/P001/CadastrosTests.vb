@@ -112,6 +112,8 @@ Public Class CadastrosTests
                     Campo("comboMetordoCusteio").Text = "FIFO"
                     ' Typed as in the margin mode that the screen starts in: the sale price follows.
                     Campo("textoPrecoCompra").Text = "1000"
+                    ' The margin box cleared before its new value is typed.
+                    Campo("textoTaxaLucro").Text = ""
                     Campo("textoTaxaLucro").Text = "50"
                     Assert.Equal("1500", Campo("textoPrecoDeVenda").Text)
                 Else
