@@ -37,7 +37,7 @@ Public Class FrmRecuperacaoSenha
         Try
             T = CorreioElectronico.EnviarEmail2(servidor, CInt(porta), emailRemetente, senha, Dest, assunto, CORPO)
             Dim ENVIADO_TAMBEM As Boolean = False
-            ENVIADO_TAMBEM = UtilizadorLocalPoras.ACTUALIZASENHA_DO_UTILIZADOR(user, novaSenha)
+            If T Then ENVIADO_TAMBEM = UtilizadorLocalPoras.ACTUALIZASENHA_DO_UTILIZADOR(user, novaSenha)
             If T And ENVIADO_TAMBEM Then
                 MessageBox.Show("A SENHA FOI REDEFINIDA COM SUCESSO", "Renletec Admin/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Application.Exit()
