@@ -212,7 +212,7 @@ Partial Class FrmSerieDocsAgtOnline
         '
         Me.comboAno.Font = New System.Drawing.Font("Trebuchet MS", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.comboAno.FormattingEnabled = True
-        Me.comboAno.Items.AddRange(New Object() {"Todos tipos", "FT - Factura", "FR - Factura Recibo", "RC - Recibo", "NC - Nota de Crédito"})
+        Me.comboAno.Items.AddRange(New Object() {"2026"})
         Me.comboAno.Location = New System.Drawing.Point(12, 45)
         Me.comboAno.Name = "comboAno"
         Me.comboAno.Size = New System.Drawing.Size(88, 28)
