@@ -136,8 +136,8 @@ Public Class FrmSerieDocsAgtOnline
             Me.tabelaClientes.Rows.Add({NUMERO_FICHA,
                                         CodigoTipoDocumentoAGT,
                                         NOME_DO_TIPO_DOCUMENTO,
-                                        SERIE_CONTINGENCIA,
                                         TIPO_DE_SERIE,
+                                        SERIE_CONTINGENCIA,
                                         tipo_de_natureza,
                                         numero_da_serie_emitida,
                                         Ficha_serie1})
@@ -168,6 +168,7 @@ Public Class FrmSerieDocsAgtOnline
             'DECLARACAO DE VARIAVEIS
             Dim TipoDocumento As String = Me.tabelaClientes.Rows(e.RowIndex).Cells(1).Value.ToString()
             Dim SERIE_NORMAL As String = Me.tabelaClientes.Rows(e.RowIndex).Cells(3).Value.ToString()
+            ' Column 5, the nature (N or C), is the mode that ADICIONAR33 links the series under.
             Dim SERIE_CONTINGENCIA As String = Me.tabelaClientes.Rows(e.RowIndex).Cells(5).Value.ToString()
             Dim SERIE_UTILIZADA As String = Me.tabelaClientes.Rows(e.RowIndex).Cells(6).Value.ToString()
 
