@@ -232,6 +232,7 @@ Partial Public Class FrmTelaDeNC
                             LimiteVisualizacao.rodapeCodigoFactura.Text = CodigoContraVendaGerado
                             LimiteVisualizacao.rodapeNumeroCopia.Text = TipoCopia
                             LimiteVisualizacao.ShowDialog()
+                            LimiteVisualizacao.Dispose()
                         End While
 
                         ' The note is already recorded at this point. The form closes only after
