@@ -166,6 +166,11 @@ Public Class FrmTelaDeNotaDeCredito
         Dim observacao50 As String = "Rectificação"
         Dim rectificacao58 As String = "P"
 
+        If tabelaNC.Rows.Count = 0 Then
+            MessageBox.Show("Não foi possível Concluir a Venda!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
         ' "T" when every invoice line has been moved to the credit note, "P" when some remain.
         If tabelaFACTURA.Rows.Count = 0 Then
             rectificacao58 = "T"

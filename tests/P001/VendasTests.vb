@@ -283,6 +283,19 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub UmaNotaDeCreditoSemLinhasNaoSeConclui()
+        INICIAR_VENDAS()
+        Dim Codigo = VENDER_DOIS_PRODUTOS("FR", 2280)
+        ' FrmTelaDeNotaDeCredito for the sale: "Concluir" with no line moved to the note; its message is closed.
+        Using Tela As New FrmTelaDeNotaDeCredito
+            Tela.rodapeCodigoVenda.Text = Codigo : Tela.rodapeCodigoCliente.Text = "0" : Tela.rodapeTipoItem.Text = "P"
+            Tela.Show()
+            Ecras.CLICAR(Tela, "Button2")
+        End Using
+        Assert.Equal("0|0", Base001.CONSULTAR("SELECT FoiRectificada || '|' || (SELECT COUNT(*) FROM tb03VendasMercadoria WHERE TipoDeEmissao = 'NC' AND Confirmada = 1) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & Codigo & "'"))
+    End Sub
+
+    <Fact>
     Public Sub NotaDeCreditoDeUmaFacturaDeServicosPeloMenu()
         ' Two services with 10% withheld sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the
         ' products' sales: Arroz at 1000, Feijao at 20000.
