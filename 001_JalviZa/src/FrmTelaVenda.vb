@@ -135,7 +135,12 @@ Public Class FrmTelaVenda
         lista1 = DetalheVendaResumo.LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA(CodigoVenda)
 
         'AQUI limpiamos o cexto
+        Dim LinhasAntigas(tabelaCEXTO.Controls.Count - 1) As Control
+        tabelaCEXTO.Controls.CopyTo(LinhasAntigas, 0)
         tabelaCEXTO.Controls.Clear()
+        For Each linhaAntiga In LinhasAntigas.OfType(Of FzLinhaDoCexto)()
+            linhaAntiga.Dispose()
+        Next
 
         'AQUI VAMOS DECLARAR OS CONTADORES E OS TOTAIS
         Dim NumeroDeItens As Int32 = 0
@@ -238,7 +243,7 @@ Public Class FrmTelaVenda
         rodapeTotalComDescontoComIVA.Text = TotalAceIVA
         rodapeRetencao.Text = ValorRetido
         rodapeRetencaoExtra.Text = OutrasRetencoes
-        rodapeDescontoFinanceiro.Text = Adiantado
+        rodapeDescontoFinanceiro.Text = DescontoFinanceiro
         rodapeValorFinalmente.Text = ValorAPagar
         rodapeValorDivida.Text = ValorAPagar
 
@@ -378,10 +383,10 @@ Public Class FrmTelaVenda
         Dim produtoComLeitor As New ProdutoComLeitor
         produtoComLeitor = ProdutoComLeitor.BUSCAR_UM_PRODUTO_POR_CODIGO(BUSCAR_STRING_DE_CONEXAO, CodigoDeBarra)
 
-        ' The product code comes from the scanned barcode lookup. This path always adds the line
-        ' without retention.
+        ' The product code comes from the scanned barcode lookup. Retention follows the customer,
+        ' as in the other add path.
         Dim CodigoProduto As String = produtoComLeitor.CodigoProduto
-        Dim TemRetencao As Boolean = False
+        Dim TemRetencao As Boolean = rodapeTemRetencao.Text
         Dim DataVenda As Date = Now.Date()
         Dim CodigoVenda As String = rodapeCodigoVenda.Text
         Dim CodigoTipoDocumento As String = rodapeCodigoTipoDocumento.Text
@@ -506,6 +511,7 @@ Public Class FrmTelaVenda
             FrmPAY.rodapeCodigoCliente.Text = rodapeCodigoCliente.Text
             ' This form closes once the payment dialog returns, whatever happened in it.
             FrmPAY.ShowDialog()
+            FrmPAY.Dispose()
 
             'AQUI FECHAMOS A VENDA
             Me.Close()
@@ -599,6 +605,7 @@ Public Class FrmTelaVenda
                     frm.rodapeCodigoProduto.Text = CodigoProduto
                     frm.rodapeStringDeConexaoPrincipal.Text = BUSCAR_STRING_DE_CONEXAO
                     frm.ShowDialog()
+                    LISTAR_TODOS_PRODUTO_NO_CEXTo()
                     LISTAR_TODOS_PRODUTOS_ACTIVOS()
                 ElseIf TipoProduto = "S" Or TipoProduto = "SERVIÇO" Or TipoProduto = "SERVICO" Or TipoProduto = "PS" Then
 
