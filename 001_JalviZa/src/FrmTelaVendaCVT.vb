@@ -152,6 +152,7 @@ Public Class FrmTelaVendaCVT
             Tela.IdproformaOrigem.Text = rodapeCodigoProformaAGT.Text
             Tela.rodapeVeioDaPp.Text = "True"
             Tela.ShowDialog()
+            Tela.Dispose()
             Me.Close()
 
         Else
