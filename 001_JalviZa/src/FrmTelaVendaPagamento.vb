@@ -29,9 +29,8 @@ Public Class FrmTelaVendaPagamento
         '2...AQUI BUSCAMOS CONTA DA FORMA DE PAGAMENTO
         Dim objForma As New FormasDepagamentoLocal
         objForma = FormasDepagamentoLocal.BUSCAR_FORMA_PADRAO()
-        ' Runs after the event above, so the account of the default method wins over the one found
-        ' for the first listed name.
-        rodapeContaReceptora.Text = objForma.Conta
+        ' Runs after the event above and keeps the account of the method shown in the combo.
+        rodapeContaReceptora.Text = FormasDepagamentoLocal.BUSCAR_CONTA_DE_DESTINO_POR_NOME(comboFormaPagamento.Text)
     End Sub
     ''' <summary>
     ''' Field initializer, so the connection string is read when the form is constructed, before
@@ -106,7 +105,10 @@ Public Class FrmTelaVendaPagamento
         ' Resets the deferred amount to the full total until CALCULAR_VALORES_PAGO runs again.
         rodapeValorDivida.Text = objDetalheV.Total_Liquido_a_Pagar
         '5...2...Preparando o Total entregue
-        If rodapeCodigoTipoDocumento.Text = "FR" Then textoValorEntregue.Text = objDetalheV.Total_Liquido_a_Pagar
+        If rodapeCodigoTipoDocumento.Text = "FR" Then
+            textoValorEntregue.Text = objDetalheV.Total_Liquido_a_Pagar
+            CALCULAR_VALORES_PAGO()
+        End If
 
         '6...3... Tratando do conhecimento do dólar
         Dim taxaDaMoeda As Double = CDbl(rodapeTaxaMoeda.Text)
@@ -351,7 +353,7 @@ Public Class FrmTelaVendaPagamento
 
     ''' <summary>
     ''' Only the foreign-currency figure changes. Amounts in AOA are unaffected. The cash and bank
-    ''' split is not recalculated here, except through the FR TextChanged path.
+    ''' split is not recalculated here, except for FR through the totals step.
     ''' </summary>
     Private Sub comboMoeda_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMoeda.SelectedIndexChanged
         '1... AQUI SELECCIONAMOS UMA MOEDA

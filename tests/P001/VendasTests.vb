@@ -296,6 +296,22 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub AMoedaTrocadaNaoPoeAFacturaReciboEmDivida()
+        INICIAR_VENDAS("UPDATE tb100Moedas SET Activo = 1, TaxaDeCambio = 900 WHERE CodigoMoeda = 'USD';")
+        Dim St = Navegacao_St()
+        Dim Codigo = Venda.INICIALIZAR_VENDA1("P", "47420", "0", "admin", Base001.LER("CodigocaixaGaeral"), Base001.LER("CodigocaixaIndividual"), "FR", "Vazio", "Vazio")
+        Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "FR", "P1", 1, "admin", "Durante a venda", True, True)
+        DetalheDevenda.ADICIONAR1(Codigo, False, "P1", 1, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV, Now.Date, Lotes)
+        ' FrmTelaVendaPagamento of the FR (1140 received in cash), then USD picked: the sale is still paid, with nothing deferred.
+        Using Tela As New FrmTelaVendaPagamento
+            Tela.rodapeCodigoVenda.Text = Codigo : Tela.rodapeCodigoTipoDocumento.Text = "FR" : Tela.rodapeCodigoCliente.Text = "0"
+            Tela.Show()
+            Tela.comboMoeda.SelectedItem = "USD"
+            Assert.Equal("1140|0", Tela.rodapeValorCaixa.Text & "|" & Tela.rodapeValorDivida.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NotaDeCreditoDeUmaFacturaDeServicosPeloMenu()
         ' Two services with 10% withheld sold from the SERVIÇOS menu's sale screen (item type "S"), kept with the
         ' products' sales: Arroz at 1000, Feijao at 20000.
