@@ -5,8 +5,9 @@ Public Class FzClientesPorProvincia
         ' Cleared first so each click replaces the previous plot instead of appending to it.
         graficoDeClientes.Series("Resultados").Points.Clear()
         ' Text converts to Date using the current culture, matching how PREPARAR wrote it.
-        Dim inicio As Date = textoInicio.Text
-        Dim fim As Date = textoFim.Text
+        Dim inicio As Date
+        Dim fim As Date
+        If Not Date.TryParse(textoInicio.Text, inicio) OrElse Not Date.TryParse(textoFim.Text, fim) Then Return
         Dim taxa As Integer = 4
         Dim lista As New List(Of EstatisticaClientes)
         lista = EstatisticaClientes.LISTAR(inicio, fim, taxa)
