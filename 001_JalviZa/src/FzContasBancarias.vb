@@ -168,6 +168,7 @@ Public Class FzContasBancarias
         rodapeCodigoContaBancaria.Text = "Novo"
         comboBanco.Text = ""
         rodapeCodigoBanco.Text = "Vazio"
+        selectorMostrarNaFactura.Checked = False
     End Sub
 
     ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
