@@ -11,10 +11,10 @@ Public Class FzLinhaDoCexto
         Dim TOTAL As Double = PU * QUANTIDADE
         Dim preco_unitario As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PU, False, "", 4)
         Dim quantidade_string As String = $"{QUANTIDADE} Un"
-        Dim preco_total As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PU, False, "", 4)
+        Dim preco_total As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(TOTAL, False, "", 4)
         textoPrecoUnitario.Text = preco_unitario
         textoQuantidade.Text = quantidade_string
-        textoPrecoTotal.Text = TOTAL
+        textoPrecoTotal.Text = preco_total
 
     End Sub
     Private Sub CARREGAR_E_ESCREVER_DINAMICO()
