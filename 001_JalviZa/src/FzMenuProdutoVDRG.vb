@@ -339,7 +339,7 @@ Public Class FzMenuProdutoVDRG
 
     Private Sub ExportandoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportandoToolStripMenuItem.Click
 
-        Dim Gerador As New Random()
+        Dim ItemDeEstoque As New LoteEstoque(BUSCAR_STRING_DE_CONEXAO)
 
         For Each linha As DataGridViewRow In tabelaPRODUTOS.Rows
 
@@ -351,7 +351,7 @@ Public Class FzMenuProdutoVDRG
                     IdDoProduto = linha.Cells(1).Value.ToString()
                 End If
 
-                Dim NumeroAleatorio As Integer = Gerador.Next(-10, 45)
+                Dim NumeroAleatorio As Integer = ItemDeEstoque.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(IdDoProduto)
 
                 Dim NumeroParaEnviar As Integer = NumeroAleatorio
 
