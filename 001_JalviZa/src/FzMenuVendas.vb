@@ -349,6 +349,7 @@ Public Class FzMenuVendas
             objEnvioDeEmail.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
             objEnvioDeEmail.rodapeUsername.Text = Navegacao.UsernameLogado
             objEnvioDeEmail.ShowDialog()
+            objEnvioDeEmail.Dispose()
             ' The list is reloaded whenever the dialog closes; the dialog result is not checked.
             LISTAR_TODAS_VENDAS()
         Else
