@@ -60,9 +60,9 @@ Public Class FzMenuVendasOnLine
 
     Private Sub LISTAR_TODAS_VENDAS()
 
-        ' The query starts two years before the first picked date, so the list reaches back past
-        ' the chosen period.
-        Dim data1 As String = textodata1.Value.AddYears(-2)
+        ' The query starts at the first picked date, so the list stays within the chosen
+        ' period.
+        Dim data1 As String = textodata1.Value
         Dim data2 As String = textoData2.Value
         Dim nomeOuNif = textoNomeOuNif.Text
         Dim DadosDoPostoVendas = Torvalor.JalviZa.Json.CRIAR_JSON_PARA_FILTRO_DE_VENDAS(data1, data2, nomeOuNif)
@@ -174,6 +174,7 @@ Public Class FzMenuVendasOnLine
     End Sub
 
     Private Sub FzMenuVendasOnLine_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        textodata1.Value = Now.Date.AddYears(-2)
         LISTAR_TODAS_VENDAS()
     End Sub
 
