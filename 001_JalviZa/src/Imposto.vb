@@ -148,6 +148,7 @@ Public Class Imposto
         Dim Comando60 As New OleDbCommand
         Conexao60.ConnectionString = Me.String_de_conexao_local80
         Conexao60.Open()
+        Try
 
         Dim Leitor_De_Dados60 As OleDbDataReader
         ' The SELECT order fixes the reader indices 0 to 11 used below. Adding or moving a column
@@ -190,9 +191,10 @@ Public Class Imposto
         CategoriaImposto60.Estado = Leitor_De_Dados60(10)
         CategoriaImposto60.Nome_Categoria = Leitor_De_Dados60(11)
 
-        Conexao60.Close()
-
         Return CategoriaImposto60
+        Finally
+            Conexao60.Close()
+        End Try
 
     End Function
 
