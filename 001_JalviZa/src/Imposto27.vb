@@ -70,10 +70,14 @@ Public Class Imposto27
         CmD.Parameters.AddWithValue("?", If(eSTADO50, ""))
         CmD.Parameters.AddWithValue("?", If(Id_Imposto80, ""))
         ' ExecuteReader runs the UPDATE here, and RecordsAffected carries its row count.
-        Rd = CmD.ExecuteReader
         Dim linhasALterada As Integer
-        linhasALterada = Rd.RecordsAffected
-        Cn.Close()
+        Try
+            Rd = CmD.ExecuteReader
+            linhasALterada = Rd.RecordsAffected
+            Rd.Close()
+        Finally
+            Cn.Close()
+        End Try
 
         ' True only when exactly one row changed. An unknown code gives 0 rows and repeated codes
         ' give more, and both return False.
@@ -151,30 +155,34 @@ Public Class Imposto27
         CmD.CommandType = CommandType.Text
         CmD.Connection = Cn
         CmD.Parameters.AddWithValue("?", If(nOME_do_Imposto50, ""))
-        Rd = CmD.ExecuteReader()
-        ' The result of Read is not checked. With no match, Rd(0) throws, and with several matches
-        ' only the first row is used.
-        Rd.Read()
+        Try
+            Rd = CmD.ExecuteReader()
+            ' The result of Read is not checked. With no match, Rd(0) throws, and with several matches
+            ' only the first row is used.
+            Rd.Read()
 
-        'crio um Imposto
-        Dim Imposto As New Imposto27(String_de_conexao_local80)
+            'crio um Imposto
+            Dim Imposto As New Imposto27(String_de_conexao_local80)
 
-        ' Indices follow the SELECT list. Index 1 (CodigoImposto) goes to
-        ' CodigoDoImpostoJalnevan1, and index 11 is the category's Designacao.
-        Imposto.CodigoCategoriaImposto = Rd(0)
-        Imposto.CodigoDoImpostoJalnevan1 = Rd(1)
-        Imposto.PaisDoImposto = Rd(2)
-        Imposto.CodigoDoImpostoAGT1 = Rd(3)
-        Imposto.DescricaoDoImposto = Rd(4)
-        Imposto.DataDeFimDeVigencia = Rd(5)
-        Imposto.TaxaDoImposto = Rd(6)
-        Imposto.Eh_estatico = Rd(7)
-        Imposto.MontanteDoImposto = Rd(8)
-        Imposto.Excluido = Rd(9)
-        Imposto.Estado = Rd(10)
-        Imposto.Nome_Categoria = Rd(11)
-        Cn.Close()
-        Return Imposto
+            ' Indices follow the SELECT list. Index 1 (CodigoImposto) goes to
+            ' CodigoDoImpostoJalnevan1, and index 11 is the category's Designacao.
+            Imposto.CodigoCategoriaImposto = Rd(0)
+            Imposto.CodigoDoImpostoJalnevan1 = Rd(1)
+            Imposto.PaisDoImposto = Rd(2)
+            Imposto.CodigoDoImpostoAGT1 = Rd(3)
+            Imposto.DescricaoDoImposto = Rd(4)
+            Imposto.DataDeFimDeVigencia = Rd(5)
+            Imposto.TaxaDoImposto = Rd(6)
+            Imposto.Eh_estatico = Rd(7)
+            Imposto.MontanteDoImposto = Rd(8)
+            Imposto.Excluido = Rd(9)
+            Imposto.Estado = Rd(10)
+            Imposto.Nome_Categoria = Rd(11)
+            Rd.Close()
+            Return Imposto
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_UM_IMPOSTO_POR_CODIGO(St50 As String, Codigo_do_ImpostoSIge_ou_AGT50 As String) As Imposto27
@@ -201,26 +209,30 @@ Public Class Imposto27
         ' The same code is bound twice because each ? takes its own positional value. It is
         ' matched against CodigoImposto or CodigoImpostoAGT, and the first joined row is used.
         CmD.Parameters.AddWithValue("?", If(Codigo_do_ImpostoSIge_ou_AGT50, ""))
-        Rd = CmD.ExecuteReader()
-        Rd.Read()
+        Try
+            Rd = CmD.ExecuteReader()
+            Rd.Read()
 
-        'crio um Imposto
-        Dim Imposto As New Imposto27(St50)
+            'crio um Imposto
+            Dim Imposto As New Imposto27(St50)
 
-        Imposto.CodigoCategoriaImposto = Rd(0)
-        Imposto.CodigoDoImpostoJalnevan1 = Rd(1)
-        Imposto.PaisDoImposto = Rd(2)
-        Imposto.CodigoDoImpostoAGT1 = Rd(3)
-        Imposto.DescricaoDoImposto = Rd(4)
-        Imposto.DataDeFimDeVigencia = Rd(5)
-        Imposto.TaxaDoImposto = Rd(6)
-        Imposto.Eh_estatico = Rd(7)
-        Imposto.MontanteDoImposto = Rd(8)
-        Imposto.Excluido = Rd(9)
-        Imposto.Estado = Rd(10)
-        Imposto.Nome_Categoria = Rd(11)
-        Cn.Close()
-        Return Imposto
+            Imposto.CodigoCategoriaImposto = Rd(0)
+            Imposto.CodigoDoImpostoJalnevan1 = Rd(1)
+            Imposto.PaisDoImposto = Rd(2)
+            Imposto.CodigoDoImpostoAGT1 = Rd(3)
+            Imposto.DescricaoDoImposto = Rd(4)
+            Imposto.DataDeFimDeVigencia = Rd(5)
+            Imposto.TaxaDoImposto = Rd(6)
+            Imposto.Eh_estatico = Rd(7)
+            Imposto.MontanteDoImposto = Rd(8)
+            Imposto.Excluido = Rd(9)
+            Imposto.Estado = Rd(10)
+            Imposto.Nome_Categoria = Rd(11)
+            Rd.Close()
+            Return Imposto
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_UM_IMPOSTO_POR_CODIGO_DA_CATEGORIA_E_CODIGO_IMPOSTO_AGT(Codigo_Categoria50 As String, Codigo_Imposto_AGT50 As String) As Imposto27
@@ -331,26 +343,30 @@ Public Class Imposto27
         CmD.CommandText = CustomG
         CmD.CommandType = CommandType.Text
         CmD.Connection = Cn
-        Rd = CmD.ExecuteReader
-        'Fim da Consulta
+        Try
+            Rd = CmD.ExecuteReader
+            'Fim da Consulta
 
-        Dim Lista As List(Of Imposto27)
-        Lista = New List(Of Imposto27)
-        Dim ID_Cliente As String
-        Dim Novo_Cliente As Imposto27
-        Dim X As Integer = 0
-        Do While Rd.Read
-            X = X + 1
-            ID_Cliente = Rd.GetString(0)
-            Novo_Cliente = New Imposto27(String_de_conexao_local80)
-            ' A listed code whose category row is missing makes this lookup find nothing and
-            ' throw, which ends the whole listing.
-            Novo_Cliente = BUSCAR_UM_IMPOSTO_POR_CODIGO(String_de_conexao_local80, ID_Cliente)
-            Novo_Cliente.Numeracao = X
-            Lista.Add(Novo_Cliente)
-        Loop
-        Cn.Close()
-        Return Lista
+            Dim Lista As List(Of Imposto27)
+            Lista = New List(Of Imposto27)
+            Dim ID_Cliente As String
+            Dim Novo_Cliente As Imposto27
+            Dim X As Integer = 0
+            Do While Rd.Read
+                X = X + 1
+                ID_Cliente = Rd.GetString(0)
+                Novo_Cliente = New Imposto27(String_de_conexao_local80)
+                ' A listed code whose category row is missing makes this lookup find nothing and
+                ' throw, which ends the whole listing.
+                Novo_Cliente = BUSCAR_UM_IMPOSTO_POR_CODIGO(String_de_conexao_local80, ID_Cliente)
+                Novo_Cliente.Numeracao = X
+                Lista.Add(Novo_Cliente)
+            Loop
+            Rd.Close()
+            Return Lista
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -440,13 +456,17 @@ Public Class Imposto27
         CmD.CommandType = CommandType.Text
         CmD.Connection = Cn
         CmD.Parameters.AddWithValue("?", If(cODIGO50, ""))
-        Rd = CmD.ExecuteReader
-        ' With no match GetString throws, and with repeated codes the first row's description is
-        ' returned.
-        Rd.Read()
-        Dim Nome = Rd.GetString(0)
-        Cn.Close()
-        Return Nome
+        Try
+            Rd = CmD.ExecuteReader
+            ' With no match GetString throws, and with repeated codes the first row's description is
+            ' returned.
+            Rd.Read()
+            Dim Nome = Rd.GetString(0)
+            Rd.Close()
+            Return Nome
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -528,11 +548,17 @@ Public Class Imposto27
         CmD.CommandType = CommandType.Text
         CmD.Connection = Cn
         CmD.Parameters.AddWithValue("?", If(ComboImposto50.Text, ""))
-        Rd = CmD.ExecuteReader
-        Rd.Read()
-        Dim Codigo_Imposto As String = Rd(0)
-        Dim Taxa_De_Imposto As Double = Rd(1)
-        Cn.Close()
+        Dim Codigo_Imposto As String = Nothing
+        Dim Taxa_De_Imposto As Double
+        Try
+            Rd = CmD.ExecuteReader
+            Rd.Read()
+            Codigo_Imposto = Rd(0)
+            Taxa_De_Imposto = Rd(1)
+            Rd.Close()
+        Finally
+            Cn.Close()
+        End Try
 
         Dim StTaxaImposto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Taxa_De_Imposto, True, "%", 4)
 
