@@ -23,6 +23,7 @@ Public Class ImpostoAGT
         Dim CmdExec18 As New OleDb.OleDbCommand
         ComExec_18.ConnectionString = StConexao50
         ComExec_18.Open()
+        Try
 
         ' The trailing comma separates this list from CampoDoisSql once they are joined into one
         ' SELECT.
@@ -39,7 +40,7 @@ Public Class ImpostoAGT
         ' A null code is bound as an empty string so the parameter always has a value.
         CmdExec18.Parameters.AddWithValue("@CodigoProduto", If(Codigo_Funcao_Funcionario50, ""))
         Drexec = CmdExec18.ExecuteReader
-        Drexec.Read()
+        If Not Drexec.Read() Then Return Nothing
 
         Dim ProdutoInconsistentes As New ProdutosInconsistentes
         ' ToString turns a database null into an empty string for these fields.
@@ -62,6 +63,10 @@ Public Class ImpostoAGT
         ComExec_18.Close()
 
         Return ProdutoInconsistentes
+        Finally
+            ComExec_18.Close()
+            CmdExec18.Dispose()
+        End Try
     End Function
     ''' <summary>
     ''' Returns the CodigoCategoriaImposto of the tb100Impostos row whose CodigoImposto equals
@@ -72,6 +77,7 @@ Public Class ImpostoAGT
         Dim CmdExec18 As New OleDb.OleDbCommand
         ComExec_18.ConnectionString = StConexao50
         ComExec_18.Open()
+        Try
 
         Dim CampoUnoSql As String = "CodigoCategoriaImposto"
         Dim CampoDoisSql As String = ""
@@ -92,6 +98,10 @@ Public Class ImpostoAGT
         ComExec_18.Close()
 
         Return RetornoCodigoCategoria
+        Finally
+            ComExec_18.Close()
+            CmdExec18.Dispose()
+        End Try
     End Function
 
 End Class
