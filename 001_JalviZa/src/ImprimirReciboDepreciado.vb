@@ -121,9 +121,9 @@ Public Class ImprimirReciboDepreciado
 
             EU_QUERO_IMPRIMIR_AS_FACTURAS.ReciboInfoGeralTitulos = "xxxxxxxx: xx"
             EU_QUERO_IMPRIMIR_AS_FACTURAS.ReciboInfoGeralValores = "xxxxxxxx: xx"
-            ' Uses the running counter, so this line shows the row's own ordinal; the third row
-            ' shows "Nº/Doc Liquidados: 3".
-            EU_QUERO_IMPRIMIR_AS_FACTURAS.ReciboInfoGeralTudo = "Data: " & EU_QUERO_IMPRIMIR_AS_FACTURAS.DataEmissaoRecibo & vbNewLine & "Nº/Doc Liquidados: " & Numero_De_itens
+            ' Uses the size of the detail list, so every row shows the total number of settled
+            ' documents.
+            EU_QUERO_IMPRIMIR_AS_FACTURAS.ReciboInfoGeralTudo = "Data: " & EU_QUERO_IMPRIMIR_AS_FACTURAS.DataEmissaoRecibo & vbNewLine & "Nº/Doc Liquidados: " & LISTA_DE_FACTURA_VENDIDA_EM_DETALHE_RECIBO_PARA_RELATORIO.Count
 
 
             ''''''''''''''Rodape 2
