@@ -69,6 +69,7 @@ Public Class ImprimirVENDASCaixa
 
         DbConnection.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
         DbConnection.Open()
+        Try
 
         Dim SQLComand As OleDb.OleDbDataReader
 
@@ -187,9 +188,11 @@ Public Class ImprimirVENDASCaixa
             ListaDeDadoLidos.Add(DadoLido)
 
         End While
-        DbConnection.Close()
 
         Return ListaDeDadoLidos
+        Finally
+        DbConnection.Close()
+        End Try
 
     End Function
 
