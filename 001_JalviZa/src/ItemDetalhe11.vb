@@ -26,7 +26,7 @@ Public Class ItemDetalhe11
         'Aqui podiamos usar o CodigoItem numa tabela de vendas e ir buscar o Codigo Produto 
         'e com Base no Codigo produto ir buscar CMV
         'e No de Quantidade vendida multiplicar pelo CMV
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
 
         Conexao.ConnectionString = String_de_conexao_local80
@@ -69,6 +69,7 @@ Public Class ItemDetalhe11
         Conexao.Close()
 
         Return CMV
+        End Using
     End Function
 
     Public Sub ADICIONAR(CodigoProduto50 As String, Codigo_Item_Venda50 As String,
@@ -176,7 +177,7 @@ Public Class ItemDetalhe11
     Public Function ACTUALIZAR_IDPRODUTO_DE_ITENS_LOTEADOS() As Boolean
         Dim Venda As New VendasDetalhes(String_de_conexao_local80)
 
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
 
         Conexao.ConnectionString = String_de_conexao_local80
@@ -214,6 +215,7 @@ Public Class ItemDetalhe11
             MessageBox.Show(Msgm)
             Return False
         End If
+        End Using
     End Function
 
     Public Sub EXCLUIR_ITEM(Id_Item_Venda80 As String)
@@ -271,7 +273,7 @@ Public Class ItemDetalhe11
     End Function
 
     Public Function LISTAR_LOTEAMENTOS_DE_IM_ITEM_DE_VENDA(Codigo_Item_de_Venda50 As String) As List(Of ItemDetalhe)
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
 
         Conexao.ConnectionString = String_de_conexao_local80
@@ -315,6 +317,7 @@ Public Class ItemDetalhe11
         Conexao.Close()
 
         Return toReturn
+        End Using
     End Function
 
     Public Function DEVOLVER_UM_ITEM_NO_ESTOQUE(CodigoProduto50 As String, Codigo_Item_de_Venda50 As String, Username50 As String, UsuarioMesmo50 As String, Controlar_data_de_expiracao50 As Boolean, Historico80 As String) As Boolean
