@@ -33,6 +33,7 @@ Public Class KilapiDadoPgmto
         Dim LEITOR As OleDb.OleDbDataReader
 
 
+        Try
         Dim primeiro_parte = "CodigoKilapiDadoPgmto, CodigoKilapiDado, CodigoCaeNata, CodigoCliente,"
         Dim segunda_parte = "ValorDaPrestacao, DescontoDaPrestacao, DataRegistoDiario, UsernameRecebe, CodigoVendaOuPS,"
         Dim terceira_parte = "CodigoDocumentoAGT, NumeroDaPrestacao, RegistoAnulado"
@@ -53,7 +54,7 @@ Public Class KilapiDadoPgmto
         Dim Lista_de_prestacoes_De_um_kilapi As New List(Of KilapiDadoPgmto)
         While LEITOR.Read = True
             Dim Prestacao_de_um_kilapi As New KilapiDadoPgmto(String_de_conexao_local80)
-            Prestacao_de_um_kilapi.NumeroOrdem = 1
+            Prestacao_de_um_kilapi.NumeroOrdem = Lista_de_prestacoes_De_um_kilapi.Count + 1
             ' Each Item is assigned through implicit conversion. Every one of these twelve
             ' columns must be non-null for the row to load.
             Prestacao_de_um_kilapi.CodigoKilapiDadoPgmto = LEITOR.Item(0)
@@ -70,8 +71,10 @@ Public Class KilapiDadoPgmto
             Prestacao_de_um_kilapi.RegistoAnulado = LEITOR.Item(11)
             Lista_de_prestacoes_De_um_kilapi.Add(Prestacao_de_um_kilapi)
         End While
-        CONN.Close()
         Return Lista_de_prestacoes_De_um_kilapi
+        Finally
+            CONN.Close()
+        End Try
     End Function
     Public Function ADICIONAR_UMA_PRESTACAO11(Id_Kilapi50 As String, CodigoreciboSige50 As String, CodigoReciboAGT50 As String, TipoActividade_PS_Venda50 As String, Valor50 As Double, Desconto50 As String, Data50 As Date, Num_Prestacao50 As Integer, Username50 As String, UsuarioMesmo50 As String) As Boolean
         Dim Divida As KilapiDado = KilapiDado.BUSCAR_UM_KILAPI_POR_CODIGO_KILAPI(Id_Kilapi50)
