@@ -88,6 +88,7 @@ Public Class KilapiRecebido222
 
         Dim ClienteRecebido As New KilapiRecebido222(String_de_conexao_local80)
 
+        Try
         String_de_conexao.Read()
 
         ' Always 1 here; it is not read from the table.
@@ -112,7 +113,9 @@ Public Class KilapiRecebido222
         ClienteRecebido.NomeFornecedor = "---"
         ClienteRecebido.NomeFornecedor = "NC"
 
-        SQL_Local.Close()
+        Finally
+            SQL_Local.Close()
+        End Try
 
         Return ClienteRecebido
     End Function
@@ -264,9 +267,9 @@ Public Class KilapiRecebido222
         Dim Parte_1A As String
         Dim Parte_1B As String
         Dim Parte_1C As String
-        Parte_1A = "Numeracao, AnoEconomico, CodigoKilapiRecebido, Historico,"
+        Parte_1A = "AnoEconomico, CodigoKilapiRecebido, Historico,"
         Parte_1B = "CodigoFornecedor, ValorKilapi, TaxaJuros, PrazoEmDias, DataRegistoDiario,"
-        Parte_1C = "CodigoVendaOuPS, CodigoDocumentoAGT, Username, Anulado, ValorResidual, NumeroDaPrestacao"
+        Parte_1C = "CodigoDocumentoAGT, Username, Anulado, ValorResidual, NumeroDaPrestacao"
 
         Dim Parte_1 As String = Parte_1A + Parte_1B + Parte_1C
 
@@ -290,7 +293,7 @@ Public Class KilapiRecebido222
 
         While String_de_conexao.Read
             linha = New KilapiRecebido222(String_de_conexao_local80)
-            linha.NumeroOrdem = 1
+            linha.NumeroOrdem = Lista.Count + 1
             linha.AnoFiscal = String_de_conexao(0)
             linha.CodigoKilapi = String_de_conexao(1)
             linha.Historico = String_de_conexao(2)
