@@ -22,7 +22,7 @@ Module LocalEnvio
         Dim DataInicio As Date = Now.Date.AddDays(-20)
         Dim DataFim As Date = Now.Date.AddDays(1)
         Dim status As String = "FT"
-        Dim ano As String = 2026
+        Dim ano As String = Now.Year.ToString()
         Dim Loop80 As String = "N"
         Dim branchID As String = "SEDE"
 
