@@ -30,7 +30,7 @@ Public Class Lote
         Dim dr As OleDb.OleDbDataReader
 
 
-        Dim strSQL_modificacoes As String = "Existencia = Existencia + " & Quantidade_a_Adicionar50 & ""
+        Dim strSQL_modificacoes As String = "Existencia = Existencia + " & Quantidade_a_Adicionar50.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         Dim strSQL_condicoes As String = "CodigoLote = ?"
 
         Dim strSQL As String = "UPDATE tb03LoteProdutos SET " & strSQL_modificacoes & " WHERE " & strSQL_condicoes & ""
@@ -75,7 +75,7 @@ Public Class Lote
         Dim dr As OleDb.OleDbDataReader
 
 
-        Dim strSQL_modificacoes As String = "Existencia = Existencia - " & Qtd_a_Reduzir50 & ""
+        Dim strSQL_modificacoes As String = "Existencia = Existencia - " & Qtd_a_Reduzir50.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         Dim strSQL_condicoes As String = "CodigoLote = ?"
 
         Dim strSQL As String = "UPDATE tb03LoteProdutos SET " & strSQL_modificacoes & " WHERE " & strSQL_condicoes & ""
@@ -124,7 +124,7 @@ Public Class Lote
         Dim dr As OleDb.OleDbDataReader
 
 
-        Dim strSQL_modificacoes As String = "Existencia = Existencia + " & Quantidade_a_Reduzir50 & ""
+        Dim strSQL_modificacoes As String = "Existencia = Existencia + " & Quantidade_a_Reduzir50.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
         Dim strSQL_condicoes As String = "CodigoLote = ?"
 
         Dim strSQL As String = "UPDATE tb03LoteProdutos SET " & strSQL_modificacoes & " WHERE " & strSQL_condicoes & ""
@@ -143,6 +143,8 @@ Public Class Lote
             Qtd_anterior_reducao = OBJ_LoteAlvo.Existencia_Actual
 
             OBJ_LoteHistorico.ADICIONAR_HISTORICO_DE_REDUCAO_NO_STOCK(Codigo_Lote50, Qtd_anterior_reducao, -Quantidade_a_Reduzir50, Now.Date, Username50, UsuarioMesmo50, OBJ_LoteAlvo.Codigo_Produto, Historico50, Eh_baixa50)
+
+            Return OBJ_LoteAlvo.Preco_Compra * Quantidade_a_Reduzir50
         Else
             MessageBox.Show("Falha ao tentar Actualizar!")
             Return 0
