@@ -27,6 +27,7 @@ Public Class LoteHistorico
         Dim Comm As New OleDbCommand
         Conect.ConnectionString = String_de_conexao_local
         Conect.Open()
+        Try
         Dim Dta_Reader As OleDbDataReader
         ' Valor_Actual50 is the stock after the reduction. The insert writes Valor_Actual into
         ' ExistenciaAnterior and Valor_Anterior into ExistenciaActual, so with 30 left after
@@ -56,7 +57,9 @@ Public Class LoteHistorico
         Comm.Parameters.AddWithValue("@Historico", If(Comentario50, ""))
         Comm.Parameters.AddWithValue("@UsuarioMesmo", If(UsuarioMesmo50, ""))
         Dta_Reader = Comm.ExecuteReader()
-        Conect.Close()
+        Finally
+            Conect.Close()
+        End Try
     End Sub
     ''### CRIADO EM: 09/06/2018 ###'
     ''#### LISTAR_TODO_HISTORICO_DESTE_LOTE ####'
