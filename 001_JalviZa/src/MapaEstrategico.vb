@@ -36,6 +36,7 @@ Public Class MapaEstrategico
 
         ler = comand.ExecuteReader
 
+        Try
         ' The result of Read is not checked. With an unknown code no row is loaded, and the first
         ' GetString throws.
         ler.Read()
@@ -51,9 +52,10 @@ Public Class MapaEstrategico
         Valor.Excluido = ler.GetBoolean(3)
 
 
-        conex.Close()
-
         Return Valor
+        Finally
+            conex.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -125,6 +127,7 @@ Public Class MapaEstrategico
 
         ler = comand.ExecuteReader
 
+        Try
         ler.Read()
 
         Dim Produto As New ProdutoMapaEstrategico
@@ -134,9 +137,10 @@ Public Class MapaEstrategico
         Produto.Descricao = ler.GetString(2)
         Produto.Excluido = ler.GetBoolean(3)
 
-        conex.Close()
-
         Return Produto
+        Finally
+            conex.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -206,6 +210,7 @@ Public Class MapaEstrategico
 
         ler = comand.ExecuteReader
 
+        Try
         ler.Read()
 
         Dim Valor As New ValorMapaEstrategico
@@ -216,9 +221,10 @@ Public Class MapaEstrategico
         Valor.Excluido = ler.GetBoolean(3)
 
 
-        conex.Close()
-
         Return Valor
+        Finally
+            conex.Close()
+        End Try
     End Function
 
 
