@@ -48,7 +48,8 @@ Public Class MapaProdutosExpRELATORIO
         Dim AccessCommand As New System.Data.OleDb.OleDbCommand
         AccessConnection.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
         AccessConnection.Open()
-        Dim Reader As System.Data.OleDb.OleDbDataReader
+        Dim Reader As System.Data.OleDb.OleDbDataReader = Nothing
+        Try
         Dim Campos1 As String = "CodigoProduto, Designacao, PrecoDeVenda,"
         Dim Campos2 As String = "MetodoCusteio,"
         Dim Campos3 As String = "CodigoProdutoExterno, EstoqueActual, DataExpiracao"
@@ -132,8 +133,11 @@ Public Class MapaProdutosExpRELATORIO
             ListaFinal.Add(Mapa)
 
         End While
-        AccessConnection.Close()
         Return ListaFinal
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            AccessConnection.Close()
+        End Try
     End Function
 
     Public Function LISTAR_PRODUTOS_QUASE_A_EXPIRAR(ByVal DisadePreVencimento50 As Integer, ByVal OMundoEhColorido50 As Boolean) As List(Of MapaProdutosExpRELATORIO)
@@ -146,7 +150,8 @@ Public Class MapaProdutosExpRELATORIO
         Dim AccessCommand As New System.Data.OleDb.OleDbCommand
         AccessConnection.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
         AccessConnection.Open()
-        Dim Reader As System.Data.OleDb.OleDbDataReader
+        Dim Reader As System.Data.OleDb.OleDbDataReader = Nothing
+        Try
         Dim Campos1 As String = "CodigoProduto, Designacao, PrecoDeVenda,"
         Dim Campos2 As String = "MetodoCusteio,"
         Dim Campos3 As String = "CodigoProdutoExterno, EstoqueActual, DataExpiracao"
@@ -227,7 +232,10 @@ Public Class MapaProdutosExpRELATORIO
             ListaFinal.Add(Mapa)
 
         End While
-        AccessConnection.Close()
         Return ListaFinal
+        Finally
+            If Reader IsNot Nothing Then Reader.Close()
+            AccessConnection.Close()
+        End Try
     End Function
 End Class
