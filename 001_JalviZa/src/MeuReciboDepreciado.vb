@@ -66,6 +66,7 @@ Public Class MeuReciboDepreciado
 
         afc.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
         afc.Open()
+        Try
 
         Dim leitor As OleDb.OleDbDataReader
 
@@ -138,7 +139,9 @@ Public Class MeuReciboDepreciado
         QuadroDePagamentosJSON = leitor(21)
 
         ' Closed before the detail query, which opens its own connection.
-        afc.Close()
+        Finally
+            afc.Close()
+        End Try
 
         ' TOTAIS LIQUIDOS
         GlobalTotalLiquido = (GlobalTotalBruto - GlobalTotalDesconto)
@@ -179,6 +182,7 @@ Public Class MeuReciboDepreciado
 
         afc.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
         afc.Open()
+        Try
 
         Dim leitor As OleDb.OleDbDataReader
 
@@ -236,9 +240,10 @@ Public Class MeuReciboDepreciado
 
         Loop
 
-        afc.Close()
-
         Return NDS
+        Finally
+            afc.Close()
+        End Try
     End Function
 
 End Class
