@@ -37,17 +37,20 @@ Public Class MinhaCaixaDinamica
         Dim valor_investido As Double = 0.0
         Dim valor_caixa As Double = 0.0
         Dim Valor_Banco As Double = 0.0
+        Try
         While Reader.Read = True
 
-            valor_investido = valor_investido + Reader.Item(0)
+            valor_investido = valor_investido + If(IsDBNull(Reader.Item(0)), 0.0, CDbl(Reader.Item(0)))
 
-            valor_caixa = valor_caixa + Reader.Item(1)
+            valor_caixa = valor_caixa + If(IsDBNull(Reader.Item(1)), 0.0, CDbl(Reader.Item(1)))
 
 
-            Valor_Banco = Valor_Banco + Reader.Item(2)
+            Valor_Banco = Valor_Banco + If(IsDBNull(Reader.Item(2)), 0.0, CDbl(Reader.Item(2)))
 
         End While
+        Finally
         MinhaConexao.Close()
+        End Try
 
 
         ' The customer amount is reported separately but left out of the total received.
