@@ -265,6 +265,7 @@ Public Class MinhaVenda
         Dim Comm As New OleDbCommand
         Conx.ConnectionString = St50
         Conx.Open()
+        Try
         Dim ListacampoSql As String = "CodigoVenda, CodigoCliente, NomeCliente, PrazoEmDias," _
                     & "Username, ValorLiquidoEntregue, TaxaJuros, NumeroDePrestacoes," _
                     & "EstadoDoDocumento, ValorAdiantado, TipoDeEmissao, NifDoCliente," _
@@ -467,6 +468,9 @@ Public Class MinhaVenda
         ' Lines are fetched with the same sale code, and warranty end dates count from
         ' FacturaDataVenda (DataRegistoDiario).
         Me.Lista_de_Itens = LISTAR_ITENS_DA_VENDA(St50, Codigo_da_Venda50, Me.FacturaDataVenda)
+        Finally
+            Conx.Close()
+        End Try
 
     End Sub
 
@@ -480,6 +484,7 @@ Public Class MinhaVenda
         Dim Comm As New OleDbCommand
         Conx.ConnectionString = St50
         Conx.Open()
+        Try
         Dim ListacampoSql As String = "CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario," _
                     & "Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto," _
                     & "ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo," _
@@ -530,8 +535,10 @@ Public Class MinhaVenda
 
             ListaProduto.Add(SadSuas)
         End While
-        Conx.Close()
         Return ListaProduto
+        Finally
+            Conx.Close()
+        End Try
     End Function
 #End Region
 
@@ -546,6 +553,7 @@ Public Class MinhaVenda
         Dim Comm As New OleDbCommand
         Conx.ConnectionString = St50
         Conx.Open()
+        Try
         Dim CondicaoSql As String = " WHERE CodigoVenda = ?"
         Comm.CommandText = "SELECT " & NomeAtributo50 & " FROM tb03VendasMercadoria" & CondicaoSql & ""
         Comm.CommandType = CommandType.Text
@@ -554,8 +562,10 @@ Public Class MinhaVenda
         Dim Leitor As OleDbDataReader = Comm.ExecuteReader()
         Leitor.Read()
         Dim Valor As String = Leitor.Item(0)
-        Conx.Close()
         Return Valor
+        Finally
+            Conx.Close()
+        End Try
     End Function
 
     ''' <summary>
