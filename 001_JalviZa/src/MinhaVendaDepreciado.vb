@@ -126,6 +126,7 @@ Public Class MinhaVendaDepreciado
         Dim Comando As New OleDbCommand
         Ligacao.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Ligacao.Open()
+        Try
         Dim Parte1 As String = "CodigoVenda, CodigoCliente, NomeCliente, PrazoEmDias,"
         Dim Parte2 As String = "Username, ValorLiquidoEntregue, TaxaJuros, NumeroDePrestacoes,"
         Dim Parte3 As String = "EstadoDoDocumento, ValorAdiantado, TipoDeEmissao, NifDoCliente,"
@@ -316,6 +317,9 @@ Public Class MinhaVendaDepreciado
         ' the current culture. The original sale code is passed, not the CodigoVenda read back
         ' from the row.
         Lista_de_Itens = LISTAR_ITENS_DA_VENDA(Codigo_da_Venda50, DataDaEntrega)
+        Finally
+            Ligacao.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Returns the lines of one sale in the order the database gives them. A sale with no lines
@@ -328,6 +332,7 @@ Public Class MinhaVendaDepreciado
         Dim Comando As New OleDbCommand
         Ligacao.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Ligacao.Open()
+        Try
         Dim ComCampos As String = "CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario," &
                          "Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto," &
                          "ValorDesconto, NomeUnidadeProduto, MotivoDaIsensao, CodigoMotivo," &
@@ -386,8 +391,10 @@ Public Class MinhaVendaDepreciado
             Item_Venda.DataFimGarantiaTexto = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(DataFimGarantia)
             LISTA.Add(Item_Venda)
         End While
-        Ligacao.Close()
         Return LISTA
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
     ''' <summary>
     ''' NomeAtributo50 becomes part of the SQL text, not a parameter. It must therefore be one
@@ -400,6 +407,7 @@ Public Class MinhaVendaDepreciado
         Dim Comando As New OleDbCommand
         Ligacao.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Ligacao.Open()
+        Try
         Dim SemFiltro As String = " WHERE CodigoVenda = ?"
         Dim ComFiltro As String = "SELECT " & NomeAtributo50 & " FROM tb03VendasMercadoria" & SemFiltro & ""
         Comando.CommandText = ComFiltro
@@ -409,8 +417,10 @@ Public Class MinhaVendaDepreciado
         Leitor = Comando.ExecuteReader
         Leitor.Read()
         Dim Valor As String = Leitor.Item(0)
-        Ligacao.Close()
         Return Valor
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Overwrites both notes of one sale, even if only one is meant to change. Nothing is stored as
