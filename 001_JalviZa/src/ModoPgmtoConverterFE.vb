@@ -24,7 +24,7 @@ Public Class ModoPgmtoConverterFE
                 Dim XN As Xml.XmlElement = xmlDoc.CreateElement("Forma")
                 ' The amount is written with the current culture's number format, and the readers
                 ' parse it the same way, so both ends must run under the same culture.
-                XN.InnerXml = "<Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Descricao50 & "</Nome><Valor>" & Valor50 & "</Valor>"
+                XN.InnerXml = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Descricao50) & "</Nome><Valor>" & Valor50 & "</Valor>"
                 xmlDoc.DocumentElement.AppendChild(XN)
             End If
         Next
@@ -54,7 +54,7 @@ Public Class ModoPgmtoConverterFE
             Dim Descricao50 As String = CStr(linha.Cells(1).Value)
             If Valor50 > 0 Then
                 Dim XN As Xml.XmlElement = xmlDoc.CreateElement("Forma")
-                XN.InnerXml = "<Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Descricao50 & "</Nome><Valor>" & Valor50 & "</Valor>"
+                XN.InnerXml = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Descricao50) & "</Nome><Valor>" & Valor50 & "</Valor>"
                 xmlDoc.DocumentElement.AppendChild(XN)
 
                 Select Case CStr(UCase(linha.Cells(3).Value))
@@ -88,7 +88,7 @@ Public Class ModoPgmtoConverterFE
     Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(ByVal Nome_da_Forma50 As String, ByVal Codigo_da_Forma50 As String, ByVal Conta50 As String, ByVal Valor50 As Double) As Torvalor.JalviZa.FormaDePgmtDaFacturaresumo
         If Valor50 > 0 Then
             Dim Formas As Object =
-                "<FormasdePagamento><Forma><Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Nome_da_Forma50 & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
+                "<FormasdePagamento><Forma><Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Nome_da_Forma50) & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
 
             Dim Total_caixa As Double
             Dim Total_Banco As Double
