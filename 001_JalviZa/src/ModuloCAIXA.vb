@@ -26,7 +26,9 @@ Public Class Diario
         Else
             Dim M1 As String = "Falha ao tentar abrir o diário!" + vbNewLine +
                                 "Tente novamente."
-            MessageBox.Show(M1, "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If Mostrar_sms80 Then
+                MessageBox.Show(M1, "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
             Return False
         End If
 
@@ -68,8 +70,11 @@ Public Class Diario
             cmd.Parameters.AddWithValue("?", Username50)
             cmd.Parameters.AddWithValue("?", Username50)
             cmd.Parameters.AddWithValue("?", Username50)
-            dr = cmd.ExecuteReader()
-            con.Close()
+            Try
+                dr = cmd.ExecuteReader()
+            Finally
+                con.Close()
+            End Try
 
             ' ADICIONAR_ADJUNTO returns True or throws, so this value never makes the result
             ' False.
@@ -139,8 +144,11 @@ Public Class Diario
         cmd.CommandText = query
         cmd.CommandType = CommandType.Text
         cmd.Connection = con
-        dr = cmd.ExecuteReader()
-        con.Close()
+        Try
+            dr = cmd.ExecuteReader()
+        Finally
+            con.Close()
+        End Try
         Return True
 
     End Function
