@@ -29,6 +29,8 @@ Public Class ModuloDoJalnevan
 
         Dim Conexao As New MySqlConnection(stringDeConexao)
         Conexao.Open()
+        Dim reader As MySqlDataReader = Nothing
+        Try
 
         Dim colunas As String = "DesignacaoDoAplicativo"
         Dim tabela As String = "tbmodulosdojalnevan"
@@ -38,7 +40,7 @@ Public Class ModuloDoJalnevan
         ' order the server sends them.
         Dim consulta As String = "SELECT " + colunas + " FROM " + tabela + condicao + ""
         Dim comando As New MySqlCommand(consulta, Conexao)
-        Dim reader As MySqlDataReader = comando.ExecuteReader()
+        reader = comando.ExecuteReader()
 
         Dim listaDeNomes As New List(Of String)
         Dim nome As String
@@ -51,11 +53,11 @@ Public Class ModuloDoJalnevan
 
         End While
 
-        reader.Close()
-        Conexao.Close()
-
-
-        Return listaDeNomes
+            Return listaDeNomes
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            Conexao.Close()
+        End Try
 
 
     End Function
@@ -70,6 +72,7 @@ Public Class ModuloDoJalnevan
 
         Dim Conexao As New MySqlConnection(stringDeConexao)
         Conexao.Open()
+        Try
 
         Dim colunas As String = "tbmodulosdojalnevan.CodigoModulo"
         Dim tabela As String = "tbmodulosdojalnevan"
@@ -92,8 +95,10 @@ Public Class ModuloDoJalnevan
             MessageBox.Show("Não encontramos o codigo do Módulo  " + Nome_da_Licenca50)
         End If
 
-        Conexao.Close()
-        Return codigo
+            Return codigo
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -105,6 +110,7 @@ Public Class ModuloDoJalnevan
 
         Dim Conexao As New MySqlConnection(stringDeConexao)
         Conexao.Open()
+        Try
 
         Dim colunas As String = "tbmodulosdojalnevan.DesignacaoDoAplicativo"
         Dim tabela As String = "tbmodulosdojalnevan"
@@ -125,8 +131,10 @@ Public Class ModuloDoJalnevan
             MessageBox.Show("Não encontramos o codigo do Módulo  " + Nome_da_Licenca50)
         End If
 
-        Conexao.Close()
-        Return nome
+            Return nome
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
 
