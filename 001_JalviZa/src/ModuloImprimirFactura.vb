@@ -70,6 +70,7 @@ Module ModuloImprimirFactura
             FRMNotaA4.rodapeUsername.Text = Username50
             FRMNotaA4.ShowDialog()
         Else
+            MessageBox.Show("Não existe formato de impressão de guia para o tamanho """ & ImpressoraObj77.Tamanho & """.", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
