@@ -114,6 +114,7 @@ Public Class MotivoDeIsencao
         ' simply matches no row.
         comando.Parameters.AddWithValue("?", If(Codigo_do_Motivo50, ""))
 
+        Try
         '  Executar a consulta
         leitor = comando.ExecuteReader()
 
@@ -130,8 +131,10 @@ Public Class MotivoDeIsencao
         Motivo_isencao.Esta_Activo = leitor(5)
         Motivo_isencao.Nome_da_Categoria = leitor(6)
 
-        ligacao.Close()
         Return Motivo_isencao
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
 
@@ -233,6 +236,7 @@ Public Class MotivoDeIsencao
         comando.Connection = ligacao
         comando.Parameters.AddWithValue("?", If(Nome_do_motivo50, ""))
 
+        Try
         '  Executar a consulta
         leitor = comando.ExecuteReader()
 
@@ -242,8 +246,10 @@ Public Class MotivoDeIsencao
         ' rows share the designation, the first one read is returned.
         Dim CodigoMotivo As String = leitor.GetString(0)
 
-        ligacao.Close()
         Return CodigoMotivo
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
 
@@ -264,6 +270,7 @@ Public Class MotivoDeIsencao
         comando.Connection = ligacao
         comando.Parameters.AddWithValue("?", If(Id_mOTIVO50, ""))
 
+        Try
         '  Executar a consulta
         leitor = comando.ExecuteReader()
 
@@ -271,8 +278,10 @@ Public Class MotivoDeIsencao
         leitor.Read()
         Dim Designacao As String = leitor.GetString(0)
 
-        ligacao.Close()
         Return Designacao
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
 
@@ -320,15 +329,16 @@ Public Class MotivoDeIsencao
 
         '  Indicar a consulta
 
-        Dim campos As String = "CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Designacao"
+        Dim campos As String = "M.CodigoCategoriaImposto, M.CodigoMotivo, M.Designacao, M.DescricaoAGT, M.Lei, C.Designacao"
         ' Relies on a row whose code is exactly IVA. Without it, the read below raises an
         ' exception.
-        Dim Tudo As String = "SELECT " & campos & " FROM tb100MotivosDeIsencao" & " where CodigoMotivo = 'IVA'"
+        Dim Tudo As String = "SELECT " & campos & " FROM tb100MotivosDeIsencao as M, tb100CategoriaImpostos as C" & " where M.CodigoCategoriaImposto = C.CodigoCategoriaImposto And M.CodigoMotivo = 'IVA'"
 
         comando.CommandText = Tudo
         comando.CommandType = CommandType.Text
         comando.Connection = ligacao
 
+        Try
         '  Executar a consulta
         leitor = comando.ExecuteReader()
 
@@ -342,8 +352,10 @@ Public Class MotivoDeIsencao
         motivo.LeiConcernente = leitor(4)
         motivo.Nome_da_Categoria = leitor(5)
 
-        ligacao.Close()
         Return motivo
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
 
@@ -362,8 +374,7 @@ Public Class MotivoDeIsencao
         Dim campos2 As String = "DescricaoSigenatica"
         Dim campos3 As String = campos & campos1 & campos2
 
-        ' Despite the method name, the match is on DescricaoAGT, not Designacao. Column 5,
-        ' DescricaoSigenatica, is stored in Nome_da_Categoria.
+        ' Despite the method name, the match is on DescricaoAGT, not Designacao.
         Dim Tudo As String = "SELECT " & campos3 & " FROM tb100MotivosDeIsencao where DescricaoAGT = ?"
 
         comando.CommandText = Tudo
@@ -371,6 +382,7 @@ Public Class MotivoDeIsencao
         comando.Connection = ligacao
         comando.Parameters.AddWithValue("?", If(Nome_do_motivo50, ""))
 
+        Try
         '  Executar a consulta
         leitor = comando.ExecuteReader()
 
@@ -382,10 +394,12 @@ Public Class MotivoDeIsencao
         Motivo_Isencao.Designacao1 = leitor(2)
         Motivo_Isencao.DescricaoCompleta = leitor(3)
         Motivo_Isencao.LeiConcernente = leitor(4)
-        Motivo_Isencao.Nome_da_Categoria = leitor(5)
-        ligacao.Close()
+        Motivo_Isencao.NomeSigenatico = leitor(5)
 
         Return Motivo_Isencao
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
 
