@@ -157,6 +157,7 @@ Public Class MotivoDeIsencao27
 
         ' If no row matches, Read returns False and the Item calls below throw instead of
         ' returning an empty object.
+        Try
         Leitor.Read()
 
         Dim MotivoDeIsencao1 As New MotivoDeIsencao27(St50)
@@ -170,9 +171,10 @@ Public Class MotivoDeIsencao27
         MotivoDeIsencao1.Esta_Activo = Leitor.Item(5)
         MotivoDeIsencao1.Nome_da_Categoria = Leitor.Item(6)
 
-        C.Close()
-
         Return MotivoDeIsencao1
+        Finally
+            C.Close()
+        End Try
     End Function
     '----------------------------------------------------------------------------------------------
 
@@ -312,13 +314,16 @@ Public Class MotivoDeIsencao27
         Leitor = CM.ExecuteReader()
 
         ' With no matching code, Read returns False and GetString throws.
+        Try
         Leitor.Read()
 
         Dim NOME_O_MOTIVO_DE_ISENCAO As String
         NOME_O_MOTIVO_DE_ISENCAO = Leitor.GetString(0)
 
-        C.Close()
         Return NOME_O_MOTIVO_DE_ISENCAO
+        Finally
+            C.Close()
+        End Try
     End Function
 
 
@@ -334,14 +339,15 @@ Public Class MotivoDeIsencao27
 
         'Condições
         '----------------------------------------------------------
-        Dim PARAMETROS = " WHERE CodigoCategoriaImposto = '" & Id_Categoria50 & "' and EhParanada = True"
+        Dim PARAMETROS = " WHERE CodigoCategoriaImposto = ? and EhParanada = True"
 
         'STRING REALTIVO AOS CAMPOS QUE QUEREMOS OBTER =====================================================
         Dim StCodigos = "SELECT Designacao FROM tb100MotivosDeIsencao"
 
-        CM.CommandText = StCodigos
+        CM.CommandText = StCodigos & PARAMETROS
         CM.CommandType = CommandType.Text
         CM.Connection = C
+        CM.Parameters.AddWithValue("@CodigoCategoriaImposto", If(Id_Categoria50, ""))
         Leitor = CM.ExecuteReader()
         Leitor.Read()
 
@@ -367,10 +373,10 @@ Public Class MotivoDeIsencao27
 
 
         'Os campos Que buscamos
-        Dim StCodigos = "CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Designacao"
+        Dim StCodigos = "M.CodigoCategoriaImposto, M.CodigoMotivo, M.Designacao, M.DescricaoAGT, M.Lei, C.Designacao"
         ' This reads the row whose code is IVA, and Read followed by Item throws if that row is
         ' absent.
-        Dim Query = "SELECT " & StCodigos & " FROM tb100MotivosDeIsencao where CodigoMotivo = 'IVA'"
+        Dim Query = "SELECT " & StCodigos & " FROM tb100MotivosDeIsencao as M, tb100CategoriaImpostos as C where M.CodigoCategoriaImposto = C.CodigoCategoriaImposto And M.CodigoMotivo = 'IVA'"
 
         CM.CommandText = Query
         CM.CommandType = CommandType.Text
@@ -428,7 +434,7 @@ Public Class MotivoDeIsencao27
         MotivoDeIsencao1.Designacao1 = Leitor.Item(2)
         MotivoDeIsencao1.DescricaoCompleta = Leitor.Item(3)
         MotivoDeIsencao1.LeiConcernente = Leitor.Item(4)
-        MotivoDeIsencao1.Nome_da_Categoria = Leitor.Item(5)
+        MotivoDeIsencao1.NomeSigenatico = Leitor.Item(5)
 
         C.Close()
 
@@ -535,12 +541,15 @@ Public Class MotivoDeIsencao27
         CM.Parameters.AddWithValue("@DescricaoAGT", If(ComboMotivo50.Text, ""))
         Leitor = CM.ExecuteReader()
 
+        Dim CODIGO_DO_MOTIVO_DE_ISENCAO As String
+        Try
         Leitor.Read()
 
-        Dim CODIGO_DO_MOTIVO_DE_ISENCAO As String
         CODIGO_DO_MOTIVO_DE_ISENCAO = Leitor.GetString(0)
 
-        C.Close()
+        Finally
+            C.Close()
+        End Try
         'apresenta o código
         Rodape50.Text = CODIGO_DO_MOTIVO_DE_ISENCAO
     End Sub
