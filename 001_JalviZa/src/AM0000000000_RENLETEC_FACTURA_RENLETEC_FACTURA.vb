@@ -12,7 +12,7 @@ Public Class AM0000000000_RENLETEC_FACTURA_RENLETEC_FACTURA
         textoCodigoDiario.Text = CodigoDiario
         textoCodigoCaixaGeral.Text = CodigocaixaGaeral
         CodigoCaixaIndividual.Text = Navegacao.CodigocaixaIndividual
-        legendaUsername.Text = CodigoDiario
+        legendaUsername.Text = UsernameLogado
         ' The EN state is converted with CStr for display; the PT state is assigned as it is.
         textoEstadoCaixaIndividual.Text = CStr(EstadoDaCaixaEN)
         textoEstadoPT.Text = EstadoDaMinhaCaixaPT
