@@ -259,8 +259,7 @@ Public Class VendaAntiga
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, Origem_P_ou_M_ou_I50)
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, CAEdaActividade50)
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, LocalDeEntregaDosProdutos50)
-        ' UserAcess50 is stored in UsuarioMesmo, the column that
-        ' buscar_estado_de_rectificacao_string reads.
+        ' UserAcess50 is stored in UsuarioMesmo.
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, UserAcess50)
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, CodigoPreFactura50)
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, CodigoPreFacturaAGT50)
@@ -812,8 +811,7 @@ Public Class VendaAntiga
     End Function
 
     ''' <summary>
-    ''' Reads the UsuarioMesmo column, filled at creation from UserAcess50, and returns it
-    ''' uppercased.
+    ''' Reads the EstadoDeRectificacaoPorNC column and returns it uppercased.
     ''' </summary>
     Public Function buscar_estado_de_rectificacao_string(CodigoVenda50 As String) As String
 
@@ -824,7 +822,7 @@ Public Class VendaAntiga
         Objecto_de_conexao_com_o_sql_acess330.ConnectionString = String_de_conexao_local80
         Objecto_de_conexao_com_o_sql_acess330.Open()
 
-        Dim Parametros As String = "SELECT UsuarioMesmo FROM tb03VendasMercadoria WHERE CodigoVenda = ?"
+        Dim Parametros As String = "SELECT EstadoDeRectificacaoPorNC FROM tb03VendasMercadoria WHERE CodigoVenda = ?"
         Comando_que_sera_executado_no_sql_acess330.CommandText = Parametros
         Comando_que_sera_executado_no_sql_acess330.CommandType = CommandType.Text
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
