@@ -164,9 +164,8 @@ Public Class VendaCompartilhada
             Retornar80.CodigoCAE = VendaActual.CaeAGT
             Retornar80.EstadoDeRectificacao = VendaActual.EstadoDeRectificacao
 
-            ' This replaces the value copied from the service sale above. The sale counts as
-            ' confirmed only when its correction state is "T", in any case.
-            Retornar80.Foi_Confirmada = UCase(Retornar80.EstadoDeRectificacao) = "T"
+            ' The sale counts as rectified when its correction state is "T", in any case.
+            Retornar80.Foi_Rectificada = UCase(Retornar80.EstadoDeRectificacao) = "T"
             ' Change is delivered minus net, e.g. 5000 - 4560 = 440. It goes negative when less
             ' was delivered than the net value.
             Retornar80.Valor_Troco = Retornar80.Valor_Entregue - Retornar80.Valor_Liquido
@@ -235,9 +234,8 @@ Public Class VendaCompartilhada
             Retornar80.CodigoCAE = VendaActual.CodigoCAE
             Retornar80.EstadoDeRectificacao = VendaActual.EstadoDeRectificacao
 
-            ' As for service sales, confirmation here follows the correction state, not the value
-            ' copied from the order.
-            Retornar80.Foi_Confirmada = UCase(Retornar80.EstadoDeRectificacao) = "T"
+            ' As for service sales, the rectified flag follows the correction state.
+            Retornar80.Foi_Rectificada = UCase(Retornar80.EstadoDeRectificacao) = "T"
             Retornar80.Valor_Troco = Retornar80.Valor_Entregue - Retornar80.Valor_Liquido
 
             Dim N As New Torvalor.NumeroPorExtenso
