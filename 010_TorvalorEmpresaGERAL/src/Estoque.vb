@@ -179,12 +179,13 @@ Public Class Estoque
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoProduto50, ""))
 
-        LEITOR = Comando.ExecuteReader
-        LEITOR.Read()
-        Dim StockMaximo As Int32 = LEITOR.GetInt32(0)
-
-        Ligacao.Close()
-        Return StockMaximo
+        Try
+            LEITOR = Comando.ExecuteReader
+            LEITOR.Read()
+            Return LEITOR.GetInt32(0)
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_QUANTIDADE_DE_ESTOQUE_VIRTUAL(StCon50 As String, CodigoProduto50 As String) As Int32
@@ -201,12 +202,13 @@ Public Class Estoque
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoProduto50, ""))
 
-        LEITOR = Comando.ExecuteReader
-        LEITOR.Read()
-        Dim EstoqueVirtual As Int32 = LEITOR.GetInt32(0)
-
-        Ligacao.Close()
-        Return EstoqueVirtual
+        Try
+            LEITOR = Comando.ExecuteReader
+            LEITOR.Read()
+            Return LEITOR.GetInt32(0)
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
     Public Shared Function BUSCAR_VALOR_DO_STOCK_MINIMO(StCon50 As String, CodigoProduto50 As String) As Int32
         Dim Ligacao As New OleDbConnection
@@ -222,12 +224,13 @@ Public Class Estoque
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoProduto50, ""))
 
-        LEITOR = Comando.ExecuteReader
-        LEITOR.Read()
-        Dim StoqueMINIMO As Int32 = LEITOR.GetInt32(0)
-
-        Ligacao.Close()
-        Return StoqueMINIMO
+        Try
+            LEITOR = Comando.ExecuteReader
+            LEITOR.Read()
+            Return LEITOR.GetInt32(0)
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
     Public Shared Function BUSCAR_VALOR_DO_LIMITE_PREVENTIVO(StCon50 As String, CodigoProduto50 As String) As Int32
         Dim Ligacao As New OleDbConnection
@@ -243,12 +246,13 @@ Public Class Estoque
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoProduto50, ""))
 
-        LEITOR = Comando.ExecuteReader
-        LEITOR.Read()
-        Dim _LIM_Preventivo As Int32 = LEITOR.GetInt32(0)
-
-        Ligacao.Close()
-        Return _LIM_Preventivo
+        Try
+            LEITOR = Comando.ExecuteReader
+            LEITOR.Read()
+            Return LEITOR.GetInt32(0)
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -438,6 +442,7 @@ Public Class Estoque
     Sub CRIAR_FICHA_DE_ESTOQUE_PDF(StCon50 As String, Data1 As DateTime, data2 As DateTime, Codigo_do_Produto50 As String)
         Dim fs As New System.IO.FileStream("Torvalor.pdf", System.IO.FileMode.Create)
         Dim doc As New iTextSharp.text.Document
+        Try
         ' Rotated A4 is a landscape page of 842 by 595 points. With the default 36-point margins,
         ' 770 points are usable, which is enough for the 730-point table.
         doc.SetPageSize(PageSize.A4.Rotate())
@@ -453,7 +458,7 @@ Public Class Estoque
         Dim FONTE_de_12 As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Consolas", 12, color)
         'Titulo
 
-        Dim phrase33_______________________________32 As New Phrase("FICHA DE STOCK AO PERIODO DE (01-08-2016 à 30-08-2016)", FONTE_de_16_NEGRITO_E_MAIUSCULO)
+        Dim phrase33_______________________________32 As New Phrase("FICHA DE STOCK AO PERIODO DE (" & Data1.ToString("dd-MM-yyyy") & " à " & data2.ToString("dd-MM-yyyy") & ")", FONTE_de_16_NEGRITO_E_MAIUSCULO)
 
         Dim Paragraf_________________________________ As New Paragraph()
         Paragraf_________________________________.Add(phrase33_______________________________32)
@@ -489,7 +494,7 @@ Public Class Estoque
         ' the table was built.
         Tabela_de_estoque_____________________32.LockedWidth = True
 
-        Dim phrase34_______________________________21 As New Phrase("Stock: " & 777, FONTE_de_16_NEGRITO_E_MAIUSCULO)
+        Dim phrase34_______________________________21 As New Phrase("Stock: " & Total_Existente_no_Estoque80, FONTE_de_16_NEGRITO_E_MAIUSCULO)
 
         Dim Paragraf_________________________________2 As New Paragraph()
         Paragraf_________________________________2.Add(phrase34_______________________________21)
@@ -498,8 +503,10 @@ Public Class Estoque
 
         ' The PDF is only complete after the document is closed. It is therefore closed before the
         ' file stream is closed and before the file is opened.
-        doc.Close()
-        fs.Close()
+        Finally
+            If doc.IsOpen() Then doc.Close()
+            fs.Close()
+        End Try
         MessageBox.Show("RELATÓRIO GERADO COM SUCESSO!")
         Process.Start("TORVALOR.pdf")
 
