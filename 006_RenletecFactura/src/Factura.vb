@@ -64,8 +64,8 @@ Public Class Factura
 
         MinhaEmpresa.NomeEmpresa = dtr(0)
         MinhaEmpresa.NIF = dtr(1)
-        MinhaEmpresa.Endereco = dtr(2)
-        MinhaEmpresa.Sede = dtr(3)
+        MinhaEmpresa.Endereco = dtr(3)
+        MinhaEmpresa.Sede = dtr(2)
         MinhaEmpresa.Emai = dtr(4)
         MinhaEmpresa.Site = dtr(5)
         Dim lTelefone As String = dtr(6)
