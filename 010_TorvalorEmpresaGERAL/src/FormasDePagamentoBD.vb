@@ -88,9 +88,9 @@ Public Class FormasDePagamentoBD
             AGF.CodigoAGT = oledbreader(1)
             AGF.Designacao = oledbreader(2)
             AGF.EhPadrao = oledbreader(3)
-            AGF.Comentario = oledbreader(4)
+            AGF.Comentario = If(oledbreader.IsDBNull(4), Nothing, CStr(oledbreader(4)))
             AGF.EmUso = oledbreader(5)
-            AGF.ContaRelacionada = oledbreader(6)
+            AGF.ContaRelacionada = If(oledbreader.IsDBNull(6), Nothing, CStr(oledbreader(6)))
             AGF.TaxaDesconto = oledbreader(7)
 
             ' The Sim/Não texts mirror the two flags for display. They are set only here and in
