@@ -204,12 +204,12 @@ Public Class FrmConfigurarUtilizadorInicio
         Dim Texto2 As String = "Deseja mesmo sair do programa?"
         Dim TextoDoBoxDeConfirmacao As String = Texto & Chr(13) & Chr(10) & Chr(13) & Chr(10) & Texto2
 
-        ' This must come before Application.Exit, because Exit raises FormClosing and this form
-        ' would otherwise cancel it.
-        PeloBotao80 = True
         Dim caixaDeConfirmacao As DialogResult = MessageBox.Show(TextoDoBoxDeConfirmacao, "Confirmação de saída do sistema!",
                                            MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If caixaDeConfirmacao = Windows.Forms.DialogResult.Yes Then
+            ' This must come before Application.Exit, because Exit raises FormClosing and this form
+            ' would otherwise cancel it.
+            PeloBotao80 = True
             Application.Exit()
         End If
     End Sub
