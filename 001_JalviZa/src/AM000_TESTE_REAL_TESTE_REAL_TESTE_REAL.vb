@@ -78,10 +78,19 @@ Public Class AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL
 
     End Sub
 
+    Private Sub LIMPAR_SALA_CENTRAL()
+        Dim anteriores(panelSalaCentral.Controls.Count - 1) As Control
+        panelSalaCentral.Controls.CopyTo(anteriores, 0)
+        panelSalaCentral.Controls.Clear()
+        For Each anterior As Control In anteriores
+            anterior.Dispose()
+        Next
+    End Sub
+
     Private Sub IR_PARA_LISTAR_VENDAS()
 
-        ' Cleared first so each call leaves only one menu in the central panel.
-        panelSalaCentral.Controls.Clear()
+        ' Cleared and disposed first so each call leaves only one menu in the central panel.
+        LIMPAR_SALA_CENTRAL()
 
         Dim menuVendas As New FzMenuVendas 'FACTURAÇÃO
         ' Item type is passed through the footer label; the e-invoice list uses "T".
@@ -93,7 +102,7 @@ Public Class AM000_TESTE_REAL_TESTE_REAL_TESTE_REAL
     End Sub
     Private Sub IR_PARA_LISTAR_GESTAO_FE()
 
-        panelSalaCentral.Controls.Clear()
+        LIMPAR_SALA_CENTRAL()
 
         Dim menuVendasGestao As New FzMenuVendasGestaoFE 'FACTURAÇÃO
         menuVendasGestao.rodapeTipoItem.Text = "T"
