@@ -132,6 +132,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
 
         Dim parte1 As String = "I.CodigoCategoriaImposto, I.CodigoImposto, I.PaisDoImposto, I.CodigoImpostoAGT,"
@@ -165,8 +166,10 @@ Public Class Imposto
         Imposto.Excluido = dr.Item(9)
         Imposto.Estado = dr.Item(10)
         Imposto.Nome_Categoria = dr.Item(11)
-        cn.Close()
         Return Imposto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
