@@ -242,11 +242,9 @@ Public Class MotivoDeIsencao
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
         Dim reader As OleDbDataReader
-        ' Designacao appears twice, so ordinal 5 is Designacao again. Nome_da_Categoria below
-        ' gets the same text as Designacao1.
-        Dim todos_os_campos = "CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, Lei, Designacao"
+        Dim todos_os_campos = "M.CodigoCategoriaImposto, M.CodigoMotivo, M.Designacao, M.DescricaoAGT, M.Lei, C.Designacao"
         ' The code 'IVA' is a literal in the SQL, so no parameter is bound.
-        Dim sql As String = "SELECT " & todos_os_campos & " FROM tb100MotivosDeIsencao where CodigoMotivo = 'IVA'"
+        Dim sql As String = "SELECT " & todos_os_campos & " FROM tb100MotivosDeIsencao as M, tb100CategoriaImpostos as C where M.CodigoCategoriaImposto = C.CodigoCategoriaImposto And M.CodigoMotivo = 'IVA'"
         comando.CommandText = sql
         comando.CommandType = CommandType.Text
         comando.Connection = Conexao
@@ -287,8 +285,7 @@ Public Class MotivoDeIsencao
         Actividade.Designacao1 = reader(2)
         Actividade.DescricaoCompleta = reader(3)
         Actividade.LeiConcernente = reader(4)
-        ' Ordinal 5 is DescricaoSigenatica, so Nome_da_Categoria holds that text here.
-        Actividade.Nome_da_Categoria = reader(5)
+        Actividade.NomeSigenatico = reader(5)
         Conexao.Close()
         Return Actividade
     End Function
