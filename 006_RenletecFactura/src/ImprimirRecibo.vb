@@ -139,11 +139,10 @@ Public Class ImprimirRecibo
             OP.ReciboInfoGeralValores = "xxxxxxxx: xx"
 
 
-            ' contador is the running count, so each row shows its own position rather than
-            ' the total: the third invoice's row reads "Nº/Doc Liquidados: 3". Chr(13) &
-            ' Chr(10) is a CR+LF line break between the two lines.
+            ' Every row shows the total number of settled documents. Chr(13) & Chr(10) is a
+            ' CR+LF line break between the two lines.
             OP.ReciboInfoGeralTudo = "Data: " & OP.DataEmissaoRecibo & Chr(13) & Chr(10) &
-                    "Nº/Doc Liquidados: " & contador
+                    "Nº/Doc Liquidados: " & Lisita_de_Recibos.Count
 
 
             OP.DocumentoNomeOperador = Empresa50.NomeFuncionario
