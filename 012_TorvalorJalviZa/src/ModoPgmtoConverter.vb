@@ -32,10 +32,9 @@ Public Class ModoPgmtoConverter
             If Valor > 0 Then
                 Dim Element_Forma As XmlElement
                 Element_Forma = DomInteiro.CreateElement("Forma")
-                ' Code and name are parsed as markup, so they must not contain "<" or "&". Valor
-                ' is written with the current culture's decimal separator, the form the readers
-                ' below expect.
-                Dim Piramide_Forma As Object = "<Codigo>" & Codigo & "</Codigo><Nome>" & Forma & "</Nome><Valor>" & Valor & "</Valor>"
+                ' Valor is written with the current culture's decimal separator, the form the
+                ' readers below expect.
+                Dim Piramide_Forma As Object = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Forma) & "</Nome><Valor>" & Valor & "</Valor>"
                 Element_Forma.InnerXml = Piramide_Forma
                 DomInteiro.DocumentElement.AppendChild(Element_Forma)
             End If
@@ -65,7 +64,7 @@ Public Class ModoPgmtoConverter
             If Valor > 0 Then
                 Dim Element_Forma As XmlElement
                 Element_Forma = DomInteiro.CreateElement("Forma")
-                Dim Piramide_Forma As Object = "<Codigo>" & Codigo & "</Codigo><Nome>" & Forma & "</Nome><Valor>" & Valor & "</Valor>"
+                Dim Piramide_Forma As Object = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Forma) & "</Nome><Valor>" & Valor & "</Valor>"
                 Element_Forma.InnerXml = Piramide_Forma
                 DomInteiro.DocumentElement.AppendChild(Element_Forma)
                 ' An empty account cell matches neither case, so its amount counts as a prazo.
@@ -96,7 +95,7 @@ Public Class ModoPgmtoConverter
     ''' total. Unlike the grid version, zero and negative values are not filtered out.
     ''' </summary>
     Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(Nome_da_Forma50 As String, Codigo_da_Forma50 As String, Conta50 As String, Valor50 As Double) As FormaDePgmtDaFacturaresumo
-        Dim RESULTADO As Object = "<FormasdePagamento><Forma><Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Nome_da_Forma50 & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
+        Dim RESULTADO As Object = "<FormasdePagamento><Forma><Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Nome_da_Forma50) & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
         Dim Valor_Caixa, Valor_Banco, Valor_a_prazo As Double
         Dim contaAmanipular1 = UCase(Conta50)
         Select Case UCase(Conta50)
