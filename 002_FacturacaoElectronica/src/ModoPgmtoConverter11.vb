@@ -33,7 +33,7 @@ Public Class ModoPgmtoConverter11
                 nn4 = doc_das_formas.CreateElement("Forma")
                 ' The value is written with the current culture's number format and read back the
                 ' same way, so writing and reading must run under the same culture.
-                Dim t = "<Codigo>" & Codigo_da_Forma & "</Codigo><Nome>" & Nome_da_Forma & "</Nome><Valor>" & Valor_da_Forma & "</Valor>"
+                Dim t = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Nome_da_Forma) & "</Nome><Valor>" & Valor_da_Forma & "</Valor>"
                 nn4.InnerXml = t
                 doc_das_formas.DocumentElement.AppendChild(nn4)
             End If
@@ -62,7 +62,7 @@ Public Class ModoPgmtoConverter11
             If Valor_da_Forma > 0 Then
                 Dim nn4 As XmlElement
                 nn4 = doc_das_formas.CreateElement("Forma")
-                Dim t = "<Codigo>" & Codigo_da_Forma & "</Codigo><Nome>" & Nome_da_Forma & "</Nome><Valor>" & Valor_da_Forma & "</Valor>"
+                Dim t = "<Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Nome_da_Forma) & "</Nome><Valor>" & Valor_da_Forma & "</Valor>"
                 nn4.InnerXml = t
                 doc_das_formas.DocumentElement.AppendChild(nn4)
 
@@ -108,7 +108,7 @@ Public Class ModoPgmtoConverter11
         Dim V_total = 0.0
 
         If (Valor50 > 0) Then
-            txt50 = "<FormasdePagamento><Forma><Codigo>" & Codigo_da_Forma50 & "</Codigo><Nome>" & Nome_da_Forma50 & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
+            txt50 = "<FormasdePagamento><Forma><Codigo>" & System.Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo><Nome>" & System.Security.SecurityElement.Escape(Nome_da_Forma50) & "</Nome><Valor>" & Valor50 & "</Valor></Forma></FormasdePagamento>"
             Select Case UCase(Conta50)
                 Case "CAIXA"
                     Vvv = Valor50
