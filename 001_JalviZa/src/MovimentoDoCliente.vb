@@ -101,7 +101,7 @@ Public Class MovimentoDoCliente
         If Nchange = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -168,7 +168,7 @@ Public Class MovimentoDoCliente
         Dim DR As OleDb.OleDbDataReader
         Dim Columms, Tables, Where As String
 
-        Columms = "E.CodigoMovimento"
+        Columms = "E.CodigoMovimento, E.CodigoCliente, E.TipoEntidade, E.TipoMovimento, E.CodigoTipoDocumento, E.ValorMovimento, E.DataRegistoDiario, E.DataHoraRegisto, E.NomeDeUsuario, E.SaldoInicial, E.SaldoFinal, E.SaldoDoMovimento, E.CodigoDoDocumento, E.FoiAnulado, E.MotivoDaAnulacao"
         Dim C5 As String = ""
 
         ' Rows flagged Excluido are left out here. The EXISTE_ methods below count them.
@@ -181,14 +181,28 @@ Public Class MovimentoDoCliente
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(cODIGO_DO_cLIENTE50, ""))
-        ' This reader stays open while BUSCAR_UM_MOVIMENTO opens a second connection for each row.
+        ' Each row read here is mapped directly, in the same column order as BUSCAR_UM_MOVIMENTO.
         DR = Comando.ExecuteReader
         Dim LISTA_DE_MOVIMENTOS As New List(Of MovimentoDoCliente)
         Dim C = 0
         While DR.Read()
             C = C + 1
             Dim Mov As New MovimentoDoCliente(String_de_conexao_local80, NOME_DA_ENTIDADE)
-            Mov = BUSCAR_UM_MOVIMENTO(DR.GetString(0), cODIGO_DO_cLIENTE50)
+            Mov.CodigoMovimento = DR.Item(0)
+            Mov.CodigoCliente = DR.Item(1)
+            Mov.TipoEntidade = DR.Item(2)
+            Mov.TipoMovimento = DR.Item(3)
+            Mov.CodigoTipoDocumento = DR.Item(4)
+            Mov.ValorMovimento = DR.Item(5)
+            Mov.DataRegistoDiario = DR.Item(6)
+            Mov.DataHoraRegisto = DR.Item(7)
+            Mov.NomeDeUsuario = DR.Item(8)
+            Mov.SaldoInicial = DR.Item(9)
+            Mov.SaldoFinal = DR.Item(10)
+            Mov.SaldoDoMovimento = DR.Item(11)
+            Mov.CodigoDocOrigem = DR.Item(12)
+            Mov.FoiAnulado = DR.Item(13)
+            Mov.MotivoAnulacao = DR.Item(14)
             ' Numero is the 1-based position in read order. For example, the third row read gets
             ' 3. It is not a database key.
             Mov.Numero = C
