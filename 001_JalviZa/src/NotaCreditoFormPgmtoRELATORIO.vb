@@ -27,6 +27,9 @@ Public Class NotaCreditoFormPgmtoRELATORIO
 
             ConexaoVendaUnica.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
             ConexaoVendaUnica.Open()
+            Dim LeitorDosCodigosDasContraVendasDeUmaVenda As OleDbDataReader = Nothing
+            Dim FormaPgmto50 As String = Nothing
+            Try
 
             ' OLE DB binds "?" placeholders by position, not name, so parameters must be added in
             ' placeholder order.
@@ -42,17 +45,21 @@ Public Class NotaCreditoFormPgmtoRELATORIO
 
             ConsultaSelectCodigo.Connection = ConexaoVendaUnica
 
-            Dim LeitorDosCodigosDasContraVendasDeUmaVenda As OleDbDataReader
             LeitorDosCodigosDasContraVendasDeUmaVenda = ConsultaSelectCodigo.ExecuteReader
 
             ' Only the first matching row is read. Its FormasDePagamento text is the single source
             ' of the list.
-            LeitorDosCodigosDasContraVendasDeUmaVenda.Read()
+            If Not LeitorDosCodigosDasContraVendasDeUmaVenda.Read() OrElse LeitorDosCodigosDasContraVendasDeUmaVenda.IsDBNull(0) Then
+                Return New List(Of NotaCreditoFormPgmtoRELATORIO)
+            End If
 
-            Dim FormaPgmto50 As String = LeitorDosCodigosDasContraVendasDeUmaVenda.GetString(0)
+            FormaPgmto50 = LeitorDosCodigosDasContraVendasDeUmaVenda.GetString(0)
 
 
-            ConexaoVendaUnica.Close()
+            Finally
+                If LeitorDosCodigosDasContraVendasDeUmaVenda IsNot Nothing Then LeitorDosCodigosDasContraVendasDeUmaVenda.Close()
+                ConexaoVendaUnica.Close()
+            End Try
             Dim Lista_de_extractos_bancario_do_Cliente50 As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
             ' The sample string in LISTAR_TODOS_KILAPI_DADOS_TESTE shows the text this parser
             ' takes: FormasdePagamento/Forma elements with Codigo, Nome and Valor.
