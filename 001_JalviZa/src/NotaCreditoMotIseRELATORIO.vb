@@ -40,6 +40,7 @@ Public Class NotaCreditoMotIseRELATORIO
 
                 ConexaoVendaUnica.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
                 ConexaoVendaUnica.Open()
+                Try
 
                 ' Only lines with a 0 tax rate carry an exemption reason. Each such line yields
                 ' its own row, so a reason shared by several lines repeats.
@@ -96,7 +97,9 @@ Public Class NotaCreditoMotIseRELATORIO
 
                 End While
                 ' With no zero-rate lines, the list is returned empty.
+                Finally
                 ConexaoVendaUnica.Close()
+                End Try
 
             Else
 
