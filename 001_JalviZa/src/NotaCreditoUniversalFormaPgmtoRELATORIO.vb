@@ -25,27 +25,34 @@ Public Class NotaCreditoUniversalFormaPgmtoRELATORIO
             Dim Comando As New OleDbCommand
 
             Conecccao.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
-            Conecccao.Open()
+            Dim cliente As String = Nothing
+            Try
+                Conecccao.Open()
 
-            ' OleDb binds "?" placeholders by position, so the order of the Parameters.Add calls
-            ' must match the placeholders in the SQL.
-            Dim condicao As String = " WHeRE CodigoContraVenda = ?"
-            Dim Sql = "SELECT FormasDePagamento FROM tb03ContraVendasMercadoria" & condicao & ""
-            Comando.CommandText = Sql
-            Comando.CommandType = CommandType.Text
-            Comando.Connection = Conecccao
-            Comando.Parameters.AddWithValue("?", Codigo_da_Venda50)
+                ' OleDb binds "?" placeholders by position, so the order of the Parameters.Add calls
+                ' must match the placeholders in the SQL.
+                Dim condicao As String = " WHeRE CodigoContraVenda = ?"
+                Dim Sql = "SELECT FormasDePagamento FROM tb03ContraVendasMercadoria" & condicao & ""
+                Comando.CommandText = Sql
+                Comando.CommandType = CommandType.Text
+                Comando.Connection = Conecccao
+                Comando.Parameters.AddWithValue("?", Codigo_da_Venda50)
 
-            Dim Read As OleDbDataReader = Comando.ExecuteReader
-            ' Only the first matching row is read. Its FormasDePagamento column holds the whole
-            ' payment list as one text value, shaped like the sample in
-            ' LISTAR_TODOS_KILAPI_DADOS_TESTE.
-            Read.Read()
-            Dim cliente As String = Read.GetString(0)
-
-            ' The value is already copied into a string, so the connection can close before
-            ' parsing.
-            Conecccao.Close()
+                Dim Read As OleDbDataReader = Comando.ExecuteReader
+                ' Only the first matching row is read. Its FormasDePagamento column holds the whole
+                ' payment list as one text value, shaped like the sample in
+                ' LISTAR_TODOS_KILAPI_DADOS_TESTE.
+                If Not Read.Read() OrElse Read.IsDBNull(0) Then
+                    Read.Close()
+                    Return New List(Of NotaCreditoUniversalFormaPgmtoRELATORIO)
+                End If
+                cliente = Read.GetString(0)
+                Read.Close()
+            Finally
+                ' The value is already copied into a string, so the connection can close before
+                ' parsing.
+                Conecccao.Close()
+            End Try
 
             Dim listagemconvertida As New List(Of Torvalor.JalviZa.ModoPgmtoConverter)
             listagemconvertida = Torvalor.JalviZa.ModoPgmtoConverter.DE_TEXTO_PARA_LISTA(cliente)
