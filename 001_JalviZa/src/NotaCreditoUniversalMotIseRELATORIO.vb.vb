@@ -33,6 +33,7 @@ Public Class NotaCreditoUniversalMotIseRELATORIO
 
                 Conecccao.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
                 Conecccao.Open()
+                Try
 
                 Dim ParaOSelect As String = "MotivoDaIsensao, CodigoMotivo"
                 ' This returns one row per zero-rate detail line with no DISTINCT, so the same
@@ -75,7 +76,9 @@ Public Class NotaCreditoUniversalMotIseRELATORIO
                 End While
                 ' If no line has a zero rate, the list comes back empty, not with a placeholder
                 ' row.
+                Finally
                 Conecccao.Close()
+                End Try
 
             Else
                 ' One placeholder row with empty reason fields. The exclusion flags are True and
