@@ -31,7 +31,8 @@ Public Class NotaCreditoUniversalQuadroIvaRELATORIO
             Dim COMANDO_SQL As New OleDbCommand
             CONEXAO_COM_ACCESS_DB.ConnectionString = BUSCAR_STRING_DE_CONEXAO()
             CONEXAO_COM_ACCESS_DB.Open()
-            Dim LEITOR_DE_ACCESDATABASE As OleDbDataReader 'CLASSE QUE PERMITE LER A BASE DE DADOS (OBJECTO)
+            Dim LEITOR_DE_ACCESDATABASE As OleDbDataReader = Nothing 'CLASSE QUE PERMITE LER A BASE DE DADOS (OBJECTO)
+            Try
 
             ' The column order here must match the ordinal reads in the loop. MIN picks one rate
             ' per tax code, so the code takes the rate to be the same on every line of that code.
@@ -130,6 +131,10 @@ Public Class NotaCreditoUniversalQuadroIvaRELATORIO
             ' FIM -> loop atraves do Leitor de Dados
 
             Return LISTARELATORIO_NOTACREDITO
+            Finally
+                If LEITOR_DE_ACCESDATABASE IsNot Nothing Then LEITOR_DE_ACCESDATABASE.Close()
+                CONEXAO_COM_ACCESS_DB.Close()
+            End Try
 
             'FIM -> CONSULTA EM tb03DetalheContraVendaMercadorias
         Else
