@@ -165,6 +165,7 @@ Public Class NotaCreditoUniversalRELATORIO
             SqlConexao.Open()
 
             Dim objReader As OleDb.OleDbDataReader
+            Try
 
             ' The GetValue indexes below follow this column order exactly. Inserting, removing or
             ' reordering a column here shifts every index after it.
@@ -656,9 +657,10 @@ Public Class NotaCreditoUniversalRELATORIO
 
             End While
 
-            SqlConexao.Close()
-
             Return ListaDeVendasMercadorias
+            Finally
+                SqlConexao.Close()
+            End Try
 
 
         Else
