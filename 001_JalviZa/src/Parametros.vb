@@ -75,6 +75,7 @@ Public Class Parametros
         Dim contacto1 As New System.Data.OleDb.OleDbCommand()
         OleDbConnection124.ConnectionString = String_de_conexao_local80
         OleDbConnection124.Open()
+        Try
         Dim Reader12 As System.Data.OleDb.OleDbDataReader
         ' GetString ordinals 0 to 16 below follow the column order of A1 then A2. Reordering,
         ' adding or removing a column here shifts every index that follows it.
@@ -135,7 +136,9 @@ Public Class Parametros
         ' constants, since both feed the address.
         Me.EnderecoXML = Torvalor.EnderecoAGT.CRIAR_ENDERECO_XML_A_PARTIR_DOS_ATRIBUTOS(Me.NumeroDaPorta, Me.NomeDaRua, Me.City, Me.CodigoPostal, Me.Municipio, Me.Provincia, Me.Country_Name, Me.Bairro, Me.POntoDeReferencia)
 
+        Finally
         OleDbConnection124.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -164,6 +167,8 @@ Public Class Parametros
         OleDbConnection12.ConnectionString = String_de_conexao_local80
         OleDbConnection12.Open()
         Dim Reader12 As System.Data.OleDb.OleDbDataReader
+        Dim RecordsAffected25 As Integer
+        Try
         Dim K1 As String = "Designacao = ?, Contribuinte = ?,"
         Dim K2 As String = "Sede = ?, Tipo = ?, "
         Dim K3 As String = "Tamanho = ?, Gerente = ?, "
@@ -199,10 +204,10 @@ Public Class Parametros
         contacto1.Parameters.AddWithValue("@NumeroINSS", If(Numero_INSS50, ""))
         Reader12 = contacto1.ExecuteReader()
         ' The affected count is taken before the connection is closed.
-        Dim RecordsAffected25 As Integer = Reader12.RecordsAffected
-
-
+        RecordsAffected25 = Reader12.RecordsAffected
+        Finally
         OleDbConnection12.Close()
+        End Try
         If RecordsAffected25 >= 1 Then
             Return True
         Else
@@ -279,11 +284,10 @@ Public Class Parametros
             Dim A6 As String = "Aconselhamos a reiniciar a aplicação!"
 
             Dim A10 As String = A4 & vbNewLine & A5 & vbNewLine & vbNewLine & A6
-            MessageBox.Show(A10, "ANGOGESTÃO/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(A10, "ANGOGESTÃO/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Return True
         Else
-            MessageBox.Show("")
 
             Dim A1 As String = "Não foi possível activar a substituiçã do logotipo!"
             Dim A2 As String = ""
@@ -333,19 +337,19 @@ Public Class Parametros
         OleDbConnection12.ConnectionString = String_de_conexao_local80
         OleDbConnection12.Open()
         Dim Reader12 As System.Data.OleDb.OleDbDataReader
+        Dim RecordsAffected25 As Boolean = False
+        Try
         Dim K9 As String = "SELECT LogotipoExclido FROM tb00ParametrosEmpresa"
 
         contacto1.CommandText = K9
         contacto1.CommandType = CommandType.Text
         contacto1.Connection = OleDbConnection12
         Reader12 = contacto1.ExecuteReader()
-        ' If the table has no rows, or LogotipoExclido is NULL, GetBoolean throws.
-        Reader12.Read()
-
-        Dim RecordsAffected25 As Boolean = Reader12.GetBoolean(0)
-
-
+        ' If the table has no rows the flag is False. If LogotipoExclido is NULL, GetBoolean throws.
+        If Reader12.Read() Then RecordsAffected25 = Reader12.GetBoolean(0)
+        Finally
         OleDbConnection12.Close()
+        End Try
         Return RecordsAffected25
 
     End Function
