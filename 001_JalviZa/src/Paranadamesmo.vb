@@ -24,12 +24,15 @@ Module Paranadamesmo
         oleda.Connection = connection
         oleda.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
         Dim Codigo As String
-        data = oleda.ExecuteReader
-        data.Read()
-        ' With no matching row, Read returns False and this access throws. A DBNull value fails
-        ' the conversion to String.
-        Codigo = data(0)
-        connection.Close()
+        Try
+            data = oleda.ExecuteReader
+            data.Read()
+            ' With no matching row, Read returns False and this access throws. A DBNull value fails
+            ' the conversion to String.
+            Codigo = data(0)
+        Finally
+            connection.Close()
+        End Try
         Return Codigo
     End Function
 End Module
