@@ -58,6 +58,7 @@ Public Class ProdutoComLeitor
         Dim Comando50 As New OleDb.OleDbCommand
         Conexao50.ConnectionString = StPrincipal50
         Conexao50.Open()
+        Try
         Dim Leitor50 As OleDb.OleDbDataReader
         Dim CAMPOS50, CAMPOS51, _
             CAMPOS52, CAMPOS53, _
@@ -186,7 +187,9 @@ Public Class ProdutoComLeitor
 
             End If
         End If
-        Conexao50.Close()
         Return prod
+        Finally
+        Conexao50.Close()
+        End Try
     End Function
 End Class
