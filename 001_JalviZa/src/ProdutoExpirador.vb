@@ -22,6 +22,7 @@ Public Class ProdutoExpirador
         Dim Cmd_93 As New OleDb.OleDbCommand
         Con_86.ConnectionString = String_de_conexao_local80
         Con_86.Open()
+        Try
         Dim Dr_86 As OleDb.OleDbDataReader
         ' Cutoff example: TempoDeAlerta50 = 7 on the 10th gives the 17th. Every product expiring
         ' on or before that day is returned, including ones already expired.
@@ -49,9 +50,9 @@ Public Class ProdutoExpirador
             ProdutoExpirado.NomeProduto = CStr(Dr_86.Item(1))
             Dim Estoque As Integer = CInt(Dr_86.Item(2))
             Dim EssaCategoriaExpira As Boolean = CBool(Dr_86.Item(3))
-            ' Passing the value through a dd/MM/yyyy string drops any time part, so the
+            ' Taking only the date part drops any time part, so the
             ' comparisons below work day against day.
-            ProdutoExpirado.DataDeExpiracao = CDate(CDate(Dr_86.Item(4)).ToString("dd/MM/yyyy"))
+            ProdutoExpirado.DataDeExpiracao = CDate(Dr_86.Item(4)).Date
 
             'TESTAR SE A DATA JA PASSOU
             Dim diferencaEmDias As Integer = CInt(DateDiff(DateInterval.Day, Now.Date, ProdutoExpirado.DataDeExpiracao))
@@ -78,8 +79,10 @@ Public Class ProdutoExpirador
 
             ListaDeProdutos.Add(ProdutoExpirado)
         Loop
-        Con_86.Close()
         Return ListaDeProdutos
+        Finally
+        Con_86.Close()
+        End Try
     End Function
 
     Public Function QUANTOS_PRRODUTOS_PRESTES_A_EXPIRAR(TempoDeAlerta50 As Integer) As Integer
@@ -87,6 +90,7 @@ Public Class ProdutoExpirador
         Dim Cmd_93 As New OleDb.OleDbCommand
         Con_86.ConnectionString = String_de_conexao_local80
         Con_86.Open()
+        Try
         Dim Dr_86 As OleDb.OleDbDataReader
         ' Same cutoff and filter as LISTAR_PRODUTOS_COMPROMETIDOS, so for the same alert period
         ' and day the count equals the number of listed products.
@@ -102,8 +106,10 @@ Public Class ProdutoExpirador
         Dr_86 = Cmd_93.ExecuteReader
         Dr_86.Read()
         Dim QuantosProdutosPrestesAExpirar As Integer = CInt(Dr_86.Item(0))
-        Con_86.Close()
         Return QuantosProdutosPrestesAExpirar
+        Finally
+        Con_86.Close()
+        End Try
 
     End Function
     Public Function QUANTOS_PRRODUTOS_EXPIRADOS() As Integer
@@ -111,17 +117,21 @@ Public Class ProdutoExpirador
         Dim Cmd_93 As New OleDb.OleDbCommand
         Con_86.ConnectionString = String_de_conexao_local80
         Con_86.Open()
+        Try
         Dim Dr_86 As OleDb.OleDbDataReader
-        Dim WhereCond As String = " WHERE EstoqueActual > 0 AND EssaCategoriaExpira = True AND Excluido = False AND DataExpiracao <= '" & Now.Date & "'"
-        Dim StSql As String = "SELECT EstoqueActual FROM tb03Produtos"
+        Dim WhereCond As String = " WHERE EstoqueActual > 0 AND EssaCategoriaExpira = True AND Excluido = False AND CDATE(DataExpiracao) <= ?"
+        Dim StSql As String = "SELECT COUNT(DataExpiracao) FROM tb03Produtos" & WhereCond
         Cmd_93.CommandText = StSql
         Cmd_93.CommandType = CommandType.Text
         Cmd_93.Connection = Con_86
+        Cmd_93.Parameters.Add("@DataHoje", OleDb.OleDbType.Date).Value = Now.Date
         Dr_86 = Cmd_93.ExecuteReader
         Dr_86.Read()
         Dim QuantosProdutosExpirados As Integer = CInt(Dr_86.Item(0))
-        Con_86.Close()
         Return QuantosProdutosExpirados
+        Finally
+        Con_86.Close()
+        End Try
     End Function
 
 End Class
