@@ -38,6 +38,7 @@ Public Class ProdutoMicroCategoria27
         Dim comando As New OleDbCommand
         Conexão.ConnectionString = St50
         Conexão.Open()
+        Try
 
         Dim leitor As OleDbDataReader
 
@@ -49,7 +50,7 @@ Public Class ProdutoMicroCategoria27
         comando.CommandType = CommandType.Text
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
-        leitor.Read()
+        If Not leitor.Read() Then Return Nothing
 
         ' PRODUTO
         Dim InstanciaMinicategoria_27New1 As New ProdutoMicroCategoria27(St50)
@@ -73,8 +74,10 @@ Public Class ProdutoMicroCategoria27
         InstanciaMinicategoria_27New1.A_sua_categoria_Expira = InstanciaCategoria27New1.Expira
 
         InstanciaMinicategoria_27New1.Ligacoes = QUANTOS_PRODUTOS_USAM_ESTA_CATEGORIA(St50, InstanciaMinicategoria_27New1.Codigo_micro_Categoria)
-        Conexão.Close()
         Return InstanciaMinicategoria_27New1
+        Finally
+            Conexão.Close()
+        End Try
     End Function
     Public Shared Function Busca_uma_Categoria_Por_Nome1(ByVal St50 As String, NomeCategoria50 As String) As ProdutoMicroCategoria27
         Dim Instância_C27 As New CategoriaProdutos27(St50)
@@ -426,8 +429,7 @@ Public Class ProdutoMicroCategoria27
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
 
-        leitor.Read()
-        Dim Nome_de_Categoria50 As String = leitor.GetString(0)
+        Dim Nome_de_Categoria50 As String = If(leitor.Read(), leitor.GetString(0), "")
         Conexão.Close()
         Return Nome_de_Categoria50
     End Function
@@ -589,8 +591,7 @@ Public Class ProdutoMicroCategoria27
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
 
-        leitor.Read()
-        Dim Codigo_de_Categoria50 As String = leitor.GetString(0)
+        Dim Codigo_de_Categoria50 As String = If(leitor.Read(), leitor.GetString(0), "")
         Conexão.Close()
 
         Rodape50.Text = Codigo_de_Categoria50
