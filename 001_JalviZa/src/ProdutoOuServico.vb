@@ -78,8 +78,8 @@ Public Class ProdutoOuServico
             TabelaVD_PS = "tb011Servicos"
         End If
 
-        ' Defaults. A regime outside 0 to 2 only shows the message below, so these values are kept
-        ' and the update still runs.
+        ' Defaults. A regime outside 0 to 2 shows the message below and returns False without
+        ' updating any row.
         Dim CodigoDaIsencao As String = "M04"
         Dim CodigoImpostoAGT As String = "I001"
         Dim codigoCategoriaImposto As String = "NOR"
@@ -101,6 +101,7 @@ Public Class ProdutoOuServico
             ValeIVa_PS_VD = False
         Else
             MessageBox.Show("Não seleccionou um regime correcto!")
+            Return False
         End If
 
         Dim aImposto As New Imposto(String_de_conexao_local80)
@@ -126,6 +127,7 @@ Public Class ProdutoOuServico
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
         Dim Leitor As OleDbDataReader
 
         ' OLE DB binds "?" placeholders by position, not by name. The AddWithValue calls below
@@ -157,12 +159,14 @@ Public Class ProdutoOuServico
         Leitor = cmd.ExecuteReader()
         ' RecordsAffected holds the number of rows the UPDATE changed.
         Dim linhasAfectadas As Integer = Leitor.RecordsAffected
-        conn.Close()
         If linhasAfectadas > 0 Then
             Return True
         Else
             Return False
         End If
+        Finally
+            conn.Close()
+        End Try
 
     End Function
 
