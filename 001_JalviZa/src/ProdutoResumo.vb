@@ -50,7 +50,8 @@ Public Class ProdutoResumo
         Dim Queries_Campos_em_Comum As String
         Dim Queries_Texto_ordem As String
         Dim Queries_SQL As String
-        Dim RESULTADO As OleDbDataReader
+        Dim RESULTADO As OleDbDataReader = Nothing
+        Try
 
         ' The pieces are joined in the order written into one select list. The positional reads 0
         ' to 20 depend on that order, so inserting or moving a column shifts them.
@@ -143,7 +144,10 @@ Public Class ProdutoResumo
         ' TaxaRetencao is text and is converted to a number here. The result is stored back as
         ' text, so a 5% rate on 1125 gives "56.25".
         rESULTADO2.ValorRetencao = PrecoMenosDesconto * rESULTADO2.TaxaRetencao / 100
-        Conexao_de_memoria.Close()
         Return rESULTADO2
+        Finally
+            If RESULTADO IsNot Nothing Then RESULTADO.Close()
+            Conexao_de_memoria.Close()
+        End Try
     End Function
 End Class
