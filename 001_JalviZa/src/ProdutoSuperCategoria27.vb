@@ -130,6 +130,7 @@ Public Class ProdutoSuperCategoria27
     Public Function Busca_uma_Categoria(CodigoCategoria50 As String) As ProdutoSuperCategoria27
         '####################################################
         Dim OleDbConnection1 As New OleDbConnection()
+        Try
         Dim OleDbCommand1 As New OleDbCommand()
 
         OleDbConnection1.ConnectionString = String_de_conexao_local80
@@ -162,9 +163,11 @@ Public Class ProdutoSuperCategoria27
         ProdutoSuperCategoria.Foi_Excluido = OleDbDataReader1.GetBoolean(4)
 
 
-        OleDbConnection1.Close()
         '#####################################################
         Return ProdutoSuperCategoria
+        Finally
+            OleDbConnection1.Close()
+        End Try
     End Function
     Public Function Listar_Todas_Categorias() As List(Of ProdutoSuperCategoria27)
         Dim OleDbConnection1 As New OleDbConnection()
@@ -254,6 +257,7 @@ Public Class ProdutoSuperCategoria27
     Public Function BUSCAR_NOME_DE_CATEGORIA(CodigoCategoria50 As String) As String
         '####################################################
         Dim OleDbConnection1 As New OleDbConnection()
+        Try
         Dim OleDbCommand1 As New OleDbCommand()
 
         OleDbConnection1.ConnectionString = String_de_conexao_local80
@@ -282,9 +286,11 @@ Public Class ProdutoSuperCategoria27
         Dim Nome_da_categoria As String = OleDbDataReader1.GetString(0)
 
 
-        OleDbConnection1.Close()
         '#####################################################
         Return Nome_da_categoria
+        Finally
+            OleDbConnection1.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Counts rows with this exact Designacao, leaving out the row with the given code, so keeping
@@ -363,6 +369,7 @@ Public Class ProdutoSuperCategoria27
     Public Function BUSCAR_CODIGO_DE_CATEGORIA(DesignacaoCategoria50 As String) As String
         '####################################################
         Dim OleDbConnection1 As New OleDbConnection()
+        Try
         Dim OleDbCommand1 As New OleDbCommand()
 
         OleDbConnection1.ConnectionString = String_de_conexao_local80
@@ -391,9 +398,11 @@ Public Class ProdutoSuperCategoria27
 
         Dim CodigoCategoria As String = OleDbDataReader1.GetString(0)
 
-        OleDbConnection1.Close()
         '#####################################################
         Return CodigoCategoria
+        Finally
+            OleDbConnection1.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Also keyed on Designacao, so the same rule on shared names and the same throw when none
@@ -402,6 +411,7 @@ Public Class ProdutoSuperCategoria27
     Public Function ESTE_TIPO_DE_PRODUTO_EXPIRA(Designacao_dacategoria50 As String) As Boolean
         '####################################################
         Dim OleDbConnection1 As New OleDbConnection()
+        Try
         Dim OleDbCommand1 As New OleDbCommand()
 
         OleDbConnection1.ConnectionString = String_de_conexao_local80
@@ -430,9 +440,11 @@ Public Class ProdutoSuperCategoria27
 
         Dim Expiracao As Boolean = OleDbDataReader1.GetBoolean(0)
 
-        OleDbConnection1.Close()
         '#####################################################
         Return Expiracao
+        Finally
+            OleDbConnection1.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Uses the same filter and order as Listar_Todas_Categorias. Read at the same moment, the name
