@@ -24,7 +24,6 @@ Public Class ProdutodatelaDeVenda
             CriterioCategoria = ""
             MessageBox.Show("Tipo de Item Incorrecto. Deve ser: P ou S ou Produto ou Srviço ou Servico")
         End If
-        CriterioCategoria = ""
 
         Dim criterioProduto As String = ""
         ' An empty name adds no name filter, so every item that passes the other criteria is
@@ -39,6 +38,7 @@ Public Class ProdutodatelaDeVenda
         Dim CommandDB As New OleDbCommand
         StriConnection.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         StriConnection.Open()
+        Try
         Dim Leitor As OleDbDataReader
 
         Dim Ordem As String = " ORDER BY P.Designacao"
@@ -111,9 +111,10 @@ Public Class ProdutodatelaDeVenda
             LISTADEPRODUTOS.Add(D)
         End While
 
-        StriConnection.Close()
-
         Return LISTADEPRODUTOS
+        Finally
+            StriConnection.Close()
+        End Try
 
 
     End Function
