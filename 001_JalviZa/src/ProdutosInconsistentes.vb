@@ -21,7 +21,7 @@ Public Class ProdutosInconsistentes
     ''' </summary>
     Public Shared Function BUSCAR_UMA_FUNCAO_POR_CODIGO(StConexao50 As String, Codigo_Funcao_Funcionario50 As String) As ProdutosInconsistentes
         'Abrindo comunicação 
-        Dim ConexaoDoBanco As New OleDbConnection
+        Using ConexaoDoBanco As New OleDbConnection
         Dim ProgramadorSQL As New OleDb.OleDbCommand
         ConexaoDoBanco.ConnectionString = StConexao50
         ConexaoDoBanco.Open()
@@ -40,7 +40,7 @@ Public Class ProdutosInconsistentes
         ' null.
         ProgramadorSQL.Parameters.AddWithValue("@CodigoProduto", If(Codigo_Funcao_Funcionario50, ""))
         LídorDeDados = ProgramadorSQL.ExecuteReader
-        LídorDeDados.Read()
+        If Not LídorDeDados.Read() Then Return Nothing
         'Criando objecto resultante 
         Dim ProdutoInconsistente As New ProdutosInconsistentes
         ' Every column is copied as text, so callers compare tax codes and rates as strings.
@@ -54,15 +54,16 @@ Public Class ProdutosInconsistentes
         ProdutoInconsistente.NomeDoImposto = LídorDeDados("NomeDoImposto").ToString
         ProdutoInconsistente.CodigoCategoriaImpostoAGT = LídorDeDados("CodigoCategoriaImpostoAGT").ToString
         ProdutoInconsistente.CodigoTipoRetencao = LídorDeDados("CodigoTipoRetencao").ToString
-        ProdutoInconsistente.TaxaRetencaoNaFonte = LídorDeDados("TaxaRetencaoNaFonte")
+        ProdutoInconsistente.TaxaRetencaoNaFonte = LídorDeDados("TaxaRetencaoNaFonte").ToString
         ProdutoInconsistente.CodigoTipoRetencaoAGT = LídorDeDados("CodigoTipoRetencaoAGT").ToString
         ProdutoInconsistente.DescricaoRetencaoAGT = LídorDeDados("DescricaoRetencaoAGT").ToString
         ConexaoDoBanco.Close()
         Return ProdutoInconsistente
+        End Using
     End Function
     Public Shared Function LISTAR_TODAS(StConexao50 As String) As List(Of ProdutosInconsistentes)
         'Abrindo comunicação 
-        Dim ConexaoDoBanco As New OleDbConnection
+        Using ConexaoDoBanco As New OleDbConnection
         Dim ProgramadorSQL As New OleDb.OleDbCommand
         ConexaoDoBanco.ConnectionString = StConexao50
         ConexaoDoBanco.Open()
@@ -95,12 +96,13 @@ Public Class ProdutosInconsistentes
         End While
         ConexaoDoBanco.Close()
         Return ListaResultante
+        End Using
     End Function
     ''' <summary>
     ''' Writes the tax-authority tax category code into the product row.
     ''' </summary>
     Shared Function ACTUALIZAR_CODIGO_CATEGORIA_IMPOSTO_NO_PRODUTO(St50 As String, iDpRODUTO50 As String, NovoCodigoCategoriaIVA50 As String) As Boolean
-        Dim ConexaoDoBanco As New OleDbConnection
+        Using ConexaoDoBanco As New OleDbConnection
         Dim ProgramadorSQL As New OleDb.OleDbCommand
         ConexaoDoBanco.ConnectionString = St50
         ConexaoDoBanco.Open()
@@ -134,13 +136,14 @@ Public Class ProdutosInconsistentes
             'Significa que não actualizou nenhuma linha na tabela 
             Return False
         End If
+        End Using
     End Function
     ''' <summary>
     ''' Copies the category code onto every sale line of the product, so past sales follow the
     ''' product's tax category.
     ''' </summary>
     Shared Function ACTUALIZAR_CODIGO_CATEGORIA_IMPOSTO_NO_DETALHE_VENDA(St50 As String, iDpRODUTO50 As String, NovoCodigoCategoriaIVA50 As String) As Boolean
-        Dim ConexaoDoBanco As New OleDbConnection
+        Using ConexaoDoBanco As New OleDbConnection
         Dim ProgramadorSQL As New OleDb.OleDbCommand
         ConexaoDoBanco.ConnectionString = St50
         ConexaoDoBanco.Open()
@@ -172,6 +175,7 @@ Public Class ProdutosInconsistentes
             'Significa que não actualizou nenhuma linha nas VENDAS 
             Return False
         End If
+        End Using
     End Function
 
     ''' <summary>
@@ -180,7 +184,7 @@ Public Class ProdutosInconsistentes
     ''' </summary>
     Public Shared Function CORRIGIR_TODO_IMPOSTOS(StConexao50 As String) As Integer
         'Abrindo comunicação 
-        Dim ConexaoDoBanco As New OleDbConnection
+        Using ConexaoDoBanco As New OleDbConnection
         Dim ProgramadorSQL As New OleDb.OleDbCommand
         ConexaoDoBanco.ConnectionString = StConexao50
         ConexaoDoBanco.Open()
@@ -200,7 +204,9 @@ Public Class ProdutosInconsistentes
         While LídorDeDados.Read
             Total_Produtos = Total_Produtos + 1
             Dim CodigoProduto As String = LídorDeDados.GetString(0)
-            Dim CodigoImposto As String = LídorDeDados.GetString(1)
+            Dim CodigoImposto As String = LídorDeDados(1).ToString
+            ' A product with no tax code has no category to look up, so it is left as it is.
+            If CodigoImposto = "" Then Continue While
             ' The category is looked up from the product's own tax code, so a product whose tax
             ' code is wrong still receives the matching wrong category.
             Dim CodigoCategoriaIVA50 = ImpostoAGT.BUSCAR_CODIGO_CATEGORIA_IMPOSTO_POR_CODIGO_IMPOSTO_SIGE(StConexao50, CodigoImposto)
@@ -218,5 +224,6 @@ Public Class ProdutosInconsistentes
         End While
         ConexaoDoBanco.Close()
         Return TotalCorrigidos
+        End Using
     End Function
 End Class
