@@ -299,9 +299,8 @@ Public Class ReciboEmitidoDetalhe
         Dim Result5 = Ler.GetInt32(0)
 
 
-        ' True only for exactly one matching line. Zero matches, or two or more lines for the same
-        ' sale on this receipt, both give False.
-        If Result5 = 1 Then
+        ' True when at least one line for this sale is on this receipt. Zero matches give False.
+        If Result5 >= 1 Then
             Conexao.Close()
             Return True
         Else
@@ -353,10 +352,9 @@ Public Class ReciboEmitidoDetalhe
         Ler = Comando.ExecuteReader
         Row = Ler.RecordsAffected
         Conexao.Close()
-        ' All lines of the receipt are deleted, confirmed or not, but True comes back only when
-        ' exactly one row went. A receipt with three lines loses all three and still returns
-        ' False.
-        If Row = 1 Then
+        ' All lines of the receipt are deleted, confirmed or not, and True comes back when at
+        ' least one row went. A receipt with no lines returns False.
+        If Row >= 1 Then
             Return True
         Else
             Return False
