@@ -63,7 +63,7 @@ Public Class ReferenciasaOrigemDoReciboAGT
 
         If Referencias50.Count > 0 Then
             For Each RefDoc As ReferenciasaOrigemDoReciboAGT In Referencias50
-                Dim ReferenciaAoDos_1_Doc = "<SourceDocumentID><OriginationON>" + RefDoc.NumeroDocumentoOrigemAGT + "</OriginationON><InvoiceDate>" & Converter.FORMATAR_DATA_AAAA_MM_DD(RefDoc.DataDocumentoOrigemAGT) & "</InvoiceDate><Description>" + RefDoc.DescricaoDaLinha + "</Description></SourceDocumentID>"
+                Dim ReferenciaAoDos_1_Doc = "<SourceDocumentID><OriginationON>" + RefDoc.NumeroDocumentoOrigemAGT + "</OriginationON><InvoiceDate>" & Converter.FORMATAR_DATA_AAAA_MM_DD(RefDoc.DataDocumentoOrigemAGT) & "</InvoiceDate><Description>" & System.Security.SecurityElement.Escape(RefDoc.DescricaoDaLinha) & "</Description></SourceDocumentID>"
                 PacoteReferenciaDoc = PacoteReferenciaDoc & ReferenciaAoDos_1_Doc
             Next
         Else
