@@ -41,7 +41,8 @@ Public Class Serie
         Cmd.Connection = Cnn
         Cmd.Parameters.AddWithValue("?", If(CodigoSerie50, ""))
 
-        Dim rd As OleDbDataReader
+        Dim rd As OleDbDataReader = Nothing
+        Try
         rd = Cmd.ExecuteReader()
 
         rd.Read()
@@ -59,8 +60,11 @@ Public Class Serie
         Objecto.OrigemDoDocumento = rd("OrigemDoDocumento").ToString
         Objecto.CodigoTipoDocumento = rd("CodigoTipoDocumento").ToString
 
-        Cnn.Close()
         Return Objecto
+        Finally
+            If rd IsNot Nothing Then rd.Close()
+            Cnn.Close()
+        End Try
     End Function
 
     ''' <summary>
