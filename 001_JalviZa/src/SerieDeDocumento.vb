@@ -37,8 +37,8 @@ Public Class SerieDeDocumento
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
         ' Nothing is sent as an empty string, so the parameter always has a value. If no row is
-        ' both default and of this origin, Read returns False and GetString throws. Only the code
-        ' made default by PADRONIZAR_UMA_SERIE can match, so only its origin finds a row.
+        ' both default and of this origin, Read returns False and GetString throws. Each origin
+        ' keeps the default set for it by PADRONIZAR_UMA_SERIE, so an origin with none finds no row.
         Comando.Parameters.AddWithValue("?", If(Origem_P_ou_I_ou_M, ""))
         Leitura = Comando.ExecuteReader
         Leitura.Read()
@@ -54,8 +54,8 @@ Public Class SerieDeDocumento
         Ligacao.ConnectionString = String_de_conexao_local80
         Ligacao.Open()
         Dim Leitura As OleDbDataReader
-        ' Excluded rows are not filtered, so a default series marked Excluido still counts here.
-        Dim SQL_Condicao As String = " WHERE EhPadrao = True AND EstaDepreciado = False AND OrigemDoDocumento = ?"
+        ' Excluded rows are filtered too, so a default series marked Excluido does not count here.
+        Dim SQL_Condicao As String = " WHERE EhPadrao = True AND Excluido = False AND EstaDepreciado = False AND OrigemDoDocumento = ?"
         Dim SQL As String = "SELECT COUNT(CodigoSerie) FROM tb100SerieDeDocumentos" & SQL_Condicao & ""
         Comando.CommandText = SQL
         Comando.CommandType = CommandType.Text
@@ -193,7 +193,7 @@ Public Class SerieDeDocumento
 
     Public Function ADICIONAR33(Designacao50 As String, Comentario50 As String, Periodicidade50 As Integer, DataInicio50 As Date, DataFim50 As Date, Modo_de_Uso50 As String, Origem_P_ou_M_I50 As Char) As Boolean
         Dim SRDZ As New SerieDeDocumento(String_de_conexao_local80)
-        Dim Esta_serie_ainda_nao_existe_na_base_de_dados As Boolean = SRDZ.ESTA_SERIE_AINDA_NAO_EXISTE(Designacao50)
+        Dim Esta_serie_ainda_nao_existe_na_base_de_dados As Boolean = SRDZ.ESTA_SERIE_AINDA_NAO_EXISTE(If(UCase(Modo_de_Uso50) = "FORMAÇÃO", "F" & Designacao50, Designacao50))
         If Esta_serie_ainda_nao_existe_na_base_de_dados = True Then
 
             Dim Numeracao As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb100SerieDeDocumentos", "Numeracao")
@@ -201,7 +201,7 @@ Public Class SerieDeDocumento
             Dim CodigoSerie_par_o_Codigo_Serie_da_tabela As String = Designacao50
             ' UCase makes this check case-insensitive, so "Formação" and "FORMAÇÃO" both store the
             ' code with an "F" prefix. For example, Designacao50 "2024A" is stored as "F2024A",
-            ' while the existence check above ran on the unprefixed "2024A".
+            ' and the existence check above ran on that prefixed "F2024A" as well.
             If UCase(Modo_de_Uso50) = "FORMAÇÃO" Then
                 CodigoSerie_par_o_Codigo_Serie_da_tabela = "F" & Designacao50
             End If
@@ -231,7 +231,7 @@ Public Class SerieDeDocumento
             Ligacao.Close()
 
             ' A newly added series always becomes the default. PADRONIZAR_UMA_SERIE first clears
-            ' EhPadrao on every row, so the previous default of any origin loses it. The value
+            ' EhPadrao on the rows of its origin, so the previous default of that origin loses it. The value
             ' returned reflects only this step, since the insert result is not checked.
             Dim Vou_definir_esta_como_padrao As Boolean = PADRONIZAR_UMA_SERIE(CodigoSerie_par_o_Codigo_Serie_da_tabela)
             If Vou_definir_esta_como_padrao = True Then
@@ -258,15 +258,9 @@ Public Class SerieDeDocumento
         Dim Numeracao_que_sera_usada As Integer = Torvalor.Buscas.BUSCAR_NOVA_NUMERACAO(String_de_conexao_local80, "tb100SerieDeDocumentos", "Numeracao")
         ' The candidate code is the current year followed by the new Numeracao, passed through the
         ' Converter helper with length 2.
-        Dim Serie_a_atribuir As String = Now.Year & Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numeracao_que_sera_usada, 2)
-
-        Dim Esta_serie_esta_ainda_nao_existe As Boolean = SRDZ.ESTA_SERIE_AINDA_NAO_EXISTE(Serie_a_atribuir)
-        ' The origin letter is appended only when the year-and-number code is still free. When
-        ' that code is taken, the plain code is inserted as it stands. The suffixed code is not
-        ' checked again before the insert.
-        If Esta_serie_esta_ainda_nao_existe = True Then
-            Serie_a_atribuir = Now.Year & Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numeracao_que_sera_usada, 2) & Origem_P_ou_M_I50
-        End If
+        ' The origin letter is always appended, so a year-and-number code already taken is not
+        ' inserted again. The suffixed code is not checked before the insert.
+        Dim Serie_a_atribuir As String = Now.Year & Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numeracao_que_sera_usada, 2) & Origem_P_ou_M_I50
 
         Dim Ligacao As New OleDbConnection
         Dim Comando As New OleDbCommand
@@ -352,10 +346,26 @@ Public Class SerieDeDocumento
 
     End Function
 
+    Private Function DESPADRONIZAR_SERIES_DA_ORIGEM(CodigoSerie50 As String) As Boolean
+        Dim Ligacao As New OleDbConnection
+        Dim Comando As New OleDbCommand
+        Ligacao.ConnectionString = String_de_conexao_local80
+        Ligacao.Open()
+        Dim SQL_Origem As String = "SELECT OrigemDoDocumento FROM tb100SerieDeDocumentos WHERE CodigoSerie = ?"
+        Dim SQL As String = "UPDATE tb100SerieDeDocumentos SET EhPadrao = False WHERE OrigemDoDocumento IN (" & SQL_Origem & ")"
+        Comando.CommandText = SQL
+        Comando.CommandType = CommandType.Text
+        Comando.Connection = Ligacao
+        Comando.Parameters.AddWithValue("?", If(CodigoSerie50, ""))
+        Comando.ExecuteNonQuery()
+        Ligacao.Close()
+        Return True
+    End Function
+
     Public Function PADRONIZAR_UMA_SERIE(CodigoSerie50 As String) As Boolean
-        ' Clears EhPadrao on the whole table, across all origins, so afterwards only rows with
-        ' this code can be default.
-        Dim Vou_despadronizar_todas_series_antes_de_definir_esta_como_padrao As Boolean = DESPADRONIZAR_TODAS_SERIES()
+        ' Clears EhPadrao on the rows of this code's origin, so afterwards only rows with
+        ' this code can be default within that origin.
+        Dim Vou_despadronizar_todas_series_antes_de_definir_esta_como_padrao As Boolean = DESPADRONIZAR_SERIES_DA_ORIGEM(CodigoSerie50)
 
         Dim Ligacao As New OleDbConnection
         Dim Comando As New OleDbCommand
@@ -373,8 +383,8 @@ Public Class SerieDeDocumento
         Leitura = Comando.ExecuteReader
         Dim Record_affected As Integer = Leitura.RecordsAffected
         Ligacao.Close()
-        ' True only when exactly one row has this code. With no match nothing is default any more,
-        ' because every row was cleared above. With two matches both are marked but False is
+        ' True only when exactly one row has this code. With no match nothing was cleared above
+        ' and nothing is marked. With two matches both are marked but False is
         ' returned.
         If Record_affected = 1 Then
             Return True
@@ -417,9 +427,10 @@ Public Class SerieDeDocumento
         Dim Comando As New OleDbCommand
         Ligacao.ConnectionString = String_de_conexao_local80
         Ligacao.Open()
+        Try
         Dim Leitura As OleDbDataReader
         Dim CAMPO1 As String = "CodigoSerie, Comentario, Excluido, Periodicidade,"
-        Dim CAMPO2 As String = "DataInicio, DataFim, ModoDeUso, EstaDepreciado"
+        Dim CAMPO2 As String = "DataInicio, DataFim, ModoDeUso, EstaDepreciado, Numeracao"
         Dim CAMPOS As String = CAMPO1 & CAMPO2
         Dim SQL As String = "SELECT " & CAMPOS & " FROM tb100SerieDeDocumentos WHERE CodigoSerie = ?"
         Comando.CommandText = SQL
@@ -432,9 +443,9 @@ Public Class SerieDeDocumento
         ' codes, only the first row read is used.
         Leitura.Read()
         Dim Serie_a_retornar As New SerieDeDocumento(String_de_conexao_local80)
-        ' Numeracao is not selected, so every object built here carries 0 rather than the row's
+        ' Numeracao is selected last, so every object built here carries the row's
         ' key.
-        Serie_a_retornar.Numeracao = 0
+        Serie_a_retornar.Numeracao = Leitura(8)
         Serie_a_retornar.Codigo_Serie = Leitura.GetString(0)
         Serie_a_retornar.Comentarios = Leitura.GetString(1)
         Serie_a_retornar.Foi_excluido = Leitura.GetBoolean(2)
@@ -448,6 +459,9 @@ Public Class SerieDeDocumento
 
         Ligacao.Close()
         Return Serie_a_retornar
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
 
     Public Function LISTAR_TODAS_SERIES(Modo50 As String, Mostrar_Depreciados50 As Boolean) As List(Of SerieDeDocumento)
