@@ -13,7 +13,7 @@ Public Class SerieSolicitaPROCESSA
         Dim VartuorDoCodifo = rodapeCodigoTipoDocumento.Text
         Dim VartuorDoNumeroFatura = Navegacao.cyvatix.Numero80
         Dim VartuorDoCaminhoDaChave = Navegacao.cyvatix.Caminho_SolicitarSerie
-        Dim solicitarSerie = FacturacaoElectronica.SolicitarSerie.SOLICITAR_SERIE_DESTE_TIPO_DE_DOCUMENTO1(EstamosEmTeste, VartuorDoNif, 2026, VartuorDoCodifo, VartuorDoCamnhoBase, VartuorDoCamnhoLocal, VartuorDoCaminhoDaChave, VartuorDoLogin, VartuorDoSenha, VartuorDaChavePrivadaPemDoProgramador, VartuorDaChavePrivadaPemDoCliente, EstamosEmModoDiagnostico)
+        Dim solicitarSerie = FacturacaoElectronica.SolicitarSerie.SOLICITAR_SERIE_DESTE_TIPO_DE_DOCUMENTO1(EstamosEmTeste, VartuorDoNif, Date.Now.Year, VartuorDoCodifo, VartuorDoCamnhoBase, VartuorDoCamnhoLocal, VartuorDoCaminhoDaChave, VartuorDoLogin, VartuorDoSenha, VartuorDaChavePrivadaPemDoProgramador, VartuorDaChavePrivadaPemDoCliente, EstamosEmModoDiagnostico)
 
         'Agora escrever nas legendas 
 
@@ -46,9 +46,9 @@ Public Class SerieSolicitaPROCESSA
         '3. Guia Remessa (GR)
         '4. Orçamentos (OR)
         Dim CodigoDoDocumento = rodapeCodigoTipoDocumento.Text
-        ' Only PP, NE and OR get a local series here; every other code leaves the form waiting for
+        ' Only PP, NE, GR and OR get a local series here; every other code leaves the form waiting for
         ' Buscar to ask the service.
-        If CodigoDoDocumento = "PP" Or CodigoDoDocumento = "NE" Or CodigoDoDocumento = "OR" Then
+        If CodigoDoDocumento = "PP" Or CodigoDoDocumento = "NE" Or CodigoDoDocumento = "GR" Or CodigoDoDocumento = "OR" Then
             'Vamos criar a serie
             Dim serieManual = Serie.criar_serie_manual(NifDaEmpresa, CodigoDoDocumento)
             Label2.Text = CodigoDoDocumento
