@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class Seriedor
     Public Shared Function BUSCAR_INFORMACAO_SERIAL_DE_UM_TIPO_DE_DOCUMENTO(ByVal StConexao80 As String, ByVal IdTipoDoc50 As String) As Seriedor
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -49,6 +49,7 @@ Public Class Seriedor
         ' the open connection.
         Conexao.Close()
         Return Serieira
+        End Using
 
     End Function
 
@@ -57,7 +58,7 @@ Public Class Seriedor
     ''' table. It returns True only when that count is 0.
     ''' </summary>
     Public Shared Function TODAS_AS_SERIES_ESTAO_EM_DIAS(ByVal StConexao80 As String) As Boolean
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -80,6 +81,7 @@ Public Class Seriedor
         Conexao.Close()
 
         Return QntdSeries_sem_ordenacao <= 0
+        End Using
     End Function
 
     ''' <summary>
@@ -87,7 +89,7 @@ Public Class Seriedor
     ''' returns True.
     ''' </summary>
     Public Shared Function TODAS_AS_SERIES_DESTE_DOCUMENTO_ESTAO_EM_DIAS(ByVal StConexao80 As String, ByVal IdTipoDoc50 As String) As Boolean
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -110,13 +112,14 @@ Public Class Seriedor
         Conexao.Close()
 
         Return QntdSeries_sem_ordenacao <= 0
+        End Using
     End Function
 
     ''' <summary>
     ''' Returns the stored application series code as is, including "Vazio". No check is made here.
     ''' </summary>
     Public Shared Function BUSCAR_SERIE_LOCAL_DESTE_DOCUMENTO(ByVal StConexao80 As String, ByVal IdTipoDoc50 As String) As String
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -143,12 +146,13 @@ Public Class Seriedor
 
         Conexao.Close()
         Return SerieAplicacao
+        End Using
     End Function
     ''' <summary>
     ''' Returns the stored manual series code as is, including "Vazio".
     ''' </summary>
     Public Shared Function BUSCAR_SERIE_MANUAL_DESTE_DOCUMENTO(ByVal StConexao80 As String, ByVal IdTipoDoc50 As String) As String
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -173,13 +177,14 @@ Public Class Seriedor
         Dim SerieManual As String = Lido.GetString(0)
         Conexao.Close()
         Return SerieManual
+        End Using
 
     End Function
     ''' <summary>
     ''' Returns the stored integrated series code as is, including "Vazio".
     ''' </summary>
     Public Shared Function BUSCAR_SERIE_INTEGRADO_DESTE_DOCUMENTO(ByVal StConexao80 As String, ByVal IdTipoDoc50 As String) As String
-        Dim Conexao As New OleDbConnection
+        Using Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Lido As OleDbDataReader
 
@@ -205,6 +210,7 @@ Public Class Seriedor
 
         Conexao.Close()
         Return SerieIntegrado
+        End Using
 
     End Function
 
