@@ -88,6 +88,7 @@ Public Class ServicosRealizadosDeUmaPSREAL23
 
         Dim M1 As New List(Of ServicosRealizadosDeUmaPSREAL23)
         Dim Index As Integer = 0
+        Try
         Do While Leitor1.Read() = True
             ' Each item gets the same connection string and flag, so calling its own methods
             ' touches the same table this list came from.
@@ -132,7 +133,9 @@ Public Class ServicosRealizadosDeUmaPSREAL23
             M1.Add(Item)
             Index += 1
         Loop
+        Finally
         ConexaOBase.Close()
+        End Try
         Return M1
     End Function
 
@@ -146,7 +149,7 @@ Public Class ServicosRealizadosDeUmaPSREAL23
 
         Dim ContagemDeItens As Integer
         Dim Condicao As String = " WHERE CodigoVendaServico = ?"
-        Dim Comando_SQL As String = "SELECT Count(CodigoVendaServico) FROM tb011DetalheServicosRealizados" + Condicao + ""
+        Dim Comando_SQL As String = "SELECT Count(CodigoVendaServico) FROM " + NomeDaTabela23 + Condicao + ""
         Comando1.CommandText = Comando_SQL
         Comando1.CommandType = System.Data.CommandType.Text
         Comando1.Connection = ConexaOBase
@@ -484,11 +487,14 @@ Public Class ServicosRealizadosDeUmaPSREAL23
         Comando1.Parameters.AddWithValue("@CodigoItemVenda", If(CodigoDetalhe50, ""))
         Comando1.Parameters.AddWithValue("@CodigoVendaServico", If(CodigoVenda50, ""))
         Leitor1 = Comando1.ExecuteReader()
+        Try
         Leitor1.Read()
         ' The item must exist and must have XML stored. With no matching row, or a null field,
         ' GetString raises an exception instead of returning an empty value.
         Detalhe = Leitor1.GetString(0)
+        Finally
         ConexaOBase.Close() 'Fechar a conexão com a Base de dados
+        End Try
 
         Return Detalhe
 
