@@ -43,6 +43,7 @@ Public Class TipoDeDocumento
         Cmd.Parameters.AddWithValue("?", If(CodigoTipoDocumento50, ""))
 
         Dim rd As OleDbDataReader
+        Try
         rd = Cmd.ExecuteReader()
 
         rd.Read()
@@ -58,8 +59,10 @@ Public Class TipoDeDocumento
         Objecto.CodigoSerieAplicacao = rd(3)
         Objecto.CodigoSerieManual = rd(4)
 
-        Cnn.Close()
         Return Objecto
+        Finally
+            Cnn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -84,6 +87,7 @@ Public Class TipoDeDocumento
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cnn
         Dim dr As OleDbDataReader
+        Try
         dr = Cmd.ExecuteReader
 
         Dim ListaGeral As New List(Of TipoDeDocumento)
@@ -96,8 +100,10 @@ Public Class TipoDeDocumento
             ListaGeral.Add(ObjectoExtraido)
         Loop
 
-        Cnn.Close()
         Return ListaGeral
+        Finally
+            Cnn.Close()
+        End Try
     End Function
 
     ''' <summary>
