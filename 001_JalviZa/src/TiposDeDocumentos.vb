@@ -66,12 +66,14 @@ Public Class TiposDeDocumentos
         Comando_Local.Parameters.AddWithValue("?", If(CodigoTipoDocumento50, ""))
 
         Resultados_Local = Comando_Local.ExecuteReader
-        Resultados_Local.Read()
-
         Dim CodigoDaSerie As String
 
-        CodigoDaSerie = Resultados_Local.GetString(0)
-        Conexao_Local.Close()
+        Try
+            Resultados_Local.Read()
+            CodigoDaSerie = Resultados_Local.GetString(0)
+        Finally
+            Conexao_Local.Close()
+        End Try
 
         Return CodigoDaSerie
     End Function
@@ -477,11 +479,14 @@ Public Class TiposDeDocumentos
 
         Resultados_Local = Comando_Local.ExecuteReader
 
-        Resultados_Local.Read()
+        Dim Codigo_do_Produto As String
 
-        Dim Codigo_do_Produto As String = Resultados_Local.GetString(0)
-
-        Conexao_Local.Close()
+        Try
+            Resultados_Local.Read()
+            Codigo_do_Produto = Resultados_Local.GetString(0)
+        Finally
+            Conexao_Local.Close()
+        End Try
 
         Return Codigo_do_Produto
 
@@ -533,20 +538,22 @@ Public Class TiposDeDocumentos
 
         Resultados_Local = Comando_Local.ExecuteReader
 
-        Resultados_Local.Read()
-
         Dim Produto As New TiposDeDocumentos(String_de_conexao_local80)
 
-        Produto.Codigo_Tipo = Resultados_Local.GetString(0)
-        Produto.Nome = Resultados_Local.GetString(1)
-        Produto.Apelido = Resultados_Local.GetString(2)
-        Produto.Modulo = Resultados_Local.GetString(3)
-        Produto.Comentario = Resultados_Local.GetString(4)
-        Produto.Codigo_da_serie_Aplicacao = Resultados_Local.GetString(5)
-        Produto.Codigo_da_serie_Manual = Resultados_Local.GetString(6)
-        Produto.Codigo_da_serie_Integrado = Resultados_Local.GetString(7)
+        Try
+            Resultados_Local.Read()
 
-        Conexao_Local.Close()
+            Produto.Codigo_Tipo = Resultados_Local.GetString(0)
+            Produto.Nome = Resultados_Local.GetString(1)
+            Produto.Apelido = Resultados_Local.GetString(2)
+            Produto.Modulo = Resultados_Local.GetString(3)
+            Produto.Comentario = Resultados_Local.GetString(4)
+            Produto.Codigo_da_serie_Aplicacao = Resultados_Local.GetString(5)
+            Produto.Codigo_da_serie_Manual = Resultados_Local.GetString(6)
+            Produto.Codigo_da_serie_Integrado = Resultados_Local.GetString(7)
+        Finally
+            Conexao_Local.Close()
+        End Try
 
         Return Produto
 
@@ -659,11 +666,14 @@ Public Class TiposDeDocumentos
 
         Resultados_Local = Comando_Local.ExecuteReader
 
-        Resultados_Local.Read()
+        Dim Codigo_do_Servico As String
 
-        Dim Codigo_do_Servico As String = Resultados_Local.GetString(0)
-
-        Conexao_Local.Close()
+        Try
+            Resultados_Local.Read()
+            Codigo_do_Servico = Resultados_Local.GetString(0)
+        Finally
+            Conexao_Local.Close()
+        End Try
 
         Return Codigo_do_Servico
 
