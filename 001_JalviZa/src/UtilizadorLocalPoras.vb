@@ -27,6 +27,7 @@ Public Class UtilizadorLocalPoras
 
         Connect.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Connect.Open()
+        Try
 
         Dim slct = "D.CodigoTipoUtilizador, D.NomeDeUsuario, D.NomeCompleto, D.Genero, D.Estado, D.LastLoginDate, " +
                      "D.TentativasRestantes, D.NextUpDateDate, D.EmailDoUsuario, D.TelefoneDoUsuario, " +
@@ -42,26 +43,27 @@ Public Class UtilizadorLocalPoras
         DbCommand.Connection = Connect
         DRow = DbCommand.ExecuteReader()
 
-        DRow.Read()
+        If Not DRow.Read() Then Return Nothing
         Dim Capturar As New UtilizadorLocalPoras
         Capturar.CodigoCategoria = DRow(0)  '0
         Capturar.NomeDeUsuario = DRow(1)  '1
         Capturar.NomeCompleto = DRow(2)
         Capturar.Genero = DRow(3)
         Capturar.Estado = DRow(4)
-        Capturar.UltimaActualizacao = DRow(5)
+        Capturar.UltimoLogin = DRow(5)
         Capturar.NumeroDeTentativas = DRow(6)
         Capturar.ProximaActualizacao = DRow(7)
-        Capturar.Email = DRow(8)
-        Capturar.Telefone = DRow(9)
-        Capturar.NomeApelido = DRow(10)
-        Capturar.NomeTitulo = DRow(11)
+        Capturar.Email = DRow(8).ToString()
+        Capturar.Telefone = DRow(9).ToString()
+        Capturar.NomeApelido = DRow(10).ToString()
+        Capturar.NomeTitulo = DRow(11).ToString()
 
         Capturar.NomeCategoria = DRow(12)
 
-        Connect.Close()
-
         Return Capturar
+        Finally
+            Connect.Close()
+        End Try
     End Function
 
     '2=========================================
@@ -72,6 +74,7 @@ Public Class UtilizadorLocalPoras
 
         Connect.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Connect.Open()
+        Try
 
         Dim slct = "NomeDeUsuario"
         Dim sqlText = "SELECT " + slct + " FROM Tb00Utilizadores WHERE Excluido= False"
@@ -89,9 +92,10 @@ Public Class UtilizadorLocalPoras
             Capturar = New UtilizadorLocalPoras
         End While
 
-        Connect.Close()
-
         Return ListaDeUtilizadores
+        Finally
+            Connect.Close()
+        End Try
 
     End Function
 
