@@ -188,7 +188,12 @@ Public Class Venda
         Cmd.Connection = OledbConnection
         ' ExecuteReader is used for the UPDATE only to read RecordsAffected, since the reader
         ' holds no rows. Retorno is 1 only when exactly one sale has this CodigoVenda.
-        Acao = Cmd.ExecuteReader()
+        Try
+            Acao = Cmd.ExecuteReader()
+        Catch
+            OledbConnection.Close()
+            Throw
+        End Try
         Dim Retorno As Integer = Acao.RecordsAffected
         OledbConnection.Close()
 
@@ -358,7 +363,7 @@ Public Class Venda
             Sigla = "VD"
         End If
 
-        Dim Ano As String = 2026
+        Dim Ano As String = CStr(Now.Year)
         Dim NomeCliente As String = "Consumidor Final"
         Dim TelefoneDoCliente As String = "999999999"
         Dim TipoDeEmissaoDoCliente As String = "VD"
@@ -439,7 +444,7 @@ Public Class Venda
         Setemca += "'" & ValorPrazo & "', '" & ValorPrazo & "', '" & ValorPrazo & "', '" & ValorPrazo & "', '" & ValorPrazo & "',"
         Setemca += Ano & ", '" & ValorPrazo & "', '" & ValorPrazo & "', '" & ValorCalculoDesconto & "', False,"
         Setemca += "'" & ValorPrazo & "', '" & ValorPrazo & "', " & Now.Hour & ", " & Now.Minute & ", '" & EstadoInicial & "',"
-        Setemca += "False, False, '" & CodigoEncomeda & "', '" & ValorPrazo & "', '" & DataDomumeto & "', '" & MotivoDaAlteracao & "',"
+        Setemca += "False, False, '" & CodigoEncomeda & "', '" & ValorPrazo & "', '" & DataAtualizacao & "', '" & MotivoDaAlteracao & "',"
         Setemca += "?, ?, " & Now.Second & ", ?, '" & ValorPrazo & "',"
         Cmd.Parameters.AddWithValue("@UsernameDoModificador", If(Username, ""))
         Cmd.Parameters.AddWithValue("@CodigoDeBarrasDaVenda", CodigoVenda)
@@ -911,11 +916,14 @@ Public Class Venda
         Cmd.CommandText = St
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = OledbConnection
-        Acao = Cmd.ExecuteReader()
-        Acao.Read()
-        Dim Valor_Detalhe As String = If(IsDBNull(Acao("AgtDescricaoMotivoEstado")), "Sem descrição", Acao("AgtDescricaoMotivoEstado").ToString())
-
-        OledbConnection.Close()
+        Dim Valor_Detalhe As String = ""
+        Try
+            Acao = Cmd.ExecuteReader()
+            Acao.Read()
+            Valor_Detalhe = If(IsDBNull(Acao("AgtDescricaoMotivoEstado")), "Sem descrição", Acao("AgtDescricaoMotivoEstado").ToString())
+        Finally
+            OledbConnection.Close()
+        End Try
         Return Valor_Detalhe
     End Function
     ''' <summary>
@@ -942,11 +950,14 @@ Public Class Venda
             Cmd.CommandText = St
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = OledbConnection
-            Acao = Cmd.ExecuteReader()
-            Acao.Read()
-            Dim Valor_Detalhe As String = If(IsDBNull(Acao("AgtDescricaoMotivoEstadoPayload")), "Sem descrição", Acao("AgtDescricaoMotivoEstadoPayload").ToString())
-
-            OledbConnection.Close()
+            Dim Valor_Detalhe As String = ""
+            Try
+                Acao = Cmd.ExecuteReader()
+                Acao.Read()
+                Valor_Detalhe = If(IsDBNull(Acao("AgtDescricaoMotivoEstadoPayload")), "Sem descrição", Acao("AgtDescricaoMotivoEstadoPayload").ToString())
+            Finally
+                OledbConnection.Close()
+            End Try
             Return Valor_Detalhe
         Catch ex As Exception
             Return "Sem detalhes"
