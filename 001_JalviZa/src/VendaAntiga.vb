@@ -336,9 +336,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, Codigo_Venda50)
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-        Dim OrderXML As Object = Objecto_que_vai_ler_as_tuplas940(0)
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim OrderXML As Object
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            OrderXML = Objecto_que_vai_ler_as_tuplas940(0)
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return OrderXML
     End Function
@@ -624,6 +628,7 @@ Public Class VendaAntiga
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
         ' The result of Read is not checked, so an unknown code throws at the first field access.
         ' Assignments made without a conversion function also throw when the column holds DBNull.
+        Try
         Objecto_que_vai_ler_as_tuplas940.Read()
 
         'Aqui adicionamos uma nova venda com os dados capturados a cima
@@ -703,9 +708,10 @@ Public Class VendaAntiga
         ' The amount in words is built from the total with tax, not from Valor_Liquido.
         NovaVenda04.Valor_Liquido_Extenso = NumeroPorExtenso90.CONVERTER_PARA_EXTENSO_AOA(CDec(NovaVenda04.Valor_Total_Com_imposto))
 
-        Objecto_de_conexao_com_o_sql_acess330.Close()
-
         Return NovaVenda04
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_VENDA_QUE_ESTA_ABERTA() As Venda
@@ -803,9 +809,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.CommandType = CommandType.Text
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-        Dim valor_do_campo As String = Objecto_que_vai_ler_as_tuplas940.GetString(0)
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim valor_do_campo As String
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            valor_do_campo = Objecto_que_vai_ler_as_tuplas940.GetString(0)
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return valor_do_campo
     End Function
