@@ -33,7 +33,7 @@ Public Class VendaCompartilhada
             Dim Tipo_de_documento80 As String = ""
             Dim TipoDeActividade_Chave_Primaria80 As String = ""
 
-            If CodigoActividade = "VENDA" Then
+            If UCase(CodigoActividade) = "VENDA" Then
                 Tipo_de_documento80 = "tb03VendasMercadoria"
                 TipoDeActividade_Chave_Primaria80 = "CodigoVenda"
             ElseIf CodigoActividade = "ENCO" Or CodigoActividade = "ENCOMENDA" Then
@@ -62,7 +62,7 @@ Public Class VendaCompartilhada
             Dim Comando As New OleDb.OleDbCommand
             X.ConnectionString = String_de_conexao_local80
             X.Open()
-            Dim R As OleDb.OleDbDataReader
+            Dim R As OleDb.OleDbDataReader = Nothing
             ' The boolean goes into the SQL text as True or False, which Access reads as a
             ' literal. Only the state and the sale code are parameters.
             Dim Colunas80 As String = "EstadoDeRectificacaoPorNC" & " = ?" & ", NotificarVencimento" & " = " & NotificarVencimento & ""
@@ -75,9 +75,15 @@ Public Class VendaCompartilhada
             Comando.Parameters.AddWithValue("?", Codigo_Venda50)
 
             Comando.Connection = X
-            R = Comando.ExecuteReader
-            Dim Q As Integer = R.RecordsAffected
-            X.Close()
+            Dim Q As Integer
+            Try
+                R = Comando.ExecuteReader
+                Q = R.RecordsAffected
+            Finally
+                If R IsNot Nothing Then R.Dispose()
+                X.Close()
+                Comando.Dispose()
+            End Try
             ' True only when exactly one row changed. A sale code that matches no row gives zero
             ' and returns False.
             If Q = 1 Then
