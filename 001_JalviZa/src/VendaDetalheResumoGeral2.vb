@@ -56,7 +56,6 @@ Public Class VendaDetalheResumoGeral2
         ' it; adding a parameter before this one would shift it. A Nothing code is sent as ""
         ' instead of a null.
         Comando9.Parameters.AddWithValue("@CodigoVenda", If(Codigo_da_Venda50, ""))
-        Reader0 = Comando9.ExecuteReader()
         Dim qtd_de_registos = 0
         Dim ListaDeItens As New List(Of VendaDetalheResumo00)
         Dim TotalCurstoDasExistencias0 As Double = 0
@@ -71,6 +70,8 @@ Public Class VendaDetalheResumoGeral2
         Dim AcordosXML50 As Object = ""
         ' Each joined row repeats the sale header columns (date, financial discount, advance,
         ' AcordosXML) next to one item's columns.
+        Try
+        Reader0 = Comando9.ExecuteReader()
         While Reader0.Read()
             'A DECLARACAO DE VARIAVEL TEM DE SER DENTRO DO CICLO PARA 
             'A LIMPAR EM CADA ITERACAO
@@ -128,7 +129,10 @@ Public Class VendaDetalheResumoGeral2
 
             ListaDeItens.Add(X_As_Lines)
         End While
-        Conecta80.Close()
+        Finally
+            If Reader0 IsNot Nothing Then Reader0.Close()
+            Conecta80.Close()
+        End Try
         ' The properties are set here because the steps below read them through the properties,
         ' not through the local sums.
         Me.TotalSemDescontos = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(TOTAL_SEM_DESCONTOS50, 4)
@@ -189,7 +193,6 @@ Public Class VendaDetalheResumoGeral2
         Comando9.CommandType = CommandType.Text
         Comando9.Connection = Conecta80
         Comando9.Parameters.AddWithValue("@CodigoVenda", If(Codigo_da_Venda50, ""))
-        Reader0 = Comando9.ExecuteReader()
         Dim qtd_de_registos = 0
         Dim ListaDeItens As New List(Of VendaDetalheResumo00)
         Dim TotalCurstoDasExistencias0 As Double = 0
@@ -202,6 +205,8 @@ Public Class VendaDetalheResumoGeral2
         Dim ValorAdiantado50 As Double = 0
         Dim DataRegisto50 As Date = Now.Date
         Dim AcordosXML50 As Object = ""
+        Try
+        Reader0 = Comando9.ExecuteReader()
         While Reader0.Read()
             'A DECLARACAO DE VARIAVEL TEM DE SER DENTRO DO CICLO PARA 
             'A LIMPAR EM CADA ITERACAO
@@ -249,7 +254,10 @@ Public Class VendaDetalheResumoGeral2
 
             ListaDeItens.Add(X_As_Lines)
         End While
-        Conecta80.Close()
+        Finally
+            If Reader0 IsNot Nothing Then Reader0.Close()
+            Conecta80.Close()
+        End Try
         Me.TotalSemDescontos = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(TOTAL_SEM_DESCONTOS50, 4)
         Me.TotalDescontoComercial = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(TOTAL_DESCONTOS50, 4)
         Me.TotalDescontoFinanceiro = Torvalor.Converter.DEFINIR_PRECISAO_DECIMAL(DESCONTO_FINANCEIRO50, 4)
