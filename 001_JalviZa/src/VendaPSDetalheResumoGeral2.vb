@@ -41,6 +41,7 @@ Public Class VendaPSDetalheResumoGeral2
         Dim Command_01 As New OleDb.OleDbCommand
 
         ConLocal_01.ConnectionString = String_de_conexao_local80
+        Try
         ConLocal_01.Open()
 
 
@@ -209,6 +210,10 @@ Public Class VendaPSDetalheResumoGeral2
         End If
 
         Me.Lista_de_Itens = Lista_de_Itens
+        Finally
+            ConLocal_01.Close()
+            Command_01.Dispose()
+        End Try
 
     End Sub
 
@@ -234,6 +239,7 @@ Public Class VendaPSDetalheResumoGeral2
         Dim Command_01 As New OleDb.OleDbCommand
 
         ConLocal_01.ConnectionString = String_de_conexao_local80
+        Try
         ConLocal_01.Open()
 
 
@@ -382,6 +388,10 @@ Public Class VendaPSDetalheResumoGeral2
         End If
 
         Me.Lista_de_Itens = Lista_de_Itens
+        Finally
+            ConLocal_01.Close()
+            Command_01.Dispose()
+        End Try
 
     End Sub
 
