@@ -35,8 +35,9 @@ Public Class VendaParaTela2
         ' OleDb binds parameters by position, not by name, so this value fills the single "?" in
         ' FILTRO.
         CMD.Parameters.AddWithValue("?", CodigoRecibo50)
+        Try
         Rd = CMD.ExecuteReader
-        Rd.Read()
+        If Not Rd.Read() Then Return New VendaParaTela2
 
         Dim VendaParaTela2 As New VendaParaTela2
         VendaParaTela2.CodigoVenda = Rd("CodigoRecibo").ToString
@@ -49,8 +50,10 @@ Public Class VendaParaTela2
         ' than leaving them empty.
         VendaParaTela2.CodigoPreVenda = "Vazio"
         VendaParaTela2.CodigoPreVendaAGT = "Vazio"
-        Conn.Close()
         Return VendaParaTela2
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_UM_SERVICO_POR_CODIGO(ByVal CodigoDocumento50 As String, ByVal TipoDeEmissao50 As String) As VendaParaTela2
@@ -96,8 +99,9 @@ Public Class VendaParaTela2
         CMD.CommandType = CommandType.Text
         CMD.Connection = Conn
         CMD.Parameters.AddWithValue("?", CodigoVenda50)
+        Try
         Rd = CMD.ExecuteReader
-        Rd.Read()
+        If Not Rd.Read() Then Return New VendaParaTela2
 
         Dim VendaParaTela2 As New VendaParaTela2
         ' Ordinals 0 to 2 follow the field order in CAMPOS1, so reordering CAMPOS1 changes which
@@ -108,8 +112,10 @@ Public Class VendaParaTela2
         VendaParaTela2.CodigoCliente = Rd("CodigoCliente").ToString
         VendaParaTela2.CodigoPreVenda = Rd("CodigoDaPreFactura").ToString
         VendaParaTela2.CodigoPreVendaAGT = Rd("CodigoDaPreFacturaAGT").ToString
-        Conn.Close()
         Return VendaParaTela2
+        Finally
+            Conn.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Credit notes use the same query and table as BUSCAR_VENDA, keyed by CodigoVenda.
@@ -136,8 +142,9 @@ Public Class VendaParaTela2
         CMD.CommandType = CommandType.Text
         CMD.Connection = Conn
         CMD.Parameters.AddWithValue("?", CodigoVenda50)
+        Try
         Rd = CMD.ExecuteReader
-        Rd.Read()
+        If Not Rd.Read() Then Return New VendaParaTela2
 
         Dim VendaParaTela2 As New VendaParaTela2
         VendaParaTela2.CodigoVenda = Rd(0)
@@ -146,7 +153,9 @@ Public Class VendaParaTela2
         VendaParaTela2.CodigoCliente = Rd("CodigoCliente").ToString
         VendaParaTela2.CodigoPreVenda = Rd("CodigoDaPreFactura").ToString
         VendaParaTela2.CodigoPreVendaAGT = Rd("CodigoDaPreFacturaAGT").ToString
-        Conn.Close()
         Return VendaParaTela2
+        Finally
+            Conn.Close()
+        End Try
     End Function
 End Class
