@@ -124,6 +124,7 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(CodigoVenda50, ""))
         CommandoLeitor = Comando.ExecuteReader
+        Try
         CommandoLeitor.Read()
         Dim VendaPS As New VendaServicoMecanico013REAL23(String_de_conexao_local80, Me.EhProforma23)
         VendaPS.Codigo_Venda = CommandoLeitor(0)
@@ -151,8 +152,10 @@ Public Class VendaServicoMecanico013REAL23
         VendaPS.CodigoMoeda = CommandoLeitor(22)
         VendaPS.TaxaMoeda = CommandoLeitor(23)
         VendaPS.EstadoDeRectificacao = CommandoLeitor(24)
-        Conexao.Close()
         Return VendaPS
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_VENDA_QUE_ESTA_ABERTA() As VendaServicoMecanico013REAL23
@@ -186,10 +189,13 @@ Public Class VendaServicoMecanico013REAL23
         ' A Nothing code is sent as an empty string rather than DBNull.
         SqlComando.Parameters.AddWithValue("?", If(IdVenda50, ""))
         LeitorComando = SqlComando.ExecuteReader
-        LeitorComando.Read()
-        Dim Valor12 As String = LeitorComando(0)
-        Conexao.Close()
-        Return Valor12
+        Try
+            LeitorComando.Read()
+            Dim Valor12 As String = LeitorComando(0)
+            Return Valor12
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
 
@@ -239,12 +245,15 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(CodigoVenda50, ""))
         CommandoLeitor = Comando.ExecuteReader
-        CommandoLeitor.Read()
-        ' No matching row, or a NULL cell in the column, throws when the value is converted to
-        ' Double.
-        Dim Valor001 As Double = CommandoLeitor(0)
-        Conexao.Close()
-        Return Valor001
+        Try
+            CommandoLeitor.Read()
+            ' No matching row, or a NULL cell in the column, throws when the value is converted to
+            ' Double.
+            Dim Valor001 As Double = CommandoLeitor(0)
+            Return Valor001
+        Finally
+            Conexao.Close()
+        End Try
 
     End Function
     Public Function CONVERTER_PROFORMA_PARA_NORMAL(CodigoFacturaProforma50 As String, IdCxIndividual50 As String, CodigoCaixa50 As String, Data50 As Date,
@@ -444,7 +453,7 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Parameters.AddWithValue("?", If(CaeNata50, ""))
         Comando.Parameters.AddWithValue("?", If(LocalDeEntregaDosProdutos50, ""))
         Comando.Parameters.AddWithValue("?", If(UsuarioMesmo50, ""))
-        Comando.Parameters.AddWithValue("?", If(CaeNata50, ""))
+        Comando.Parameters.AddWithValue("?", If(Me.CodigoTipoProjecto, ""))
         Comando.Parameters.AddWithValue("?", If(CodigoProjecto50, ""))
         Comando.Parameters.AddWithValue("?", If(CodigoVendaProForma50, ""))
         Comando.Parameters.AddWithValue("?", If(CodigoVendaProFormaAGT50, ""))
@@ -642,11 +651,11 @@ Public Class VendaServicoMecanico013REAL23
         Dim Atributo01 As String = "VS.Numeracao, VS.CodigoVendaServico, VS.CodigoCliente, VS.NomeCliente, VS.ValorVenda,"
         Dim Atributo02 As String = " VS.DescontoFinanceiro, VS.ValorLiquidoEntregue, VS.UsuarioMesmo, VS.ValorCliente, VS.ValorCaixa,"
         Dim Atributo03 As String = " VS.ValorBanco, VS.MaoDeObra, VS.ComentarioZona1, VS.ComentarioZona2, VS.ComentarioZona3, VS.TipoDeEmissao, ValorAindaNaoLiquidado, VS.CodigoDoDocumentoNoSaft,"
-        Dim Atributo04 As String = "C.Designacao, VS.CodigoCategoriaServico, F.Designacao"
+        Dim Atributo04 As String = "VS.NomeCliente, VS.CodigoCategoriaServico, F.Designacao"
         Dim Atributos As String = Atributo01 & Atributo02 & Atributo03 & Atributo04
         ' BETWEEN includes both the start and the end date. The two dates enter the text in their
         ' string form, so CDATE must be able to read the current culture's date format.
-        Dim Query As String = "SELECT " & Atributos & " FROM " & Me.NomeDaTabela23 & " as V, tb07CategoriaServicos as F WHERE VS.CodigoCategoriaServico = F.CodigoCategoriaServico and CDATE(DataRegistoDiario) BETWEEN CDATE('" & Data_Inicio50 & "') AND CDATE('" & Data_Fim50 & "')"
+        Dim Query As String = "SELECT " & Atributos & " FROM " & Me.NomeDaTabela23 & " as VS, tb07CategoriaServicos as F WHERE VS.CodigoCategoriaServico = F.CodigoCategoriaServico and CDATE(DataRegistoDiario) BETWEEN CDATE('" & Data_Inicio50 & "') AND CDATE('" & Data_Fim50 & "')"
         Comando.CommandText = Query
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
@@ -754,11 +763,14 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(Codigo_Venda50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        ' No matching row throws, and so does a NULL NomeCliente in GetString.
-        Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
-        Conexao.Close()
-        Return ResultadoFinal
+        Try
+            ComandoLeitor.Read()
+            ' No matching row throws, and so does a NULL NomeCliente in GetString.
+            Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
+            Return ResultadoFinal
+        Finally
+            Conexao.Close()
+        End Try
 
 
     End Function
@@ -774,12 +786,15 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(CodigoProjecto50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        ' With several sales on one project this returns whichever row the reader gives first,
-        ' since there is no ORDER BY. No row throws.
-        Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
-        Conexao.Close()
-        Return ResultadoFinal
+        Try
+            ComandoLeitor.Read()
+            ' With several sales on one project this returns whichever row the reader gives first,
+            ' since there is no ORDER BY. No row throws.
+            Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
+            Return ResultadoFinal
+        Finally
+            Conexao.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -799,10 +814,13 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(Codigo_Venda50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        Dim ResultadoFinal As Double = ComandoLeitor.GetDouble(0)
-        Conexao.Close()
-        Return ResultadoFinal
+        Try
+            ComandoLeitor.Read()
+            Dim ResultadoFinal As Double = ComandoLeitor.GetDouble(0)
+            Return ResultadoFinal
+        Finally
+            Conexao.Close()
+        End Try
 
 
     End Function
@@ -818,10 +836,13 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(Codigo_Venda50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        Dim ResultadoFinal As Boolean = ComandoLeitor(0)
-        Conexao.Close()
-        Return ResultadoFinal
+        Try
+            ComandoLeitor.Read()
+            Dim ResultadoFinal As Boolean = ComandoLeitor(0)
+            Return ResultadoFinal
+        Finally
+            Conexao.Close()
+        End Try
 
 
     End Function
@@ -837,10 +858,13 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(Codigo_Venda50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        Dim ResultadoFinal As Double = ComandoLeitor.GetDouble(0)
-        Conexao.Close()
-        Return ResultadoFinal
+        Try
+            ComandoLeitor.Read()
+            Dim ResultadoFinal As Double = ComandoLeitor.GetDouble(0)
+            Return ResultadoFinal
+        Finally
+            Conexao.Close()
+        End Try
     End Function
     Public Function ESTA_VENDA_FOI_ANULADA(CodigoVendaServico50 As String) As Boolean
         Dim Conexao As New OleDbConnection
@@ -855,9 +879,13 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(CodigoVendaServico50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        Dim Valor12 As String = ComandoLeitor(0)
-        Conexao.Close()
+        Dim Valor12 As String
+        Try
+            ComandoLeitor.Read()
+            Valor12 = ComandoLeitor(0)
+        Finally
+            Conexao.Close()
+        End Try
         ' True only for 'A'. The 'N' set at creation, or any other value, gives False.
         Dim Resultado As Boolean = Valor12 = "A"
         Return Resultado
@@ -942,12 +970,15 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(IdProjecto50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        ' Same as BUSCAR_CODIGO_VENDA_POR_CODIGO_PROJECTO: first row only, and it throws when the
-        ' project has no sale.
-        Dim uu As String = ComandoLeitor(0)
-        Conexao.Close()
-        Return uu
+        Try
+            ComandoLeitor.Read()
+            ' Same as BUSCAR_CODIGO_VENDA_POR_CODIGO_PROJECTO: first row only, and it throws when the
+            ' project has no sale.
+            Dim uu As String = ComandoLeitor(0)
+            Return uu
+        Finally
+            Conexao.Close()
+        End Try
 
     End Function
     Public Function BUSCAR_CODIGO_TIOPO_DOCUMENTO_DESTE_PROJECTO(IdProjecto50 As String) As String
@@ -963,10 +994,13 @@ Public Class VendaServicoMecanico013REAL23
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(IdProjecto50, ""))
         ComandoLeitor = Comando.ExecuteReader
-        ComandoLeitor.Read()
-        Dim uu As String = ComandoLeitor(0)
-        Conexao.Close()
-        Return uu
+        Try
+            ComandoLeitor.Read()
+            Dim uu As String = ComandoLeitor(0)
+            Return uu
+        Finally
+            Conexao.Close()
+        End Try
 
     End Function
     Public Function EXISTE_UMA_VENDA_NAO_CONCLUIDA() As Boolean
