@@ -50,7 +50,7 @@ Public Class VendaServicosAntigos
         Dim Comm As New OleDb.OleDbCommand
         Conn.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Conn.Open()
-        Dim Dr As OleDb.OleDbDataReader
+        Dim Dr As OleDb.OleDbDataReader = Nothing
         Dim StrSql As String
         'Isto é geral para qualquer que seja o seleccionado
         'Os filtros que vão ser concatenados
@@ -103,6 +103,7 @@ Public Class VendaServicosAntigos
             Comm.Parameters.AddWithValue("@DataInicio", CStr(Data_Inicio50))
             Comm.Parameters.AddWithValue("@DataFim", CStr(Data_Fim50))
         End If
+        Try
         Dr = Comm.ExecuteReader()
 
         Dim Total_da_despesa As Double = 0
@@ -112,27 +113,26 @@ Public Class VendaServicosAntigos
 
             Dim VendaServicosAntigos = New VendaServicosAntigos
 
-            ' A null column returns DBNull, which cannot be assigned to a String property and
-            ' throws here.
-            VendaServicosAntigos.CodigoVendaSige = Dr(0)
-            VendaServicosAntigos.CodigoCliente = Dr(1)
-            VendaServicosAntigos.NomeCliente = Dr(2)
-            VendaServicosAntigos.ValorVenda = Dr(3)
-            VendaServicosAntigos.DataHoraVenda = Dr(4)
-            VendaServicosAntigos.UsernameDaVenda = Dr(5)
-            VendaServicosAntigos.ValorCliente = Dr(6)
-            VendaServicosAntigos.ValorCaixa = Dr(7)
-            VendaServicosAntigos.ValorBanco = Dr(8)
-            Dim av1 As Double = Dr(9)
-            Dim av2 As Double = Dr(10)
-            Dim av3 As Double = Dr(11)
-            Dim av4 As Double = Dr(12)
-            VendaServicosAntigos.EstadoDoDocumento = Dr(13)
-            VendaServicosAntigos.CodigoTipoDocumento = Dr(14)
-            VendaServicosAntigos.NifCliente = Dr(15)
-            VendaServicosAntigos.TelefoneCliente = Dr(16)
-            VendaServicosAntigos.CodigoVendaAGT = Dr(17)
-            VendaServicosAntigos.ValorResidual = Dr(18)
+            ' A null column returns DBNull, which is read here as an empty string or zero.
+            VendaServicosAntigos.CodigoVendaSige = TEXTO_OU_VAZIO(Dr(0))
+            VendaServicosAntigos.CodigoCliente = TEXTO_OU_VAZIO(Dr(1))
+            VendaServicosAntigos.NomeCliente = TEXTO_OU_VAZIO(Dr(2))
+            VendaServicosAntigos.ValorVenda = TEXTO_OU_VAZIO(Dr(3))
+            VendaServicosAntigos.DataHoraVenda = TEXTO_OU_VAZIO(Dr(4))
+            VendaServicosAntigos.UsernameDaVenda = TEXTO_OU_VAZIO(Dr(5))
+            VendaServicosAntigos.ValorCliente = TEXTO_OU_VAZIO(Dr(6))
+            VendaServicosAntigos.ValorCaixa = TEXTO_OU_VAZIO(Dr(7))
+            VendaServicosAntigos.ValorBanco = TEXTO_OU_VAZIO(Dr(8))
+            Dim av1 As Double = If(IsDBNull(Dr(9)), 0.0, CDbl(Dr(9)))
+            Dim av2 As Double = If(IsDBNull(Dr(10)), 0.0, CDbl(Dr(10)))
+            Dim av3 As Double = If(IsDBNull(Dr(11)), 0.0, CDbl(Dr(11)))
+            Dim av4 As Double = If(IsDBNull(Dr(12)), 0.0, CDbl(Dr(12)))
+            VendaServicosAntigos.EstadoDoDocumento = TEXTO_OU_VAZIO(Dr(13))
+            VendaServicosAntigos.CodigoTipoDocumento = TEXTO_OU_VAZIO(Dr(14))
+            VendaServicosAntigos.NifCliente = TEXTO_OU_VAZIO(Dr(15))
+            VendaServicosAntigos.TelefoneCliente = TEXTO_OU_VAZIO(Dr(16))
+            VendaServicosAntigos.CodigoVendaAGT = TEXTO_OU_VAZIO(Dr(17))
+            VendaServicosAntigos.ValorResidual = TEXTO_OU_VAZIO(Dr(18))
             VendaServicosAntigos.ValorLiquido = VendaServicosAntigos.ValorVenda 'Este valor é falso (não corresponde a realidade). Apenas foi criado para 
             ' This opens a second connection and runs one query per row while the reader is still
             ' open.
@@ -142,10 +142,11 @@ Public Class VendaServicosAntigos
             NumeroDeOcorrências = NumeroDeOcorrências + 1
             Lista_A_Retornar.Add(VendaServicosAntigos)
         Loop
-        Conn.Close()
-
-
-        Return Lista_A_Retornar
+            Return Lista_A_Retornar
+        Finally
+            If Dr IsNot Nothing Then Dr.Close()
+            Conn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -162,7 +163,7 @@ Public Class VendaServicosAntigos
 
         Dim StrSqlFechaVenda As String
 
-        StrSqlFechaVenda = "SELECT CodigoKilapiDado FROM tb08KilapiDado WHERE CodigoVendaOuPS = ? OR CodigoDocumentoAGT = ?"
+        StrSqlFechaVenda = "SELECT CodigoKilapiDado FROM tb08KilapiDado WHERE CodigoVendaOuPS = ? OR (CodigoDocumentoAGT = ? AND CodigoDocumentoAGT <> '')"
 
         CommFechaVenda.CommandText = StrSqlFechaVenda
         CommFechaVenda.CommandType = CommandType.Text
@@ -183,6 +184,11 @@ Public Class VendaServicosAntigos
         Else
             Return "Vazio"
         End If
+    End Function
+
+    Private Shared Function TEXTO_OU_VAZIO(ByVal Valor As Object) As String
+        If IsDBNull(Valor) OrElse Valor Is Nothing Then Return ""
+        Return CStr(Valor)
     End Function
 
 End Class
