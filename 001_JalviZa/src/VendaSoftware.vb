@@ -72,8 +72,8 @@ Public Class VendaSoftware
         End If
 
         If MostrarValidados50 = False Then
-            ' SQL "<>" also drops rows where AgtEstadoAgtNaFE is null, not just validated ones.
-            Cl1 = Cl1 & " AND AgtEstadoAgtNaFE <> 'V'"
+            ' SQL "<>" alone would drop rows where AgtEstadoAgtNaFE is null, so those are kept explicitly.
+            Cl1 = Cl1 & " AND (AgtEstadoAgtNaFE <> 'V' OR AgtEstadoAgtNaFE IS NULL)"
         End If
 
         Dim DataInicio As Date = Now.Date
@@ -86,7 +86,8 @@ Public Class VendaSoftware
         Conn22.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO()
         Conn22.Open()
 
-        Dim MeuLeitor As OleDbDataReader
+        Dim MeuLeitor As OleDbDataReader = Nothing
+        Try
         Dim SqlString As String, CamposTab1, CamposTab2, CamposTab3, CamposTab4, CamposTab5, CamposTab6, CamposTab As String
 
         CamposTab1 = "CodigoVenda,"
@@ -206,6 +207,10 @@ Public Class VendaSoftware
         'Fechamos a conexão
         Conn22.Close()
         Return ListaDeVendasSOftware
+        Finally
+            If MeuLeitor IsNot Nothing Then MeuLeitor.Close()
+            Conn22.Close()
+        End Try
     End Function
 
 End Class
