@@ -246,12 +246,12 @@ Public Class botaoBuscar
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        ' Errors are swallowed here. Since the listing clears the grid before filling it, a
+        ' Errors are shown to the user here. Since the listing clears the grid before filling it, a
         ' failure can leave the grid empty or partly filled.
         Try
             LISTAR_TODAS_VENDAS()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
