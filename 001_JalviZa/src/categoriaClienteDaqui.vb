@@ -14,6 +14,7 @@ Public Class categoriaClienteDaqui
 
         ConexaoBD.ConnectionString = String_de_Conexao50
         ConexaoBD.Open()
+        Try
         Dim lerDaTabela As OleDbDataReader
         Dim SqlTexto As String
         SqlTexto = "SELECT CodigoCategoriaCliente FROM tb01CategoriaClientes WHERE  Designacao = ?"
@@ -25,9 +26,10 @@ Public Class categoriaClienteDaqui
         lerDaTabela = Selector.ExecuteReader
         lerDaTabela.Read()
         Dim Codigo As String = lerDaTabela.Item(0)
-        ConexaoBD.Close()
-
         Return Codigo
+        Finally
+        ConexaoBD.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -41,6 +43,7 @@ Public Class categoriaClienteDaqui
 
         ConexaoBD.ConnectionString = St50
         ConexaoBD.Open()
+        Try
         Dim lerDaTabela As OleDbDataReader
         Dim SqlTexto As String
         SqlTexto = "SELECT Designacao FROM tb01CategoriaClientes WHERE Excluido = False ORDER BY Designacao"
@@ -54,7 +57,9 @@ Public Class categoriaClienteDaqui
             Categoria = lerDaTabela.GetString(0)
             lista.Add(Categoria)
         End While
-        ConexaoBD.Close()
         Return lista
+        Finally
+        ConexaoBD.Close()
+        End Try
     End Function
 End Class
