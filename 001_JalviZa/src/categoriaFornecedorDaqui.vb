@@ -13,6 +13,7 @@ Public Class categoriaFornecedorDaqui
 
         ConexaoBD.ConnectionString = String_de_Conexao50
         ConexaoBD.Open()
+        Try
         Dim lerDaTabela As OleDbDataReader
         Dim SqlTexto As String
         SqlTexto = "SELECT CodigoCategoriaFornecedor FROM tb01CategoriaFornecedores WHERE  Designacao = ?"
@@ -24,9 +25,11 @@ Public Class categoriaFornecedorDaqui
         lerDaTabela = Selector.ExecuteReader
         lerDaTabela.Read()
         Dim Codigo As String = lerDaTabela.Item(0)
-        ConexaoBD.Close()
 
         Return Codigo
+        Finally
+        ConexaoBD.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -40,6 +43,7 @@ Public Class categoriaFornecedorDaqui
 
         ConexaoBD.ConnectionString = St50
         ConexaoBD.Open()
+        Try
         Dim lerDaTabela As OleDbDataReader
         Dim SqlTexto As String
         SqlTexto = "SELECT Designacao FROM tb01CategoriaFornecedores WHERE Excluido = False ORDER BY Designacao"
@@ -53,7 +57,9 @@ Public Class categoriaFornecedorDaqui
             Categoria = lerDaTabela.GetString(0)
             lista.Add(Categoria)
         End While
-        ConexaoBD.Close()
         Return lista
+        Finally
+        ConexaoBD.Close()
+        End Try
     End Function
 End Class
