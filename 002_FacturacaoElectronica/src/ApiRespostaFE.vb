@@ -54,7 +54,7 @@ Public Class ApiRespostaFE ' - Classe que recebe a resposta da API
 
             ' Each error adds a line break before "[id] - description", so the message starts with
             ' a line break. Two errors give a break, "[E1] - x", a break, then "[E2] - y".
-            For Each e As ApiErro In FE.errorList
+            For Each e As ApiErro In If(FE.errorList, New List(Of ApiErro))
                 Dim StrErro As New ApiErro
                 StrErro = e
                 Dim error1 = "[" & StrErro.idError & "] - " & StrErro.descriptionError
