@@ -12,6 +12,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
 
         Dim str_Query As String = "SELECT Valor FROM tb00PreferenciasGerais where Nome = ?"
+        Try
         str_Query = str_Query
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
@@ -30,6 +31,9 @@ Public Class BuscaLocalDaFE
 
         LigacaoActiva.Close()
         Return Valor_encontrado
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function ACTUALIZAR_PREFERENCIA_double(String_de_conexao_local50 As String, Nome_da_Constante50 As String, Novo_Valor50 As Double) As Boolean
@@ -39,12 +43,14 @@ Public Class BuscaLocalDaFE
         Dim LeitorRegis As OleDb.OleDbDataReader
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
-        ' Concatenation formats the Double with the current culture. Under a comma decimal
-        ' separator, 1.5 is written as '1,5'.
-        Dim str_Query As String = "UPDATE tb00PreferenciasGerais SET Valor= '" & Novo_Valor50 & "' where Nome = ?"
+        ' The Double is passed as a parameter, added before the name to match the placeholder
+        ' order.
+        Dim str_Query As String = "UPDATE tb00PreferenciasGerais SET Valor= ? where Nome = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
+        comando.Parameters.AddWithValue("?", Novo_Valor50)
         comando.Parameters.AddWithValue("?", If(Nome_da_Constante50, ""))
         LeitorRegis = comando.ExecuteReader
         ' Zero means no row had this Nome and the method returns False. If several rows share the
@@ -55,6 +61,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
     Public Shared Function ACTUALIZAR_PREFERENCIA_Inteiras(String_de_conexao_local50 As String, Nome_da_Constante50 As String, Novo_Valor50 As Integer) As Boolean
         Dim retornar As Boolean = False
@@ -65,6 +74,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
         ' An Integer concatenates as plain digits; for example, 42 gives SET Valor= 42.
         Dim str_Query As String = "UPDATE tbConfVariveisInteiras SET Valor= " & Novo_Valor50 & " where Nome = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -76,6 +86,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(String_de_conexao_local50 As String, Nome_da_Preferencia50 As String) As Boolean
@@ -86,6 +99,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
 
         Dim str_Query As String = "SELECT Valor FROM tbConfVariveisBoleanas where Nome = ?"
+        Try
         str_Query = str_Query
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
@@ -99,6 +113,9 @@ Public Class BuscaLocalDaFE
 
         LigacaoActiva.Close()
         Return Valor_encontrado
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING(String_de_conexao_local50 As String, Nome_da_Preferencia50 As String) As String
@@ -109,6 +126,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
 
         Dim str_Query As String = "SELECT Valor FROM tbConfVariaveisstring where Nome = ?"
+        Try
         str_Query = str_Query
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
@@ -122,6 +140,9 @@ Public Class BuscaLocalDaFE
 
         LigacaoActiva.Close()
         Return Valor_encontrado
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(String_de_conexao_local50 As String, Nome_da_Preferencia50 As String) As Object
@@ -132,6 +153,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
 
         Dim str_Query As String = "SELECT Valor FROM tbConfVariaveisStringRich where Nome = ?"
+        Try
         str_Query = str_Query
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
@@ -145,6 +167,9 @@ Public Class BuscaLocalDaFE
 
         LigacaoActiva.Close()
         Return Valor_encontrado
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(String_de_conexao_local50 As String, Nome_da_Preferencia50 As String) As Integer
@@ -155,6 +180,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
 
         Dim str_Query As String = "SELECT Valor FROM tbConfVariveisInteiras where Nome = ?"
+        Try
         str_Query = str_Query
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
@@ -168,6 +194,9 @@ Public Class BuscaLocalDaFE
 
         LigacaoActiva.Close()
         Return Valor_encontrado
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function ACTUALIZAR_PREFERENCIA_booleana(String_de_conexao_local50 As String, Nome_da_Constante50 As String, Novo_Valor50 As Boolean) As Boolean
@@ -178,6 +207,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.Open()
         ' A Boolean concatenates as True or False, which Access SQL reads as its boolean literals.
         Dim str_Query As String = "UPDATE tbConfVariveisBoleanas SET Valor= " & Novo_Valor50 & " where Nome = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -190,6 +220,9 @@ Public Class BuscaLocalDaFE
         Else
             Return False
         End If
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
     Public Shared Function ACTUALIZAR_PREFERENCIA_STRING(String_de_conexao_local50 As String, Nome_da_Constante50 As String, Novo_Valor50 As String) As Boolean
         Dim retornar As Boolean = False
@@ -199,6 +232,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
         Dim str_Query As String = "UPDATE tbConfVariaveisstring SET Valor= ? where Nome = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -213,6 +247,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function ZERRAR_GRUPO_DE_PREFERENCIAS_STRING(String_de_conexao_local50 As String, Nome_grupo50 As String, Novo_Valor50 As String) As Boolean
@@ -225,6 +262,7 @@ Public Class BuscaLocalDaFE
         ' This sets every row of the group to the same value. It returns True when the group has
         ' at least one row.
         Dim str_Query As String = "UPDATE tbConfVariaveisstring SET Valor= ? where Grupo = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -237,6 +275,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function ACTUALIZAR_PREFERENCIA_STRING_BIG(String_de_conexao_local50 As String, Nome_da_Constante50 As String, Novo_Valor50 As Object) As Boolean
@@ -247,6 +288,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
         Dim str_Query As String = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Nome = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -261,6 +303,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 
     Public Shared Function ZERRAR_PREFERENCIAS_BIG(String_de_conexao_local50 As String, Nome_grupo50 As String, Novo_Valor50 As Object) As Boolean
@@ -271,6 +316,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
         Dim str_Query As String = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Grupo = ?"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -283,6 +329,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Only group 'Inicializacao' is affected; every flag in it becomes False.
@@ -295,6 +344,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
         Dim str_Query As String = "UPDATE tbConfVariveisBoleanas SET Valor= False where Grupo = 'Inicializacao'"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -305,6 +355,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Every flag of group 'AutoActivas' is set to True, not False.
@@ -317,6 +370,7 @@ Public Class BuscaLocalDaFE
         LigacaoActiva.ConnectionString = String_de_conexao_local50
         LigacaoActiva.Open()
         Dim str_Query As String = "UPDATE tbConfVariveisBoleanas SET Valor= True where Grupo = 'AutoActivas'"
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -327,6 +381,9 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
     Public Shared Function ZERRAR_PREFERENCIAS_DATAS(String_de_conexao_local50 As String) As Boolean
         ' Now is read once, so all rows in the group get the identical timestamp.
@@ -341,6 +398,7 @@ Public Class BuscaLocalDaFE
         ' The date enters the query as text in the current culture's format, and CDATE converts it
         ' inside Access.
         Dim str_Query As String = "UPDATE tbConfVariveisDatas SET Valor= CDATE('" & DATA_ACTUAL & "')" & onde_condt & ""
+        Try
         comando.CommandText = str_Query
         comando.CommandType = CommandType.Text
         comando.Connection = LigacaoActiva
@@ -351,5 +409,8 @@ Public Class BuscaLocalDaFE
             retornar = True
         End If
         Return retornar
+        Finally
+            LigacaoActiva.Close()
+        End Try
     End Function
 End Class
