@@ -13,24 +13,24 @@ Public Class CodigoQR
         Dim ConteudoDoQR As String = $"https://quiosqueagt.minfin.gov.ao/facturacao-eletronica/consultar-fe?emissor={NifEmissor50}&document={DocumentoNo50}"
 
         ' Gerar o QR Code
-        Dim QrGenerator As New QRCodeGenerator()
+        Using QrGenerator As New QRCodeGenerator()
         ' The logo is drawn over the centre modules, so scanning depends on error correction. Keep
         ' level M in step with the icon size given to GetGraphic.
-        Dim qrData As QRCodeData = QrGenerator.CreateQrCode(ConteudoDoQR, QRCodeGenerator.ECCLevel.M, True, False, QRCodeGenerator.EciMode.Default, -1)
+        Using qrData As QRCodeData = QrGenerator.CreateQrCode(ConteudoDoQR, QRCodeGenerator.ECCLevel.M, True, False, QRCodeGenerator.EciMode.Default, -1)
 
         ' Caminho do logo da AGT (obrigatório)
-        Dim logoBitmap As Bitmap = Image.FromFile(CaminhoLogoAGT50)
+        Using logoBitmap As Bitmap = Image.FromFile(CaminhoLogoAGT50)
 
         ' If the logo file is missing, Image.FromFile above throws before any folder or file is
         ' created.
-        Dim qrCode As New QRCode(qrData)
+        Using qrCode As New QRCode(qrData)
         ' --------- MÉTODO QUE GARANTE QR EM PRETO COM LOGO AGT AO CENTRO ------------
         ' O QR será GARANTIDO preto, com logotipo por cima no centro
 
-        Dim qrCodeImg As Bitmap = qrCode.GetGraphic(10, Color.Black, Color.White, logoBitmap, 15, 6, True)
+        Using qrCodeImg As Bitmap = qrCode.GetGraphic(10, Color.Black, Color.White, logoBitmap, 15, 6, True)
         ' The source size grows with the QR version at 10 pixels per module. Its scale to the
         ' fixed 350x350 output therefore varies with the content length.
-        Dim qrCodeLogoAGT_Grande = New Bitmap(qrCodeImg, 350, 350) 'Com a Logo da agt no meio
+        Using qrCodeLogoAGT_Grande As New Bitmap(qrCodeImg, 350, 350) 'Com a Logo da agt no meio
 
         ' Salvar o QR Code como imagem
         If Not Directory.Exists(PastaDestino50) Then Directory.CreateDirectory(PastaDestino50)
@@ -46,5 +46,11 @@ Public Class CodigoQR
 
         ' Retornar o caminho do QR Code gerado
         Return CaminhoCompletoQR
+        End Using
+        End Using
+        End Using
+        End Using
+        End Using
+        End Using
     End Function
 End Class
