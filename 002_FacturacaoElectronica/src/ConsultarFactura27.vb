@@ -39,7 +39,8 @@ Public Class ConsultarFactura27
 
         Dim TT As String
         ' The submission timestamp comes from the local clock at whole-second precision.
-        Dim FusoHorarioTT = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Now.Date, Now.Hour, Now.Minute, Now.Second)
+        Dim Agora As DateTime = Now
+        Dim FusoHorarioTT = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Agora.Date, Agora.Hour, Agora.Minute, Agora.Second)
         Dim ObjCLV As New ChaveLocal
         ' Product name, version and certificate number come from the local key data selected by
         ' the test flag.
