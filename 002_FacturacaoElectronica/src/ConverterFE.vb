@@ -73,7 +73,7 @@ Public Class ConverterFE
 
         ' When an empty list is not allowed, the whole withholdingTaxList property is dropped and
         ' "" is returned instead of an empty array.
-        If PermiteListaVazia50 = False And listaImpostos.Count = 0 Then febre = ""
+        If PermiteListaVazia50 = False AndAlso (listaImpostos Is Nothing OrElse listaImpostos.Count = 0) Then febre = ""
 
         Return febre
 
@@ -221,10 +221,10 @@ Public Class ConverterFE
             ' MONTAR AS linhas do JSON #############
             Dim header As String = "{" & vbCrLf
             Dim lineNumber As String = """lineNumber"": " & """" & contadorTOSTR & """," & vbCrLf
-            Dim productCode As String = """productCode"": " & """" & Elemento2.productCode & """," & vbCrLf
-            Dim productDescription As String = """productDescription"": " & """" & Elemento2.productDescription & """," & vbCrLf
+            Dim productCode As String = """productCode"": " & """" & EscaparJson(Elemento2.productCode) & """," & vbCrLf
+            Dim productDescription As String = """productDescription"": " & """" & EscaparJson(Elemento2.productDescription) & """," & vbCrLf
             Dim quantity As String = """quantity"": " & """" & quantidadeTOSTR & """," & vbCrLf
-            Dim unitOfMeasure As String = """unitOfMeasure"":" & """" & Elemento2.unitOfMeasure & """," & vbCrLf
+            Dim unitOfMeasure As String = """unitOfMeasure"":" & """" & EscaparJson(Elemento2.unitOfMeasure) & """," & vbCrLf
             Dim unitPrice As String = """unitPrice"":" & """" & unitPriceTOSTR & """," & vbCrLf
             Dim unitPriceBase As String = """unitPriceBase"":" & """" & unitPriceBaseTOSTR & """," & vbCrLf
             Dim corpo1 As String = header & lineNumber & productCode & productDescription & quantity & unitOfMeasure & unitPrice & unitPriceBase
@@ -289,14 +289,14 @@ Public Class ConverterFE
 
     Public Shared Function DE_VALORES_PARA_TOTAL_DO_DOCUMENTO_JSON1(TotalImposto50 As Double, TotalSemImposto50 As Double)
 
-        ' The implicit Double-to-String conversion uses the current culture. With a culture that
-        ' uses a decimal comma, 1234.5 becomes "1234,5".
-        Dim taxPayableTOSTR2 As String = TotalImposto50
-        Dim netTotalTOSTR2 As String = TotalSemImposto50
+        ' The Double-to-String conversion uses the invariant culture, so 1234.5 is always written
+        ' as "1234.5".
+        Dim taxPayableTOSTR2 As String = TotalImposto50.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim netTotalTOSTR2 As String = TotalSemImposto50.ToString(System.Globalization.CultureInfo.InvariantCulture)
         ' grossTotal is always netTotal plus taxPayable. Example: net 1000 and tax 140 give gross
         ' 1140.
         Dim soma As Double = TotalSemImposto50 + TotalImposto50
-        Dim grossTotalTOSTR2 As String = soma 'GrossTOTAL_VALOR
+        Dim grossTotalTOSTR2 As String = soma.ToString(System.Globalization.CultureInfo.InvariantCulture) 'GrossTOTAL_VALOR
         Dim jjj As Object = ""
 
         Dim cabecalho1 As String = """documentTotals"": {" & vbCrLf
@@ -323,16 +323,16 @@ Public Class ConverterFE
         Dim melanie As String = ""
 
         Dim cabecalho1 = "{" & vbCrLf
-        Dim documentNo = """documentNo"": " & """" & Doc1.documentNo & """," & vbCrLf
-        Dim documentStatus = """documentStatus"": " & """" & Doc1.documentStatus & """," & vbCrLf
-        Dim jwsDocumentSignature = """jwsDocumentSignature"": " & """" & Doc1.jwsDocumentSignature & """," & vbCrLf
+        Dim documentNo = """documentNo"": " & """" & EscaparJson(Doc1.documentNo) & """," & vbCrLf
+        Dim documentStatus = """documentStatus"": " & """" & EscaparJson(Doc1.documentStatus) & """," & vbCrLf
+        Dim jwsDocumentSignature = """jwsDocumentSignature"": " & """" & EscaparJson(Doc1.jwsDocumentSignature) & """," & vbCrLf
         Dim documentDate = """documentDate"": " & """" & documentDateTOSTR1 & """," & vbCrLf
-        Dim documentType = """documentType"":" & """" & Doc1.documentType & """," & vbCrLf
-        Dim eacCode = """eacCode"":" & """" & Doc1.eacCode & """," & vbCrLf
+        Dim documentType = """documentType"":" & """" & EscaparJson(Doc1.documentType) & """," & vbCrLf
+        Dim eacCode = """eacCode"":" & """" & EscaparJson(Doc1.eacCode) & """," & vbCrLf
         Dim systemEntryDate = """systemEntryDate"":" & """" & Doc1.systemEntryDateFormatadaJa & """," & vbCrLf
-        Dim customerTaxID = """customerTaxID"": " & """" & Doc1.customerTaxID & """," & vbCrLf
-        Dim customerCountry = """customerCountry"": " & """" & Doc1.customerCountry & """," & vbCrLf
-        Dim companyName = """companyName"": " & """" & Doc1.companyName & """," & vbCrLf
+        Dim customerTaxID = """customerTaxID"": " & """" & EscaparJson(Doc1.customerTaxID) & """," & vbCrLf
+        Dim customerCountry = """customerCountry"": " & """" & EscaparJson(Doc1.customerCountry) & """," & vbCrLf
+        Dim companyName = """companyName"": " & """" & EscaparJson(Doc1.companyName) & """," & vbCrLf
         manaura = cabecalho1 + documentNo + documentStatus + jwsDocumentSignature + documentDate + documentType + eacCode + systemEntryDate
         melanie = customerTaxID + customerCountry + companyName
         Dim candene As String = manaura + melanie
@@ -375,7 +375,7 @@ Public Class ConverterFE
         ' The order is the header fields, then lines or paymentReceipt, then documentTotals, then
         ' withholdingTaxList. Every header field already ends with a comma, so the body fragment
         ' follows it directly.
-        cristianoRonaldo = candene & TESTE66 & "," & vbCrLf & ronaldoAguiar & "," & vbCrLf & ricardoOliveira & fecho1
+        cristianoRonaldo = candene & TESTE66 & "," & vbCrLf & ronaldoAguiar & If(String.IsNullOrEmpty(CStr(ricardoOliveira)), "", "," & vbCrLf & ricardoOliveira) & fecho1
         Return cristianoRonaldo
     End Function
 
@@ -419,14 +419,14 @@ Public Class ConverterFE
         A1.VersaoDaAPI = VesaoAPI50a
         A1.CodigoUUIdDaSolicitacao = UUId50
         A1.Contribuinte = Nif50
-        A1.DataDaSolicitacaoFormatoUniversal = ""
+        A1.DataDaSolicitacaoFormatoUniversal = DataUniversal50
 
         A1.productId = ""
         A1.VersaoDoSoftware = ""
         A1.softwareValidationNumber = ""
 
         A1.AssinaturaRsaDoSoftware = ""  ' será a nossa ASSINATURA  RSA ASSIMETRIO
-        A1.QuantidadeDeDocumentos = 0
+        A1.QuantidadeDeDocumentos = If(ListaDeDOCs50 Is Nothing, 0, ListaDeDOCs50.Count)
 
 
         A1.Lista_de_Documentos = ListaDeDOCs50
