@@ -102,15 +102,15 @@ Public Module Converter
     Public Function BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME(nOME_DO_pAIS50 As String) As String
         Dim Resultado As String = "AO"
         ' The check ignores case, and either the name or the code is accepted. Any unknown country
-        ' falls back to "AO". The United States maps to the three-letter "USA".
+        ' falls back to "AO". The United States maps to the two-letter "US".
         If UCase(nOME_DO_pAIS50) = "ANGOLA" Or UCase(nOME_DO_pAIS50) = "AO" Then
             Resultado = "AO"
         ElseIf (UCase(nOME_DO_pAIS50) = "FRANÇA") Or UCase(nOME_DO_pAIS50) = "FR" Then
             Resultado = "FR"
         ElseIf (UCase(nOME_DO_pAIS50) = "BRASIL") Or UCase(nOME_DO_pAIS50) = "BR" Then
             Resultado = "BR"
-        ElseIf (UCase(nOME_DO_pAIS50) = "ESTADOS UNIDOS DA AMÉRICA") Or (UCase(nOME_DO_pAIS50) = "USA") Then
-            Resultado = "USA"
+        ElseIf (UCase(nOME_DO_pAIS50) = "ESTADOS UNIDOS DA AMÉRICA") Or (UCase(nOME_DO_pAIS50) = "USA") Or (UCase(nOME_DO_pAIS50) = "US") Then
+            Resultado = "US"
         End If
         Return (Resultado)
     End Function
@@ -346,15 +346,15 @@ Public Module Converter
     End Function
 
     ''' <summary>
-    ''' Left and Right turn the Date into text in the current culture. The slices assume the first
-    ''' 10 characters hold the date and the last 8 hold the time.
+    ''' The date part is written as DD-MM-YYYY and the time part as hh:mm:ss, whatever the current
+    ''' culture, including when the time is midnight.
     ''' </summary>
     Public Function DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(dATAcOMPLETAsaft50 As Date) As String
 
         'converte a parte da data
-        Dim DataNoFormatoCLiente As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Left(dATAcOMPLETAsaft50, 10))
+        Dim DataNoFormatoCLiente As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(dATAcOMPLETAsaft50)
         'busca a parte da hora
-        Dim hora As String = Right(dATAcOMPLETAsaft50, 8)
+        Dim hora As String = dATAcOMPLETAsaft50.ToString("HH:mm:ss", CultureInfo.InvariantCulture)
         ' junta a data e a hora
         Dim Resultado As String
         Resultado = DataNoFormatoCLiente & " " & hora
