@@ -25,7 +25,8 @@ Public Class DadosDoCliente
         Dim cmd50 As New OleDbCommand
         Con50.ConnectionString = St50
         Con50.Open()
-        Dim Dr50 As OleDbDataReader
+        Dim Dr50 As OleDbDataReader = Nothing
+        Try
 
         Dim SQL50 As String
         'Campos Da Tabela
@@ -58,7 +59,10 @@ Public Class DadosDoCliente
         Me.CodigoProvincia = If(IsDBNull(Dr50("CodigoProvincia")) = True, "Vazio", Dr50("CodigoProvincia").ToString)
         Me.CodigoMunicipio = If(IsDBNull(Dr50("CodigoMunicipio")) = True, "Vazio", Dr50("CodigoMunicipio").ToString)
 
-        Con50.Close()
+        Finally
+            If Dr50 IsNot Nothing Then Dr50.Close()
+            Con50.Close()
+        End Try
     End Sub
 
 End Class
