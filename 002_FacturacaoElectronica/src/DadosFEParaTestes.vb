@@ -53,6 +53,7 @@ Public Class DadosFEParaTestes
         Retencao.withholdingTaxAmount = AgoraLocal.ValorRetencao80
 
         Dim Lista As New List(Of RetencoesNaFonteDoDocumento)
+        Lista.Add(Retencao)
         Return Lista
     End Function
 
