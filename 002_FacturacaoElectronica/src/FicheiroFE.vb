@@ -19,10 +19,11 @@ Public Class FicheiroFE
 
         ' Date and time are passed separately because the timestamp helper takes hour, minute and
         ' second as integers.
-        Dim DataHoraDoPedido As Date = Now.Date
-        Dim Hora As Integer = Now.Hour
-        Dim Minuto As Integer = Now.Minute
-        Dim Segundo As Integer = Now.Second
+        Dim Agora As Date = Now
+        Dim DataHoraDoPedido As Date = Agora.Date
+        Dim Hora As Integer = Agora.Hour
+        Dim Minuto As Integer = Agora.Minute
+        Dim Segundo As Integer = Agora.Second
 
         Dim NossoSoftware As SoftwareInfo = SoftwareInfo.CRIAR1(EstamosEmTeste50, SOFTWARE_ASSINATURA)
 
