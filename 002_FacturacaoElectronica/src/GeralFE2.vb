@@ -114,7 +114,7 @@ Public Class GeralFE2
                     TS.taxType = CodigoCategoriaImposto
                     Lista.Add(TS)
 
-                    ListaDeImpostos = Lista
+                    ListaDeImpostos.Add(TS)
 
                     ' Line numbers start at 1 and follow the reader's order.
                     L.lineNumber = h
@@ -162,6 +162,8 @@ Public Class GeralFE2
 
                 Loop
             End With
+            Dr50.Close()
+            Con50.Close()
             Me.ListaDeImpostos = ListaDeImpostos
             Me.ListaDeRetencoes = ListaDeRetencoes
             ' For sales, callers receive products, taxes and withholdings, and never a payment
@@ -248,6 +250,8 @@ Public Class GeralFE2
 
                 Loop
             End With
+            Dr50.Close()
+            Con50.Close()
             ' For receipts only the payment list is set, so callers must check the document type
             ' before using the other three lists.
             Me.ListaDeImpostos = Nothing
