@@ -20,9 +20,9 @@ Partial Public Class TaxaDoProduto
         If HeEstatico50 = False Then TaxaCalculada = ValorUnitarioDoProdutoComDesconto50 * Percentagem50
 
         Dim TaxaNoTotal As Double = TaxaCalculada * Quantidade50
-        ' The Double becomes text with the current culture's decimal separator.
+        ' taxAmount stays a Double; the contribution text uses the invariant decimal separator.
         Imposto.taxAmount = TaxaNoTotal
-        Imposto.taxContribution_Valor_do_Imposto = TaxaNoTotal
+        Imposto.taxContribution_Valor_do_Imposto = TaxaNoTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Imposto.taxExemptionCod_Codigo_Motivo_de_Isencao = IdMotivo50
         Return Imposto
     End Function
