@@ -15,9 +15,9 @@ Partial Public Class TaxaDoProduto
         myItem.taxCode = Torvalor.Converter.BUSCAR_CODIGO_DO_TIPO_DE_IMPOSTO()
         myItem.taxPercentage = Taxa50
 
-        ' The amount is passed to a function that extracts tax already included in a value, and
-        ' the result is then rounded before it is stored.
-        Dim myPreco As Double = PrecoSemImposto50
+        ' The tax is added to the amount, which is then passed to a function that extracts tax
+        ' already included in a value, and the result is then rounded before it is stored.
+        Dim myPreco As Double = PrecoSemImposto50 * (1 + Taxa50 / 100)
 
         Dim VALOR_DO_IMPOSTO As Double = Torvalor.Converter.BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(myPreco, Taxa50)
 
