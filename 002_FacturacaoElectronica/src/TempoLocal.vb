@@ -81,10 +81,9 @@ Public Class TempoLocal
 
     Public Shared Function Calcula_idade(Data_Nascimento50 As Date) As Integer
         Dim Idade5 As New Integer
-        ' Days divided by 365, ignoring leap days, and CInt rounds instead of truncating. About
-        ' 10805 days (29 years, 7 months) gives 29.6, which returns 30. A birth date in the future
-        ' gives a negative age.
-        Idade5 = CInt(Now.Date.Subtract(Data_Nascimento50).Days / 365)
+        ' Whole years completed: the year difference, less one when this year's birthday has not
+        ' come yet. A birth date in the future gives a negative age.
+        Idade5 = Now.Date.Year - Data_Nascimento50.Year - If(Data_Nascimento50.Date.AddYears(Now.Date.Year - Data_Nascimento50.Year) > Now.Date, 1, 0)
         Return Idade5
     End Function
 
