@@ -85,7 +85,7 @@ Public Class TorvalorConverter
         ElseIf UCase(Codigo_ISO50) = UCase("França") Or UCase(Codigo_ISO50) = UCase("FR") Then
             RESULTADO_PADRAO = "França"
         ElseIf UCase(Codigo_ISO50) = UCase("Brasil") Or UCase(Codigo_ISO50) = UCase("BR") Then
-            RESULTADO_PADRAO = "BR"
+            RESULTADO_PADRAO = "Brasil"
         ElseIf UCase(Codigo_ISO50) = UCase("Portugal") Or UCase(Codigo_ISO50) = UCase("PT") Then
             RESULTADO_PADRAO = "Portugal"
         End If
