@@ -107,9 +107,10 @@ Public Class Tempo
     Public Shared Function Calcula_idade(ByVal Data_Nascimento50 As Date) As Integer
 
         Dim Agora_Data As Date = Now.Date
-        ' Days are integer-divided by a flat 365 with no leap-day adjustment, so 7300 days gives
-        ' 20 and 7299 gives 19.
-        Dim Idade As Integer = (Agora_Data.Subtract(Data_Nascimento50).Days \ 365)
+        ' Whole calendar years are counted, minus one when this year's birthday has not yet
+        ' been reached.
+        Dim Idade As Integer = Agora_Data.Year - Data_Nascimento50.Year
+        If Data_Nascimento50.Date > Agora_Data.AddYears(-Idade) Then Idade -= 1
 
         Return Idade
     End Function
@@ -188,7 +189,7 @@ Public Class Tempo
 
 
         ElseIf Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM" Then
-            Tempo_Em_Segundos_Gerado_Tot_Horas_Trabalho50 = DataRecente50.Subtract(DataAntiga50).TotalMinutes
+            Tempo_Em_Segundos_Gerado_Tot_Horas_Trabalho50 = DateDiff(DateInterval.Month, DataAntiga50, DataRecente50)
 
         Else
             Tempo_Em_Segundos_Gerado_Tot_Horas_Trabalho50 = 0
