@@ -189,9 +189,10 @@ Public Class Validar
         If IsNumeric(IdadeMax50) Then idade_maxima = IdadeMax50
 
         Dim DataActual As Date = Now.Date
-        ' Whole days are divided by 365 and converted to Integer by rounding to nearest. 6753 days
-        ' (about 18.5) gives 19, and leap days are not counted, so 6570 days already gives 18.
-        Dim idade_Actual As Integer = (DataActual.Subtract(DataNasc50)).Days / 365
+        ' Age in completed years: the year difference, less one if this year's birthday has not
+        ' been reached yet.
+        Dim idade_Actual As Integer = DataActual.Year - DataNasc50.Year
+        If DataNasc50.Date > DataActual.AddYears(-idade_Actual) Then idade_Actual -= 1
 
         ' Both bounds are inclusive. A future birth date gives a negative age.
         Dim Resulto As Boolean = idade_Actual >= idade_minima And idade_Actual <= idade_maxima
