@@ -36,10 +36,10 @@ Public Class FrmReciboAjustador
         ' Keeps the unmasked balance so TextChanged can convert it back to Double; the masked
         ' legend text would not convert.
         Me.rodapeValorActual.Text = ValorResidual
+        Me.legendaValorResidual.Text = CalculoValorResidual
         ' Must come after 458: this assignment raises TextChanged, which reads rodapeValorActual
         ' and fills rodapeValorEmPagamento for saving.
         Me.textoValorPorPagar.Text = ValorPagoDestaVez
-        Me.legendaValorResidual.Text = CalculoValorResidual
     End Sub
 
     Private Sub FrmReciboAjustador_Load(sender As Object, e As EventArgs) Handles MyBase.Load
