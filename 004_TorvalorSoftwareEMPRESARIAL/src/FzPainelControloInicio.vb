@@ -7,5 +7,6 @@ Public Class FzPainelControloInicio
         ' Copies this panel's connection label text before the modal dialog opens.
         adicionarVenda.rodapeConexao.Text = rodapeConexao.Text
         adicionarVenda.ShowDialog()
+        adicionarVenda.Dispose()
     End Sub
 End Class
