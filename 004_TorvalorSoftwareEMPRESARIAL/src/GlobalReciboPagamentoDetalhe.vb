@@ -34,6 +34,7 @@ Public Class GlobalReciboPagamentoDetalhe
         Dim DR50 As OleDbDataReader
         CC50.ConnectionString = St50
         CC50.Open()
+        Try
 
         Dim S1 As String = "CodigoReciboDetalhe, CodigoRecibo, CodigoCaeNata,"
         Dim S2 As String = "IdInvoiceDeOrigemAGT, DataDocOrigem, DescricaoDaLinha, DescontoFinanceiro,"
@@ -86,8 +87,10 @@ Public Class GlobalReciboPagamentoDetalhe
         GRD.Numero_da_prestacao = DR50(21)
         GRD.CodigoDoKilapiDado = DR50(22)
         GRD.ValorPagoDestaVez = DR50(23)
-        CC50.Close()
         Return GRD
+        Finally
+            CC50.Close()
+        End Try
     End Function
 
     Public Shared Function AJUSTAR_VALOR_EM_PAGAMENTO_DO_RECIBO(St50 As String, IdDetalheRecibo50 As String, ValorEmPagar50 As String) As Boolean
@@ -95,10 +98,10 @@ Public Class GlobalReciboPagamentoDetalhe
         Dim CMD50 As New OleDbCommand
         Dim DR50 As OleDbDataReader
         CC50.ConnectionString = St50
-        CC50.Open()
         ' ValorEmPagar50 must parse as a number, or CDbl throws before the update runs.
         Dim D50 As Double = ContabilistaVem.CALCULE_O_VALOR_CREDITO_DEBITO("RC", CDbl(ValorEmPagar50), "D")
         Dim C50 As Double = ContabilistaVem.CALCULE_O_VALOR_CREDITO_DEBITO("RC", CDbl(ValorEmPagar50), "C")
+        CC50.Open()
         Dim S1 As String = "ValorPagoDestaVez = ?,"
         Dim S2 As String = "Debito = ?, Credito = ?"
         Dim S3 As String = ""
