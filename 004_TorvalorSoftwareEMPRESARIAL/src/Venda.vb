@@ -8,9 +8,11 @@ Public Class Venda
         Dim Agora As Date = Now
         Dim Conn As New OleDb.OleDbConnection
         Dim Comm As New OleDb.OleDbCommand
-        Dim myReader As OleDb.OleDbDataReader
+        Dim myReader As OleDb.OleDbDataReader = Nothing
         Conn.ConnectionString = St50
+        Dim introde As Integer
 
+        Try
         Conn.Open()
 
         Dim Set01 As String = ""
@@ -33,8 +35,11 @@ Public Class Venda
         Comm.Parameters.AddWithValue("@Username", If(Username50, ""))
         Comm.Parameters.AddWithValue("@IdVenda", If(IdVenda50, ""))
         myReader = Comm.ExecuteReader()
-        Dim introde As Integer = myReader.RecordsAffected
-        Conn.Close()
+        introde = myReader.RecordsAffected
+        Finally
+            If myReader IsNot Nothing Then myReader.Close()
+            Conn.Close()
+        End Try
 
         ' Only exactly one changed row counts as success; an unknown CodigoVenda gives zero.
         If introde = 1 Then 'VERIFICAMOS SE A ALTERAÇÃO FOI FEITA
