@@ -11,12 +11,12 @@ Public Class FrmMoedas
 
         For Linha As Integer = 0 To Tabela.Rows.Count - 1
 
-            Dim indice_coluna = 5 'Pois o indice começa de 0
+            Dim indice_coluna = 4 'Pois o indice começa de 0
             CorFonte = Color.Black 'definiu-se a cor do texto
 
             Estado = UCase(Tabela.Rows(Linha).Cells(indice_coluna).Value)
 
-            If Estado = "ACTIVO" Then
+            If Estado = "SIM" Then
                 CorFonte = Color.Green
             Else
                 CorFonte = Color.Red
@@ -154,6 +154,7 @@ Public Class FrmMoedas
         EDITAR()
     End Sub
     Private Sub Tabela_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Tabela.CellDoubleClick
+        If Tabela.SelectedRows.Count = 0 Then Exit Sub
         EDITAR()
     End Sub
     Private Sub itemEditar_Click(sender As Object, e As EventArgs) Handles itemEditar.Click
