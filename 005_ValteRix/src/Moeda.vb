@@ -259,7 +259,10 @@ Public Class Moeda
 
         VW_Dados = comando.ExecuteReader()
 
-        VW_Dados.Read()
+        If Not VW_Dados.Read() Then
+            conexao.Close()
+            Return Nothing
+        End If
         Dim uma_moeda As New Moeda(Me.String_de_conexao_local80)
 
         uma_moeda.CodigoMoeda = VW_Dados.Item(0)
@@ -299,18 +302,21 @@ Public Class Moeda
             .Connection = conexao
         End With
 
-        VW_Dados = comando.ExecuteReader()
-
-        VW_Dados.Read()
         Dim uma_moeda As New Moeda(Me.String_de_conexao_local80)
 
-        uma_moeda.CodigoMoeda = VW_Dados.Item(0)
-        uma_moeda.NomeMoeda = VW_Dados.Item(1)
-        uma_moeda.TaxaDeCambio = VW_Dados.Item(2)
-        uma_moeda.EstaActivo = VW_Dados.Item(3)
-        uma_moeda.EhPadrao = VW_Dados.Item(4)
+        Try
+            VW_Dados = comando.ExecuteReader()
 
-        conexao.Close()
+            If Not VW_Dados.Read() Then Return Nothing
+
+            uma_moeda.CodigoMoeda = VW_Dados.Item(0)
+            uma_moeda.NomeMoeda = VW_Dados.Item(1)
+            uma_moeda.TaxaDeCambio = VW_Dados.Item(2)
+            uma_moeda.EstaActivo = VW_Dados.Item(3)
+            uma_moeda.EhPadrao = VW_Dados.Item(4)
+        Finally
+            conexao.Close()
+        End Try
 
         Return uma_moeda
 
@@ -463,7 +469,10 @@ Public Class Moeda
 
         VIEW_DATA = comando.ExecuteReader()
 
-        VIEW_DATA.Read()
+        If Not VIEW_DATA.Read() Then
+            conexao.Close()
+            Return Nothing
+        End If
         Dim NOME_DE_MOEDA As String = VIEW_DATA.GetString(0)
 
         conexao.Close()
