@@ -30,6 +30,7 @@ Public Class ClienteParaFactura
 
         Conexao3.ConnectionString = St50
         Conexao3.Open()
+        Try
 
         Dim Leitor3 As OleDbDataReader
         Dim ListaDeCampos As String = "C.CodigoCliente, C.Designacao, C.Telefone1, C.Telefone2, C.Email,"
@@ -91,8 +92,10 @@ Public Class ClienteParaFactura
         RegistoActual.Cabecalho = Criar_Cabecalho_do_Cliente(Nome, Nif, Telefone, Email, Pais, Provincia, Endereco)
         ' Every field is copied out before this point, because closing the connection also closes
         ' the reader.
-        Conexao3.Close()
         Return RegistoActual
+        Finally
+            Conexao3.Close()
+        End Try
     End Function
 
     Public Shared Function Criar_Cabecalho_do_Cliente(ByVal Nome50 As String, ByVal Nif50 As String, ByVal Telefone50 As String, ByVal Email50 As String, ByVal Pais50 As String, ByVal Provincia50 As String, ByVal Endereco50 As String) As String
