@@ -24,6 +24,7 @@ Public Class FormasDepagamento
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Try
 
         Dim dtr As OleDbDataReader
 
@@ -59,9 +60,10 @@ Public Class FormasDepagamento
         MinhaForma.Conta = dtr(5)
         MinhaForma.TaxaDesconto = dtr(6)
 
-        conn.Close()
-
-        Return MinhaForma
+            Return MinhaForma
+        Finally
+            conn.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -73,6 +75,7 @@ Public Class FormasDepagamento
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Try
 
         Dim dtr As OleDbDataReader
 
@@ -106,9 +109,10 @@ Public Class FormasDepagamento
         MinhaForma.Conta = dtr(5)
         MinhaForma.TaxaDesconto = dtr(6)
 
-        conn.Close()
-
-        Return MinhaForma
+            Return MinhaForma
+        Finally
+            conn.Close()
+        End Try
 
     End Function
 
@@ -120,6 +124,7 @@ Public Class FormasDepagamento
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Try
 
         Dim dtr As OleDbDataReader
 
@@ -152,9 +157,10 @@ Public Class FormasDepagamento
         MinhaForma.Conta = dtr(5)
         MinhaForma.TaxaDesconto = dtr(6)
 
-        conn.Close()
-
-        Return MinhaForma
+            Return MinhaForma
+        Finally
+            conn.Close()
+        End Try
 
     End Function
 
@@ -210,6 +216,7 @@ Public Class FormasDepagamento
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Try
 
         Dim dtr As OleDbDataReader
 
@@ -231,9 +238,10 @@ Public Class FormasDepagamento
         Dim CodigoForma As String = dtr(0)
 
 
-        conn.Close()
-
-        Return CodigoForma
+            Return CodigoForma
+        Finally
+            conn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -244,6 +252,7 @@ Public Class FormasDepagamento
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Try
 
         Dim dtr As OleDbDataReader
 
@@ -265,9 +274,10 @@ Public Class FormasDepagamento
         Dim CodigoForma As String = dtr(0)
 
 
-        conn.Close()
-
-        Return CodigoForma
+            Return CodigoForma
+        Finally
+            conn.Close()
+        End Try
     End Function
 
     ''' <summary>
