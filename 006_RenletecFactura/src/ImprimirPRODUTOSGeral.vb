@@ -85,6 +85,7 @@ Public Class ImprimirPRODUTOSGeral
 
         Dim Lista As New List(Of ImprimirPRODUTOSGeral)
 
+        Try
         ' A table with no products yields an empty list.
         While Dv10.Read
             Num10 += 1
@@ -133,7 +134,7 @@ Public Class ImprimirPRODUTOSGeral
                 ' amount.
                 DescontoCorrente = ObjImprimir.PrecoVendaSemDescontoSemIVA * ObjImprimir.DescontoPromocao / 100
             End If
-            ObjImprimir.PrecoVendaComDescontoSemIVA = ObjImprimir.PrecoVendaSemDescontoSemIVA + DescontoCorrente
+            ObjImprimir.PrecoVendaComDescontoSemIVA = ObjImprimir.PrecoVendaSemDescontoSemIVA - DescontoCorrente
 
             ' The tax rate is a percentage of the price without tax, e.g. a rate of 14 on 1000
             ' gives 140.
@@ -175,7 +176,10 @@ Public Class ImprimirPRODUTOSGeral
             Lista.Add(ObjImprimir)
         End While
 
-        Cn10.Close()
+        Finally
+            Dv10.Close()
+            Cn10.Close()
+        End Try
 
         Return Lista
 
