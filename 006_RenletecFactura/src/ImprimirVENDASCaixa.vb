@@ -125,6 +125,7 @@ Public Class ImprimirVENDASCaixa
         instrucao50.CommandType = CommandType.Text
         instrucao50.Connection = Conexao50
 
+        Try
         readerPrincipal50 = instrucao50.ExecuteReader()
 
         Dim Lista As New List(Of ImprimirVENDASCaixa)
@@ -170,6 +171,8 @@ Public Class ImprimirVENDASCaixa
 
             ' For example, 1000 without tax plus 140 of IVA gives 1140 with tax.
             Ficha.ValoreVendaComImposto = Ficha.ValoreVendaSemImposto + Ficha.ValorIVA
+            ' The sale's net value as 001 DetalheVendaResumo27 sums it: gross less commercial discount, plus IVA.
+            Ficha.ValorLiquidoDaVenda = Ficha.ValoreVendaComImposto - Ficha.DescontoComercial
 
             Ficha.ValoreVendaSemImpostoTexto = COLOCAR_NO_FORMATO_CLIENTE(Ficha.ValoreVendaSemImposto, False, "AOA", 4)
             Ficha.ValoreVendaComImpostoTexto = COLOCAR_NO_FORMATO_CLIENTE(Ficha.ValoreVendaComImposto, False, "AOA", 4)
@@ -200,9 +203,11 @@ Public Class ImprimirVENDASCaixa
             Lista.Add(Ficha)
         End While
 
-        Conexao50.Close()
-
         Return Lista
+        Finally
+            If readerPrincipal50 IsNot Nothing Then readerPrincipal50.Close()
+            Conexao50.Close()
+        End Try
     End Function
 
 End Class
