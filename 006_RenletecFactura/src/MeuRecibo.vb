@@ -75,6 +75,7 @@ Public Class MeuRecibo
             .Connection = conn
             .Parameters.AddWithValue("@CodigoRecibo", CodigoRecibo50)
 
+            Try
             Ds = .ExecuteReader()
             ' Only the first row is read. A receipt row must exist for CodigoRecibo50, or the
             ' reads below fail.
@@ -109,7 +110,9 @@ Public Class MeuRecibo
 
             ' Every column is copied into properties before this close, because closing the
             ' connection also closes the reader.
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
         End With
 
         ' For example, a receipt value of 10000 with a discount of 500 gives a net total of 9500.
@@ -177,6 +180,7 @@ Public Class MeuRecibo
             .Connection = conn
             .Parameters.AddWithValue("@CodigoRecibo", CodigoRecibo50)
 
+            Try
             Ds = .ExecuteReader()
 
             Dim Lista_de_Itens As New List(Of DetalheReciboParaRelatorio)
@@ -222,9 +226,10 @@ Public Class MeuRecibo
 
             ' The list is complete before the connection is closed, because closing it also closes
             ' the reader.
-            conn.Close()
-
             Return Lista_de_Itens
+            Finally
+                conn.Close()
+            End Try
         End With
     End Function
 
