@@ -142,6 +142,7 @@ Public Class MinhaVenda
 
         cnn.ConnectionString = St50
         cnn.Open()
+        Try
 
         Dim listaAtributos1 As String = "CodigoVenda, CodigoCliente, NomeCliente, PrazoEmDias,"
         Dim listaAtributos2 As String = "Username, ValorLiquidoEntregue, TaxaJuros, NumeroDePrestacoes,"
@@ -352,6 +353,10 @@ Public Class MinhaVenda
         'Agora vai buscar os items 
         Me.Lista_de_Itens = LISTAR_ITENS_DA_VENDA(St50, Codigo_da_Venda50)
 
+        Finally
+            cnn.Close()
+        End Try
+
     End Sub
 
     ''' <summary>
@@ -366,6 +371,7 @@ Public Class MinhaVenda
 
         cnn.ConnectionString = St50
         cnn.Open()
+        Try
 
         Dim ListaAtributos1 As String = "CodigoItemVenda, CodigoVenda, CodigoProduto, PrecoUnitario,"
         Dim ListaAtributos2 As String = "Quantidade, ImpostoDeConsumo, TaxaDoImpostoDeConsumo, DesignacaoDoProduto,"
@@ -435,6 +441,9 @@ Public Class MinhaVenda
         cnn.Close()
 
         Return Lista_de_Itens_Para_Relatorio
+        Finally
+            cnn.Close()
+        End Try
 
     End Function
 
@@ -451,6 +460,7 @@ Public Class MinhaVenda
 
         cnn.ConnectionString = St50
         cnn.Open()
+        Try
         Dim Where As String = " WHERE CodigoVenda = ?"
         Dim sql As String = "SELECT " & NomeAtributo50 & " FROM tb03VendasMercadoria" & Where & ""
         cmd.CommandText = sql
@@ -467,6 +477,9 @@ Public Class MinhaVenda
         cnn.Close()
 
         Return ValorString
+        Finally
+            cnn.Close()
+        End Try
 
 
     End Function
@@ -484,6 +497,7 @@ Public Class MinhaVenda
 
         cnn.ConnectionString = St50
         cnn.Open()
+        Try
 
         Dim AtributoMudar1 As String = "Observaca1 = ?, "
         Dim AtributoMudar2 As String = "Observaca2 = ?"
@@ -514,6 +528,9 @@ Public Class MinhaVenda
             Return False
 
         End If
+        Finally
+            cnn.Close()
+        End Try
 
     End Function
 
