@@ -92,6 +92,7 @@ Teste:
         Dim CmdDaFct As OleDbCommand = New OleDbCommand()
         CnDaFct.ConnectionString = St50
         CnDaFct.Open()
+        Try
         Dim Rst3 As OleDbDataReader
 
         Dim Tabela = "tb03VendasMercadoria as C"
@@ -189,9 +190,10 @@ Teste:
             Lista.Add(nnn50)
         Loop
 
-        CnDaFct.Close()
-
         Return Lista
+        Finally
+            CnDaFct.Close()
+        End Try
     End Function
 
 End Class
