@@ -80,12 +80,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
+        Dim um_inteiro_a_devolver As Integer
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        sqlReader.Read()
-        Dim um_inteiro_a_devolver As Integer = sqlReader.GetInt32(0)
-
-        Conexao.Close()
+            sqlReader.Read()
+            um_inteiro_a_devolver = sqlReader.GetInt32(0)
+        Finally
+            Conexao.Close()
+        End Try
         Return um_inteiro_a_devolver
     End Function
 
@@ -116,18 +119,20 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
         Dim temp As String
 
-        ' Clearing first keeps repeated calls from listing the same values twice.
-        Combo50.Items.Clear()
-        While sqlReader.Read
-            temp = sqlReader.GetString(0)
-            Combo50.Items.Add(temp)
-        End While
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        Conexao.Close()
+            ' Clearing first keeps repeated calls from listing the same values twice.
+            Combo50.Items.Clear()
+            While sqlReader.Read
+                temp = sqlReader.GetString(0)
+                Combo50.Items.Add(temp)
+            End While
+        Finally
+            Conexao.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -203,13 +208,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
-        sqlReader.Read()
         Dim devolver As Integer
-        devolver = sqlReader.GetInt32(0)
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetInt32(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
@@ -243,13 +250,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
+        Dim devolver As String = Nothing
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        sqlReader.Read()
-        Dim devolver As String
-        devolver = sqlReader.GetString(0)
-
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetString(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
@@ -282,13 +291,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
+        Dim devolver As String = Nothing
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        sqlReader.Read()
-        Dim devolver As String
-        devolver = sqlReader.GetInt32(0)
-
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetInt32(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
@@ -317,13 +328,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
+        Dim devolver As String = Nothing
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        sqlReader.Read()
-        Dim devolver As String
-        devolver = sqlReader.GetString(0)
-
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetString(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
@@ -355,13 +368,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
-        sqlReader.Read()
         Dim devolver As Double
-        devolver = sqlReader.GetDouble(0)
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetDouble(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
@@ -394,12 +409,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
-        sqlReader.Read()
         Dim devolver As Double
-        devolver = sqlReader.GetDouble(0)
-        Conexao.Close()
+        Try
+            sqlReader = cmd.ExecuteReader
+
+            sqlReader.Read()
+            devolver = sqlReader.GetDouble(0)
+        Finally
+            Conexao.Close()
+        End Try
         Return devolver
     End Function
     ''' <summary>
@@ -430,12 +448,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
-        sqlReader.Read()
         Dim devolver As Boolean
-        devolver = sqlReader.GetBoolean(0)
-        Conexao.Close()
+        Try
+            sqlReader = cmd.ExecuteReader
+
+            sqlReader.Read()
+            devolver = sqlReader.GetBoolean(0)
+        Finally
+            Conexao.Close()
+        End Try
         Return devolver
     End Function
 
@@ -466,13 +487,15 @@ Public Class Buscas
         cmd.Connection = Conexao
 
         Dim sqlReader As OleDb.OleDbDataReader
-        sqlReader = cmd.ExecuteReader
-
-        sqlReader.Read()
         Dim devolver As Boolean
-        devolver = sqlReader.GetBoolean(0)
+        Try
+            sqlReader = cmd.ExecuteReader
 
-        Conexao.Close()
+            sqlReader.Read()
+            devolver = sqlReader.GetBoolean(0)
+        Finally
+            Conexao.Close()
+        End Try
 
         Return devolver
     End Function
