@@ -49,7 +49,7 @@ Public Class ContabilistaVem
         '-------------------------------------------------------------------------------------------------------
         '-------------------------------------------------------------------------------------------------------
 
-        If UCase(Unidade_D_C50) = "D" Or UCase(Unidade_D_C50) = "DÉDITO" Or UCase(Unidade_D_C50) = "DEDITO" Then
+        If UCase(Unidade_D_C50) = "D" Or UCase(Unidade_D_C50) = "DÉBITO" Or UCase(Unidade_D_C50) = "DEBITO" Or UCase(Unidade_D_C50) = "DÉDITO" Or UCase(Unidade_D_C50) = "DEDITO" Then
             ' Only the spellings listed in the condition select the debit side; every other unit
             ' falls through to the message box and returns 0.
             Valor_a_Retornar = Debito_a_Calcular
