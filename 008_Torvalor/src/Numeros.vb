@@ -254,6 +254,9 @@ Public Class Numeros
 
     End Function
 
+    ' GERADOR UNICO PARTILHADO POR TODAS AS CHAMADAS
+    Private Shared ReadOnly Gerador As New Random
+
     ''' <summary>
     ''' Maximo50 is exclusive, so (1, 10) yields 1 to 9. Equal bounds return Minimo50, and Minimo50
     ''' above Maximo50 throws ArgumentOutOfRangeException.
@@ -261,8 +264,10 @@ Public Class Numeros
     Public Shared Function GERAR_NUMERO_ALEATORIO(ByVal Minimo50 As Integer, ByVal Maximo50 As Integer) As Integer
 
         ' DECLARA E INICIALIZA AS VARIAVEIS
-        Dim Gerador As New Random
-        Dim Numero_Aleatorio As Integer = Gerador.Next(Minimo50, Maximo50)
+        Dim Numero_Aleatorio As Integer
+        SyncLock Gerador
+            Numero_Aleatorio = Gerador.Next(Minimo50, Maximo50)
+        End SyncLock
 
         'GERAR UM NUMERO ALEATORIO
 
