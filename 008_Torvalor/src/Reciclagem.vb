@@ -17,8 +17,8 @@ Public Class Reciclagem
         If UCase(Tabela50) <> UCase("tb08Gastos") Then
 
             ' DECLARA E INICIALIZA AS VARIAVEIS
-            Dim Ligacao As New OleDbConnection()
-            Dim Comando As New OleDbCommand()
+            Using Ligacao As New OleDbConnection()
+            Using Comando As New OleDbCommand()
 
             'CRIA LIGAÇÃO A BASE DE DADOS
             Ligacao.ConnectionString = String_de_Conexao80
@@ -37,7 +37,7 @@ Public Class Reciclagem
             Comando.Parameters.AddWithValue("?", If(Valor_Campo_Chave50, ""))
 
             'EXECUTA O COMANDO
-            Dim leitor As OleDbDataReader = Comando.ExecuteReader
+            Using leitor As OleDbDataReader = Comando.ExecuteReader
             ' True only when exactly one row changed. No match gives False, and a duplicated key
             ' restores every matching row yet also returns False.
             Dim Resultado As Integer = leitor.RecordsAffected
@@ -57,6 +57,10 @@ Public Class Reciclagem
                 Return False
 
             End If
+
+            End Using
+            End Using
+            End Using
 
         Else
             Dim Mensagem As String = "O registos de tesouraria não podem ser reciclados!" & vbCrLf & _
@@ -78,8 +82,8 @@ Public Class Reciclagem
 
 
         ' DECLARA E INICIALIZA AS VARIAVEIS
-        Dim Ligacao As New OleDbConnection()
-        Dim Comando As New OleDbCommand
+        Using Ligacao As New OleDbConnection()
+        Using Comando As New OleDbCommand
         Dim Campos_SQL As String
 
         'CRIA LIGAÇÃO A BASE DE DADOS
@@ -97,7 +101,7 @@ Public Class Reciclagem
         Comando.Connection = Ligacao
 
         'ABRE A LIGAçÃO
-        Dim leitor As OleDbDataReader = Comando.ExecuteReader
+        Using leitor As OleDbDataReader = Comando.ExecuteReader
 
         'CRIAR A LISTA COM OS OBJECTOS
         Dim Lista_de_Objectos As New List(Of Reciclagem)
@@ -124,6 +128,9 @@ Public Class Reciclagem
 
         'DEVOLVE UM VALOR
         Return Lista_de_Objectos
+        End Using
+        End Using
+        End Using
 
     End Function
 
