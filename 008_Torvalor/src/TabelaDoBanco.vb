@@ -86,17 +86,17 @@ Public Class TabelaDoBanco
         End Try
     End Function
     ''' <summary>
-    ''' The constraint is always named Ligacao1, and the key column must have the same name in both
-    ''' tables. Errors are not caught here, so they reach the caller.
+    ''' The constraint is named Ligacao_ followed by the child table and the key column, and the key
+    ''' column must have the same name in both tables. Errors are not caught here, so they reach the caller.
     ''' </summary>
     Public Shared Function ADICIONAR_INTEGRIDADE_REFERENCIAL(StConecao50 As String, Tabela50 As String, ChaveEstrangeira50 As String, TabelaMae50 As String) As Boolean
 
-        Dim cnx As New OleDb.OleDbConnection
+        Using cnx As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         cnx.ConnectionString = StConecao50
         cnx.Open()
         Dim Texto As String = "alter TABLE " & Tabela50 &
-                          " add CONSTRAINT Ligacao1 FOREIGN KEY (" & ChaveEstrangeira50 &
+                          " add CONSTRAINT Ligacao_" & Tabela50 & "_" & ChaveEstrangeira50 & " FOREIGN KEY (" & ChaveEstrangeira50 &
                           ") REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
         ' Changing a key in the parent table updates the matching child rows, and deleting a
         ' parent row deletes its children.
@@ -108,6 +108,7 @@ Public Class TabelaDoBanco
         cmd.Connection = cnx
         reader = cmd.ExecuteReader()
         cnx.Close()
+        End Using
         Return True
 
     End Function
@@ -137,7 +138,7 @@ Public Class TabelaDoBanco
     End Function
     Public Shared Function ACTUALIZAR_UM_ATRIBUTO(StConecao50 As String, Tabela50 As String, Atributo50 As String, Letra_Tipo_S_D_I_B50 As String, ValorPadrao50 As String) As Boolean
 
-        Dim cnx As New OleDb.OleDbConnection
+        Using cnx As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         cnx.ConnectionString = StConecao50
         cnx.Open()
@@ -182,6 +183,7 @@ Public Class TabelaDoBanco
         End If
 
         Return True
+        End Using
     End Function
     Public Shared Function ADICIONAR_TODAS_COLUNAS(StConecaoLOCAL50 As String, StConecaoREMOTA50 As String) As Boolean
 
