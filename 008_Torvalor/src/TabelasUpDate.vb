@@ -47,6 +47,7 @@ Public Class TabelasUpDate
         ' OleDb binds "?" markers by position, so the parameter name is ignored. A null code is
         ' sent as an empty string.
         MeuCommando.Parameters.AddWithValue("@CodigoTabela", If(CodigoTabela50, String.Empty))
+        Try
 
         Dim Dr As OleDb.OleDbDataReader
         Dr = MeuCommando.ExecuteReader()
@@ -70,9 +71,10 @@ Public Class TabelasUpDate
         minhaTabela.CodigoSQLRegistosPadrao = Dr(7)
 
 
-        MinhaConexao.Close()
-
-        Return minhaTabela
+            Return minhaTabela
+        Finally
+            MinhaConexao.Close()
+        End Try
 
     End Function
 
@@ -108,6 +110,7 @@ Public Class TabelasUpDate
         Dim xLista As New List(Of TabelasUpDate)
 
         Dim Linha As Integer = 0
+        Try
         Do While Dr.Read
             Dim CodigoTabela As String = Dr(0)
             Dim minhaTabela As TabelasUpDate = New TabelasUpDate
@@ -116,8 +119,9 @@ Public Class TabelasUpDate
             minhaTabela = BUSCAR_UMA_TABELA_POR_CODIGO(StConecaoLocalDaRAIZ50, CodigoTabela)
             xLista.Add(minhaTabela)
         Loop
-
-        MinhaConexao.Close()
+        Finally
+            MinhaConexao.Close()
+        End Try
 
         Return xLista
 
@@ -301,11 +305,14 @@ Public Class TabelasUpDate
         Dim Dr As OleDb.OleDbDataReader
         ' ExecuteReader runs the UPDATE, and RecordsAffected then gives the number of rows
         ' changed.
-        Dr = MeuCommando.ExecuteReader()
+        Dim records As Integer
+        Try
+            Dr = MeuCommando.ExecuteReader()
 
-        Dim records As Integer = Dr.RecordsAffected
-
-        MinhaConexao.Close()
+            records = Dr.RecordsAffected
+        Finally
+            MinhaConexao.Close()
+        End Try
 
         ' True only when exactly one catalogue row matched. A missing code (0 rows) or a
         ' duplicated code (2 or more) gives False, even though the update was applied.
@@ -346,11 +353,14 @@ Public Class TabelasUpDate
         MeuCommando.Parameters.AddWithValue("@CodigoAributo", If(CodigoAtributo50, String.Empty))
 
         Dim Dr As OleDb.OleDbDataReader
-        Dr = MeuCommando.ExecuteReader()
+        Dim records As Integer
+        Try
+            Dr = MeuCommando.ExecuteReader()
 
-        Dim records As Integer = Dr.RecordsAffected
-
-        MinhaConexao.Close()
+            records = Dr.RecordsAffected
+        Finally
+            MinhaConexao.Close()
+        End Try
 
         If records = 1 Then
             Return True
@@ -386,15 +396,17 @@ Public Class TabelasUpDate
         MeuCommando.Connection = MinhaConexao
 
         Dim Dr As OleDb.OleDbDataReader
-        Dr = MeuCommando.ExecuteReader()
+        Dim records As Integer
+        Try
+            Dr = MeuCommando.ExecuteReader()
 
-        Dim records As Integer = Dr.RecordsAffected
+            records = Dr.RecordsAffected
+        Finally
+            MinhaConexao.Close()
+        End Try
 
-        MinhaConexao.Close()
-
-        ' True only when AtributosADD holds exactly one row. With 5 rows, all are reset and the
-        ' result is False.
-        If records = 1 Then
+        ' True when at least one row of AtributosADD was reset.
+        If records >= 1 Then
             Return True
         Else
             Return False
@@ -419,7 +431,7 @@ Public Class TabelasUpDate
         ' a parameter.
         StCampoAct = "" & NomeChaveEstrangeiraNestaTabela50 & " = ?"
         ' There is no WHERE, so the key column is set on every row of the table. The result is
-        ' True only when that table has exactly one row.
+        ' True when at least one row was updated.
         StSQL = "UPDATE " & NomeTabela50 & " SET " & StCampoAct & ""
 
         StSQL = StSQL
@@ -430,13 +442,16 @@ Public Class TabelasUpDate
         MeuCommando.Parameters.AddWithValue("@ValorDaChave", If(ValorDaChave50, String.Empty))
 
         Dim Dr As OleDb.OleDbDataReader
-        Dr = MeuCommando.ExecuteReader()
+        Dim records As Integer
+        Try
+            Dr = MeuCommando.ExecuteReader()
 
-        Dim records As Integer = Dr.RecordsAffected
+            records = Dr.RecordsAffected
+        Finally
+            MinhaConexao.Close()
+        End Try
 
-        MinhaConexao.Close()
-
-        If records = 1 Then
+        If records >= 1 Then
             Return True
         Else
             Return False
@@ -473,6 +488,7 @@ Public Class TabelasUpDate
         Dim xLista As New List(Of TabelasUpDate)
 
         Dim Linha As Integer = 0
+        Try
         Do While Dr.Read
             Dim CodigoVariavel As String = Dr(0)
             Dim minhaTabela As New TabelasUpDate
@@ -482,8 +498,9 @@ Public Class TabelasUpDate
             xLista.Add(minhaTabela)
             Linha += 1
         Loop
-
-        MinhaConexao.Close()
+        Finally
+            MinhaConexao.Close()
+        End Try
 
         Return xLista
 
@@ -518,6 +535,7 @@ Public Class TabelasUpDate
         Dim xLista As New List(Of TabelasUpDate)
 
         Dim Linha As Integer = 0
+        Try
         Do While Dr.Read
             Dim CodigoVariavel As String = Dr(0)
             Dim minhaTabela As New TabelasUpDate
@@ -525,8 +543,9 @@ Public Class TabelasUpDate
             xLista.Add(minhaTabela)
             Linha += 1
         Loop
-
-        MinhaConexao.Close()
+        Finally
+            MinhaConexao.Close()
+        End Try
 
         Return xLista
 
