@@ -83,8 +83,10 @@ Public Class FrmAdrirFE
         Dim Rs2 = GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(idEmpresa, "ClientePubFE", ChavePublica)
         Dim Rs3 = GestorDepreferencias.ACTUALIZAR_PREFERENCIA_booleana(idEmpresa, "AderiuNaFE", AderiuNaFE)
 
-        Dim RsDepreciarSeries = CStr(SerieDeDocumentos19.DEPRECIAR_TODAS_SERIES(idEmpresa))
-        Dim RsActulizarTipos = CStr(TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(idEmpresa, NovoNomeSerie))
+        If Rs1 And Rs2 And Rs3 Then
+            Dim RsDepreciarSeries = CStr(SerieDeDocumentos19.DEPRECIAR_TODAS_SERIES(idEmpresa))
+            Dim RsActulizarTipos = CStr(TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(idEmpresa, NovoNomeSerie))
+        End If
 
         ' The message depends only on the three preference writes, not on the series and document
         ' type updates.
