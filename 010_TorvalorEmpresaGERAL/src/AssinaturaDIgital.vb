@@ -14,6 +14,7 @@ Public Class AssinaturaDIgital
 
         '2. Criar um par de chaves assimétricas...
         Dim cipher As New RSACryptoServiceProvider(1024)
+        Try
 
         '3. Importar a chave privada a partir do XML...
         Dim paridadeXml As String = ChavePrivadaXML50
@@ -42,24 +43,28 @@ Public Class AssinaturaDIgital
             VERIFICAR_PARIDADE_DAS_CHAVES = False
         End If
 
-        cipher.Dispose()
+        Finally
+            cipher.Dispose()
+        End Try
     End Function
 
     Shared Function ASSINAT_ESTE_TEXTO11(ByVal ChavePrivada50 As String, ByVal Texto_a_encriptar50 As String) As String
 
-        Dim rsa As RSACryptoServiceProvider = New RSACryptoServiceProvider()
+        Using rsa As RSACryptoServiceProvider = New RSACryptoServiceProvider()
 
         'Importar a chave privada a partir do XML...
         Dim paridadeXml As String = ChavePrivada50
         rsa.FromXmlString(paridadeXml)
 
-        Dim SignatureAlgorithm As SHA1CryptoServiceProvider = New SHA1CryptoServiceProvider()
+        Using SignatureAlgorithm As SHA1CryptoServiceProvider = New SHA1CryptoServiceProvider()
 
         Dim Data() As Byte = System.Text.Encoding.UTF8.GetBytes(Texto_a_encriptar50)
         Dim Hash() As Byte = SignatureAlgorithm.ComputeHash(Data)
         Dim Signature() As Byte = rsa.SignHash(Hash, CryptoConfig.MapNameToOID("SHA1"))
         Dim TextoAssinadoCodificado As String = Convert.ToBase64String(Signature)
         Return TextoAssinadoCodificado
+        End Using
+        End Using
 
     End Function
     Shared Function VERIFICAR_ASSINATURA(ByVal TextoOriginal50 As String, ByVal TextoAssinado50 As String, ByVal ChavePublicaXML50 As String) As Boolean
