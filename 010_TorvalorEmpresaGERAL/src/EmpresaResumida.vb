@@ -28,7 +28,8 @@ Public Class EmpresaResumida
         Dim comandooleDb As OleDb.OleDbCommand = New OleDb.OleDbCommand()
         connectadb.ConnectionString = St50
         connectadb.Open()
-        Dim oledbreader As OleDb.OleDbDataReader
+        Dim oledbreader As OleDb.OleDbDataReader = Nothing
+        Try
 
         Dim NOMES_DAS_COLUMNAS As String
         ' These column names are read back by name below, so renaming one means changing both
@@ -74,7 +75,10 @@ Public Class EmpresaResumida
         ' Telefones is only a copy of Telefone1, so it also holds "Vazio" when that column is
         ' NULL. Telefone2 is not included.
         Telefones = Me.Telefone1
-        connectadb.Close()
+        Finally
+            If oledbreader IsNot Nothing Then oledbreader.Close()
+            connectadb.Close()
+        End Try
 
     End Sub
 End Class
