@@ -33,7 +33,7 @@ Public Class FrmDarBaixa
             ' The reason needs at least 7 characters.
             If Me.textoMotivo.Text.Length > 6 Then
 
-                If IsNumeric(Me.textoQuantidade.Text) Then
+                If IsNumeric(Me.textoQuantidade.Text) AndAlso CDbl(Me.textoQuantidade.Text) >= 0 AndAlso CDbl(Me.textoQuantidade.Text) <= Integer.MaxValue Then
 
 
                     Dim EXISTENCIA_ACTUAL As Integer = Me.rodapeExistencia.Text
@@ -113,7 +113,7 @@ Public Class FrmDarBaixa
         ' primeiramente obter a existencia actual
         Dim E_ACTUAL As Integer = CDbl(Me.textoExistencia.Text)
         Dim Q_DESCONTADA = 0
-        If IsNumeric(Me.textoQuantidade.Text) Then
+        If IsNumeric(Me.textoQuantidade.Text) AndAlso CDbl(Me.textoQuantidade.Text) >= Integer.MinValue AndAlso CDbl(Me.textoQuantidade.Text) <= Integer.MaxValue Then
             Q_DESCONTADA = Me.textoQuantidade.Text
             Me.rodapeQuantidadeDescontada.Text = Q_DESCONTADA
         Else
