@@ -20,7 +20,7 @@ Public Class FrmReciboAjustador
         Dim valor2 = COLOCAR_NO_FORMATO_CLIENTE(DDResidual, True, "AOA", 4)
 
         Dim tt = CDbl(REC.ValorPagoDestaVez)
-        Dim novoResidual As Double = KIL.ValorResidual
+        Dim novoResidual As Double = KIL.ValorResidual - tt
 
         legendaNumeroFactura.Text = REC.IdInvoiceDeOrigemAGT
         legendaValorActual.Text = valor2
@@ -31,7 +31,7 @@ Public Class FrmReciboAjustador
         rodapeValorActual.Text = DDResidual
         ' Setting this text fires TextChanged, so it must come after the line above.
         textoValorPorPagar.Text = tt
-        legendaValorResidual.Text = novoResidual
+        legendaValorResidual.Text = COLOCAR_NO_FORMATO_CLIENTE(novoResidual, True, "AOA", 4)
     End Sub
 
     Private Sub FrmReciboAjustador_Load(sender As Object, e As EventArgs) Handles MyBase.Load
