@@ -33,13 +33,13 @@ Public Class FrtBaixaEstoque
         ' A checked "Esconder AUTO" means hide, so the flag passed is its negation.
         Dim TUDO_VISIVEL As Boolean = Not selectorTudo.Checked
         '-----CARREGAMENTO INTELIGENTE-----
-        VISIBILIDADE_INTELIGENTE(LISTA_BAIXA.Count)
-        ' These two lines leave the viewer shown and the notice hidden, whatever the call above
-        ' set.
+        LISTA_BAIXA = ImprimirBaixaPRODUTO.LISTAR(CAMINHO_RENLETEC, USERNAME, COD_DOCUMENTO, CDate(DATA_INICIO), CDate(DATA_FIM), TUDO_VISIVEL, CAMINHO_DA_LOGO)
+        ' These two lines show the viewer and hide the notice by default; the call below then
+        ' decides from the loaded records.
         ReportViewer1.Visible = True
         legendaInformacao.Visible = False
+        VISIBILIDADE_INTELIGENTE(LISTA_BAIXA.Count)
         '--------------------------------------
-        LISTA_BAIXA = ImprimirBaixaPRODUTO.LISTAR(CAMINHO_RENLETEC, USERNAME, COD_DOCUMENTO, CDate(DATA_INICIO), CDate(DATA_FIM), TUDO_VISIVEL, CAMINHO_DA_LOGO)
 
         ' Cleared first so each reload leaves only one source under this name.
         ReportViewer1.LocalReport.DataSources.Clear()
@@ -95,11 +95,11 @@ Public Class FrtBaixaEstoque
     End Sub
 
     Private Sub selectorTudo_CheckedChanged(sender As Object, e As EventArgs) Handles selectorTudo.CheckedChanged
-        ' Any reload error is discarded, leaving the previous report on screen.
+        ' Any reload error is reported to the user.
         Try
             CARREGAR_O_RELATORIO()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
