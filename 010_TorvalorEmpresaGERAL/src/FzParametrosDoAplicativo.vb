@@ -14,6 +14,7 @@ Public Class FzParametrosDoAplicativo
 
     Private Sub BUSCAR_E_CARREGAR()
         Dim Conexao As String = rodapeConexao.Text
+        Pronto80 = False
 
         '// VERIFICAR SE ESTAREMOS X EM CONTINGENCIA
         selectorEstadoDeContingencia.Checked = BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(Conexao,
@@ -23,7 +24,7 @@ Public Class FzParametrosDoAplicativo
         Dim estadoEdicao As Boolean = CBool(rodapeProntoParaEdicao.Text)
 
 
-        ' Set only after the checkbox is filled, so the first load's CheckedChanged does not save
+        ' Set only after the checkbox is filled, so a load's CheckedChanged does not save
         ' the value it just read.
         Pronto80 = True
         ' Saves go to the connection read at the last load, even if the label changes afterwards.
