@@ -68,7 +68,8 @@ Public Class ImprimirBaixaPRODUTO
         Dim cmd As New OleDbCommand
         cn.ConnectionString = St50
         cn.Open()
-        Dim LEITOR As OleDbDataReader
+        Dim LEITOR As OleDbDataReader = Nothing
+        Try
 
         Dim Condicao_1 As String
         Dim condicao_so_baixas_string As String
@@ -199,10 +200,10 @@ Public Class ImprimirBaixaPRODUTO
             UM_ImprimirBaixaPRODUTO.QuantidadeActualTexto = COLOCAR_NO_FORMATO_CLIENTE(UM_ImprimirBaixaPRODUTO.QuantidadeActual, False, "Un", 4)
 
             ' This replaces the text formatted above. A discounted quantity of 5 shows as "-5".
-            If Not UM_ImprimirBaixaPRODUTO.QuantidadeDescontada < 0 Then
+            If UM_ImprimirBaixaPRODUTO.QuantidadeDescontada > 0 Then
                 UM_ImprimirBaixaPRODUTO.QuantidadeDescontadaTexto = "-" & UM_ImprimirBaixaPRODUTO.QuantidadeDescontada
-            Else
-                UM_ImprimirBaixaPRODUTO.QuantidadeDescontadaTexto = "+" & UM_ImprimirBaixaPRODUTO.QuantidadeDescontada
+            ElseIf UM_ImprimirBaixaPRODUTO.QuantidadeDescontada < 0 Then
+                UM_ImprimirBaixaPRODUTO.QuantidadeDescontadaTexto = "+" & (-UM_ImprimirBaixaPRODUTO.QuantidadeDescontada)
             End If
 
             ' EhBaixa True marks a manual write-off. False rows, the automatic reductions made
@@ -247,9 +248,8 @@ Public Class ImprimirBaixaPRODUTO
                 UM_ImprimirBaixaPRODUTO.TituloDoRelatorio = "HISTÓRICO DE BAIXA DE STOCK DE UM PRODUTO"
             End If
 
-            ' This overwrites the user read from the row, so every row shows the logged-in user.
-            ' The name looked up below is that user's, not the user who made the write-off.
-            UM_ImprimirBaixaPRODUTO.NomeDeUsuario = UserLogado50
+            ' The row keeps the user read from it; the logged-in user is the one responsible.
+            ' The name looked up below is that of the user who made the write-off.
             UM_ImprimirBaixaPRODUTO.NomeResponsavel = UserLogado50
             UM_ImprimirBaixaPRODUTO.NomeDoUsuario = Nome_e_cargo
 
@@ -289,6 +289,10 @@ Public Class ImprimirBaixaPRODUTO
         cn.Close()
         'DEVOLVER _ 
         Return ListaDeImprimirBaixaPRODUTO_Parcial
+        Finally
+            If LEITOR IsNot Nothing Then LEITOR.Close()
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
