@@ -64,12 +64,12 @@ Public Class ImprimirExtratoCLIENTE
 
     ''' <summary>
     ''' Builds one row per fiscal movement of the customer, with formatted values, colours and
-    ''' cumulative totals. The dates are used only for the period text. The connection is opened
+    ''' cumulative totals. Only movements registered between the start and end dates are listed. The connection is opened
     ''' here and closed after the last row.
     ''' </summary>
     Public Shared Function LISTAR(St50 As String, CodigoCliente50 As String, DataInicio50 As Date, DataFim50 As Date, Username50 As String, NomeDoUtilizador50 As String, CaminhoLogo50 As String, MundoColorido50 As Boolean) As List(Of ImprimirExtratoCLIENTE)
 
-        Dim DR10 As OleDbDataReader
+        Dim DR10 As OleDbDataReader = Nothing
 
         Dim Empresa As New EmpresaResumida(St50)
 
@@ -99,7 +99,8 @@ Public Class ImprimirExtratoCLIENTE
         Dim SELECIONAR_COLUNAS4 = "ValorDebito, ValorCredito, SaldoDoMovimento"
         Sql_P10 = SELECIONAR_COLUNAS + SELECIONAR_COLUNAS2 + SELECIONAR_COLUNAS3 + SELECIONAR_COLUNAS4
 
-        ' Rows are selected by customer code and the fiscal flag only. With no ORDER BY, rows come
+        ' The query selects rows by customer code and the fiscal flag; the period is applied in the
+        ' loop by registration date. With no ORDER BY, rows come
         ' in whatever order the provider returns, and the order numbers, the opening balance and
         ' the running totals all follow that order.
         CONDICAO_WHERE = " WHERE CodigoCliente = ? and EsteRegistoEhFiscal = True" + ""
@@ -112,11 +113,14 @@ Public Class ImprimirExtratoCLIENTE
         ' string, which matches no rows rather than sending a null.
         cmd10.Parameters.AddWithValue("?", If(CodigoCliente50, ""))
 
+        Try
         DR10 = cmd10.ExecuteReader
         Dim SOMAR_SALDO_DO_PERIODO_LOOP As Double = 0.0
         Dim Lista10 As New List(Of ImprimirExtratoCLIENTE)
         Dim NumeroOrdem = 0
         While DR10.Read()
+            Dim DataDoMovimento As Date = CDate(DR10(6))
+            If DataDoMovimento.Date < DataInicio50.Date OrElse DataDoMovimento.Date > DataFim50.Date Then Continue While
             NumeroOrdem = NumeroOrdem + 1
 
             Dim Extrato10 As New ImprimirExtratoCLIENTE
@@ -305,8 +309,11 @@ Public Class ImprimirExtratoCLIENTE
 
             Lista10.Add(Extrato10)
         End While
-        con10.Close()
         Return Lista10
+        Finally
+            If DR10 IsNot Nothing Then DR10.Close()
+            con10.Close()
+        End Try
     End Function
 
 End Class
