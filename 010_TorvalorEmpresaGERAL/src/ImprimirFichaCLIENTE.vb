@@ -50,7 +50,7 @@ Public Class ImprimirFichaCLIENTE
         ' ::::::::::::::::::::::::::::::::::::::: '
         Dim St As String, Sq As String
         ' ::::::::::::::::::::::::::::::::::::::: '
-        Dim Conx99 As New OleDbConnection
+        Using Conx99 As New OleDbConnection
         Dim Sqx99 As New OleDbCommand
         ' ::::::::::::::::::::::::::::::::::::::::::::::: '
         St = St50
@@ -82,8 +82,7 @@ Public Class ImprimirFichaCLIENTE
         ' than a missing value.
         Sqx99.Parameters.AddWithValue("?", If(IdCliente50, ""))
 
-        Dim Resultado99 As OleDbDataReader
-        Resultado99 = Sqx99.ExecuteReader
+        Using Resultado99 As OleDbDataReader = Sqx99.ExecuteReader
 
         Dim I As Double
         Dim Lista As List(Of ImprimirFichaCLIENTE) = New List(Of ImprimirFichaCLIENTE)
@@ -106,7 +105,7 @@ Public Class ImprimirFichaCLIENTE
             Dados.NomeDoCliente = Resultado99.Item(1)
             Dados.NumeroDeFacturasVendas = Resultado99.Item(27)
             Dados.NumeroDeFacturasServicos = Resultado99.Item(28)
-            Dados.ValorEmDivida = Resultado99.Item(29)
+            Dados.ValorEmDivida = Resultado99.Item(32)
             Dados.ObservacoesGerais = Resultado99.Item(8)
             Dados.EnderecoDoCliente = Resultado99.Item(3)
             Dados.TelefoneDoCliente = Resultado99.Item(4)
@@ -166,6 +165,8 @@ Public Class ImprimirFichaCLIENTE
 
         Conx99.Close()
         Return Lista
+        End Using
+        End Using
 
     End Function
 
