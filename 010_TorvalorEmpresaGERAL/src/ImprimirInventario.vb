@@ -59,9 +59,10 @@ Public Class ImprimirInventario
         Dim NomeDoAssinante As String = BUSCAR_UMA_ASSINATURA_COMPLETA(StringDeConexao, "DCO")
         Dim Caixa As New OleDbConnection
         Dim Comando As New OleDbCommand
-        Dim Linha As OleDbDataReader
+        Dim Linha As OleDbDataReader = Nothing
         Caixa.ConnectionString = StringDeConexao
         Caixa.Open()
+        Try
         ' OLE DB binds "?" by position, not by name. The parameter added below must stay the only
         ' one and match this placeholder.
         Dim Where As String = " WHERE CodigoInventario = ?"
@@ -146,7 +147,10 @@ Public Class ImprimirInventario
             ProdutoNoInventario.DataAssinatura = UCase(LocalEmpresa.Provincia) & ", AOS " & DiaPorExtenso & " DE " & MesPorExtenso & " DE " & Now.Year
             ListaDeItensDoinventario.Add(ProdutoNoInventario)
         Loop
-        Caixa.Close()
         Return ListaDeItensDoinventario
+        Finally
+            If Linha IsNot Nothing Then Linha.Close()
+            Caixa.Close()
+        End Try
     End Function
 End Class
