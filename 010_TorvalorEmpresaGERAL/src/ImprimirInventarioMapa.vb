@@ -53,10 +53,11 @@ Public Class ImprimirInventarioMapa
         Dim Assinante As String = BUSCAR_UMA_ASSINATURA_COMPLETA(StringDeConexao, "DCO")
         Dim ConexaoX As New OleDb.OleDbConnection
         Dim ComandoX As New OleDb.OleDbCommand
-        Dim Resultado As OleDb.OleDbDataReader
+        Dim Resultado As OleDb.OleDbDataReader = Nothing
 
         ConexaoX.ConnectionString = StringDeConexao
         ConexaoX.Open()
+        Try
 
 
         Dim Condicao_Where As String = ""
@@ -89,14 +90,14 @@ Public Class ImprimirInventarioMapa
             NovoImprimirInventarioMapa.CodigoInventario = Resultado.Item(0)
             NovoImprimirInventarioMapa.NomeDoInventario = Resultado.Item(1)
 
-            ' Only DataRegisto is checked for DBNull: a missing date prints as today. A present
+            ' DataRegisto is checked for DBNull: a missing date prints as today. A present
             ' value goes through ToString and is converted back to Date implicitly, which depends
             ' on the current culture.
             Dim _DataRegisto As Date = If(IsDBNull(Resultado.Item("DataRegisto")) = True, Now.Date, Resultado.Item("DataRegisto").ToString)
             NovoImprimirInventarioMapa.NomeDeUsuario = Resultado.Item(3)
             NovoImprimirInventarioMapa.NOmeDoAno = Resultado.Item(4)
             NovoImprimirInventarioMapa.NomeDoMes = Resultado.Item(5)
-            NovoImprimirInventarioMapa.Historio = Resultado.Item(6)
+            NovoImprimirInventarioMapa.Historio = Resultado.Item(6).ToString
             NovoImprimirInventarioMapa.TotalDeProdutos = Resultado.Item(7)
             NovoImprimirInventarioMapa.TotalDeErros = Resultado.Item(8)
             NovoImprimirInventarioMapa.FoiConfirmado = Resultado.Item(9)
@@ -126,9 +127,11 @@ Public Class ImprimirInventarioMapa
             ListaImprimirInventarioMapa.Add(NovoImprimirInventarioMapa)
         End While
 
-        ConexaoX.Close()
-
         Return ListaImprimirInventarioMapa
+        Finally
+            If Resultado IsNot Nothing Then Resultado.Close()
+            ConexaoX.Close()
+        End Try
     End Function
 
 End Class
