@@ -47,6 +47,7 @@ Public Class ImprimirMovimentosCLIENTE
         Conas.Open()
 
         Dim Dtrs As OleDb.OleDbDataReader
+        Try
 
         Dim St1 As String = ""
         Dim St2 As String = ""
@@ -129,10 +130,12 @@ Public Class ImprimirMovimentosCLIENTE
 
             ListAux.Add(New_Obj)
         End While
-        Conas.Close()
 
-
-        Return ListAux
+            Return ListAux
+        Finally
+            If Dtrs IsNot Nothing Then Dtrs.Close()
+            Conas.Close()
+        End Try
 
     End Function
 End Class
