@@ -55,6 +55,7 @@ Public Class ImprimirRelacionamentoCLIENTE
         Dim NomeResponsavel As String
         NomeResponsavel = "N/A"
         Cn.Open()
+        Try
         Dim NomeDaTabela As String
         Dim Campos01 As String, campos02 As String
         Dim campos03 As String, campos As String
@@ -109,8 +110,8 @@ Public Class ImprimirRelacionamentoCLIENTE
             Item.CanalDeContacto = reader.Item(3)
             Item.Dataregisto = reader.Item(4)
             '-------------------------
-            Item.DataContactoTexto = reader.Item(5)
-            Item.DescricaoDoContacto = reader.Item(6)
+            Item.DataContactoTexto = If(IsDBNull(reader.Item(5)), "", CStr(reader.Item(5)))
+            Item.DescricaoDoContacto = If(IsDBNull(reader.Item(6)), "", CStr(reader.Item(6)))
             Item.NomeDeUsuarioRegistador = reader.Item(7)
             Item.NomeDoCliente = UCase(reader.Item(8))
             Dim DataInicio As String, DataFim As String
@@ -139,7 +140,10 @@ Public Class ImprimirRelacionamentoCLIENTE
             Item.Foto = CaminhoLogo50
             lista.Add(Item)
         End While
-        Cn.Close()
         Return lista
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            Cn.Close()
+        End Try
     End Function
 End Class
