@@ -67,7 +67,7 @@ Public Class Inventario
         DEFINIR_COLUNAS = prt1 + prt2 + prt3 + prt4
         'PASSANDO VALORES PARA COLUNAS
         Dim prt5 As String
-        prt5 = NumeroOrdem & ", " & "'" & IdMovimentacao & "'" & ", " & "?" & ", " & "'" & DataRegisto50 & "'" & ", " & "?" & ","
+        prt5 = NumeroOrdem & ", " & "'" & IdMovimentacao & "'" & ", " & "?" & ", " & "?" & ", " & "?" & ","
         Dim prt6 As String
         prt6 = Ano & ", " & CodigoMes & ", " & "?" & ", "
         Dim prt7 As String
@@ -84,9 +84,10 @@ Public Class Inventario
         'EXECUTANDO O COMANOD
         Comando.CommandText = ComandoParaSQL
         ' OLE DB ignores parameter names and binds by position, so these must stay in the order
-        ' the ? marks appear in VALUES: Descricao, Username, Historico. Nothing is replaced by an
+        ' the ? marks appear in VALUES: Descricao, DataRegisto, Username, Historico. Nothing is replaced by an
         ' empty string.
         Comando.Parameters.AddWithValue("@Descricao", If(Descricao50, ""))
+        Comando.Parameters.Add("@DataRegisto", OleDbType.Date).Value = DataRegisto50
         Comando.Parameters.AddWithValue("@Username", If(Username50, ""))
         Comando.Parameters.AddWithValue("@Historico", If(Historico50, ""))
         Comando.CommandType = CommandType.Text
@@ -129,6 +130,7 @@ Public Class Inventario
         Comando.Parameters.AddWithValue("@CodigoInventario", If(IdProcessamento50, ""))
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
+        Try
         DataReadr = Comando.ExecuteReader
         ' The result of Read is not checked; when no row has this code, the field reads below
         ' throw.
@@ -146,9 +148,11 @@ Public Class Inventario
         Matricula.TotalErros = DataReadr(8)
         Matricula.Confirmado = DataReadr(9)
         Matricula.TaxaExecussao = DataReadr(10)
-        'FECHANDO A CONEXAO
-        Conexao.Close()
         Return Matricula
+        Finally
+            'FECHANDO A CONEXAO
+            Conexao.Close()
+        End Try
     End Function
     Public Function LISTAR23(ColectarINSS50 As Boolean) As List(Of Inventario)
         Dim Conexao As New OleDbConnection
@@ -208,10 +212,10 @@ Public Class Inventario
         Dim TotalErros As Integer = TotalProdutos50 - TotalProcessados50
         Dim taxaDeExecussao As Double = 0
         Try
-            ' Integer / Integer gives a Double, so a zero TotalProdutos50 yields NaN or Infinity
-            ' rather than an exception, and that value is what gets written. Example: 200
+            ' Integer / Integer gives a Double; a zero TotalProdutos50 leaves the rate at zero,
+            ' as for a new count. Example: 200
             ' products, 190 processed gives 10 errors and 95.
-            taxaDeExecussao = (TotalProcessados50 / TotalProdutos50) * 100
+            If TotalProdutos50 <> 0 Then taxaDeExecussao = (TotalProcessados50 / TotalProdutos50) * 100
         Catch ex As Exception
 
         End Try
@@ -254,9 +258,9 @@ Public Class Inventario
         Dim TotalErros As Integer = TotalProdutos50 - TotalProcessados50
         Dim taxaDeExecussao As Double = 0
         Try
-            ' Same rule as the confirming update: a zero total gives NaN or Infinity, not an
-            ' exception. Example: 50 products, 40 processed gives 10 errors and 80.
-            taxaDeExecussao = (TotalProcessados50 / TotalProdutos50) * 100
+            ' Same rule as the confirming update: a zero total leaves the rate at zero.
+            ' Example: 50 products, 40 processed gives 10 errors and 80.
+            If TotalProdutos50 <> 0 Then taxaDeExecussao = (TotalProcessados50 / TotalProdutos50) * 100
         Catch ex As Exception
 
         End Try
@@ -357,7 +361,7 @@ Public Class Inventario
         prt1 = "Descricao"
         Dim prt2 As String
         prt2 = " where AnoFiscal = " & AnoEconomico50 & ""
-        Dim DEFINIR_CONDICAO_INICIAL = "SELECT " + prt1 + " FROM tb02ProcessamentoSalarial" + prt2 + ""
+        Dim DEFINIR_CONDICAO_INICIAL = "SELECT " + prt1 + " FROM tb03Inventarios" + prt2 + ""
         Comando.CommandText = DEFINIR_CONDICAO_INICIAL
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
