@@ -40,9 +40,10 @@ Public Class ItemDetalhe
         ' OleDb binds ? placeholders by position, not by name, so parameters must be added in the
         ' order the ? marks appear in the SQL.
         cmd.Parameters.AddWithValue("?", If(CodigoItem50, ""))
-        dtr = cmd.ExecuteReader
         Dim Codigo As Integer = 0
         Dim CMV As Double
+        Try
+        dtr = cmd.ExecuteReader
         While dtr.Read
             Codigo += 1
             Dim item_venda As New ItemDetalhe(Me.String_de_conexao_local80)
@@ -56,7 +57,9 @@ Public Class ItemDetalhe
             CMV += Cmv_UM_ITEMM
 
         End While
+        Finally
         conn.Close()
+        End Try
         Return CMV
     End Function
     ''' <summary>
@@ -297,7 +300,7 @@ Public Class ItemDetalhe
             item_venda.Quantidade = dtr.GetInt32(2)
             item_venda.Preco_Compra = dtr.GetDouble(3)
 
-            item_venda.CodigoProduto = dtr.GetDouble(4)
+            item_venda.CodigoProduto = dtr.GetString(4)
             lista_itens_de_venda.Add(item_venda)
         End While
         conn.Close()
