@@ -246,6 +246,7 @@ Public Class ItemDetalhe11
         dtr = cmd.ExecuteReader
         Dim lista_itens_de_venda As New List(Of ItemDetalhe)
         Dim Codigo As Integer = 0
+        Try
         While dtr.Read
             Codigo += 1
             Dim item_venda As New ItemDetalhe(Me.String_de_conexao_local80)
@@ -254,10 +255,12 @@ Public Class ItemDetalhe11
             item_venda.Quantidade = dtr.GetInt32(2)
             item_venda.Preco_Compra = dtr.GetDouble(3)
 
-            item_venda.CodigoProduto = dtr.GetDouble(4)
+            item_venda.CodigoProduto = dtr.GetString(4)
             lista_itens_de_venda.Add(item_venda)
         End While
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
 
         Return lista_itens_de_venda
