@@ -54,7 +54,7 @@ Public Class Lote
             ' Read after the update on a separate connection, so the history receives the stock
             ' that already includes this addition.
             Dim existencia_neste_lote = L.BUSCA_QUANTIDADE_EXISTENTE_NUM_LOTE_AGORA(Codigo_Lote50)
-            REGISTOS2.ADICIONAR_HISTORICO_DE_REDUCAO_NO_STOCK(Codigo_Lote50, existencia_neste_lote, Quantidade_a_Adicionar50, Now.Date, Username50, UsuarioMesmo50, Codigo_do_produto50, Historico50, Eh_baixa50)
+            REGISTOS2.ADICIONAR_HISTORICO_DE_REDUCAO_NO_STOCK(Codigo_Lote50, existencia_neste_lote, (-Quantidade_a_Adicionar50), Now.Date, Username50, UsuarioMesmo50, Codigo_do_produto50, Historico50, Eh_baixa50)
         Else
             MessageBox.Show("Falha ao tentar Actualizar!")
         End If
