@@ -286,8 +286,8 @@ Public Class LoteEstoque
         ' CDate parses the registration and purchase date strings with the current culture and
         ' throws InvalidCastException on text it cannot parse.
         Dados202 = "?, '" & CDate(Data_Registo50) & "', '" & "Não" & "', ?,"
-        Dados203 = " '" & TTT & "', '" & CDate(Data_Compra50) & "', '" & Preco_Compra_total & "', '" & Custos_gerais & "',"
-        Dados204 = "'" & Custo_de_armazem & "', ?,'" & 0 & "', '" & 0 & "', ?"
+        Dados203 = " '" & TTT & "', '" & CDate(Data_Compra50) & "', '" & Preco_Compra_total & "', '" & Custo_Adicional_Total50 & "',"
+        Dados204 = "'" & Custo_Adicional_Unitario50 & "', ?,'" & Custos_gerais & "', '" & Custo_de_armazem & "', ?"
         Dados205 = ""
 
         Dim Dados201c As String = Dados200 + Dados201 + Dados202 + Dados203 + Dados204 + Dados205
@@ -426,7 +426,7 @@ Public Class LoteEstoque
         Dim mydreader As OleDbDataReader
 
 
-        Dim ACT1 As String = "CustoAdicionalTotal = " & Custo_Adicional_total50 & ","
+        Dim ACT1 As String = "CustoAdicionalTotal = '" & Custo_Adicional_total50 & "',"
         Dim ACT2 As String = "CustoAdicionalUnitario = '" & Custo_Adicional_unitario50 & "'"
 
         Dim Todas_Actualizacoes As String = ACT1 + ACT2
@@ -541,9 +541,9 @@ Public Class LoteEstoque
         Dim Campos10 As String = Campos1 + Campos2
         Dim ClausulaWhere As String = "CodigoProduto = ? AND Existencia > 0"
 
-        ' DESC puts the non-empty lot with the latest expiry date first, and only that first row
+        ' ASC puts the non-empty lot with the earliest expiry date first, and only that first row
         ' is read.
-        Dim SQL As String = "SELECT " + Campos10 + " FROM tb03LoteProdutos WHERE " + ClausulaWhere + " ORDER BY DataExpiracao DESC" + ""
+        Dim SQL As String = "SELECT " + Campos10 + " FROM tb03LoteProdutos WHERE " + ClausulaWhere + " ORDER BY DataExpiracao ASC" + ""
         cmd.CommandText = SQL
         cmd.CommandType = CommandType.Text
         cmd.Connection = Conexao_local
@@ -554,8 +554,11 @@ Public Class LoteEstoque
         Dim LOTES As New List(Of LoteEstoque)
         Dim i As Integer = 0
 
-        ' When no lot holds stock, Read returns False and the field reads below throw.
-        mydreader.Read()
+        ' When no lot holds stock, Read returns False and Nothing is returned.
+        If Not mydreader.Read() Then
+            Conexao_local.Close()
+            Return Nothing
+        End If
         i = i + 1
         Dim LOTE_RECEBIDO As New LoteEstoque(Me.String_de_conexao_local80)
 
