@@ -216,12 +216,10 @@ Public Class MovimentoDoCliente
         Dim Executado As Integer = r.RecordsAffected
         cw.Close()
 
-        ' Both branches return True, so the result does not show whether a row with this code
-        ' was found.
         If Executado = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -289,7 +287,7 @@ Public Class MovimentoDoCliente
         cw.Open()
         Dim r As OleDbDataReader
 
-        Dim Esquerdo50 As String = "E.CodigoMovimento"
+        Dim Esquerdo50 As String = "E.CodigoMovimento, E.CodigoCliente, E.TipoEntidade, E.TipoMovimento, E.CodigoTipoDocumento, E.ValorMovimento, E.DataRegistoDiario, E.DataHoraRegisto, E.NomeDeUsuario, E.SaldoInicial, E.SaldoFinal, E.SaldoDoMovimento, E.CodigoDoDocumento, E.FoiAnulado, E.MotivoDaAnulacao"
         Dim ValorDosParamentros4 As String = ""
         ' Rows flagged as Excluido are left out. Voided rows are not.
         Dim ValorDosParamentros As String = "E.CodigoCliente = ? and E.Excluido = False"
@@ -313,8 +311,22 @@ Public Class MovimentoDoCliente
         Do While r.Read()
             HAHA2 += 1
             TFT = New MovimentoDoCliente(String_de_conexao_local80, NOME_DA_ENTIDADE)
-            ' Each row is loaded through its own connection while this reader is still open.
-            TFT = BUSCAR_UM_MOVIMENTO(r.GetString(0), cODIGO_DO_cLIENTE50)
+            ' Each row is mapped directly, in the same column order as BUSCAR_UM_MOVIMENTO.
+            TFT.CodigoMovimento = r(0)
+            TFT.CodigoCliente = r(1)
+            TFT.TipoEntidade = r(2)
+            TFT.TipoMovimento = r(3)
+            TFT.CodigoTipoDocumento = r(4)
+            TFT.ValorMovimento = r(5)
+            TFT.DataRegistoDiario = r(6)
+            TFT.DataHoraRegisto = r(7)
+            TFT.NomeDeUsuario = r(8)
+            TFT.SaldoInicial = r(9)
+            TFT.SaldoFinal = r(10)
+            TFT.SaldoDoMovimento = r(11)
+            TFT.CodigoDocOrigem = r(12)
+            TFT.FoiAnulado = r(13)
+            TFT.MotivoAnulacao = r(14)
             ' Numero is the 1-based position in the order the rows were read.
             TFT.Numero = HAHA2
             ListaGeral.Add(TFT)
