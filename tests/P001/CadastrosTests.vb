@@ -168,4 +168,19 @@ Public Class CadastrosTests
         Assert.True(Produto27.EXCLUIR_DEFINITIVAMENTE_UM_PRODUTO(St, Codigo))
         Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03LoteProdutos WHERE CodigoProduto = '" & Codigo & "'"))
     End Sub
+
+    <Fact>
+    Public Sub OEcraDeVendaDeProdutosSoListaProdutosEmEstoque()
+        ' FrmTelaVenda of a sale of goods ("P"): Feijao, out of stock, stays out of its list.
+        Base001.INICIAR(Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 0))
+        Assert.Equal("P1", ProdutodatelaDeVenda.LISTAR_TODOS_PRODUTOS("P", "").Single.Codigoproduto)
+    End Sub
+
+    <Fact>
+    Public Sub ACorreccaoDosImpostosPassaPorUmProdutoSemImposto()
+        ' FrmPainelCONTROLO's maintenance of documents: Feijao has no tax code, and Arroz is still corrected.
+        Dim St = Base001.INICIAR(Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10) & vbLf &
+            "UPDATE tb03Produtos SET CodigoDoImposto = NULL WHERE CodigoProduto = 'P2';")
+        Assert.Equal(1, ProdutosInconsistentes.CORRIGIR_TODO_IMPOSTOS(St))
+    End Sub
 End Class
