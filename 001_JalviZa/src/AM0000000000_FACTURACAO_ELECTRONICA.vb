@@ -41,8 +41,7 @@ Public Class AM0000000000_FACTURACAO_ELECTRONICA
         Dim Data_Fim_Data_Requisicao_min As Date = Date.Now.Date.AddDays(+1)
 
         Dim TipoDeVenda11 As String = "FT"
-        ' The integer literal is converted to the string "2026".
-        Dim AnoSerie27 As String = 2026
+        Dim AnoSerie27 As String = Date.Now.Year
         Dim NumeracaoControlada36 As String = "N"
         Dim CapicuaNome_MatrizFilial As String = "SEDE" 'Sede = SEDE, Filial
         ' ----------------------------------------------------------
