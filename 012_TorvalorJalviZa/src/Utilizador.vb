@@ -105,7 +105,7 @@ Public Class Utilizador
         Retorno.NomeCompleto = Reader(2)
         Retorno.Genero = Reader(3)
         Retorno.Estado = Reader(4)
-        Retorno.UltimaActualizacao = Reader(5)
+        Retorno.UltimoLogin = Reader(5)
         Retorno.NumeroDeTentativas = Reader(6)
         Retorno.ProximaActualizacao = Reader(7)
         Retorno.Email = If(IsDBNull(Reader("EmailDoUsuario")), "utilizador@exemplo.example", Reader("EmailDoUsuario").ToString())
