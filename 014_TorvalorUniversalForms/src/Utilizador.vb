@@ -131,7 +131,7 @@ Public Class Utilizador
         utili50.NomeCompleto = objReader(2)
         utili50.Genero = objReader(3)
         utili50.Estado = objReader(4)
-        utili50.UltimaActualizacao = objReader(5)
+        utili50.UltimoLogin = objReader(5)
         utili50.NumeroDeTentativas = objReader(6)
         utili50.ProximaActualizacao = objReader(7)
         utili50.Email = objReader(8)
