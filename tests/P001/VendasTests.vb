@@ -454,4 +454,14 @@ Public Class VendasTests
         Assert.Equal(2, Linhas.Count)
         Assert.All(Linhas, Sub(Linha) Assert.EndsWith("Liquidados: 2", Linha.ReciboInfoGeralTudo))
     End Sub
+
+    <Fact>
+    Public Sub UmaFacturaEmDuasLinhasDoReciboEstaNoRecibo()
+        ' botaoBuscar marks the invoices already on the receipt; FT1 is on receipt R1 twice.
+        Dim Detalhe = "INSERT INTO tb100RecibosDePagamentoDetalhes (CodigoReciboDetalhe, CodigoRecibo, IdInvoiceDeOrigemAGT, DataDocOrigem, DescricaoDaLinha, ValorDaDivida, ValorPagoDestaVez, CodigoDaVendaOuPS, NumeroDaPrestacao) VALUES "
+        Base001.INICIAR(Detalhe & "('D1', 'R1', 'FT 2026A/1', '2026-03-01', 'FT1', 100, 50, 'FT1', 1);" & vbLf &
+                        Detalhe & "('D2', 'R1', 'FT 2026A/1', '2026-03-01', 'FT1', 100, 50, 'FT1', 2);")
+        Assert.True(ReciboEmitidoDetalhe.ESTA_FACTURA_JA_ESTA_NESTE_RECIBO("FT1", "R1"))
+        Assert.False(ReciboEmitidoDetalhe.ESTA_FACTURA_JA_ESTA_NESTE_RECIBO("FT2", "R1"))
+    End Sub
 End Class
