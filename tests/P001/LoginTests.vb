@@ -33,4 +33,16 @@ Public Class LoginTests
         Assert.False(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "321"))
         Assert.False(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("ninguem", "123"))
     End Sub
+
+    <Fact>
+    Public Sub ARecuperacaoDaSenhaLeUmUtilizadorSemEmail()
+        ' FrmRecuperacaoSenha shows the user's email and name; "rui" was saved with no email or phone.
+        Base001.INICIAR(BaseDaEmpresa.DADOS & vbLf &
+                        "INSERT INTO Tb00Utilizadores (CodigoTipoUtilizador, NomeDeUsuario, PalavraPasse, NomeCompleto, Genero, Estado, LastLoginDate, TentativasRestantes, NextUpDateDate) " &
+                        "VALUES ('ADMIN', 'rui', '456', 'Rui Costa', 'M', 'Normal', '2026-03-04 10:00:00', 4, '2026-05-01 00:00:00');")
+        Dim Rui = UtilizadorLocalPoras.BUSCAR_UM_UTILIZADOR("rui")
+        Assert.Equal("Rui Costa", Rui.NomeCompleto)
+        Assert.Equal("", Rui.Email)
+        Assert.Equal(New Date(2026, 3, 4, 10, 0, 0), Rui.UltimoLogin)
+    End Sub
 End Class
