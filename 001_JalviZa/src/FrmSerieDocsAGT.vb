@@ -22,7 +22,7 @@ Public Class FrmSerieDocsAGT
 
             Dim solicitarserie = "SOLICITAR"
             ' Only the button label differs; both labels open the same dialog.
-            If codigoo = "PP" Or codigoo = "OR" Or codigoo = "NE" Then solicitarserie = "CRIAR"
+            If codigoo = "PP" Or codigoo = "OR" Or codigoo = "NE" Or codigoo = "GR" Then solicitarserie = "CRIAR"
 
             Dim CriarSerieDefinitiva = "REUTILIZAR"
 
