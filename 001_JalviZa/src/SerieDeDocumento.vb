@@ -162,10 +162,13 @@ Public Class SerieDeDocumento
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoDaSerie50, ""))
         Leitura = Comando.ExecuteReader
-        Leitura.Read()
         Dim Nome As String
-        Nome = Leitura.GetString(0)
-        Ligacao.Close()
+        Try
+            Leitura.Read()
+            Nome = Leitura.GetString(0)
+        Finally
+            Ligacao.Close()
+        End Try
         Return Nome
     End Function
 
