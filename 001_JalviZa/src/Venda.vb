@@ -887,10 +887,14 @@ Public Class Venda
         Cmd.CommandText = St
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = OledbConnection
-        Acao = Cmd.ExecuteReader()
-        Acao.Read()
-        Dim Valor_Detalhe As String = Acao(0)
-        OledbConnection.Close()
+        Dim Valor_Detalhe As String = ""
+        Try
+            Acao = Cmd.ExecuteReader()
+            Acao.Read()
+            Valor_Detalhe = Acao(0)
+        Finally
+            OledbConnection.Close()
+        End Try
         Return Valor_Detalhe
     End Function
     ''' <summary>
@@ -986,10 +990,14 @@ Public Class Venda
         Cmd.CommandText = St
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = OledbConnection
-        Acao = Cmd.ExecuteReader()
-        Acao.Read()
-        Dim Valor_Detalhe As String = Acao(0)
-        OledbConnection.Close()
+        Dim Valor_Detalhe As String = ""
+        Try
+            Acao = Cmd.ExecuteReader()
+            Acao.Read()
+            Valor_Detalhe = Acao(0)
+        Finally
+            OledbConnection.Close()
+        End Try
         Return Valor_Detalhe
     End Function
     ''' <summary>
@@ -1014,10 +1022,14 @@ Public Class Venda
         Cmd.CommandText = St
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = OledbConnection
-        Acao = Cmd.ExecuteReader()
-        Acao.Read()
-        Dim Valor_Detalhe As String = Acao(0)
-        OledbConnection.Close()
+        Dim Valor_Detalhe As String = ""
+        Try
+            Acao = Cmd.ExecuteReader()
+            Acao.Read()
+            Valor_Detalhe = Acao(0)
+        Finally
+            OledbConnection.Close()
+        End Try
         Return Valor_Detalhe
     End Function
     ''' <summary>
@@ -1175,11 +1187,15 @@ Public Class Venda
         Cmd.CommandText = St
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = OledbConnection
-        Acao = Cmd.ExecuteReader()
-        Acao.Read()
-        ' A null JSON returns "Vazio"; a missing row throws when the column is read.
-        Dim P As String = If(IsDBNull(Acao("DocumentoJsonNoAngogestao")), "Vazio", Acao("DocumentoJsonNoAngogestao").ToString())
-        OledbConnection.Close()
+        Dim P As String = ""
+        Try
+            Acao = Cmd.ExecuteReader()
+            Acao.Read()
+            ' A null JSON returns "Vazio"; a missing row throws when the column is read.
+            P = If(IsDBNull(Acao("DocumentoJsonNoAngogestao")), "Vazio", Acao("DocumentoJsonNoAngogestao").ToString())
+        Finally
+            OledbConnection.Close()
+        End Try
 
         Return P
     End Function
