@@ -464,4 +464,22 @@ Public Class VendasTests
         Assert.True(ReciboEmitidoDetalhe.ESTA_FACTURA_JA_ESTA_NESTE_RECIBO("FT1", "R1"))
         Assert.False(ReciboEmitidoDetalhe.ESTA_FACTURA_JA_ESTA_NESTE_RECIBO("FT2", "R1"))
     End Sub
+
+    <Fact>
+    Public Sub ONcDeUmaVendaComAActividadeEmMinusculasMarcaAVenda()
+        ' VendaCompartilhada of the goods sale FT1, its activity given as "venda": the state goes to the sale.
+        Dim St = Base001.INICIAR("INSERT INTO tb03VendasMercadoria (CodigoVenda, EstadoDeRectificacaoPorNC) VALUES ('FT1', 'N');")
+        Assert.True(New VendaCompartilhada(St, "venda").ACTUALIZAR_ESTADO_DE_RECTIFICACAO("FT1", "P", "P"))
+        Assert.Equal("P", Base001.CONSULTAR("SELECT EstadoDeRectificacaoPorNC FROM tb03VendasMercadoria WHERE CodigoVenda = 'FT1'"))
+    End Sub
+
+    <Fact>
+    Public Sub AListaDeFacturasDeServicoMostraUmaSemTelefone()
+        ' FzMenuVendasPreFE's list: PS1 was stored without the client's phone.
+        Base001.INICIAR("INSERT INTO tb011VendasServicos (CodigoVendaServico, CodigoCliente, NomeCliente, ValorVenda, DataRegistoDiario, Username, ValorCliente, ValorCaixa, ValorBanco, " &
+                        "DescontoComercial, DescontoFinanceiro, ImpostoDeConsumo, ValorAdiantado, EstadoDoDocumento, TipoDeEmissao, NifDoCliente, CodigoDoDocumentoNoSaft, ValorAindaNaoLiquidado) " &
+                        "VALUES ('PS1', '0', 'Consumidor Final', 2000, '2026-01-05', 'admin', 0, 2280, 0, 0, 0, 280, 0, 'N', 'FR', '999999999', 'FR FR7026S44427N/1', 0);")
+        Dim Lista = VendaServicosAntigos.LISTAR_VENDAS(#1/1/2026#, #1/31/2026#, "TODOS", "", False, 100)
+        Assert.Equal("PS1", Assert.Single(Lista).CodigoVendaSige)
+    End Sub
 End Class
