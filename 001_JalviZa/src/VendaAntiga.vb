@@ -366,10 +366,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, CodigoVenda50)
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-
-        Dim Numero_de_tuplas32 As Double = CDbl(Objecto_que_vai_ler_as_tuplas940(0))
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim Numero_de_tuplas32 As Double
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            Numero_de_tuplas32 = CDbl(Objecto_que_vai_ler_as_tuplas940(0))
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return Numero_de_tuplas32
 
@@ -783,9 +786,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, Codigo_Venda50)
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-        Dim valor_do_campo As String = Objecto_que_vai_ler_as_tuplas940.GetString(0)
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim valor_do_campo As String
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            valor_do_campo = Objecto_que_vai_ler_as_tuplas940.GetString(0)
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return valor_do_campo
     End Function
@@ -838,9 +845,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, CodigoVenda50)
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-        Dim valor_do_campo As String = UCase(Objecto_que_vai_ler_as_tuplas940.GetString(0))
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim valor_do_campo As String
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            valor_do_campo = UCase(Objecto_que_vai_ler_as_tuplas940.GetString(0))
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return valor_do_campo
     End Function
@@ -862,10 +873,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         ADICIONAR_PARAMETRO_DE_TEXTO(Comando_que_sera_executado_no_sql_acess330, Codigo_Venda50)
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-
-        Dim valor_do_campo As Double = Objecto_que_vai_ler_as_tuplas940.GetDouble(0)
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim valor_do_campo As Double
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            valor_do_campo = Objecto_que_vai_ler_as_tuplas940.GetDouble(0)
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return valor_do_campo
     End Function
@@ -1033,10 +1047,13 @@ Public Class VendaAntiga
         Comando_que_sera_executado_no_sql_acess330.CommandType = CommandType.Text
         Comando_que_sera_executado_no_sql_acess330.Connection = Objecto_de_conexao_com_o_sql_acess330
         Objecto_que_vai_ler_as_tuplas940 = Comando_que_sera_executado_no_sql_acess330.ExecuteReader
-        Objecto_que_vai_ler_as_tuplas940.Read()
-
-        Dim PrimeiraDataFundacao73 As Date = Objecto_que_vai_ler_as_tuplas940(0)
-        Objecto_de_conexao_com_o_sql_acess330.Close()
+        Dim PrimeiraDataFundacao73 As Date
+        Try
+            Objecto_que_vai_ler_as_tuplas940.Read()
+            PrimeiraDataFundacao73 = Objecto_que_vai_ler_as_tuplas940(0)
+        Finally
+            Objecto_de_conexao_com_o_sql_acess330.Close()
+        End Try
 
         Return PrimeiraDataFundacao73
 
