@@ -42,11 +42,10 @@ Public Class MinhasPreferencias
         con.ConnectionString = St50
         con.Open()
         Dim dr As OleDbDataReader
-        ' The number is written into the SQL as quoted text using the current culture. For
-        ' example, 2.5 becomes '2,5' where comma is the decimal separator. Only the name is a
-        ' parameter.
-        Dim SQQl = "UPDATE tb00PreferenciasGerais SET Valor= '" & Novo_Valor50 & "' where Nome = ?"
+        ' The number and the name are parameters, added in the order of the placeholders.
+        Dim SQQl = "UPDATE tb00PreferenciasGerais SET Valor= ? where Nome = ?"
         cmd.CommandText = SQQl
+        cmd.Parameters.AddWithValue("?", Novo_Valor50)
         cmd.Parameters.AddWithValue("?", If(Nome_da_Constante50, ""))
         cmd.CommandType = CommandType.Text
         cmd.Connection = con
