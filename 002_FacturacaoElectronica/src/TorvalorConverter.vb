@@ -66,8 +66,8 @@ Public Class TorvalorConverter
             RESULTADO_PADRAO = "FR"
         ElseIf UCase(nOME_DO_pAIS50) = UCase("Brasil") Or UCase(nOME_DO_pAIS50) = UCase("BR") Then
             RESULTADO_PADRAO = "BR"
-        ElseIf UCase(nOME_DO_pAIS50) = UCase("Estados Unidos da América") Or UCase(nOME_DO_pAIS50) = UCase("USA") Then
-            RESULTADO_PADRAO = "USA"
+        ElseIf UCase(nOME_DO_pAIS50) = UCase("Estados Unidos da América") Or UCase(nOME_DO_pAIS50) = UCase("USA") Or UCase(nOME_DO_pAIS50) = UCase("US") Then
+            RESULTADO_PADRAO = "US"
         End If
 
         Return RESULTADO_PADRAO
