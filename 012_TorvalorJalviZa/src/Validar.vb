@@ -373,7 +373,8 @@ Public Class Validar
         End If
 
         'conversao
-        Dim idade As Integer = CInt((Now.Date.Subtract(DataNasc50).Days) / 365)
+        Dim idade As Integer = Now.Date.Year - DataNasc50.Year
+        If DataNasc50.Date > Now.Date.AddYears(-idade) Then idade -= 1
 
         ' Both bounds are inclusive. A birth date in the future gives a negative age.
         Return (idade >= min) And (idade <= max)
