@@ -155,7 +155,8 @@ Public Class Tempo
 
     Public Shared Function Calcula_idade(ByVal Data_Nascimento50 As Date) As Integer
         Dim hoje As Date = Now.Date
-        Dim idade As Integer = hoje.Subtract(Data_Nascimento50).Days / 365
+        Dim idade As Integer = hoje.Year - Data_Nascimento50.Year
+        If Data_Nascimento50.Date > hoje.AddYears(-idade) Then idade -= 1
         Return idade
     End Function
 
