@@ -128,8 +128,7 @@ Public Class TempoLocal
         If Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MN" Then tempoRestante = CInt(DataRecente50.Subtract(DataAntiga50).TotalMinutes)
         If Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "HH" Then tempoRestante = CInt(DataRecente50.Subtract(DataAntiga50).TotalHours)
         If Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "DD" Then tempoRestante = CInt(DataRecente50.Subtract(DataAntiga50).TotalDays)
-        ' "MM" returns minutes, the same as "MN".
-        If Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM" Then tempoRestante = CInt(DataRecente50.Subtract(DataAntiga50).TotalMinutes)
+        If Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM" Then tempoRestante = CInt(DateDiff(DateInterval.Month, DataAntiga50, DataRecente50))
         If Not (Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM" Or Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "DD" Or Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MN" Or Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "HH" Or Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "SS") Then tempoRestante = 0
         Return tempoRestante
     End Function
