@@ -238,7 +238,7 @@ Public Class Tempo
         ElseIf (Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "DD") Then
             Resultado = DataRecente50.Subtract(DataAntiga50).TotalDays
         ElseIf (Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM") Then
-            Resultado = DataRecente50.Subtract(DataAntiga50).TotalMinutes
+            Resultado = DateDiff(DateInterval.Month, DataAntiga50, DataRecente50)
         Else
             Resultado = 0 'Erro
             MessageBox.Show("A unidade informada é inválida!")
