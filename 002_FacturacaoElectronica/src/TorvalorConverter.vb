@@ -246,14 +246,13 @@ Public Class TorvalorConverter
     End Function
 
     ''' <summary>
-    ''' Both parts come from the Date's text in the current culture. The first ten characters are
-    ''' parsed back as a date and the last eight are taken as the time, so the result depends on
-    ''' that culture's formats.
+    ''' The date part is written as DD-MM-YYYY and the time part as hh:mm:ss, whatever the current
+    ''' culture, including when the time is midnight.
     ''' </summary>
     Shared Function DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(ByVal dATAcOMPLETAsaft50 As Date) As String
 
-        Dim parte1 As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Left(dATAcOMPLETAsaft50, 10))
-        Dim parte2 As String = Right(dATAcOMPLETAsaft50, 8)
+        Dim parte1 As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(dATAcOMPLETAsaft50)
+        Dim parte2 As String = dATAcOMPLETAsaft50.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
         Dim resultado As String = parte1 & " " & parte2
 
         Return resultado
