@@ -26,7 +26,8 @@ Public Class SerieListagem27
                                                                   ChaveprivadaProgramador50 As Object, ChaveprivadaLoja50 As String,
                                                                   seriesContingencyIndicator As String,
                                                                   URL50 As String, User50 As String, Senha50 As String, EstamosEmTexte50 As Boolean, EmDiagnostico50 As Boolean) As String
-        Dim DataBoa As String = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Now.Date, Now.Hour, Now.Minute, Now.Second)
+        Dim Agora As DateTime = Now
+        Dim DataBoa As String = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Agora.Date, Agora.Hour, Agora.Minute, Agora.Second)
         Dim ChavePrivadaProdutor As String = ChaveprivadaProgramador50
         Dim ChavePrivadaLoja As String = ChaveprivadaLoja50
         Dim msgFE As String = DataBoa 'Data FE
