@@ -14,7 +14,8 @@ Public Class SolicitarSerie
                                                                     IdTipoDoc50 As String, Estabelecimento80 As String, Congest80 As String, Url50 As String, User50 As String,
                                                                     Senha50 As String, ChaveProdutor50 As String, ChaveEmpresa50 As String, EmDiagnostico50 As Boolean) As String
 
-        Dim DataBoa As String = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Now.Date, Now.Hour, Now.Minute, Now.Second)
+        Dim Agora As DateTime = Now
+        Dim DataBoa As String = Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(Agora.Date, Agora.Hour, Agora.Minute, Agora.Second)
 
         ' Arguments are positional and several are strings; keep this order in step with the
         ' parameter list.
