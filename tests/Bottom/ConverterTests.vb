@@ -26,4 +26,10 @@ Public Class ConverterTests
         Assert.Equal("2026-01-05T09:07:00", Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE_sem_TIME_ZONE(#1/5/2026#, 9, 7, 0))
         Assert.Throws(Of ArgumentException)(Function() Torvalor.Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(#1/5/2026#, 24, 0, 0))
     End Sub
+
+    <Fact>
+    Public Sub DataEHoraDoReciboAMeiaNoite()
+        Assert.Equal("05-01-2026 00:00:00", Torvalor.Converter.DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(#1/5/2026#))
+        Assert.Equal("05-01-2026 09:07:03", Torvalor.Converter.DE_DATA_COMPLETA_SAFT_PARA_DATA_COMPLETA_CLIENTE_DD_MM_AAAA(#1/5/2026 9:07:03 AM#))
+    End Sub
 End Class
