@@ -33,6 +33,8 @@ Public Class Factura
         Dim comand As OleDbCommand = New OleDb.OleDbCommand
         conn.ConnectionString = St50
         conn.Open()
+        Dim MinhaEmpresa = New Factura
+        Try
 
         Dim dtr As OleDbDataReader
         ' The column order here sets the reader indices 0 to 10 used below. The trailing commas in
@@ -60,8 +62,6 @@ Public Class Factura
         ' in any column also throws when it is assigned to a String.
         dtr.Read()
 
-        Dim MinhaEmpresa = New Factura
-
         MinhaEmpresa.NomeEmpresa = dtr(0)
         MinhaEmpresa.NIF = dtr(1)
         MinhaEmpresa.Endereco = dtr(3)
@@ -82,7 +82,9 @@ Public Class Factura
 
         ' The connection is closed before the customer and user lookups, which are given St50
         ' rather than this connection.
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
         ' The country is fixed, so every company header shows Angola whatever the stored province.
         Dim Pais As String = "Angola"
