@@ -157,6 +157,7 @@ Public Class ImprimirVENDASCaixa
 
             ' For example, 1000 before tax plus 140 of tax gives 1140.
             DadoLido.ValoreVendaComImposto = DadoLido.ValoreVendaSemImposto + DadoLido.ValorIVA
+            DadoLido.ValorLiquidoDaVenda = DadoLido.ValoreVendaComImposto - DadoLido.DescontoComercial
 
             DadoLido.ValoreVendaSemImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(DadoLido.ValoreVendaSemImposto, False, "AOA", 4)
             DadoLido.ValoreVendaComImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(DadoLido.ValoreVendaComImposto, False, "AOA", 4)
