@@ -1,6 +1,7 @@
 Imports Xunit
 
 ' 005: the currencies screen (FrmMoedas) saves a currency's name and rate, and lists them all.
+<Collection("Ecras")>
 Public Class MoedaTests
     <Fact>
     Public Sub GravaUmaMoedaEListaTodas()
@@ -18,5 +19,19 @@ Public Class MoedaTests
         Assert.Equal(912.5, Dolar.TaxaDeCambio)
         Assert.False(Dolar.EstaActivo)
         Assert.True(Lista.Single(Function(M) M.CodigoMoeda = "AOA").EhPadrao)
+    End Sub
+
+    <Fact>
+    Public Sub OEcraPintaAsActivasDeVerdeEAsOutrasDeVermelho()
+        ' The model's AOA is active, its USD not.
+        Using Ecra As New ValteRix.FrmMoedas
+            Ecra.rodapeConexao.Text = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
+            Ecra.Show()
+            Dim Tabela = CType(Ecra.Controls.Find("Tabela", True)(0), DataGridView)
+            Dim Cor = Function(Codigo As String) Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(L) CStr(L.Cells(1).Value) = Codigo).Cells(2).Style.ForeColor
+            Assert.Equal(System.Drawing.Color.Green, Cor("AOA"))
+            Assert.Equal(System.Drawing.Color.Red, Cor("USD"))
+            Ecra.Close()
+        End Using
     End Sub
 End Class
