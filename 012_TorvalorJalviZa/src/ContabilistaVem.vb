@@ -59,7 +59,7 @@ Public Class ContabilistaVem
         Dim ResultadoFinal As Double = 0
         ' The side is matched in any case. FT, 100, "c" returns 100, while FT, 100, "D"
         ' returns 0.
-        If UCase(Unidade_D_C50) = "D" Or UCase(Unidade_D_C50) = "DÉDITO" Or UCase(Unidade_D_C50) = "DEDITO" Then ResultadoFinal = Debito Else If UCase(Unidade_D_C50) = "C" Or UCase(Unidade_D_C50) = "CRÉDITO" Or UCase(Unidade_D_C50) = "CREDITO" Then ResultadoFinal = Credito Else MessageBox.Show("UNIDADE REQUERIDA NÃO RECONHECIDA: " & Unidade_D_C50) : ResultadoFinal = 0
+        If UCase(Unidade_D_C50) = "D" Or UCase(Unidade_D_C50) = "DÉBITO" Or UCase(Unidade_D_C50) = "DEBITO" Or UCase(Unidade_D_C50) = "DÉDITO" Or UCase(Unidade_D_C50) = "DEDITO" Then ResultadoFinal = Debito Else If UCase(Unidade_D_C50) = "C" Or UCase(Unidade_D_C50) = "CRÉDITO" Or UCase(Unidade_D_C50) = "CREDITO" Then ResultadoFinal = Credito Else MessageBox.Show("UNIDADE REQUERIDA NÃO RECONHECIDA: " & Unidade_D_C50) : ResultadoFinal = 0
         Return ResultadoFinal
     End Function
 
