@@ -250,6 +250,7 @@ Public Class Numeros
         Dim Preco_FINAL As Double = Valor_Arredondado - Val_iva
         Return Preco_FINAL
     End Function
+    Private Shared ReadOnly NumAleatorio As New Random
     ''' <summary>
     ''' Gerar numeros aleatórios num intervalo.
     ''' Esta linha de códigos faz geração de números aleatórios dentro de um invailo 
@@ -268,12 +269,12 @@ Public Class Numeros
     ''' <remarks>Versão 1.0 Alpha </remarks>
     Shared Function GERAR_NUMERO_ALEATORIO(ByVal Minimo50 As Integer, ByVal Maximo50 As Integer) As Integer
         ' Random.Next returns a value from Minimo50 up to but not including Maximo50. Equal bounds
-        ' return Minimo50, and a minimum above the maximum throws. A new Random seeded from the
-        ' system clock is made on each call, so calls in quick succession can return the same
-        ' number. Nothing here checks the result against identifiers already in use.
-        Dim NumAleatorio As New Random
+        ' return Minimo50, and a minimum above the maximum throws. One Random is shared by all
+        ' calls. Nothing here checks the result against identifiers already in use.
         Dim NumeroSorteado As Integer
-        NumeroSorteado = NumAleatorio.Next(Minimo50, Maximo50)
+        SyncLock NumAleatorio
+            NumeroSorteado = NumAleatorio.Next(Minimo50, Maximo50)
+        End SyncLock
         Return NumeroSorteado
     End Function
 End Class
