@@ -13,12 +13,12 @@ Public Class AssinaturaDIgital
     Public Shared Function ASSINAT_ESTE_TEXTO11(ChavePrivada50 As String, Texto_a_encriptar50 As String) As String
 
         'CRIAR UM OBJECTO DE CRIPTOGRAFIA
-        Dim ProvedorCripto As RSACryptoServiceProvider = New RSACryptoServiceProvider()
+        Using ProvedorCripto As RSACryptoServiceProvider = New RSACryptoServiceProvider()
         'Meter as chaves no ProdedorCripto
         ProvedorCripto.FromXmlString(ChavePrivada50)
 
         'Passo1, assinar digitalmente o texto
-        Dim Sha1 = New SHA1CryptoServiceProvider()
+        Using Sha1 = New SHA1CryptoServiceProvider()
         ' ASCIIEncoding.UTF8 is Encoding.UTF8, so accented characters become multi-byte UTF-8
         ' rather than "?". VERIFICAR_ASSINATURA must encode the same way.
         Dim BytTexto As Byte() = ASCIIEncoding.UTF8.GetBytes(Texto_a_encriptar50)
@@ -28,6 +28,8 @@ Public Class AssinaturaDIgital
         'Passo 3
         Dim TextoAssinado As String = Convert.ToBase64String(BytAssinado)
         Return TextoAssinado
+        End Using
+        End Using
     End Function
     Public Shared Function VERIFICAR_ASSINATURA(TextoOriginal50 As String, TextoAssinado50 As String, ChavePublicaXML50 As String) As Boolean
         Dim provedor = New RSACryptoServiceProvider()
