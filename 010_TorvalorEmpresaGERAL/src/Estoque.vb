@@ -145,18 +145,20 @@ Public Class Estoque
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
 
-        LEITOR = Comando.ExecuteReader
-        ' COUNT always yields exactly one row, so reading without checking the result is enough
-        ' here.
-        LEITOR.Read()
         Dim Retorno As Boolean = False
-        Dim Registros As Int32 = LEITOR.GetInt32(0)
+        Try
+            LEITOR = Comando.ExecuteReader
+            ' COUNT always yields exactly one row, so reading without checking the result is enough
+            ' here.
+            LEITOR.Read()
+            Dim Registros As Int32 = LEITOR.GetInt32(0)
 
-        If Registros > 0 Then
-            Retorno = True
-        End If
-
-        Ligacao.Close()
+            If Registros > 0 Then
+                Retorno = True
+            End If
+        Finally
+            Ligacao.Close()
+        End Try
         Return Retorno
     End Function
 
