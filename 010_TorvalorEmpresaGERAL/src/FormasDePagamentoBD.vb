@@ -194,6 +194,7 @@ Public Class FormasDePagamentoBD
 
         ' When no row matches, Read returns False and the first field access throws. With
         ' duplicate designations, only the first row is returned.
+        Try
         oledbreader.Read()
 
         Dim AGF As New FormasDePagamentoBD(String_de_conexao_local80)
@@ -202,9 +203,9 @@ Public Class FormasDePagamentoBD
         AGF.CodigoAGT = oledbreader(1)
         AGF.Designacao = oledbreader(2)
         AGF.EhPadrao = oledbreader(3)
-        AGF.Comentario = oledbreader(4)
+        AGF.Comentario = If(oledbreader.IsDBNull(4), Nothing, CStr(oledbreader(4)))
         AGF.EmUso = oledbreader(5)
-        AGF.ContaRelacionada = oledbreader(6)
+        AGF.ContaRelacionada = If(oledbreader.IsDBNull(6), Nothing, CStr(oledbreader(6)))
         AGF.TaxaDesconto = oledbreader(7)
 
         If AGF.EmUso = True Then
@@ -220,8 +221,10 @@ Public Class FormasDePagamentoBD
         End If
 
 
-        connectadb.Close()
         Return AGF
+        Finally
+            connectadb.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns the same result as BUSCAR_TIPO_DE_PAGAMENTO_EM_STRING_POR_DESIGNACAO.
@@ -254,6 +257,7 @@ Public Class FormasDePagamentoBD
         oledbreader = comandooleDb.ExecuteReader
 
         ' No match makes the field access below throw. Duplicates yield the first row.
+        Try
         oledbreader.Read()
 
         Dim AGF As New FormasDePagamentoBD(String_de_conexao_local80)
@@ -262,9 +266,9 @@ Public Class FormasDePagamentoBD
         AGF.CodigoAGT = oledbreader(1)
         AGF.Designacao = oledbreader(2)
         AGF.EhPadrao = oledbreader(3)
-        AGF.Comentario = oledbreader(4)
+        AGF.Comentario = If(oledbreader.IsDBNull(4), Nothing, CStr(oledbreader(4)))
         AGF.EmUso = oledbreader(5)
-        AGF.ContaRelacionada = oledbreader(6)
+        AGF.ContaRelacionada = If(oledbreader.IsDBNull(6), Nothing, CStr(oledbreader(6)))
         AGF.TaxaDesconto = oledbreader(7)
 
         If AGF.EmUso = True Then
@@ -280,8 +284,10 @@ Public Class FormasDePagamentoBD
         End If
 
 
-        connectadb.Close()
         Return AGF
+        Finally
+            connectadb.Close()
+        End Try
     End Function
     Public Function BUSCAR_CODIGO_POR_NOME(Nome50 As String) As String
 
@@ -303,13 +309,16 @@ Public Class FormasDePagamentoBD
         comandooleDb.Parameters.AddWithValue("?", If(Nome50, ""))
         oledbreader = comandooleDb.ExecuteReader
 
+        Try
         ' A name with no row makes the read of field 0 throw rather than return Nothing.
         oledbreader.Read()
 
         Dim Codigo As String = oledbreader(0)
 
-        connectadb.Close()
         Return Codigo
+        Finally
+            connectadb.Close()
+        End Try
     End Function
     ''' <summary>
     ''' True only when exactly one method is in use; zero, or two or more, give False. 'MF' is
@@ -367,13 +376,16 @@ Public Class FormasDePagamentoBD
         comandooleDb.Parameters.AddWithValue("?", If(Codigo50, ""))
         oledbreader = comandooleDb.ExecuteReader
 
+        Try
         ' An unknown code makes the read of field 0 throw.
         oledbreader.Read()
 
         Dim Nome As String = oledbreader(0)
 
-        connectadb.Close()
         Return Nome
+        Finally
+            connectadb.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns the first row flagged EhPadrao. With none flagged the read throws; with several, the
@@ -398,12 +410,15 @@ Public Class FormasDePagamentoBD
         comandooleDb.Connection = connectadb
         oledbreader = comandooleDb.ExecuteReader
 
+        Try
         oledbreader.Read()
 
         Dim Nome As String = oledbreader(0)
 
-        connectadb.Close()
         Return Nome
+        Finally
+            connectadb.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Clears the default flag on every row, 'MF' included. True when the update reports at least
