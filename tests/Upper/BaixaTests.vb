@@ -29,4 +29,22 @@ Public Class BaixaTests
         Assert.Equal("Lt01|4|1|admin" & vbLf & "Lt02|2|1|admin", Ecras.LER(St, "SELECT CodigoLote, CAST(Descontado AS INT), EhBaixa, Username FROM tb03LoteHistorico ORDER BY CodigoLote"))
         Assert.Equal("6", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
     End Sub
+
+    <Fact>
+    Public Sub UmaQuantidadeForaDoInteiroNaoFechaOEcra()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto)
+        Using Ecra As New FrmDarBaixa
+            Ecra.rodapeIdProduto.Text = "P01"
+            Ecra.rodapeExistencia.Text = "12"
+            Ecra.rodapeCaminho.Text = St
+            Ecra.rodapeusername.Text = "admin"
+            Ecra.Show()
+            Ecra.Controls.Find("textoQuantidade", True).Single().Text = "99999999999"
+            Ecra.Controls.Find("textoMotivo", True).Single().Text = "Caixa molhada"
+            Ecras.CLICAR(Ecra, "botaoNovo")
+        End Using
+
+        Assert.Equal("Lt01|4" & vbLf & "Lt02|8", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
+        Assert.Equal("12", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
+    End Sub
 End Class
