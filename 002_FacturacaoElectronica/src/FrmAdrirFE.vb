@@ -69,7 +69,7 @@ Public Class FrmAdrirFE
         Dim Ehnovaadesao As Boolean = Me.rodapeEhNovaAdesao.Text
         Dim BaseDados = Me.rodapeConexao.Text
         ' A new default series is created on every save. Only its assignment below depends on this
-        ' being a new enrolment.
+        ' being a new enrolment whose three preference writes succeed.
         Dim NovaSerieTaxaZero = Serie2026.CRIAR_SERIE_PARANADA_PADRAO(BaseDados)
         Dim BDados = Me.rodapeConexao.Text
         Dim ChavePrivada = Me.textoChavePrivada.Text
@@ -81,7 +81,7 @@ Public Class FrmAdrirFE
         Dim PrivGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BDados, "ClientePrivFE", ChavePrivada)
         Dim PubliGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BDados, "ClientePubFE", ChavePublica)
         Dim AderiuGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_booleana(BDados, "AderiuNaFE", AderiuNaFE)
-        If Ehnovaadesao Then
+        If Ehnovaadesao And PrivGrav And PubliGrav And AderiuGrav Then
             '=============DEPRECIAR TODAS AS SERIES EXISTENTES E CRIAR UMA NOVA
             Dim Depreciar As String = CStr(SerieDeDocumentos19.DEPRECIAR_TODAS_SERIES(BDados))
             Dim RefsEHT As Boolean = TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(BDados, NovaSerieTaxaZero)
