@@ -309,7 +309,7 @@ Public Class ItemDetalhe
             Itm.Codigo_Lote = dr.GetString(1)
             Itm.Quantidade = dr.GetInt32(2)
             Itm.Preco_Compra = dr.GetDouble(3)
-            Itm.CodigoProduto = dr.GetDouble(4)
+            Itm.CodigoProduto = dr.GetString(4)
 
             Lista_de_loteamentos50.Add(Itm)
             IT = IT + 1
