@@ -306,9 +306,7 @@ Public Class ItemDetalhe11
             Actual.Codigo_Lote = Leitor.GetString(1)
             Actual.Quantidade = Leitor.GetInt32(2)
             Actual.Preco_Compra = Leitor.GetDouble(3)
-            ' The product code is read as a Double and converted to text, so the column must hold
-            ' a number here.
-            Actual.CodigoProduto = CStr(Leitor.GetDouble(4))
+            Actual.CodigoProduto = Leitor.GetString(4)
 
             toReturn.Add(Actual)
             Cont += 1
