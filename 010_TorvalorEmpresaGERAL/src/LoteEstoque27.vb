@@ -514,8 +514,8 @@ Public Class LoteEstoque27
     End Function
 
     ''' <summary>
-    ''' Ordered by DataExpiracao DESC, so the first row is the lot with stock above zero that has
-    ''' the latest expiry date. When no lot holds stock, Read returns False and GetString throws.
+    ''' Ordered by DataExpiracao ASC, so the first row is the lot with stock above zero that has
+    ''' the earliest expiry date. When no lot holds stock, Nothing is returned.
     ''' </summary>
     Public Function BUSCAR_LOTE_MAIS_ANTIGO_NAO_VAZIO(Codigo_Produto50 As String) As LoteEstoque27
         Dim Conexao As New OleDbConnection
@@ -527,7 +527,7 @@ Public Class LoteEstoque27
 
         Dim ListaDeCampos0 As String = "CodigoLote, PrecoCompra, DataExpiracao, QuantidadeInicial, Existencia, LetraDoLote"
         Dim ListaDeCampos1 As String = ""
-        Dim ListaDeCampos2 As String = " ORDER BY DataExpiracao DESC"
+        Dim ListaDeCampos2 As String = " ORDER BY DataExpiracao ASC"
         Dim ListaDeCampos As String = ListaDeCampos0 + ListaDeCampos1
         ' Only lots with stock above zero qualify.
         Dim Condicao As String = "CodigoProduto = ? AND Existencia > 0"
@@ -540,7 +540,10 @@ Public Class LoteEstoque27
         Resultado = Comando.ExecuteReader
         Dim Lista_De_lOTES As New List(Of LoteEstoque27)
         Dim cont As Integer = 0
-        Resultado.Read()
+        If Not Resultado.Read() Then
+            Conexao.Close()
+            Return Nothing
+        End If
         cont = cont + 1
         Dim objLote As New LoteEstoque27(String_de_conexao_local80)
         '=================================================
