@@ -415,7 +415,7 @@ Public Class LoteEstoque27
         Conexao.Open()
         Dim Resultado As OleDbDataReader
         '=========================
-        Dim ListaDeCampos0 As String = "CustoAdicionalTotal = " & Custo_Adicional_total50 & ","
+        Dim ListaDeCampos0 As String = "CustoAdicionalTotal = '" & Custo_Adicional_total50 & "',"
         Dim ListaDeCampos1 As String = "CustoAdicionalUnitario = '" & Custo_Adicional_unitario50 & "'"
         Dim ListaDeCampos As String = ListaDeCampos0 + ListaDeCampos1
         Dim UpdateStatament As String = "UPDATE tb03LoteProdutos SET " & ListaDeCampos & " WHERE CodigoLote = ?"
