@@ -278,9 +278,8 @@ Public Class LoteEstoque27
         Dim ListaDeCampos4 As String = "CustoAdicionalUnitario, NumeroDaFactura, CustosGeraisTotal, CustosDeArmazemTotal, UsuarioMesmo, DataFabricacao"
         ' Multiplies the passed value by the quantity: 2.5 and 10 store 25 as PrecoCompraTotal.
         Dim Preco_Compra_total As Double = Preco_Compra_Total50 * Quantidade50
-        ' Both additional costs of a new lot are always stored as 0 here.
-        Dim Custo_Adicional_total As Double = 0
-        Dim Custo_Adicional_unitario As Double = 0
+        Dim Custo_Adicional_total As Double = Custo_Adicional_Total50
+        Dim Custo_Adicional_unitario As Double = Custo_Adicional_Unitario50
 
         Dim ListaDeCampos As String = ListaDeCampos0 + ListaDeCampos1 + ListaDeCampos2 + ListaDeCampos3 + ListaDeCampos4
 
