@@ -13,7 +13,8 @@ Public Class BaixaTests
 
     <Fact>
     Public Sub ABaixaTiraDosLotesMaisAntigosPrimeiro()
-        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto)
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto & vbLf &
+            "INSERT INTO Tb00Utilizadores (NomeDeUsuario, NomeCompleto) VALUES ('admin', 'Ana Administradora'), ('gestor', 'Gil Gestor');")
         Using Ecra As New FrmDarBaixa
             Ecra.rodapeIdProduto.Text = "P01"
             Ecra.rodapeExistencia.Text = "12"
@@ -28,6 +29,11 @@ Public Class BaixaTests
         Assert.Equal("Lt01|0" & vbLf & "Lt02|6", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
         Assert.Equal("Lt01|4|1|admin" & vbLf & "Lt02|2|1|admin", Ecras.LER(St, "SELECT CodigoLote, CAST(Descontado AS INT), EhBaixa, Username FROM tb03LoteHistorico ORDER BY CodigoLote"))
         Assert.Equal("6", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
+
+        ' FrtBaixaEstoque prints the history for another user, who signs as responsible.
+        Dim Linhas = ImprimirBaixaPRODUTO.LISTAR(St, "gestor", "P01", Now.Date, Now.Date, False, "")
+        Assert.Equal({"admin|-4|gestor", "admin|-2|gestor"}, Linhas.Select(Function(L) L.NomeDeUsuario & "|" & L.QuantidadeDescontadaTexto & "|" & L.NomeResponsavel))
+        Assert.All(Linhas, Sub(L) Assert.Equal("Ana Administradora", L.NomeDoBaixante))
     End Sub
 
     <Fact>
@@ -47,4 +53,5 @@ Public Class BaixaTests
         Assert.Equal("Lt01|4" & vbLf & "Lt02|8", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
         Assert.Equal("12", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
     End Sub
+
 End Class
