@@ -41,6 +41,7 @@ Public Class LoteSainte
         ' the equality.
         comando.Parameters.AddWithValue("?", CStr(Data_Alvo50))
         comando.Parameters.AddWithValue("?", If(Codigo_Produto50, ""))
+        Try
         leitor = comando.ExecuteReader()
         '__________________________________
 
@@ -70,10 +71,12 @@ Public Class LoteSainte
 
         Loop
 
-        conexao.Close()
         '********************
         Return Lista_de_Fornecedores
         '********************
+        Finally
+            conexao.Close()
+        End Try
 
 
     End Function
@@ -103,6 +106,7 @@ Public Class LoteSainte
         comando.Connection = conexao
         comando.Parameters.AddWithValue("?", If(Codigo_do_Lote50, ""))
         comando.Parameters.AddWithValue("?", CStr(Data_Entrada_Diario50))
+        Try
         leitor = comando.ExecuteReader()
 
         Dim Desc As Integer = 0
@@ -110,8 +114,10 @@ Public Class LoteSainte
             Desc += leitor.GetInt32(0)
         Loop
         '***********************************************************************
-        conexao.Close()
         Return Desc
+        Finally
+            conexao.Close()
+        End Try
     End Function
 
 
@@ -140,6 +146,7 @@ Public Class LoteSainte
         comando.Connection = conexao
         comando.Parameters.AddWithValue("?", If(Codigo_do_Lote50, ""))
         comando.Parameters.AddWithValue("?", CStr(Data_Alvo50))
+        Try
         leitor = comando.ExecuteReader()
 
         Dim Desc As Integer = 0
@@ -147,8 +154,10 @@ Public Class LoteSainte
             Desc += leitor.GetInt32(0)
         Loop
         '***********************************************************************
-        conexao.Close()
         Return Desc
+        Finally
+            conexao.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -174,6 +183,7 @@ Public Class LoteSainte
         comando.CommandType = CommandType.Text
         comando.Connection = conexao
         comando.Parameters.AddWithValue("?", CStr(Data_Entrada_Diario50))
+        Try
         leitor = comando.ExecuteReader()
         '__________________________________
         Dim Lista_de_Codigos_dos_lotes As New List(Of String)
@@ -181,9 +191,11 @@ Public Class LoteSainte
             Dim CodigoDologoteInicial As String = leitor.GetString(0)
             Lista_de_Codigos_dos_lotes.Add(CodigoDologoteInicial)
         Loop
-        conexao.Close()
         '__________________________________
         Return Lista_de_Codigos_dos_lotes
+        Finally
+            conexao.Close()
+        End Try
 
     End Function
 
