@@ -140,6 +140,8 @@ Public Class MinhasPreferencias
         Dim cmd As New OleDbCommand
         con.ConnectionString = St50
         con.Open()
+        Dim tt As Integer
+        Try
         Dim dr As OleDbDataReader
         ' Removing "]" keeps the table name inside a single bracketed identifier. For example,
         ' "tb]x" reads table [tbx].
@@ -153,9 +155,11 @@ Public Class MinhasPreferencias
 
         ' COUNT always returns exactly one row, so Read needs no check here.
         dr.Read()
-        Dim tt As Integer = dr(0)
+        tt = dr(0)
 
-        con.Close()
+        Finally
+            con.Close()
+        End Try
 
         Dim Res As Boolean
         Res = tt > 0
