@@ -25,6 +25,7 @@ Public Class MovimentoDoClienteUrgente
 
         Dim OleDbDataReader As OleDbDataReader
         Dim Sql As String
+        Try
         ' Each part ends with a comma and no space, so the joined list stays valid. Dropping a
         ' trailing comma merges two column names.
         Dim Parte1 As String = "CodigoVenda, CodigoCliente, ValorVenda, DataRegistoDiario,"
@@ -76,9 +77,10 @@ Public Class MovimentoDoClienteUrgente
 
         End While
 
-        OleDbConnection.Close()
-
         Return ListaTdMovimentoDoCliente
+        Finally
+            OleDbConnection.Close()
+        End Try
 
     End Function
 
@@ -92,6 +94,7 @@ Public Class MovimentoDoClienteUrgente
 
         Dim OleDbDataReader As OleDbDataReader
         Dim Sql As String
+        Try
         Dim Parte1 As String = "CodigoVendaServico, CodigoCliente, ValorVenda, DataRegistoDiario,"
         Dim Parte2 As String = "ImpostoDeConsumo, EstadoDoDocumento, ValorAdiantado, TipoDeEmissao,"
         Dim Parte3 As String = "CodigoDoDocumentoNoSaft, DescontoComercial"
@@ -137,9 +140,10 @@ Public Class MovimentoDoClienteUrgente
 
         End While
 
-        OleDbConnection.Close()
-
         Return ListaTdMovimentoDoCliente
+        Finally
+            OleDbConnection.Close()
+        End Try
 
     End Function
 
@@ -153,6 +157,7 @@ Public Class MovimentoDoClienteUrgente
 
         Dim OleDbDataReader As OleDbDataReader
         Dim Sql As String
+        Try
         Dim Parte1 As String = "CodigoRecibo, CodigoCliente, ValorRecibo, DataRegistoDiario,"
         Dim Parte2 As String = "EstadoDoDocumento, CodigoTipoDocumento,"
         Dim Parte3 As String = "CodigoDocAGT, DescontoFinanceiro"
@@ -199,9 +204,10 @@ Public Class MovimentoDoClienteUrgente
 
         End While
 
-        OleDbConnection.Close()
-
         Return ListaTdMovimentoDoCliente
+        Finally
+            OleDbConnection.Close()
+        End Try
 
     End Function
 
