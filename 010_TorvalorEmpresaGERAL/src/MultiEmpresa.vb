@@ -96,7 +96,7 @@ Public Class MultiEmpresa
             If NumReg = 1 Then
                 Return True
             Else
-                Return True
+                Return False
             End If
         End If
     End Function
@@ -181,7 +181,7 @@ Public Class MultiEmpresa
         If NumReg = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -208,7 +208,7 @@ Public Class MultiEmpresa
             Call DESPADRONIZAR_TODAS_EMPRESAS(StCon50, IdEmpresa50)
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
