@@ -10,6 +10,7 @@ Public Class Produto27
 
     Public Shared Shadows Function BUSCAR_UM_PRODUTO_POR_CODIGO(St50 As String, CodigoProduto50 As String) As Produto27
         Dim Lido As Torvalor.EmpresaGERAL.ProdutoLixoLixoLixo = Torvalor.EmpresaGERAL.ProdutoLixoLixoLixo.BUSCAR_UM_PRODUTO_POR_CODIGO(St50, CodigoProduto50)
+        If Lido Is Nothing Then Return Nothing
         Dim Produto As New Produto27
         For Each Propriedade In GetType(Torvalor.EmpresaGERAL.ProdutoLixoLixoLixo).GetProperties()
             If Propriedade.CanRead And Propriedade.CanWrite Then Propriedade.SetValue(Produto, Propriedade.GetValue(Lido))

@@ -75,6 +75,7 @@ Public Class ProdutoLixoLixoLixo
         Dim Comando As New OleDbCommand
         ConexaoServidor.ConnectionString = St50
         ConexaoServidor.Open()
+        Try
 
         Dim Coluna As String = ""
 
@@ -95,13 +96,15 @@ Public Class ProdutoLixoLixoLixo
             Dim CodigoProduto50 As String = Leitor(0)
             obj = New ProdutoLixoLixoLixo
             ' Each product is loaded through its own connection and query while this reader stays
-            ' open, so two connections are open at once. One product whose joins or columns fail
-            ' the lookup stops the whole list.
+            ' open, so two connections are open at once. A product whose joins find no row is
+            ' skipped; one whose columns fail the lookup stops the whole list.
             obj = BUSCAR_UM_PRODUTO_POR_CODIGO(St50, CodigoProduto50)
-            Lista.Add(obj)
+            If obj IsNot Nothing Then Lista.Add(obj)
         End While
-        ConexaoServidor.Close()
         Return Lista
+        Finally
+            ConexaoServidor.Close()
+        End Try
     End Function
 
     'METODO PARA CONSULTAR TUDO SOBRE UM PRODUTO CASO A CONDIÇÃO SEJA SATISFEITA
@@ -111,6 +114,7 @@ Public Class ProdutoLixoLixoLixo
         Dim Comando As New OleDbCommand
         ConexaoServidor.ConnectionString = St50
         ConexaoServidor.Open()
+        Try
 
         Dim CN1 = "E.CodigoMicroCategoriaProduto, E.CodigoProduto, E.Designacao,"
         Dim CN2 = " E.CodigoUnidadeProduto, E.QuantidadeGrossista, E.StockMinimo, E.StockMaximo,"
@@ -157,7 +161,9 @@ Public Class ProdutoLixoLixoLixo
         Leitor = Comando.ExecuteReader()
 
         'LENDO A INFORMAÇÃO
-        Leitor.Read()
+        If Not Leitor.Read() Then
+            Return Nothing
+        End If
         'Então instanciar automáticamente o produto por meio da constructora
         Dim ProdutoEncontrado As New ProdutoLixoLixoLixo
 
@@ -274,8 +280,10 @@ Public Class ProdutoLixoLixoLixo
         ProdutoEncontrado.DataUltimaEntrada = Now.Date
         ProdutoEncontrado.DataUltimaSaida = Now.Date
 
-        ConexaoServidor.Close()
         Return ProdutoEncontrado
+        Finally
+            ConexaoServidor.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_METODO_DE_CUSTEIO(st50 As String, Codigo_Produto50 As String) As String
