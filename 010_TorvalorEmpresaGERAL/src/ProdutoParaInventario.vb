@@ -48,6 +48,7 @@ Public Class ProdutoParaInventario
         Dim Linha As OleDbDataReader
         Caixa.ConnectionString = String_de_conexao_local80
         Caixa.Open()
+        Try
         Dim Where As String = " where CodigoProduto = ? ORDER BY Designacao"
         Dim Coluna As String = "CodigoProduto, Designacao, PrecoFixoDeCompra, EstoqueActual, DataExpiracao"
         Dim Sql As String = "SELECT " & Coluna & " FROM tb03Produtos" & Where & ""
@@ -60,11 +61,13 @@ Public Class ProdutoParaInventario
         Dim Produto As New ProdutoParaInventario(String_de_conexao_local80)
         Produto.CodigoProduto = Linha.Item(0)
         Produto.Designacao = Linha.Item(1)
-        Produto.PrecoCompra = Linha.Item(2)
+        Produto.PrecoCompra = If(IsDBNull(Linha.Item(2)), 0.0, CDbl(Linha.Item(2)))
         Produto.Estoque = Linha.Item(3)
-        Produto.DataExpiracao = Linha.Item(4)
-        Caixa.Close()
+        Produto.DataExpiracao = If(IsDBNull(Linha.Item(4)), Nothing, CStr(Linha.Item(4)))
         Return Produto
+        Finally
+            Caixa.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Includes services, since only deleted products are filtered out. Estoque is not read here
@@ -76,6 +79,7 @@ Public Class ProdutoParaInventario
         Dim Linha As OleDbDataReader
         Caixa.ConnectionString = String_de_conexao_local80
         Caixa.Open()
+        Try
         Dim Where As String = " where Excluido = False ORDER BY Designacao"
         Dim Coluna As String = "CodigoProduto, Designacao, PrecoFixoDeCompra, DataExpiracao"
         Dim Sql As String = "SELECT " & Coluna & " FROM tb03Produtos" & Where & ""
@@ -88,12 +92,14 @@ Public Class ProdutoParaInventario
             Dim Produto As New ProdutoParaInventario(String_de_conexao_local80)
             Produto.CodigoProduto = Linha.Item(0)
             Produto.Designacao = Linha.Item(1)
-            Produto.PrecoCompra = Linha.Item(2)
-            Produto.DataExpiracao = Linha.Item(3)
+            Produto.PrecoCompra = If(IsDBNull(Linha.Item(2)), 0.0, CDbl(Linha.Item(2)))
+            Produto.DataExpiracao = If(IsDBNull(Linha.Item(3)), Nothing, CStr(Linha.Item(3)))
             ListaDeClientes.Add(Produto)
         Loop
-        Caixa.Close()
         Return ListaDeClientes
+        Finally
+            Caixa.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Counts non-deleted products including services, so the result can exceed the length of the
