@@ -66,7 +66,8 @@ Public Class ProdutosDoInventario
         Cmd.Parameters.AddWithValue("?", CStr(DataHorAactual))
         Cmd.Parameters.AddWithValue("?", TextoOuVazio(Username50))
         Cmd.Parameters.AddWithValue("?", CStr(Novo_Elemento_1.PrecoCompra))
-        Cmd.Parameters.AddWithValue("?", TextoOuVazio(CStr(Novo_Elemento_1.DataExpiracao)))
+        ' A product with no expiry date gets none here either.
+        Cmd.Parameters.AddWithValue("?", If(Novo_Elemento_1.DataExpiracao Is Nothing, CObj(DBNull.Value), Novo_Elemento_1.DataExpiracao))
         Dr = Cmd.ExecuteReader()
         Conn.Close()
         Return CodigoCompletoItemProduto
@@ -114,6 +115,7 @@ Public Class ProdutosDoInventario
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("?", TextoOuVazio(IdInentario50))
         Cmd.Parameters.AddWithValue("?", TextoOuVazio(IdProduto80))
+        Try
         Dr = Cmd.ExecuteReader()
         ' A matching row is expected. With none, or with a null in any column, the conversions
         ' below throw.
@@ -131,10 +133,12 @@ Public Class ProdutosDoInventario
         ProdutoDoInventario.UsernameConfimacao = CStr(Dr.Item(9))
         ProdutoDoInventario.PrecoDeCompra = CDbl(Dr.Item(10))
         ' The expiry date is stored as text by ADICIONAR_UM_PRODUTO and converted back to a Date
-        ' here.
-        ProdutoDoInventario.Dataexpiracao = CDate(Dr.Item(11))
-        Conn.Close()
+        ' here; none stays Nothing.
+        ProdutoDoInventario.Dataexpiracao = If(IsDBNull(Dr.Item(11)), Nothing, CDate(Dr.Item(11)))
         Return ProdutoDoInventario
+        Finally
+            Conn.Close()
+        End Try
     End Function
     Public Function LISTAR_PRODUTOS_DESTE_INVENTARIO(IdInventario50 As String) As List(Of ProdutosDoInventario)
         Dim Conn As New Data.OleDb.OleDbConnection
@@ -205,9 +209,10 @@ Public Class ProdutosDoInventario
 
             Else
 
-                ' A failed batch save only shows this message. Execution goes on and the item
-                ' below is still marked confirmed.
+                ' A failed batch save shows this message and returns False, so the item below
+                ' is not marked confirmed.
                 MessageBox.Show("Os dados não foram gravados!", "Confirmação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
 
 
             End If
