@@ -26,7 +26,7 @@ Public Class SaldoCliente1
 
             String_de_conexao = String_de_conexao50
 
-            Dim OleDbConnection As New OleDbConnection
+            Using OleDbConnection As New OleDbConnection
             Dim OleDbCommand As New OleDbCommand
             OleDbConnection.ConnectionString = String_de_conexao
             OleDbConnection.Open()
@@ -66,6 +66,7 @@ Public Class SaldoCliente1
             Me.SaldoFinal = Pv3
             Me.DebitoDoMovimento = DebitoDoMovimento1
             Me.CreditoDoMovimento = CreditoDoMovimento1
+            End Using
 
         Else
 
