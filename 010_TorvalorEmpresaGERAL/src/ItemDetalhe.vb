@@ -195,8 +195,8 @@ Public Class ItemDetalhe
             Dim Item_ID As String = dtr.GetString(0)
             Dim CodigoProduto As String = VendasDetalhes88.BUSCAR_CODIGO_PRODUTO_DE_UM_ITEM(Me.String_de_conexao_local80, Item_ID)
             ' This value is True when the update changed at least one row. Only False results are
-            ' counted.
-            Dim AINDA_NAO_ACTUALIZOU As Boolean = ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(Item_ID, CodigoProduto)
+            ' counted; an item with no sale line ("") is not updated and counts too.
+            Dim AINDA_NAO_ACTUALIZOU As Boolean = CodigoProduto <> "" AndAlso ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(Item_ID, CodigoProduto)
 
             If AINDA_NAO_ACTUALIZOU = False Then
                 VendasNaoIncrementadas += 1

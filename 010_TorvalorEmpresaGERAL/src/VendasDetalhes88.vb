@@ -7,7 +7,8 @@ Public Class VendasDetalhes88
         Dim Comando As New OleDbCommand
         Banco.ConnectionString = St50
         Banco.Open()
-        Dim Leitor22 As OleDbDataReader
+        Dim Leitor22 As OleDbDataReader = Nothing
+        Try
 
         Dim Filtro50 As String
         Filtro50 = " WHERE CodigoItemVenda = ?"
@@ -18,9 +19,12 @@ Public Class VendasDetalhes88
         Comando.Parameters.AddWithValue("?", If(CodigoItem50, ""))
         Comando.Connection = Banco
         Leitor22 = Comando.ExecuteReader
-        Leitor22.Read()
-        Dim CodigoProduto As String = Leitor22.GetString(0)
-        Banco.Close()
+        Dim CodigoProduto As String = ""
+        If Leitor22.Read() Then CodigoProduto = Leitor22.GetString(0)
         Return CodigoProduto
+        Finally
+            If Leitor22 IsNot Nothing Then Leitor22.Close()
+            Banco.Close()
+        End Try
     End Function
 End Class
