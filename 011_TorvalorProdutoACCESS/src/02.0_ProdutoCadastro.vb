@@ -103,6 +103,7 @@ Public Class ProdutoCadastro
         Dim Cmd As New OleDbCommand
         Cn.ConnectionString = StPrincipal50
         Cn.Open()
+        Try
         Dim Dr As OleDbDataReader
 
         ' The sentinel "NOVO", in any case, means insert. Any other code updates the row with that
@@ -316,6 +317,9 @@ Public Class ProdutoCadastro
             St = Produto50.CodigoProduto
             Return St
         End If
+        Finally
+            Cn.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Shows the net price: gross price less discount, plus VAT on the discounted amount. An empty
