@@ -29,6 +29,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim p As String = "Numeracao, CodigoCategoriaProduto, Designacao, Comentario, Expira, CodigoSuperCategoriaProduto"
         Dim a As String = N & ", '" & Codigo & "', ?,"
@@ -43,7 +44,9 @@ Public Class CategoriaProdutos22
         cmd.Parameters.AddWithValue("?", If(Comentario50, ""))
         cmd.Parameters.AddWithValue("?", If(Codigo_Super_Categoria50, ""))
         dr = cmd.ExecuteReader()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
         Return Codigo
     End Function
@@ -55,6 +58,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c1 As String = "UPDATE tb03CategoriaProdutos"
         Dim c2 As String = " SET Designacao = ?, Comentario = ?, Expira = " & Expira50 & ", CodigoSuperCategoriaProduto = ?"
@@ -77,6 +81,9 @@ Public Class CategoriaProdutos22
         Else
             Return False
         End If
+        Finally
+            conn.Close()
+        End Try
 
     End Function
     Public Function EXCLUIR(CodigoCategoria50 As String) As Boolean
@@ -117,6 +124,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c2 As String = " WHERE C.CodigoCategoriaProduto = ? and C.CodigoSuperCategoriaProduto = S.CodigoSuperCategoriaProduto"
         Dim c1 As String = "C.CodigoCategoriaProduto, C.Designacao, C.Comentario, C.Expira, C.Excluido, S.CodigoSuperCategoriaProduto, S.Designacao"
@@ -128,7 +136,7 @@ Public Class CategoriaProdutos22
         cmd.Parameters.AddWithValue("?", If(CodigoCategoria50, ""))
         dr = cmd.ExecuteReader()
 
-        dr.Read()
+        If Not dr.Read() Then Return Nothing
         Dim Categoria As New CategoriaProdutos22(String_de_conexao_local80)
         Categoria.Codigo_Categoria = dr.GetString(0)
         Categoria.Designacao = dr.GetString(1)
@@ -140,6 +148,9 @@ Public Class CategoriaProdutos22
         conn.Close()
 
         Return Categoria
+        Finally
+            conn.Close()
+        End Try
 
     End Function
     Public Function Listar_Todas_Categorias(Filtro_com_and_aliase_C50 As String) As List(Of CategoriaProdutos22)
@@ -150,6 +161,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c0 As String = " WHERE C.Excluido = False and C.CodigoSuperCategoriaProduto = S.CodigoSuperCategoriaProduto"
         Dim c2 As String = c0 & Filtro_com_and_aliase_C50
@@ -180,6 +192,9 @@ Public Class CategoriaProdutos22
         conn.Close()
 
         Return categorias
+        Finally
+            conn.Close()
+        End Try
 
     End Function
     Public Function BUSCAR_NOME_DE_CATEGORIA(CodigoCategoria50 As String) As String
@@ -190,6 +205,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c As String = "SELECT Designacao FROM tb03CategoriaProdutos WHERE CodigoCategoriaProduto = ?"
 
@@ -199,12 +215,15 @@ Public Class CategoriaProdutos22
         cmd.Parameters.AddWithValue("?", If(CodigoCategoria50, ""))
         dr = cmd.ExecuteReader()
 
-        dr.Read()
+        If Not dr.Read() Then Return Nothing
         Dim NomeDacategoria As String
         NomeDacategoria = dr.GetString(0)
         conn.Close()
 
         Return NomeDacategoria
+        Finally
+            conn.Close()
+        End Try
     End Function
     Public Function QUANTAS_MICRO_CATEGORIAS_USAM_ESTA_CATEGORIA(Codigo_Categoria50 As String) As Integer
 
@@ -237,6 +256,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c As String = "SELECT CodigoCategoriaProduto FROM tb03CategoriaProdutos WHERE Designacao = ?"
 
@@ -246,12 +266,15 @@ Public Class CategoriaProdutos22
         cmd.Parameters.AddWithValue("?", If(DesignacaoCategoria50, ""))
         dr = cmd.ExecuteReader()
 
-        dr.Read()
+        If Not dr.Read() Then Return Nothing
         Dim Codcategoria As String
         Codcategoria = dr.GetString(0)
         conn.Close()
 
         Return Codcategoria
+        Finally
+            conn.Close()
+        End Try
     End Function
     Public Function ESTE_TIPO_DE_PRODUTO_EXPIRA(Designacao_dacategoria50 As String) As Boolean
 
@@ -261,6 +284,7 @@ Public Class CategoriaProdutos22
 
         conn.ConnectionString = String_de_conexao_local80
         conn.Open()
+        Try
 
         Dim c As String = "SELECT Expira FROM tb03CategoriaProdutos WHERE Designacao = ?"
 
@@ -270,11 +294,14 @@ Public Class CategoriaProdutos22
         cmd.Parameters.AddWithValue("?", If(Designacao_dacategoria50, ""))
         dr = cmd.ExecuteReader()
 
-        dr.Read()
+        If Not dr.Read() Then Return False
         Dim Expira As Boolean = dr.GetBoolean(0)
         conn.Close()
 
         Return Expira
+        Finally
+            conn.Close()
+        End Try
 
     End Function
     Public Function JA_EXISTE_CATEGORIA_COM_ESTE_NOME(Id50 As String, Designacao_dacategoria50 As String) As Boolean
