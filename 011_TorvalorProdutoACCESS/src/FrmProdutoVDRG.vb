@@ -137,7 +137,10 @@ Public Class FrmProdutoVDRG
         Try
             Torvalor.Produto.ACCESS.MotivoDeIsencao.BUSCAR_E_ESCREVER_CODIGO_MOTIVO(Me.rodapeStringDeConexaoPrincipal.Text, Me.comboMotivoDeIsencao, Me.rodapeCodigoMotivoDeIsencao)
         Catch ex As Exception
-
+            If Me.comboMotivoDeIsencao.SelectedIndex <> -1 Then
+                Me.rodapeCodigoMotivoDeIsencao.Text = String.Empty
+                MessageBox.Show("FALHA AO BUSCAR O MOTIVO DE ISENÇÃO: " & ex.Message, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
     Private Sub textoPrecoDeVenda_TextChanged(sender As Object, e As EventArgs) Handles textoPrecoDeVenda.TextChanged
