@@ -53,9 +53,14 @@ Public Class FrmProdutosPSRG
         DadosGerais.CodigoProduto = rodapeCodigoProduto.Text
         DadosGerais.Designacao = textoDesignacao.Text
         DadosGerais.Codigocategoria = rodapeCodigoCategoria.Text
-        ' CDbl follows the current culture and throws on empty or non-numeric text; nothing here
-        ' catches it.
-        DadosGerais.PrecoDeVendaBruto = CDbl(textoPrecoDeVenda.Text)
+        ' CDbl follows the current culture and throws on empty or non-numeric text; the save then
+        ' stops with a notice.
+        Try
+            DadosGerais.PrecoDeVendaBruto = CDbl(textoPrecoDeVenda.Text)
+        Catch ex As InvalidCastException
+            MessageBox.Show("PREÇO DE VENDA INVÁLIDO", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         DadosGerais.CodigoDoImposto = rodapeCodigoImposto.Text
         DadosGerais.CodigoMotivo = rodapeCodigoMotivoDeIsencao.Text
         DadosGerais.CodigoTipoRetencao = rodapeCodigoRetencao.Text
@@ -233,25 +238,28 @@ Public Class FrmProdutosPSRG
         Try
             Dim estamosEmTeste As Boolean = False
             If CDbl(Nivel50) = 1 Then
-                Dim X1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1
+                Using X1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1
                 X1.rodapeCodigoMicroCategoria.Text = "Novo"
                 X1.rodapeStringDeConexao.Text = St50
                 ' Assigning the Boolean to Text stores "False".
                 X1.rodapeEstamosEmTeste.Text = estamosEmTeste
                 X1.ShowDialog()
+                End Using
             ElseIf CDbl(Nivel50) = 2 Then
 
-                Dim X1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2
+                Using X1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2
                 X1.rodapeCodigoMicroCategoria.Text = "Novo"
                 X1.rodapeStringDeConexao.Text = St50
                 X1.rodapeEstamosEmTeste.Text = estamosEmTeste
                 X1.ShowDialog()
+                End Using
             ElseIf CDbl(Nivel50) = 3 Then
-                Dim X1 As New Torvalor.UniversalForms.F02MicroCategoriaN3
+                Using X1 As New Torvalor.UniversalForms.F02MicroCategoriaN3
                 X1.rodapeCodigoMicroCategoria.Text = "Novo"
                 X1.rodapeStringDeConexao.Text = St50
                 X1.rodapeEstamosEmTeste.Text = estamosEmTeste
                 X1.ShowDialog()
+                End Using
             Else
                 MessageBox.Show("Nível de categoria inválido!")
             End If
