@@ -46,7 +46,10 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Return Nothing
+        End If
 
         Dim CategoriasProduto_temp77 As New ProdutoMicroCategoria22(St50)
 
@@ -100,7 +103,10 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Return Nothing
+        End If
 
         Dim CategoriasProduto_temp77 As New ProdutoMicroCategoria22(St50)
 
@@ -488,7 +494,10 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Return ""
+        End If
 
         Dim Designacao_da_categoria77 As String = Registos55.GetString(0)
 
@@ -541,7 +550,10 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Return ""
+        End If
 
         Dim Codigo_de_categoria As String = Registos55.GetString(0)
 
@@ -568,7 +580,10 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Return False
+        End If
 
         Dim Expira As Boolean = Registos55.GetBoolean(0)
 
@@ -693,7 +708,11 @@ Public Class ProdutoMicroCategoria22
 
         Registos55 = Consulta55.ExecuteReader
 
-        Registos55.Read()
+        If Not Registos55.Read() Then
+            Conexao55.Close()
+            Rodape50.Text = ""
+            Return
+        End If
 
         Dim Codigo_de_categoria As String = Registos55.GetString(0)
 
