@@ -145,6 +145,7 @@ Public Class ProdutoSuperCategoria22
         Sql_CMDOLEDB.CommandType = CommandType.Text
         Sql_CMDOLEDB.Connection = Sql_CONNectionOLEDB
         Sql_CMDOLEDB.Parameters.AddWithValue("@Codigo", If(CodigoCategoria50, ""))
+        Try
         CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
 
         ' The result of Read is not checked. The code must exist, because GetString on an empty
@@ -161,9 +162,10 @@ Public Class ProdutoSuperCategoria22
                         .Foi_Excluido = CliendeDadosBD.GetBoolean(4)
         }
 
-        Sql_CONNectionOLEDB.Close()
-
         Return Categoria
+        Finally
+            Sql_CONNectionOLEDB.Close()
+        End Try
     End Function
 
     Public Function Listar_Todas_Categorias() As List(Of ProdutoSuperCategoria22)
@@ -266,15 +268,17 @@ Public Class ProdutoSuperCategoria22
         Sql_CMDOLEDB.CommandType = CommandType.Text
         Sql_CMDOLEDB.Connection = Sql_CONNectionOLEDB
         Sql_CMDOLEDB.Parameters.AddWithValue("@Codigo", If(CodigoCategoria50, ""))
-        CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
+        Try
+            CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
 
-        CliendeDadosBD.Read()
+            CliendeDadosBD.Read()
 
-        Dim Nome_Categoria As String = CliendeDadosBD.GetString(0)
+            Dim Nome_Categoria As String = CliendeDadosBD.GetString(0)
 
-        Sql_CONNectionOLEDB.Close()
-
-        Return Nome_Categoria
+            Return Nome_Categoria
+        Finally
+            Sql_CONNectionOLEDB.Close()
+        End Try
     End Function
 
     Public Function JÁ_EXISTE_UMA_MICRO_CATEGORIA_COM_ESTE_NOME11(CodigoSuperCategoria50 As String, Designacao_dacategoria50 As String) As Boolean
@@ -353,15 +357,17 @@ Public Class ProdutoSuperCategoria22
         Sql_CMDOLEDB.CommandType = CommandType.Text
         Sql_CMDOLEDB.Connection = Sql_CONNectionOLEDB
         Sql_CMDOLEDB.Parameters.AddWithValue("@Designacao", If(DesignacaoCategoria50, ""))
-        CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
+        Try
+            CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
 
-        CliendeDadosBD.Read()
+            CliendeDadosBD.Read()
 
-        Dim Codigo_Categoria As String = CliendeDadosBD.GetString(0)
+            Dim Codigo_Categoria As String = CliendeDadosBD.GetString(0)
 
-        Sql_CONNectionOLEDB.Close()
-
-        Return Codigo_Categoria
+            Return Codigo_Categoria
+        Finally
+            Sql_CONNectionOLEDB.Close()
+        End Try
     End Function
 
     Public Function ESTE_TIPO_DE_PRODUTO_EXPIRA(Designacao_dacategoria50 As String) As Boolean
