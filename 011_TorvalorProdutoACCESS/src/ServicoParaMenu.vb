@@ -6,7 +6,7 @@ Imports Eldatix
 ''' </summary>
 Public Class ServicoParaMenu
     Public Sub New()
-        ' New instances default to "Serviço"; no method here changes it.
+        ' New instances default to "Serviço"; the product listing relabels products.
         TipoDeItem = "Serviço"
     End Sub
 
@@ -35,6 +35,7 @@ Public Class ServicoParaMenu
 
         DtCon50.ConnectionString = StPrincipal50
         DtCon50.Open()
+        Try
         Dim Reader As OleDbDataReader
 
         'SELECT
@@ -80,14 +81,14 @@ Public Class ServicoParaMenu
         algo.EstoqueActual = Reader(10)
 
         ' A unit of "%" means a percentage of the price; any other unit is an amount. Example:
-        ' price 1000 with a 50 amount gives a rate of 0.05 and a discount of 50. With 10 "%" it
+        ' price 1000 with a 50 amount gives a rate of 5 and a discount of 50. With 10 "%" it
         ' gives a rate of 10 and a discount of 100.
         Dim TaxaDoDesconto As Double = DescontoDePromocao
         Dim ValorDoDesconto As Double = DescontoDePromocao
         If DescontoDePromocao > 0 Then
             If DescontoDePromocaoUnidade <> "%" Then
                 ' Double division, so a zero price gives Infinity or NaN instead of an error.
-                TaxaDoDesconto = DescontoDePromocao / algo.PrecoDeVenda
+                TaxaDoDesconto = DescontoDePromocao / algo.PrecoDeVenda * 100
                 ValorDoDesconto = DescontoDePromocao
             Else
                 TaxaDoDesconto = DescontoDePromocao
@@ -108,8 +109,10 @@ Public Class ServicoParaMenu
         algo.PrecoDeVendaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(algo.PrecoDeVenda, False, "AOA", 4)
         algo.PrecoLiquidoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquido, False, "AOA", 4)
 
-        DtCon50.Close()
         Return algo
+        Finally
+            DtCon50.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -140,6 +143,7 @@ Public Class ServicoParaMenu
 
         DtCon50.ConnectionString = StPrincipal50
         DtCon50.Open()
+        Try
 
         SqlQuery = "SELECT CodigoProduto FROM " & "tb03Produtos" & WhereCampo & ""
 
@@ -159,9 +163,12 @@ Public Class ServicoParaMenu
         While Reader.Read = True
             Codigo = Reader(0).ToString
             produto = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, Codigo)
+            If Not EhServico Then produto.TipoDeItem = "Produto"
             finallist.Add(produto)
         End While
-        DtCon50.Close()
         Return finallist
+        Finally
+            DtCon50.Close()
+        End Try
     End Function
 End Class
