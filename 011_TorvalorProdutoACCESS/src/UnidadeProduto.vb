@@ -84,6 +84,7 @@ Public Class UnidadeProduto
         Cmd1.Connection = Cn1
         reader = Cmd1.ExecuteReader
         Dim ID = reader.RecordsAffected
+        Cn1.Close()
         ' True only when exactly one row has this code.
         If ID = 1 Then
             Return True
@@ -133,6 +134,7 @@ Public Class UnidadeProduto
         Cmd1.Parameters.AddWithValue("@CodigoUnidadeProduto", If(CodigoCodigoUnidade50, ""))
         Cmd1.CommandType = CommandType.Text
         Cmd1.Connection = Cn1
+        Try
         reader = Cmd1.ExecuteReader
         ' If no unit has this code, Read returns False and GetString(0) below throws.
         reader.Read()
@@ -144,9 +146,10 @@ Public Class UnidadeProduto
         UnidadeEStaty.Foi_excluido = reader.GetBoolean(3)
         UnidadeEStaty.Abreviatura = reader.GetString(4)
 
-        Cn1.Close()
-
         Return UnidadeEStaty
+        Finally
+            Cn1.Close()
+        End Try
 
     End Function
     ''============================================================================LISTAR TODAS CATEGORIAS=================================================================
@@ -264,14 +267,16 @@ Public Class UnidadeProduto
         Cmd1.Parameters.AddWithValue("@Designacao", If(DesignacaoUnidadeProduto50, ""))
         Cmd1.CommandType = CommandType.Text
         Cmd1.Connection = Cn1
+        Try
         reader = Cmd1.ExecuteReader
         reader.Read()
 
         Dim Resultado = reader.GetString(0)
 
-        Cn1.Close()
-
         Return Resultado
+        Finally
+            Cn1.Close()
+        End Try
 
     End Function
     '===================================================================Quantos produtos usam esta Unidade?===================================================
@@ -344,6 +349,7 @@ Public Class UnidadeProduto
         Cmd1.Parameters.AddWithValue("@CodigoUnidadeProduto", If(Codigo_Unidade50, ""))
         Cmd1.CommandType = CommandType.Text
         Cmd1.Connection = Cn1
+        Try
         reader = Cmd1.ExecuteReader
         reader.Read()
         ' GetInt32 only works if Quantidade is stored as a 32-bit integer. A missing code throws
@@ -351,9 +357,10 @@ Public Class UnidadeProduto
         Dim Quantidade = reader.GetInt32(0)
 
 
-        Cn1.Close()
-
         Return Quantidade
+        Finally
+            Cn1.Close()
+        End Try
     End Function
     '===========================================================================LISTAR NOMES DE UNIDADES DE PRODUTOS===================================================
     Public Overloads Shared Function LISTAR_NOME_DE_UNIDADE_DE_PRODUTO(St50 As String, Ordenar_Pelo_Atributo50 As String) As List(Of String)
