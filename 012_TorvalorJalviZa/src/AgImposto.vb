@@ -43,6 +43,7 @@ Public Class AgImposto
         Dim ListarImposto As New List(Of AgImposto)
         Dim Obj As AgImposto
 
+        Try
         While Dr.Read
             Obj = New AgImposto
 
@@ -69,8 +70,10 @@ Public Class AgImposto
             ListarImposto.Add(Obj)
 
         End While
-
-        Cn.Close()
+        Finally
+            Dr.Close()
+            Cn.Close()
+        End Try
 
         Return ListarImposto
     End Function
