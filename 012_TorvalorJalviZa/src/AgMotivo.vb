@@ -44,6 +44,7 @@ Public Class AgMotivo
         'Lista de retorno
         Dim Retorno As New List(Of AgMotivo)
 
+        Try
         'Ciclo
         Dim i As Integer = 0
         While Dr.Read
@@ -53,9 +54,9 @@ Public Class AgMotivo
             Dim cls As New AgMotivo
 
             cls.Numeros = i
-            cls.CodigosMotivo = Dr("CodigoMotivo")
+            cls.CodigosMotivo = Dr("CodigoMotivo").ToString()
 
-            cls.NomesMotivo = Dr("MotivoDaIsensao")
+            cls.NomesMotivo = Dr("MotivoDaIsensao").ToString()
             ' The comment field holds the same text as the reason name.
             cls.ComentariosMotivo = cls.NomesMotivo
 
@@ -63,8 +64,10 @@ Public Class AgMotivo
             Retorno.Add(cls)
         End While
 
+        Finally
         'Fechar ligação 
         Conn.Close()
+        End Try
 
         'Retornar Resultado
         Return Retorno
