@@ -31,6 +31,7 @@ Public Class AgProdutos
 
         'Abrir ligação
         Conn.Open()
+        Try
 
         Dim Dr As OleDbDataReader
         'Configuracao das Colunas
@@ -102,10 +103,10 @@ Public Class AgProdutos
             PTotal = (PrecoUnit * Qtd)
 
 
-            cls.NomeUnidade = Dr("NomeUnidadeProduto")
-            cls.NomeMotivoIsencao = Dr("MotivoDaIsensao")
-            cls.CodigoMotivoIsencao = Dr("CodigoMotivo")
-            cls.TempoGarantia = Dr("TempoDeGarantia")
+            cls.NomeUnidade = Dr("NomeUnidadeProduto").ToString()
+            cls.NomeMotivoIsencao = Dr("MotivoDaIsensao").ToString()
+            cls.CodigoMotivoIsencao = Dr("CodigoMotivo").ToString()
+            cls.TempoGarantia = If(IsDBNull(Dr("TempoDeGarantia")), 0, Dr("TempoDeGarantia"))
             cls.TaxaDesconto = Dr("TaxaDoDesconto")
 
 
@@ -127,11 +128,12 @@ Public Class AgProdutos
             cls = New AgProdutos
         End While
 
-        'Fechar ligação 
-        Conn.Close()
-
         'Retornar Resultado
         Return Retorno
+        Finally
+            'Fechar ligação 
+            Conn.Close()
+        End Try
 
 
     End Function
