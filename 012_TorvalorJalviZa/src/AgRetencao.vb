@@ -58,7 +58,7 @@ Public Class AgRetencao
             Dim IpuMer As Double
             Dim ValorRet As Double
 
-            DescRet = Dr("DescricaoRetencaoAGT")
+            DescRet = Dr("DescricaoRetencaoAGT").ToString()
             TinRet = Dr("TaxaRetencao")
             Qtd = Dr("Quantidade")
             ' The base is the line's discounted unit price; ValorUnitarioRetencao already holds the
