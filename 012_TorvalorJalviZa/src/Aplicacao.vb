@@ -67,6 +67,7 @@ Public Class Aplicacao
         Dim Dr As OleDbDataReader
         Dim RecordsAffected As Integer
         Cx.Open()
+        Try
         SqlString = "UPDATE VariaveisDeSistema SET Valor = ? WHERE Nome = ?"
         Cmd.CommandText = SqlString
         Cmd.CommandType = CommandType.Text
@@ -77,7 +78,9 @@ Public Class Aplicacao
         Cmd.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, ""))
         Dr = Cmd.ExecuteReader()
         RecordsAffected = Dr.RecordsAffected
+        Finally
         Cx.Close()
+        End Try
         If RecordsAffected = 1 Then
             Return True
         Else
@@ -98,6 +101,7 @@ Public Class Aplicacao
         Dim Dr As OleDbDataReader
         Dim RecordsAffected As Integer
         Cx.Open()
+        Try
         SqlString = "UPDATE VariaveisDeSistema SET Valor = ? WHERE Nome = ?"
         Cmd.CommandText = SqlString
         Cmd.CommandType = CommandType.Text
@@ -106,7 +110,9 @@ Public Class Aplicacao
         Cmd.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, ""))
         Dr = Cmd.ExecuteReader()
         RecordsAffected = Dr.RecordsAffected
+        Finally
         Cx.Close()
+        End Try
         If RecordsAffected = 1 Then
             Return True
         Else
@@ -129,13 +135,16 @@ Public Class Aplicacao
         Dim Dr As OleDbDataReader
         Dim RecordsAffected As Integer
         Cx.Open()
+        Try
         SqlString = "DELETE FROM " & NomeTabela50 & ""
         Cmd.CommandText = SqlString
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Dr = Cmd.ExecuteReader()
         RecordsAffected = Dr.RecordsAffected
+        Finally
         Cx.Close()
+        End Try
 
 
         Return True
@@ -159,11 +168,14 @@ Public Class Aplicacao
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Cmd.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, ""))
+        Dim Valor As String
+        Try
         Dr = Cmd.ExecuteReader
         Dr.Read()
-        Dim Valor As String
         Valor = Dr.GetString(0)
+        Finally
         Cx.Close()
+        End Try
         Return Valor
     End Function
 
