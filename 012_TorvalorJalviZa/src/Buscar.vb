@@ -53,14 +53,16 @@ Public Class Buscar
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
-
-        RR.Read()
         Dim Codigo As String
+        Try
+            RR = MM.ExecuteReader
 
-        Codigo = RR(0)
+            RR.Read()
 
-        Cn.Close()
+            Codigo = RR(0)
+        Finally
+            Cn.Close()
+        End Try
 
         Return Codigo
 
@@ -87,14 +89,16 @@ Public Class Buscar
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
-
-        RR.Read()
         Dim Codigo As String
+        Try
+            RR = MM.ExecuteReader
 
-        Codigo = RR(0)
+            RR.Read()
 
-        Cn.Close()
+            Codigo = RR(0)
+        Finally
+            Cn.Close()
+        End Try
 
         Return Codigo
 
