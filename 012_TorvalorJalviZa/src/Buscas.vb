@@ -65,16 +65,18 @@ Public Class Buscas
         ' therefore follow the order of the ? marks.
         MM.Parameters.AddWithValue("?", Combo50.Text)
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Integer
+            RR.Read()
+            Dim vi As Integer
 
-        vi = RR.GetInt32(0)
+            vi = RR.GetInt32(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
 
     End Function
 
@@ -102,20 +104,22 @@ Public Class Buscas
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        Combo50.Items.Clear()
+            Combo50.Items.Clear()
 
-        Dim S As String
+            Dim S As String
 
-        While RR.Read
-            ' GetString does no conversion. A NULL or non-text value throws partway through the
-            ' loop, leaving the items read so far in the combo.
-            S = RR.GetString(0)
-            Combo50.Items.Add(S)
-        End While
-
-        Cn.Close()
+            While RR.Read
+                ' GetString does no conversion. A NULL or non-text value throws partway through the
+                ' loop, leaving the items read so far in the combo.
+                S = RR.GetString(0)
+                Combo50.Items.Add(S)
+            End While
+        Finally
+            Cn.Close()
+        End Try
 
     End Sub
 
@@ -183,18 +187,20 @@ Public Class Buscas
         MM.Connection = Cn
         MM.Parameters.AddWithValue("?", valor_do_Campo_String50)
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Integer
+            RR.Read()
+            Dim vi As Integer
 
-        ' GetInt32 does no conversion, so the column must hold a 32-bit integer. A NULL also
-        ' throws.
-        vi = RR.GetInt32(0)
+            ' GetInt32 does no conversion, so the column must hold a 32-bit integer. A NULL also
+            ' throws.
+            vi = RR.GetInt32(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -223,17 +229,19 @@ Public Class Buscas
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As String
+            RR.Read()
+            Dim vi As String
 
-        ' A NULL or non-text value in the column throws.
-        vi = RR.GetString(0)
+            ' A NULL or non-text value in the column throws.
+            vi = RR.GetString(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -262,16 +270,18 @@ Public Class Buscas
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As String
+            RR.Read()
+            Dim vi As String
 
-        vi = RR.GetInt32(0)
+            vi = RR.GetInt32(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -300,16 +310,18 @@ Public Class Buscas
         MM.Connection = Cn
         MM.Parameters.AddWithValue("?", valor_do_Campo_de_Filtro50)
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As String
+            RR.Read()
+            Dim vi As String
 
-        vi = RR.GetString(0)
+            vi = RR.GetString(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -338,16 +350,18 @@ Public Class Buscas
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Double
+            RR.Read()
+            Dim vi As Double
 
-        vi = RR.GetDouble(0)
+            vi = RR.GetDouble(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
@@ -376,16 +390,18 @@ Public Class Buscas
         MM.Connection = Cn
         MM.Parameters.AddWithValue("?", valor_do_Campo_de_Filtro50)
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Double
+            RR.Read()
+            Dim vi As Double
 
-        vi = RR.GetDouble(0)
+            vi = RR.GetDouble(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -413,16 +429,18 @@ Public Class Buscas
         MM.Connection = Cn
         MM.Parameters.AddWithValue("?", valor_do_Campo_de_Filtro50)
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Boolean
+            RR.Read()
+            Dim vi As Boolean
 
-        vi = RR.GetBoolean(0)
+            vi = RR.GetBoolean(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -449,16 +467,18 @@ Public Class Buscas
         MM.CommandType = CommandType.Text
         MM.Connection = Cn
 
-        RR = MM.ExecuteReader
+        Try
+            RR = MM.ExecuteReader
 
-        RR.Read()
-        Dim vi As Boolean
+            RR.Read()
+            Dim vi As Boolean
 
-        vi = RR.GetBoolean(0)
+            vi = RR.GetBoolean(0)
 
-        Cn.Close()
-
-        Return vi
+            Return vi
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 End Class
