@@ -11,10 +11,11 @@ Public Class ChefeAssinateRESUMO
     Public Shared Function BUSCAR_UM_ASSINANTE(ByVal St50 As String, ByVal Codigo50 As String) As ChefeAssinateRESUMO
         Dim Cn As New OleDbConnection
         Dim MM As New OleDbCommand
-        Dim RR As OleDbDataReader
+        Dim RR As OleDbDataReader = Nothing
 
         Cn.ConnectionString = St50
         Cn.Open()
+        Try
 
         Dim sql As String
 
@@ -57,6 +58,10 @@ Public Class ChefeAssinateRESUMO
         XXX.NomeDoAssinante = NomeDoAssinante
         XXX.TituloDoAssinante = TituloDoAssinante
         Return XXX
+        Finally
+            If RR IsNot Nothing Then RR.Close()
+            Cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -66,10 +71,11 @@ Public Class ChefeAssinateRESUMO
     Public Shared Function BUSCAR_UMA_ASSINATURA_COMPLETA(ByVal St50 As String, ByVal Codigo50 As String) As String
         Dim Cn As New OleDbConnection
         Dim MM As New OleDbCommand
-        Dim RR As OleDbDataReader
+        Dim RR As OleDbDataReader = Nothing
 
         Cn.ConnectionString = St50
         Cn.Open()
+        Try
 
         Dim sql As String
 
@@ -101,5 +107,9 @@ Public Class ChefeAssinateRESUMO
         Dim texto As String = Textos.DEFINIR_TEXTO_DE_ASSINATURA(NomeDoAssinante, TituloDoAssinante, Genero, TituloHonorifico)
 
         Return texto
+        Finally
+            If RR IsNot Nothing Then RR.Close()
+            Cn.Close()
+        End Try
     End Function
 End Class
