@@ -35,7 +35,8 @@ Public Class DadosDaEmpresa
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StringDeConexao50
         Conexao.Open()
-        Dim Leitor As OleDb.OleDbDataReader
+        Dim Leitor As OleDb.OleDbDataReader = Nothing
+        Try
 
         'A MONTAGEM DA STRING DOS DADOS A SAIR
         Dim DadosDaEmpresa As String = "E.Designacao, E.Contribuinte, E.Sede, E.Gerente,"
@@ -90,7 +91,10 @@ Public Class DadosDaEmpresa
         'Criar a Info do Certificado
         Me.InfoCertificado = CRIAR_INFORMACAO_DO_CERTIFICADO()
 
-        Conexao.Close()
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conexao.Close()
+        End Try
     End Sub
 
     ''' <summary>
