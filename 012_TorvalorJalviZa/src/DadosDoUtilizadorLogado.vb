@@ -14,7 +14,8 @@ Public Class DadosDoUtilizadorLogado
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StringDeConexao50
         Conexao.Open()
-        Dim Leitor As OleDb.OleDbDataReader
+        Dim Leitor As OleDb.OleDbDataReader = Nothing
+        Try
 
         'A MONTAGEM DA STRING DOS DADOS A SAIR
         Dim DadosDoUtlizador As String = "E.NomeDeUsuario, E.NomeCompleto,"
@@ -51,6 +52,9 @@ Public Class DadosDoUtilizadorLogado
         Me.Email = Leitor(3)
         Me.Telefone = Leitor(4)
 
-        Conexao.Close()
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conexao.Close()
+        End Try
     End Sub
 End Class
