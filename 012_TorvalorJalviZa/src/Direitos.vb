@@ -55,8 +55,11 @@ Public Class Direitos
         Cmd.Parameters.AddWithValue("@Observacao", If(Observacao50, ""))
         Cmd.Parameters.AddWithValue("@CodigoModulo", If(CodigoModulo50, ""))
         Cmd.Parameters.AddWithValue("@Apelido", If(Apelido50, ""))
+        Try
         Dr = Cmd.ExecuteReader()
+        Finally
         Cx.Close()
+        End Try
         Return True
 
     End Function
@@ -90,7 +93,7 @@ Public Class Direitos
         If RecordsAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
 
@@ -123,7 +126,7 @@ Public Class Direitos
         If RecordsAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -151,13 +154,16 @@ Public Class Direitos
         Dim NovoObjecto As Direitos
         Dim Lista As List(Of Direitos) = New List(Of Direitos)
         Dim I As Integer = 0
+        Try
         While Dr.Read()
             ' This runs one extra query per row. A right whose CodigoModulo has no Tb00Modulos row
             ' throws inside the lookup and ends the whole listing.
             Lista.Add(BUSCAR_UM_DIREITO_POR_CODIGO_OU_CODIGO(String_de_Conexao50, Dr(0)))
             NovoObjecto = New Direitos
         End While
+        Finally
         Cx.Close()
+        End Try
         Return Lista
 
     End Function
@@ -188,6 +194,7 @@ Public Class Direitos
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Cmd.Parameters.AddWithValue("@CodigoDireito", If(CodigoDoreito50, ""))
+        Try
         Dr = Cmd.ExecuteReader()
         Dr.Read()
         Dim ObjectoDireito As Direitos
@@ -198,8 +205,10 @@ Public Class Direitos
         ObjectoDireito.CodigoModulo = Dr(3)
         ObjectoDireito.Apelido = Dr(4)
         ObjectoDireito.NomeModulo = Dr(5)
-        Cx.Close()
         Return ObjectoDireito
+        Finally
+        Cx.Close()
+        End Try
 
     End Function
 
@@ -227,6 +236,7 @@ Public Class Direitos
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Cmd.Parameters.AddWithValue("@Designacao", If(Nome50, ""))
+        Try
         Dr = Cmd.ExecuteReader()
         Dr.Read()
         Dim ObjectoDireito As Direitos
@@ -237,8 +247,10 @@ Public Class Direitos
         ObjectoDireito.CodigoModulo = Dr(3)
         ObjectoDireito.Apelido = Dr(4)
         ObjectoDireito.NomeModulo = Dr(5)
-        Cx.Close()
         Return ObjectoDireito
+        Finally
+        Cx.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -265,11 +277,14 @@ Public Class Direitos
         Dim NovoObjecto As Direitos
         Dim Lista As List(Of Direitos) = New List(Of Direitos)
         Dim I As Integer = 0
+        Try
         While Dr.Read()
             Lista.Add(BUSCAR_UM_DIREITO_POR_CODIGO_OU_CODIGO(String_de_Conexao50, Dr(0)))
             NovoObjecto = New Direitos
         End While
+        Finally
         Cx.Close()
+        End Try
         Return Lista
 
     End Function
@@ -299,11 +314,14 @@ Public Class Direitos
         Dim NovoObjecto As Direitos
         Dim Lista As List(Of Direitos) = New List(Of Direitos)
         Dim I As Integer = 0
+        Try
         While Dr.Read()
             Lista.Add(BUSCAR_UM_DIREITO_POR_CODIGO_OU_CODIGO(String_de_Conexao50, Dr(0)))
             NovoObjecto = New Direitos
         End While
+        Finally
         Cx.Close()
+        End Try
         Return Lista
 
     End Function
@@ -326,12 +344,15 @@ Public Class Direitos
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Cmd.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
+        Try
         Dr = Cmd.ExecuteReader
         Dr.Read()
         Dim CodigoDireito As String
         CodigoDireito = Dr(0)
-        Cx.Close()
         Return CodigoDireito
+        Finally
+        Cx.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Excluded rights are included. An unknown code throws on Dr(0) instead of returning Nothing.
@@ -349,12 +370,15 @@ Public Class Direitos
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cx
         Cmd.Parameters.AddWithValue("@CodigoDireito", If(CodigoDireito50, ""))
+        Try
         Dr = Cmd.ExecuteReader
         Dr.Read()
         Dim Designacao As String
         Designacao = Dr(0)
-        Cx.Close()
         Return Designacao
+        Finally
+        Cx.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Codes of rights that are not excluded, in no set order. GetString expects a text column and
