@@ -19,6 +19,7 @@ Public Class DireitosDaCategoria
         Dim comd As New OleDbCommand
         conn.ConnectionString = String_de_Conexao50
         conn.Open()
+        Try
         Dim Varredor As OleDbDataReader
         Dim Campos As String = "Numeracao, CodigoTipoUtilizador, CodigoDireito, CodigoDireitoDaCategoria, Excluido"
         Dim Sql As String
@@ -35,7 +36,9 @@ Public Class DireitosDaCategoria
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return NumeracaoString
     End Function
 
@@ -72,7 +75,10 @@ Public Class DireitosDaCategoria
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
-        Varredor.Read()
+        If Not Varredor.Read() Then
+            conn.Close()
+            Return Nothing
+        End If
         Dim Direito As New DireitosDaCategoria
         Direito.CodigoCategoria = Varredor.Item(0)
         Direito.CodigoDireito = Varredor.Item(1)
@@ -93,9 +99,10 @@ Public Class DireitosDaCategoria
         conn.ConnectionString = String_de_Conexao50
         conn.Open()
         Dim Varredor As OleDb.OleDbDataReader
-        Dim Condicao As String = " where NomeDeUsuario = '" & NomeDeUsuario50 & "'o"
-        Dim Sql As String = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoDaCategoria"
+        Dim Condicao As String = " where NomeDeUsuario = ?"
+        Dim Sql As String = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoDaCategoria" & Condicao & ""
         comd.CommandText = Sql
+        comd.Parameters.AddWithValue("?", If(NomeDeUsuario50, ""))
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
