@@ -37,8 +37,11 @@ Public Class DireitosDoUsuario
         comd.Parameters.AddWithValue("?", If(Designacao50, ""))
         comd.CommandType = CommandType.Text
         comd.Connection = conn
+        Try
         Varredor = comd.ExecuteReader
+        Finally
         conn.Close()
+        End Try
         Return NumeracaoString
     End Function
 
@@ -78,16 +81,17 @@ Public Class DireitosDoUsuario
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
-        ' The result of Read is not checked. When nothing matches, Item(0) raises an exception
-        ' instead of the method returning Nothing.
-        Varredor.Read()
         Dim Direito As New DireitosDoUsuario
-        Direito.CodigoDireitoDoUsuario = Varredor.Item(0)
-        Direito.CodigoDireito = Varredor.Item(1)
-        Direito.NomeDeUsuario = Varredor.Item(2)
-        ' NomeDoDireito is filled from the designation copy stored with the grant.
-        Direito.NomeDoDireito = Varredor.Item(3)
-        conn.Close()
+        Try
+            If Not Varredor.Read() Then Return Nothing
+            Direito.CodigoDireitoDoUsuario = Varredor.Item(0)
+            Direito.CodigoDireito = Varredor.Item(1)
+            Direito.NomeDeUsuario = Varredor.Item(2)
+            ' NomeDoDireito is filled from the designation copy stored with the grant.
+            Direito.NomeDoDireito = Varredor.Item(3)
+        Finally
+            conn.Close()
+        End Try
         Return Direito
     End Function
 
@@ -99,20 +103,23 @@ Public Class DireitosDoUsuario
         Dim Varredor As OleDb.OleDbDataReader
         Dim Campos As String = "CodigoDireitoDoUsuario, CodigoDireito, NomeDeUsuario, Designacao"
         Dim Condicao As String = " WHERE Designacao = ?"
-        Dim Sql As String = "SELECT " & Campos & " FROM Tb00Direitos" & Condicao & ""
+        Dim Sql As String = "SELECT " & Campos & " FROM Tb00DireitosDoUsuario" & Condicao & ""
         comd.CommandText = Sql
         comd.Parameters.AddWithValue("?", If(Designacao50, ""))
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
+        Try
         Varredor.Read()
         Dim Direito As New DireitosDoUsuario
         Direito.CodigoDireitoDoUsuario = Varredor.Item(0)
         Direito.CodigoDireito = Varredor.Item(1)
         Direito.NomeDeUsuario = Varredor.Item(2)
         Direito.NomeDoDireito = Varredor.Item(3)
-        conn.Close()
         Return Direito
+        Finally
+        conn.Close()
+        End Try
     End Function
 
 
@@ -122,9 +129,10 @@ Public Class DireitosDoUsuario
         conn.ConnectionString = String_de_Conexao50
         conn.Open()
         Dim Varredor As OleDb.OleDbDataReader
-        Dim Condicao As String = " where NomeDeUsuario = '" & NomeDeUsuario50 & "'o"
-        Dim Sql As String = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoUsuario"
+        Dim Condicao As String = " where NomeDeUsuario = ?"
+        Dim Sql As String = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoUsuario" & Condicao & ""
         comd.CommandText = Sql
+        comd.Parameters.AddWithValue("?", If(NomeDeUsuario50, ""))
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
@@ -262,9 +270,13 @@ Public Class DireitosDoUsuario
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
-        Varredor.Read()
-        Dim Resultado As String = Varredor.Item(0)
-        conn.Close()
+        Dim Resultado As String = Nothing
+        Try
+            Varredor.Read()
+            Resultado = Varredor.Item(0)
+        Finally
+            conn.Close()
+        End Try
         Return Resultado
     End Function
 
@@ -282,9 +294,13 @@ Public Class DireitosDoUsuario
         comd.CommandType = CommandType.Text
         comd.Connection = conn
         Varredor = comd.ExecuteReader
-        Varredor.Read()
-        Dim Resultado As String = Varredor.Item(0)
-        conn.Close()
+        Dim Resultado As String = Nothing
+        Try
+            Varredor.Read()
+            Resultado = Varredor.Item(0)
+        Finally
+            conn.Close()
+        End Try
         Return Resultado
     End Function
 
