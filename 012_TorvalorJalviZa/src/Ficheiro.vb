@@ -29,6 +29,8 @@ Public Class Ficheiro
             ' CreateInstance returns Object, so this assignment needs Option Strict Off.
             cat = Activator.CreateInstance(connClass)
             cat.Create(cnstring)
+            cat.ActiveConnection.Close()
+            Runtime.InteropServices.Marshal.ReleaseComObject(cat)
             cat = Nothing
 
             Return True
