@@ -46,7 +46,7 @@ Public Class Fotografia
 
         'D) PROCURAR UMA IMAGEM NO PC
         'Cria uma caixa de diálogo para procurar um ficheiro sobre o computador. Neste caso procura uma imagem
-        Dim procurar As New OpenFileDialog
+        Using procurar As New OpenFileDialog
 
         'Só aceita imagens
         procurar.Filter = "Arquivos de Imagem|*.jpg; *.jpeg; *.png; *.gif; *.tif"
@@ -63,6 +63,7 @@ Public Class Fotografia
         Else
             MessageBox.Show("A operação foi cancelada!", "Relato: Operação cancelada pelo usuário")
         End If
+        End Using
 
     End Sub
 
@@ -87,6 +88,7 @@ Public Class Fotografia
             imagemSaved.Save(CaminhoCom_Extensao, System.Drawing.Imaging.ImageFormat.Png)
 
         End If
+        imagemSaved.Dispose()
 
     End Sub
 
