@@ -108,9 +108,13 @@ Public Class FrmAnoFiscal27
             ' rodapeCodigoTipo doubles as the mode flag. "Novo" (in any case) means insert; any
             ' other value is taken as the id of the year to update.
             If UCase(rodapeCodigoTipo.Text) = "NOVO" Then
-                ' The designation must parse as an integer. Otherwise CInt throws before anything
-                ' is saved.
-                Dim duplo As String = AnoEconomico27.ADICIONAR23(rodapeStringDeConexao.Text, CInt(designacao))
+                ' The designation must parse as an integer. Otherwise nothing is saved.
+                Dim anoNovo As Integer
+                If Not Integer.TryParse(designacao, anoNovo) Then
+                    MessageBox.Show("Por favor preencha correctamento o formulário", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
+                Dim duplo As String = AnoEconomico27.ADICIONAR23(rodapeStringDeConexao.Text, anoNovo)
                 ' A returned string of one character or fewer counts as a failed insert.
                 If duplo.Length > 1 Then
                     MessageBox.Show("Registo Gravado com sucesso!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
