@@ -16,13 +16,13 @@ Public Class FrmCambioDeSenha
             textoSenhaAntiga.Enabled = True
         End If
 
-        ' The new-password fields and the save button stay hidden until the current password typed
-        ' in textoSenhaAntiga is confirmed.
-        textoSenha1.Visible = False
-        textoSenha2.Visible = False
-        legendaSenha1.Visible = False
-        legendaSenha2.Visible = False
-        botaoGravar.Visible = False
+        ' Outside recovery mode, the new-password fields and the save button stay hidden until the
+        ' current password typed in textoSenhaAntiga is confirmed.
+        textoSenha1.Visible = Not textoSenhaAntiga.Enabled
+        textoSenha2.Visible = Not textoSenhaAntiga.Enabled
+        legendaSenha1.Visible = Not textoSenhaAntiga.Enabled
+        legendaSenha2.Visible = Not textoSenhaAntiga.Enabled
+        botaoGravar.Visible = Not textoSenhaAntiga.Enabled
     End Sub
 
     Private Function FORMULARIO_VALIDO() As Boolean
