@@ -246,6 +246,7 @@ Public Class FrmPaises19
             Destino.rodapeCodigoPaisEmGestao.Text = Codigo50
 
             Destino.ShowDialog()
+            Destino.Dispose()
 
             ' The list is reloaded after the dialog closes, so the province counts reflect changes
             ' made there.
