@@ -280,9 +280,12 @@ Public Class FrmProvincias19
         'Esconde legenda
         legendaDesignacaoObrigacao.Visible = False
         rodapeCodigoProvincia.Text = "Novo"
-        ' The country code stays "Vazio" until comboPais_SelectedIndexChanged sets it, unless the
-        ' form is locked to one country.
+        ' The country code starts as the country the combo already shows, or "Vazio" if none,
+        ' until comboPais_SelectedIndexChanged sets it, unless the form is locked to one country.
         rodapeCodigoPais.Text = "Vazio"
+        If comboPais.Items.Contains(comboPais.Text) Then
+            rodapeCodigoPais.Text = Pais27.BUSCAR_CODIGO_POR_DESIGNACAO(rodapeStringDeConexao.Text, comboPais.Text)
+        End If
         'Capital
         selectorCapital.Checked = False
         'Codigo Pais
@@ -308,6 +311,7 @@ Public Class FrmProvincias19
 
             'Exibindo o Formulario dos Municipios
             Frm5.ShowDialog()
+            Frm5.Dispose()
             ' The table is reloaded after the modal dialog closes, in case the data changed there.
             Call LISTAR_TODOS_REGISTO()
 
