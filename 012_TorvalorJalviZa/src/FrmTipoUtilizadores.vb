@@ -109,8 +109,8 @@ Public Class FrmTipoUtilizadores
             If Not CorrenteCodigo = "SA" Then
                 ' Setting the name fires TextChanged, which re-runs validation and sets
                 ' botaoGravar.Enabled.
-                BUSCAR_E_ESCREVER(CorrenteCodigo)
                 rodapeCodigoTipo.Text = CorrenteCodigo
+                BUSCAR_E_ESCREVER(CorrenteCodigo)
                 MOSTRAR_ESCONDER(True)
             Else
                 Dim msg As String = "Esta categoria é padrão, não pode ser alterada!"
