@@ -375,11 +375,12 @@ Public Class FrmUtilizadores
     End Sub
 
     Private Sub GERIR_CATEGORIAS()
-        Dim FORMULARIO As New FrmTipoUtilizadores
-        FORMULARIO.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
-        ' The dialog is modal. Categories are reloaded only after it closes, so new categories
-        ' show up in both combos.
-        FORMULARIO.ShowDialog()
+        Using FORMULARIO As New FrmTipoUtilizadores
+            FORMULARIO.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
+            ' The dialog is modal. Categories are reloaded only after it closes, so new categories
+            ' show up in both combos.
+            FORMULARIO.ShowDialog()
+        End Using
         LISTAR_CATEGORIAS()
     End Sub
 
