@@ -106,7 +106,7 @@ Public Class HistoricoLicenciamento
 
 
     ''' <summary>
-    ''' Soft delete on tb00AnoEconomico. Both branches return True, whatever the affected-row count.
+    ''' Soft delete on tb00AnoEconomico. Returns True only when exactly one row was marked deleted.
     ''' </summary>
     Public Shared Function EXCLUIR(St50 As String, Ano_Economico50 As Integer) As Boolean
         Dim CN As OleDbConnection = New OleDbConnection()
@@ -129,7 +129,7 @@ Public Class HistoricoLicenciamento
             Return True
         End If
 
-        Return True
+        Return False
     End Function
 
     ''' <summary>
