@@ -89,7 +89,7 @@ Public Class ModulosDoSoftware
         If Linhas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
 
@@ -198,16 +198,19 @@ Public Class ModulosDoSoftware
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoDoreito50, ""))
         Leitor = Comando.ExecuteReader()
-        Leitor.Read()
-        Dim p As New ModulosDoSoftware
-        ' Column mapping: CodigoPais gets CodigoModulo, Designacao gets Designacao, CodigoISO
-        ' gets Observacao, Apelido gets Apelido.
-        p.CodigoPais = Leitor(0)
-        p.Designacao = Leitor(1)
-        p.CodigoISO = Leitor(2)
-        p.Apelido = Leitor(3)
-        Ligacao.Close()
-        Return p
+        Try
+            Leitor.Read()
+            Dim p As New ModulosDoSoftware
+            ' Column mapping: CodigoPais gets CodigoModulo, Designacao gets Designacao, CodigoISO
+            ' gets Observacao, Apelido gets Apelido.
+            p.CodigoPais = Leitor(0)
+            p.Designacao = Leitor(1)
+            p.CodigoISO = Leitor(2)
+            p.Apelido = Leitor(3)
+            Return p
+        Finally
+            Ligacao.Close()
+        End Try
 
     End Function
 
@@ -277,10 +280,13 @@ Public Class ModulosDoSoftware
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(Designacao50, ""))
         Leitor = Comando.ExecuteReader()
-        Leitor.Read()
-        Dim s As String = Leitor(0)
-        Ligacao.Close()
-        Return s
+        Try
+            Leitor.Read()
+            Dim s As String = Leitor(0)
+            Return s
+        Finally
+            Ligacao.Close()
+        End Try
 
     End Function
 
@@ -307,10 +313,13 @@ Public Class ModulosDoSoftware
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoDireito50, ""))
         Leitor = Comando.ExecuteReader()
-        Leitor.Read()
-        Dim s As String = Leitor(0)
-        Ligacao.Close()
-        Return s
+        Try
+            Leitor.Read()
+            Dim s As String = Leitor(0)
+            Return s
+        Finally
+            Ligacao.Close()
+        End Try
 
     End Function
 
