@@ -71,8 +71,11 @@ Public Class MultiEmpresa
             Comando.Parameters.AddWithValue("?", If(NomeEmpresa50, ""))
             Comando.Parameters.AddWithValue("?", If(Nif50, ""))
             Comando.Parameters.AddWithValue("?", If(WindowFolder, ""))
-            Reader = Comando.ExecuteReader
-            Conexao.Close()
+            Try
+                Reader = Comando.ExecuteReader
+            Finally
+                Conexao.Close()
+            End Try
             Return True
         Else
             Dim Conexao As New OleDb.OleDbConnection
@@ -95,7 +98,7 @@ Public Class MultiEmpresa
             If Record = 1 Then
                 Return True
             Else
-                Return True
+                Return False
             End If
 
         End If
@@ -198,12 +201,15 @@ Public Class MultiEmpresa
         Dim Lista As New List(Of MultiEmpresa)
         Dim Contador = 0
         Dim Temporario As MultiEmpresa
-        Do While Reader.Read
-            Temporario = New MultiEmpresa
-            Temporario = BUSCAR_UMA_EMPRESA(String_de_Conexao50, Reader(0))
-            Lista.Add(Temporario)
-        Loop
-        Conexao.Close()
+        Try
+            Do While Reader.Read
+                Temporario = New MultiEmpresa
+                Temporario = BUSCAR_UMA_EMPRESA(String_de_Conexao50, Reader(0))
+                Lista.Add(Temporario)
+            Loop
+        Finally
+            Conexao.Close()
+        End Try
         Return Lista
     End Function
     Public Shared Function ACTIVAR_OU_DESACTIVAR_EMPRESA(StCon50 As String, IdEmpresa50 As String, Activar50 As Boolean) As Boolean
@@ -253,7 +259,7 @@ Public Class MultiEmpresa
             DESPADRONIZAR_TODAS_EMPRESAS(StCon50, IdEmpresa50)
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     Public Shared Function DESPADRONIZAR_TODAS_EMPRESAS(StCon50 As String, IdEmpresa50 As String) As Boolean
