@@ -63,11 +63,12 @@ Public Class MunicipioUniversal
 
         Dim Conexao As OleDbConnection
         Dim Comando As OleDbCommand
-        Dim Leitor As OleDbDataReader
+        Dim Leitor As OleDbDataReader = Nothing
 
         Conexao = New OleDbConnection
         Comando = New OleDbCommand
         Conexao.ConnectionString = St50
+        Try
         Conexao.Open()
 
         Dim CamposM As String = "M.CodigoMunicipio, M.CodigoProvincia, "
@@ -110,6 +111,11 @@ Public Class MunicipioUniversal
 
         ' A province with no rows gives "[]".
         Return jsonResult
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Comando.Dispose()
+            Conexao.Close()
+        End Try
 
 
     End Function
