@@ -124,7 +124,7 @@ Public Class Pais27
     ''' so Designacao50.ToString() never sees Nothing here.
     ''' </summary>
     Private Shared Function ADICIONAR_PAIS_INDIVIDUAL(String_de_Conexao50 As String, Designacao50 As String, CodigoIso50 As String) As String
-        Dim ConexaoSQL As New OleDbConnection
+        Using ConexaoSQL As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
         ConexaoSQL.ConnectionString = String_de_Conexao50
         ConexaoSQL.Open()
@@ -138,6 +138,7 @@ Public Class Pais27
         ComandoSQL.Parameters.AddWithValue("@Designacao", Designacao50.ToString())
         ComandoSQL.ExecuteNonQuery()
         ConexaoSQL.Close()
+        End Using
         Return CodigoIso50
     End Function
 
@@ -176,11 +177,11 @@ Public Class Pais27
         Dim Result = LerSQL.RecordsAffected
         ConexaoSQL.Close()
 
-        ' Both branches return True, so callers cannot tell whether any row matched IdPais50.
+        ' True is returned only when exactly one row matched IdPais50.
         If Result = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -207,11 +208,11 @@ Public Class Pais27
         Dim Result = LerSQL.RecordsAffected
         ConexaoSQL.Close()
 
-        ' As in ACTUALIZA, True is returned whatever RecordsAffected holds.
+        ' As in ACTUALIZA, True is returned only when exactly one row was affected.
         If Result = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -254,7 +255,7 @@ Public Class Pais27
     Public Shared Function BUSCAR_UM_PAIS_POR_CODIGO_OU_CODIGO_ISO(String_de_Conexao50 As String,
                                                        CodigoPais_Ou_ISO50 As String) As Pais27
 
-        Dim ConexaoSQL As New OleDbConnection
+        Using ConexaoSQL As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         ConexaoSQL.ConnectionString = String_de_Conexao50
@@ -297,6 +298,7 @@ Public Class Pais27
 
         ConexaoSQL.Close()
         Return objSQL
+        End Using
 
     End Function
 
@@ -343,7 +345,7 @@ Public Class Pais27
     Public Shared Function BUSCAR_CODIGO_POR_DESIGNACAO(String_de_Conexao50 As String,
                                                   Designacao50 As String) As String
 
-        Dim ConexaoSQL As New OleDbConnection
+        Using ConexaoSQL As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         ConexaoSQL.ConnectionString = String_de_Conexao50
@@ -363,6 +365,7 @@ Public Class Pais27
         Dim Resultado As String = LerSQL.Item(0)
         ConexaoSQL.Close()
         Return Resultado
+        End Using
 
     End Function
 
@@ -418,7 +421,7 @@ Public Class Pais27
     End Function
     '==================================================================================================
     Public Shared Function BUSCAR_DESIGNACAO_POR_CODIGO_OU_ISO(String_de_Conexao50 As String, IdPaisOuISO50 As String) As String
-        Dim ConexaoSQL As New OleDbConnection
+        Using ConexaoSQL As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         ConexaoSQL.ConnectionString = String_de_Conexao50
@@ -439,6 +442,7 @@ Public Class Pais27
         Dim Resultado As String = LerSQL.Item(0)
         ConexaoSQL.Close()
         Return Resultado
+        End Using
 
     End Function
     '==================================================================================================
