@@ -36,6 +36,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader
         Dim St_F As String
+        Try
         St_F = "SELECT Valor FROM tb00PreferenciasGerais where Nome = ?"
         St_F = St_F
 
@@ -62,8 +63,10 @@ Public Class ProcuradorDePreferencias
             Resp_String = 0
         End Try
         '//////
-        ConexF.Close()
         Return Resp_String
+        Finally
+            ConexF.Close()
+        End Try
     End Function
 
     '' <summary>
@@ -89,6 +92,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
+        Try
         St_F = "UPDATE tb00PreferenciasGerais SET Valor= ? where Nome = ?"
 
         ComandF.CommandText = St_F
@@ -105,7 +109,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -113,6 +116,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -142,6 +148,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
+        Try
         St_F = "UPDATE tbConfVariveisInteiras SET Valor= ? where Nome = ?"
 
         ComandF.CommandText = St_F
@@ -153,7 +160,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -161,6 +167,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -185,6 +194,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader
         Dim St_F As String
+        Try
         St_F = "SELECT Valor FROM tbConfVariveisBoleanas where Nome = ?"
         St_F = St_F
 
@@ -208,8 +218,10 @@ Public Class ProcuradorDePreferencias
             Resp_String = False
         End Try
         '//////
-        ConexF.Close()
         Return Resp_String
+        Finally
+            ConexF.Close()
+        End Try
     End Function
 
 
@@ -228,6 +240,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader
         Dim St_F As String
+        Try
         St_F = "SELECT Valor FROM tbConfVariaveisstring where Nome = ?"
         St_F = St_F
 
@@ -248,8 +261,10 @@ Public Class ProcuradorDePreferencias
             Resp_String = "Vazio"
         End Try
         '//////
-        ConexF.Close()
         Return Resp_String
+        Finally
+            ConexF.Close()
+        End Try
     End Function
 
 
@@ -279,6 +294,7 @@ Public Class ProcuradorDePreferencias
 
         ' A table name cannot be a parameter, so it is placed in the SQL inside brackets. Each ]
         ' is doubled so the name cannot close the bracket early.
+        Try
         St_F = "SELECT COUNT(Nome) FROM [" & If(NomeTabela50, String.Empty).Replace("]", "]]") & "] where Nome = ?"
 
         St_F = St_F 'Aqui transforma-se a query em String....
@@ -296,8 +312,10 @@ Public Class ProcuradorDePreferencias
 
         Dim Numeros_de_Dias_Existentes500 As Integer = LeitorF.Item(0)
 
-        ConexF.Close()
         Return Numeros_de_Dias_Existentes500 > 0 'Retorna TRUE se estiver bem...(e existir ao menos um registo) Ou falso caso o registo não exista
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -322,6 +340,7 @@ Public Class ProcuradorDePreferencias
 
         Dim Leitor As OleDbDataReader
         Dim St As String
+        Try
         St = "SELECT Valor FROM tbConfVariaveisStringRich where Nome = ?"
         St = St
 
@@ -342,8 +361,10 @@ Public Class ProcuradorDePreferencias
             Resp_String = "Vazio"
         End Try
 
-        Conex.Close()
         Return Resp_String
+        Finally
+            Conex.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -368,6 +389,7 @@ Public Class ProcuradorDePreferencias
 
         Dim Leitor As OleDbDataReader
         Dim St As String
+        Try
         St = "SELECT Valor FROM tbConfVariveisInteiras where Nome = ?"
         St = St
 
@@ -388,8 +410,10 @@ Public Class ProcuradorDePreferencias
             Resp_String = 0
         End Try
 
-        Conex.Close()
         Return Resp_String
+        Finally
+            Conex.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -405,6 +429,7 @@ Public Class ProcuradorDePreferencias
 
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
+        Try
         St_F = "UPDATE tbConfVariveisBoleanas SET Valor= ? where Nome = ?"
 
         ComandF.CommandText = St_F
@@ -416,13 +441,15 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return False
         Else
             Return True
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -443,6 +470,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariaveisstring SET Valor= ? where Nome = ?"
 
         ComandF.CommandText = St_F
@@ -454,7 +482,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -462,6 +489,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -493,6 +523,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariaveisstring SET Valor= ? where Grupo = ?"
 
         ComandF.CommandText = St_F
@@ -504,7 +535,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -512,6 +542,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -533,6 +566,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Nome = ?"
 
         ComandF.CommandText = St_F
@@ -547,7 +581,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -555,6 +588,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -573,6 +609,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Grupo = ?"
 
         ComandF.CommandText = St_F
@@ -584,7 +621,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso50
@@ -592,6 +628,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso50 = True
             Return Fez_Com_sucesso50
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
@@ -621,6 +660,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariveisBoleanas SET Valor= False where Grupo = 'Inicializacao'"
 
 
@@ -631,7 +671,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso
@@ -639,6 +678,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso = True
             Return Fez_Com_sucesso
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -664,6 +706,7 @@ Public Class ProcuradorDePreferencias
         Dim LeitorF As OleDbDataReader 'DEclaramos com Data Reaader...
         Dim St_F As String
 
+        Try
         St_F = "UPDATE tbConfVariveisBoleanas SET Valor= True where Grupo = 'AutoActivas'"
 
 
@@ -674,7 +717,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso
@@ -682,6 +724,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso = True
             Return Fez_Com_sucesso
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
         ''' <summary>
@@ -712,6 +757,7 @@ Public Class ProcuradorDePreferencias
         ' The date is written into the SQL as text in the current culture's format and parsed back
         ' by Access CDATE. Both sides must read day and month in the same order for the stored
         ' date to be right.
+        Try
         St_F = "UPDATE tbConfVariveisDatas SET Valor= CDATE('" & Data_Actual_73_33 & "')" & k & ""
 
         ComandF.CommandText = St_F
@@ -721,7 +767,6 @@ Public Class ProcuradorDePreferencias
         LeitorF = ComandF.ExecuteReader
 
         Dim Alteracoes_FFF As Integer = LeitorF.RecordsAffected
-        ConexF.Close()
         ''''''''
         If Alteracoes_FFF < 1 Then
             Return Fez_Com_sucesso
@@ -729,6 +774,9 @@ Public Class ProcuradorDePreferencias
             Fez_Com_sucesso = True
             Return Fez_Com_sucesso
         End If
+        Finally
+            ConexF.Close()
+        End Try
 
     End Function
 
