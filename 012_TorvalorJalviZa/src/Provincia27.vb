@@ -72,7 +72,7 @@ Public Class Provincia27
         If qtd = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     ''' <summary>
@@ -98,7 +98,7 @@ Public Class Provincia27
         If qtd = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     ''' <summary>
@@ -120,23 +120,26 @@ Public Class Provincia27
         COMANDO_SQL.Parameters.AddWithValue("?", If(CodigoMunicipio50, ""))
         COMANDO_SQL.CommandType = CommandType.Text
         COMANDO_SQL.Connection = CONEXAO
-        Leitor = COMANDO_SQL.ExecuteReader()
-        Leitor.Read()
-        Dim ES As New Provincia27(String_de_conexao_local80)
-        ' NumeroOrdem is set to 1 here, and the list methods keep this object as it is. So every
-        ' list item has NumeroOrdem 1.
-        ES.NumeroOrdem = 1
-        ES.CodigoProvincia = Leitor.Item(0)
-        ES.Designacao = Leitor.Item(1)
-        ES.EhCapitalEN = Leitor.Item(2)
-        ES.CodigoPais = Leitor.Item(3)
-        ' CodigoIsoDoPais holds the same value as CodigoPais.
-        ES.CodigoIsoDoPais = ES.CodigoPais
-        ES.EhCapitalPT = Converter.BOLEANO_para_PORTUGUES(ES.EhCapitalEN)
-        ' The country name comes from a separate lookup, not from the joined Tb00Paises row.
-        ES.NomePais = Pais27.BUSCAR_DESIGNACAO_POR_CODIGO_OU_ISO(String_de_conexao_local80, ES.CodigoPais)
-        CONEXAO.Close()
-        Return ES
+        Try
+            Leitor = COMANDO_SQL.ExecuteReader()
+            Leitor.Read()
+            Dim ES As New Provincia27(String_de_conexao_local80)
+            ' NumeroOrdem is set to 1 here, and the list methods keep this object as it is. So every
+            ' list item has NumeroOrdem 1.
+            ES.NumeroOrdem = 1
+            ES.CodigoProvincia = Leitor.Item(0)
+            ES.Designacao = Leitor.Item(1)
+            ES.EhCapitalEN = Leitor.Item(2)
+            ES.CodigoPais = Leitor.Item(3)
+            ' CodigoIsoDoPais holds the same value as CodigoPais.
+            ES.CodigoIsoDoPais = ES.CodigoPais
+            ES.EhCapitalPT = Converter.BOLEANO_para_PORTUGUES(ES.EhCapitalEN)
+            ' The country name comes from a separate lookup, not from the joined Tb00Paises row.
+            ES.NomePais = Pais27.BUSCAR_DESIGNACAO_POR_CODIGO_OU_ISO(String_de_conexao_local80, ES.CodigoPais)
+            Return ES
+        Finally
+            CONEXAO.Close()
+        End Try
     End Function
     Function LISTAR_PROVINCIAS_DESTE_PAIS(CodigoPais50 As String) As List(Of Provincia27)
         Dim CONEXAO As New OleDb.OleDbConnection
@@ -223,18 +226,21 @@ Public Class Provincia27
         COMANDO_SQL.Parameters.AddWithValue("?", If(Designacao50, ""))
         COMANDO_SQL.CommandType = CommandType.Text
         COMANDO_SQL.Connection = CONEXAO
-        Leitor = COMANDO_SQL.ExecuteReader()
-        Leitor.Read()
-        Dim r As String = Leitor.Item(0)
-        CONEXAO.Close()
-        Return r
+        Try
+            Leitor = COMANDO_SQL.ExecuteReader()
+            Leitor.Read()
+            Dim r As String = Leitor.Item(0)
+            Return r
+        Finally
+            CONEXAO.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Shared, and takes the connection string as an argument, so it can be called without an
     ''' instance. If the code is not found, Item(0) raises an exception.
     ''' </summary>
     Shared Function BUSCAR_DESIGNACAO_POR_CODIGO11(St50 As String, Codigo_Provincia50 As String) As String
-        Dim CONEXAO As New OleDb.OleDbConnection
+        Using CONEXAO As New OleDb.OleDbConnection
         Dim COMANDO_SQL As New OleDb.OleDbCommand
         CONEXAO.ConnectionString = St50
         CONEXAO.Open()
@@ -249,6 +255,7 @@ Public Class Provincia27
         Dim r As String = Leitor.Item(0)
         CONEXAO.Close()
         Return r
+        End Using
     End Function
     ''' <summary>
     ''' Counts non-excluded capitals other than the given code across all countries, since there is
