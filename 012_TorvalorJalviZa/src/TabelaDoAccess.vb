@@ -13,10 +13,10 @@ Public Class TabelaDoAccess
 
         ' There is no existence check here. If tbEmpresas already exists, CREATE TABLE fails, the
         ' error text is shown and False is returned.
+        'Criando a conexão com o OLEDBConnection
+        Dim objConexao As New OleDbConnection
         Try
 
-            'Criando a conexão com o OLEDBConnection
-            Dim objConexao As New OleDbConnection
             objConexao.ConnectionString = St50
 
 
@@ -57,6 +57,7 @@ Public Class TabelaDoAccess
 
             ' Any failure, from opening the connection to running the DDL, ends here, so callers
             ' only see False.
+            objConexao.Close()
             MsgBox(ex.Message)
             Return False
 
