@@ -38,13 +38,15 @@ Public Class TipoDeUtilizador
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(CodigoTipo50, ""))
-        Leitor = Comando.ExecuteReader()
-        Leitor.Read()
         Dim p As New TipoDeUtilizador
-        p.CodigoCategoria = Leitor(0)
-        p.NomeCategoria = Leitor(1)
-
-        Ligacao.Close()
+        Try
+            Leitor = Comando.ExecuteReader()
+            Leitor.Read()
+            p.CodigoCategoria = Leitor(0)
+            p.NomeCategoria = Leitor(1)
+        Finally
+            Ligacao.Close()
+        End Try
         Return p
     End Function
 
@@ -195,7 +197,7 @@ Public Class TipoDeUtilizador
         If Linhas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -230,7 +232,7 @@ Public Class TipoDeUtilizador
         If Linhas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -257,10 +259,14 @@ Public Class TipoDeUtilizador
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
         Comando.Parameters.AddWithValue("?", If(Designacao50, ""))
-        Leitor = Comando.ExecuteReader()
-        Leitor.Read()
-        Dim s As String = Leitor(0)
-        Ligacao.Close()
+        Dim s As String = Nothing
+        Try
+            Leitor = Comando.ExecuteReader()
+            Leitor.Read()
+            s = Leitor(0)
+        Finally
+            Ligacao.Close()
+        End Try
         Return s
 
 
@@ -272,7 +278,7 @@ Public Class TipoDeUtilizador
     ''' </summary>
     Public Shared Function BUSCAR_NOME_POR_CODIGO(ByVal StCon50 As String, ByVal CodigoTipo50 As String) As String
 
-        Dim Ligacao As New OleDb.OleDbConnection
+        Using Ligacao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Ligacao.ConnectionString = StCon50
         Ligacao.Open()
@@ -292,6 +298,7 @@ Public Class TipoDeUtilizador
 
         Ligacao.Close()
         Return tipo
+        End Using
     End Function
 
     ''' <summary>
