@@ -10,7 +10,8 @@ Public Class TiposDeDocumentos19
         Dim Comando As New OleDbCommand
         Conexao.ConnectionString = St50
         Conexao.Open()
-        Dim Leitor As OleDbDataReader
+        Dim Leitor As OleDbDataReader = Nothing
+        Try
 
 
         ' OleDb parameters are positional: the series value must be added before the type code to
@@ -31,13 +32,19 @@ Public Class TiposDeDocumentos19
         Else
             Return False
         End If
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conexao.Dispose()
+            Comando.Dispose()
+        End Try
     End Function
     Public Shared Function ACTUALIZAR_SERIE_DE_TODOS_TIPO(St50 As String, Serie50 As String) As Boolean
         Dim Conexao As New OleDbConnection
         Dim Comando As New OleDbCommand
         Conexao.ConnectionString = St50
         Conexao.Open()
-        Dim Leitor As OleDbDataReader
+        Dim Leitor As OleDbDataReader = Nothing
+        Try
         ' No WHERE clause, so every document type gets the same series.
         Dim CMD_TXT As String = "UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = ?"
         Comando.CommandText = CMD_TXT
@@ -48,11 +55,16 @@ Public Class TiposDeDocumentos19
         Dim RecordsAfected As Integer = Leitor.RecordsAffected
         Conexao.Close()
 
-        If RecordsAfected = 1 Then
+        If RecordsAfected > 0 Then
             Return True
         Else
             Return False
         End If
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conexao.Dispose()
+            Comando.Dispose()
+        End Try
     End Function
     ''' <summary>
     ''' True when at least one row in the table has a series other than '', 'Vazio' or 'VAZIO'.
@@ -63,7 +75,8 @@ Public Class TiposDeDocumentos19
         Dim Comando As New OleDbCommand
         Conexao.ConnectionString = St50
         Conexao.Open()
-        Dim Leitor As OleDbDataReader
+        Dim Leitor As OleDbDataReader = Nothing
+        Try
         Dim WHERE As String = " WHERE CodigoSerieAplicacao <> 'Vazio' AND CodigoSerieAplicacao <> '' AND CodigoSerieAplicacao <> 'VAZIO'"
         Dim CMD_TXT As String = "SELECT COUNT(CodigoSerieAplicacao) FROM tb100TiposDocAGT" & WHERE & ""
         Comando.CommandText = CMD_TXT
@@ -78,6 +91,11 @@ Public Class TiposDeDocumentos19
         Else
             Return False
         End If
+        Finally
+            If Leitor IsNot Nothing Then Leitor.Close()
+            Conexao.Dispose()
+            Comando.Dispose()
+        End Try
     End Function
 
 End Class
