@@ -26,9 +26,9 @@ Public Class TituloPopular
         End If
 
 
-        ' A TITLE COUNTS ONLY IF IT IS NOT "NENHUM"/"NENHUMA" AND NOT THE "0"/"VAZIO" MARKERS.
+        ' A TITLE COUNTS ONLY IF IT IS NOT "NENHUM"/"NENHUMA", NOT EMPTY AND NOT THE "0"/"VAZIO" MARKERS.
         Dim temTitulo As Boolean = Not UCase(u.NomeTitulo) = "NENHUM" And Not UCase(u.NomeTitulo) = "NENHUMA"
-        Dim temFicha As Boolean = Not UCase(u.NomeTitulo) = "0" And Not UCase(u.NomeTitulo) = "VAZIO"
+        Dim temFicha As Boolean = Not UCase(u.NomeTitulo) = "0" And Not UCase(u.NomeTitulo) = "VAZIO" And Not UCase(u.NomeTitulo) = ""
 
         Dim Pronome As String = ""
         If temTitulo And temFicha Then
