@@ -101,13 +101,14 @@ Public Class ImprimirVendasDoCAIXA
         Dim Cmd As OleDbCommand = New OleDbCommand
         Cn.ConnectionString = St50
         Cn.Open()
+        Try
         Cmd.CommandText = S
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Cn
         If UCase(UserPesquisa50) <> "TODOS" Then
             Cmd.Parameters.AddWithValue("?", If(UserPesquisa50, ""))
         End If
-        Dim dr As OleDbDataReader = Cmd.ExecuteReader
+        Using dr As OleDbDataReader = Cmd.ExecuteReader
 
 
         Dim Lista As List(Of ImprimirVendasDoCAIXA) = New List(Of ImprimirVendasDoCAIXA)
@@ -173,11 +174,14 @@ Public Class ImprimirVendasDoCAIXA
             Ct += 1
         End While
 
-        Cn.Close()
 
 
 
         Return Lista
+        End Using
+        Finally
+            Cn.Close()
+        End Try
     End Function
 #End Region
 
