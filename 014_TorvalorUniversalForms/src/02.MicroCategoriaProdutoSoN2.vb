@@ -57,12 +57,12 @@ Public Class F02MicroCategoriaProdutoSoN2
         CategoriaView = CategoriaProdutos.Busca_uma_Categoria_por_codigo(rodapeCodigoMicroCategoria.Text)
 
         textoDesignacao.Text = CategoriaView.Designacao
-        selectorEspiracao.Checked = CategoriaView.Expira
         ' Setting Text to a listed name selects it and raises SelectedIndexChanged, which rewrites
-        ' the category code and the expiry box; the next line then restores the stored code.
+        ' the category code and the expiry box; the next lines then restore the stored values.
         ComboCategorias.Text = CategoriaView.Nome_Categoria
 
         rodapeCodigoCategoria.Text = CategoriaView.Codigo_Categoria
+        selectorEspiracao.Checked = CategoriaView.Expira
         rodapeCodigoMicroCategoria.Text = CategoriaView.Codigo_micro_Categoria
 
 
@@ -123,8 +123,6 @@ Public Class F02MicroCategoriaProdutoSoN2
                         End If
 
                     End If
-
-                    Me.Close()
 
                 Else
 
@@ -216,9 +214,16 @@ Public Class F02MicroCategoriaProdutoSoN2
 
 
         novaCategoria.rodapeCodigoCategoria.Text = "Novo"
+        novaCategoria.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
         ' ShowDialog blocks until the category form closes.
         novaCategoria.ShowDialog()
-        ComboCategorias.Text = Aplicacao.BUSCAR_CODIGO_DO_MOMENTO()
+        ' A name that the reload adds is the category just saved; selecting it sets its code.
+        Dim nomeNovo As String = novaCategoria.textoDesignacao.Text
+        Dim jaListado As Boolean = ComboCategorias.Items.Contains(nomeNovo)
+        Me.LISTAR_todas_CATEGORIAS()
+        If Not jaListado And ComboCategorias.Items.Contains(nomeNovo) Then
+            ComboCategorias.Text = nomeNovo
+        End If
     End Sub
 
     ''' <summary>
