@@ -77,6 +77,8 @@ Public Class ActividadesEconomicasDLL
         Reader = cmd.ExecuteReader()
 
         Dim Check As Integer = Reader.RecordsAffected
+        Reader.Close()
+        conn.Close()
 
         If Check = 1 Then
             Return True
@@ -113,6 +115,8 @@ Public Class ActividadesEconomicasDLL
         Reader = cmd.ExecuteReader()
 
         Dim Check As Integer = Reader.RecordsAffected
+        Reader.Close()
+        conn.Close()
 
         If Check = 1 Then
             Return True
@@ -173,17 +177,19 @@ Public Class ActividadesEconomicasDLL
         Dim Reader As OleDbDataReader
 
         Reader = cmd.ExecuteReader
-        Reader.Read()
+        Try
+            Reader.Read()
 
-        Dim Obj As New ActividadesEconomicasDLL(String_de_conexao_local80)
-        ' The code is copied from the argument, not read from the row.
-        Obj.Codigo_CAE = Codigo50
-        Obj.Designacao = Reader.GetString(0)
-        Obj.Foi_excluido = Reader.GetBoolean(1)
+            Dim Obj As New ActividadesEconomicasDLL(String_de_conexao_local80)
+            ' The code is copied from the argument, not read from the row.
+            Obj.Codigo_CAE = Codigo50
+            Obj.Designacao = Reader.GetString(0)
+            Obj.Foi_excluido = Reader.GetBoolean(1)
 
-        conn.Close()
-
-        Return (Obj)
+            Return (Obj)
+        Finally
+            conn.Close()
+        End Try
 
 
     End Function
@@ -287,14 +293,15 @@ Public Class ActividadesEconomicasDLL
         Dim Reader As OleDbDataReader
 
         Reader = cmd.ExecuteReader
-        Reader.Read()
+        Try
+            Reader.Read()
 
-        Dim Variavel_out As String = Reader.GetString(0)
+            Dim Variavel_out As String = Reader.GetString(0)
 
-
-        conn.Close()
-
-        Return (Variavel_out)
+            Return (Variavel_out)
+        Finally
+            conn.Close()
+        End Try
 
     End Function
 
