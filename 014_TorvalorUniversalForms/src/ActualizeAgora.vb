@@ -37,7 +37,7 @@ Public Class ActualizeAgora
         If rowsAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -73,7 +73,7 @@ Public Class ActualizeAgora
         If rowsAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
