@@ -202,11 +202,13 @@ Public Class Aplicacao
         Leitor = cmd.ExecuteReader
         ' If no row has this name, Read returns False and GetString throws; a stored null also
         ' throws.
-        Leitor.Read()
-        Dim Valor As String
-        Valor = Leitor.GetString(0)
-
-        conn.Close()
+        Dim Valor As String = Nothing
+        Try
+            Leitor.Read()
+            Valor = Leitor.GetString(0)
+        Finally
+            conn.Close()
+        End Try
 
         Return Valor
 
