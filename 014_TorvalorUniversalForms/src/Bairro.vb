@@ -88,7 +88,7 @@ Public Class Bairro
             Return True
         Else
             'se contador >1 entao existe erro
-            Return True
+            Return False
         End If
     End Function
 
@@ -120,7 +120,7 @@ Public Class Bairro
             Return True
         Else
             'contador deve ser igual a 1
-            Return True
+            Return False
         End If
     End Function
 
@@ -146,6 +146,7 @@ Public Class Bairro
         cmd.CommandType = CommandType.Text
         cmd.Connection = conn
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader()
         Dim produtos As New List(Of Bairro)
         Dim seq As Integer
@@ -167,8 +168,10 @@ Public Class Bairro
             municipio.NomeComuna = dr(4)
             produtos.Add(municipio)
         Loop
-        conn.Close()
         Return produtos
+        Finally
+        conn.Close()
+        End Try
     End Function
 
 
@@ -238,6 +241,7 @@ Public Class Bairro
         cmd.Connection = conn
         cmd.Parameters.AddWithValue("?", CodigoMunicipio50)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader()
         ' With no matching row, reading dr(0) raises an exception instead of returning Nothing.
         dr.Read()
@@ -249,8 +253,10 @@ Public Class Bairro
         municipio.EhCapital = dr(3)
         municipio.NomeComuna = dr(4)
 
-        conn.Close()
         Return municipio
+        Finally
+        conn.Close()
+        End Try
     End Function
 
 
@@ -325,12 +331,15 @@ Public Class Bairro
         cmd.Connection = conn
         cmd.Parameters.AddWithValue("?", Designacao50)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader()
         ' With no matching row, reading dr(0) raises an exception.
         dr.Read()
         Dim CodigoMunicipio50 As String = dr(0)
-        conn.Close()
         Return CodigoMunicipio50
+        Finally
+        conn.Close()
+        End Try
     End Function
 
 
@@ -349,12 +358,15 @@ Public Class Bairro
         cmd.Connection = conn
         cmd.Parameters.AddWithValue("?", Codigo_Bairro50)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader()
         ' With no matching row, reading dr(0) raises an exception.
         dr.Read()
         Dim Designacao50 As String = dr(0)
-        conn.Close()
         Return Designacao50
+        Finally
+        conn.Close()
+        End Try
     End Function
 
 
