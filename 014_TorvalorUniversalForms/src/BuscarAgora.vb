@@ -16,6 +16,8 @@ Public Class BuscarAgora
         Dim Comando10000 As New OleDbCommand
         Dim leitor0 As OleDbDataReader
 
+        Dim codigo As String
+        Try
         ConexaoLocal10000.ConnectionString = StCon50
         ConexaoLocal10000.Open()
         StSQL = "SELECT Valor FROM tbConfVariaveisstring WHERE Nome = '" & campo & "'"
@@ -31,8 +33,13 @@ Public Class BuscarAgora
         '_____________________________________________________________________________
         leitor0.Read()
 
-        Dim codigo As String = leitor0.GetString(0)
-        ConexaoLocal10000.Close()
+        codigo = leitor0.GetString(0)
+        Finally
+            If leitor0 IsNot Nothing Then leitor0.Close()
+            ConexaoLocal10000.Close()
+            Comando10000.Dispose()
+            ConexaoLocal10000.Dispose()
+        End Try
         Return codigo
     End Function
 
