@@ -137,6 +137,7 @@ Public Class CategoriaFuncionario
         DM.Parameters.AddWithValue("@Codigo", Codigo_Categoria_Funcionario50)
         DR = DM.ExecuteReader
         Dim Feito As Integer = DR.RecordsAffected
+        DB.Close()
         If Feito = 1 Then
             Return True
         Else
@@ -201,9 +202,10 @@ Public Class CategoriaFuncionario
         DM.CommandType = CommandType.Text
         DM.Connection = DB
         DM.Parameters.AddWithValue("@Codigo", Codigo_Categoria_Funcionario50)
+        Dim Categoria As New CategoriaFuncionario
+        Try
         DR = DM.ExecuteReader
         DR.Read()
-        Dim Categoria As New CategoriaFuncionario
         ' Numeracao is not selected, so Numero is always 0 on objects built here and on every item
         ' from LISTAR_TUDO.
         Categoria.Numero = 0
@@ -225,7 +227,9 @@ Public Class CategoriaFuncionario
         ' column throws here.
         Categoria.IdadeMinima = DR.Item(11)
         Categoria.IdadeMaxima = DR.Item(12)
+        Finally
         DB.Close()
+        End Try
 
         Return Categoria
     End Function
@@ -251,8 +255,9 @@ Public Class CategoriaFuncionario
         DM.CommandText = SQL
         DM.CommandType = CommandType.Text
         DM.Connection = DB
-        DR = DM.ExecuteReader
         Dim Lista As New List(Of CategoriaFuncionario)
+        Try
+        DR = DM.ExecuteReader
         While DR.Read
             Dim Categoria As New CategoriaFuncionario
 
@@ -263,7 +268,9 @@ Public Class CategoriaFuncionario
 
             Lista.Add(Categoria)
         End While
+        Finally
         DB.Close()
+        End Try
 
         Return Lista
     End Function
