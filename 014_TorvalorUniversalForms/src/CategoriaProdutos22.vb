@@ -135,7 +135,7 @@ Public Class CategoriaProdutos22
 
         Dim read As OleDb.OleDbDataReader = comm.ExecuteReader
 
-        read.Read()
+        If Not read.Read() Then conn.Close() : Return Nothing
 
         Dim Categoria_aencontrada As New CategoriaProdutos22(String_de_conexao_local80)
         Categoria_aencontrada.Codigo_Categoria = read.GetString(0)
@@ -213,7 +213,7 @@ Public Class CategoriaProdutos22
         comm.Parameters.AddWithValue("?", If(CodigoCategoria50, ""))
 
         Dim read As OleDb.OleDbDataReader = comm.ExecuteReader
-        read.Read()
+        If Not read.Read() Then conn.Close() : Return Nothing
 
         Dim Nome_de_categoria As String
         Nome_de_categoria = read.GetString(0)
@@ -269,7 +269,7 @@ Public Class CategoriaProdutos22
         comm.Parameters.AddWithValue("?", If(DesignacaoCategoria50, ""))
 
         Dim read As OleDb.OleDbDataReader = comm.ExecuteReader
-        read.Read()
+        If Not read.Read() Then conn.Close() : Return Nothing
 
         Dim Codigo_da_categoria As String
         Codigo_da_categoria = read.GetString(0)
@@ -297,7 +297,7 @@ Public Class CategoriaProdutos22
         comm.Parameters.AddWithValue("?", If(Designacao_dacategoria50, ""))
 
         Dim read As OleDb.OleDbDataReader = comm.ExecuteReader()
-        read.Read()
+        If Not read.Read() Then conn.Close() : Return False
 
         Dim Expiracao As Boolean = read.GetBoolean(0)
         conn.Close() 'Fecha a Ligação com a base de Dados
