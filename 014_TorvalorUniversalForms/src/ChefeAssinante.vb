@@ -35,9 +35,10 @@ Public Class ChefeAssinante
 
         Dim Res1 As Data.OleDb.OleDbDataReader
 
+        Dim Linha As ChefeAssinante = Nothing
+        Try
         Res1 = Comm.ExecuteReader()
         Res1.Read()
-        Dim Linha As ChefeAssinante
         Linha = New ChefeAssinante()
         Linha.Codigo = Res1.Item(0)
         Linha.Designacao = Res1.Item(1)
@@ -45,7 +46,9 @@ Public Class ChefeAssinante
         Linha.Honorifico = Res1.Item(3)
         Linha.Nome = Res1.Item(4)
         Linha.Genero = Res1.Item(5)
-        Conn.Close()
+        Finally
+            Conn.Close()
+        End Try
         Return Linha
     End Function
 
@@ -151,9 +154,10 @@ Public Class ChefeAssinante
 
         Dim Res1 As Data.OleDb.OleDbDataReader
 
+        Dim Lista As New List(Of ChefeAssinante)
+        Try
         Res1 = Comm.ExecuteReader()
 
-        Dim Lista As New List(Of ChefeAssinante)
         Dim contador = 0
         ' populate list
         While (Res1.Read())
@@ -161,7 +165,9 @@ Public Class ChefeAssinante
             Linha = BUSCAR_POR_CODIGO(St50, Res1.Item(0))
             Lista.Add(Linha)
         End While
-        Conn.Close()
+        Finally
+            Conn.Close()
+        End Try
         Return Lista
     End Function
 
