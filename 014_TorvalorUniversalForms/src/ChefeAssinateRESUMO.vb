@@ -13,7 +13,7 @@ Public Class ChefeAssinateRESUMO
 
     'BUSCAR ASSINATURA COMPLETA
     Public Shared Function BUSCAR_UM_ASSINANTE(St50 As String, Codigo50 As String) As ChefeAssinateRESUMO
-        Dim Con As New OleDbConnection
+        Using Con As New OleDbConnection
         Dim Cmm As New OleDbCommand
 
         Con.ConnectionString = St50
@@ -31,20 +31,19 @@ Public Class ChefeAssinateRESUMO
         Cmm.Parameters.AddWithValue("@CodigoAssinante", If(Codigo50, String.Empty))
         Cmm.Connection = Con
         Dim RDR As OleDbDataReader = Cmm.ExecuteReader
-        ' The result of Read is not checked; when no row matches the code, the Item reads below
-        ' throw.
-        RDR.Read()
+        ' When no row matches the code, Nothing is returned.
+        If Not RDR.Read() Then Return Nothing
 
         'Define Varieveis
         Dim CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero As String
 
-        ' Indexes follow the column order in Campos; a NULL field fails the conversion to String.
-        CodigoAssinante = RDR.Item(0)
-        Designacao = RDR.Item(1)
-        TituloDoAssinante = RDR.Item(2)
-        TituloHonorifico = RDR.Item(3)
-        NomeDoAssinante = RDR.Item(4)
-        Genero = RDR.Item(5)
+        ' Indexes follow the column order in Campos; a NULL field becomes an empty String.
+        CodigoAssinante = Convert.ToString(RDR.Item(0))
+        Designacao = Convert.ToString(RDR.Item(1))
+        TituloDoAssinante = Convert.ToString(RDR.Item(2))
+        TituloHonorifico = Convert.ToString(RDR.Item(3))
+        NomeDoAssinante = Convert.ToString(RDR.Item(4))
+        Genero = Convert.ToString(RDR.Item(5))
 
         Con.Close()
 
@@ -57,6 +56,7 @@ Public Class ChefeAssinateRESUMO
         Assinante.TituloDoAssinante = TituloDoAssinante
 
         Return Assinante
+        End Using
     End Function
 
     ''' <summary>
@@ -64,7 +64,7 @@ Public Class ChefeAssinateRESUMO
     ''' query or columns belongs in both.
     ''' </summary>
     Public Shared Function BUSCAR_UMA_ASSINATURA_COMPLETA(St50 As String, Codigo50 As String) As String
-        Dim Con As New OleDbConnection
+        Using Con As New OleDbConnection
         Dim Cmm As New OleDbCommand
 
         Con.ConnectionString = St50
@@ -80,22 +80,23 @@ Public Class ChefeAssinateRESUMO
         Cmm.Parameters.AddWithValue("@CodigoAssinante", If(Codigo50, String.Empty))
         Cmm.Connection = Con
         Dim RDR As OleDbDataReader = Cmm.ExecuteReader
-        RDR.Read()
+        If Not RDR.Read() Then Return Nothing
 
         'Define Varieveis
         Dim CodigoAssinante, Designacao, TituloDoAssinante, TituloHonorifico, NomeDoAssinante, Genero As String
 
-        CodigoAssinante = RDR.Item(0)
-        Designacao = RDR.Item(1)
-        TituloDoAssinante = RDR.Item(2)
-        TituloHonorifico = RDR.Item(3)
-        NomeDoAssinante = RDR.Item(4)
-        Genero = RDR.Item(5)
+        CodigoAssinante = Convert.ToString(RDR.Item(0))
+        Designacao = Convert.ToString(RDR.Item(1))
+        TituloDoAssinante = Convert.ToString(RDR.Item(2))
+        TituloHonorifico = Convert.ToString(RDR.Item(3))
+        NomeDoAssinante = Convert.ToString(RDR.Item(4))
+        Genero = Convert.ToString(RDR.Item(5))
 
         Con.Close()
 
         'tratamento de texto
         Dim TextoDaAssinatura As String = Textos.DEFINIR_TEXTO_DE_ASSINATURA(NomeDoAssinante, TituloDoAssinante, Genero, TituloHonorifico)
         Return TextoDaAssinatura
+        End Using
     End Function
 End Class
