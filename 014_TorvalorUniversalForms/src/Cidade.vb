@@ -62,7 +62,7 @@ Public Class Cidade
         Ligacao.Open() 'abrimos a conexao
         ' Concatenating False writes the literal False into the SQL, which Access reads as a
         ' Boolean.
-        Dim COMANDO_SQL As String = "SELECT COUNT(CodigoCidade) FROM Tb00Cidades WHERE Excluido = " & False & ""
+        Dim COMANDO_SQL As String = "SELECT COUNT(CodigoCidade) FROM Tb00Cidades WHERE Excluido = " & False & " AND EhCapital = " & True & ""
         Comando.CommandText = COMANDO_SQL
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
@@ -102,7 +102,7 @@ Public Class Cidade
         Ligacao.Close()
 
 
-        If RegistosAlterados = 1 Then Return True Else Return True
+        If RegistosAlterados = 1 Then Return True Else Return False
     End Function
 
     ''' <summary>
@@ -126,7 +126,7 @@ Public Class Cidade
         Ligacao.Close()
 
 
-        If RegistosAlterados = 1 Then Return True Else Return True
+        If RegistosAlterados = 1 Then Return True Else Return False
     End Function
 
     Public Function LISTAR(IdProvincia50 As String) As List(Of Cidade)
@@ -231,17 +231,20 @@ Public Class Cidade
         Dim DADOS_VINDOS_DA_BASE_DE_DADOS As OleDbDataReader = comando.ExecuteReader
         ' The result of Read is not checked, so an unknown code makes the Item reads below throw.
         ' Rows marked Excluido are still found, because the query does not test that column.
-        DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
-        Dim UM_MUNICIPIO As New Cidade(String_de_conexao_local80)
-        ' A single lookup has no list position, so the order number is always 1.
-        UM_MUNICIPIO.NumeroOrdem = 1
-        UM_MUNICIPIO.CodigoCidade = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
-        UM_MUNICIPIO.CodigoProvincia = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(1)
-        UM_MUNICIPIO.Designacao = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(2)
-        UM_MUNICIPIO.EhCapital = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(3)
-        UM_MUNICIPIO.NomeProvincia = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(4)
-        ligacao.Close()
-        Return UM_MUNICIPIO
+        Try
+            DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
+            Dim UM_MUNICIPIO As New Cidade(String_de_conexao_local80)
+            ' A single lookup has no list position, so the order number is always 1.
+            UM_MUNICIPIO.NumeroOrdem = 1
+            UM_MUNICIPIO.CodigoCidade = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
+            UM_MUNICIPIO.CodigoProvincia = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(1)
+            UM_MUNICIPIO.Designacao = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(2)
+            UM_MUNICIPIO.EhCapital = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(3)
+            UM_MUNICIPIO.NomeProvincia = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(4)
+            Return UM_MUNICIPIO
+        Finally
+            ligacao.Close()
+        End Try
     End Function
 
     Public Function LISTAR_POR_NOME(Designacao50 As String, Codigo_da_Provincia50 As String) As List(Of Cidade)
@@ -298,10 +301,13 @@ Public Class Cidade
         Dim DADOS_VINDOS_DA_BASE_DE_DADOS As OleDbDataReader = Comando.ExecuteReader
         ' With no matching name, Item(0) throws. With repeated names, the first row the provider
         ' returns wins, and rows marked Excluido are included.
-        DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
-        Dim VALOR_DO_CODIGO_A_RETORNAR As String = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
-        Ligacao.Close()
-        Return VALOR_DO_CODIGO_A_RETORNAR
+        Try
+            DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
+            Dim VALOR_DO_CODIGO_A_RETORNAR As String = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
+            Return VALOR_DO_CODIGO_A_RETORNAR
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_DESIGNACAO_POR_CODIGO(Codigo_Municipio50 As String) As String
@@ -316,10 +322,13 @@ Public Class Cidade
         Comando.Parameters.AddWithValue("?", If(Codigo_Municipio50, ""))
         Dim DADOS_VINDOS_DA_BASE_DE_DADOS As OleDbDataReader = Comando.ExecuteReader
         ' With an unknown code, Item(0) throws. Cities marked Excluido are still returned.
-        DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
-        Dim Designacao_de_retorno As String = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
-        Ligacao.Close()
-        Return Designacao_de_retorno
+        Try
+            DADOS_VINDOS_DA_BASE_DE_DADOS.Read()
+            Dim Designacao_de_retorno As String = DADOS_VINDOS_DA_BASE_DE_DADOS.Item(0)
+            Return Designacao_de_retorno
+        Finally
+            Ligacao.Close()
+        End Try
     End Function
 
     Public Function LISTAR_TODOS_CODIGOS() As List(Of String)
