@@ -74,7 +74,7 @@ Public Class Comuna
         If (Registos_tocados = 1) Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     Public Function EXCLUIR(ByVal CodigoProvincia50 As String) As Boolean
@@ -100,7 +100,7 @@ Public Class Comuna
         If (Registos_tocados = 1) Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -129,7 +129,7 @@ Public Class Comuna
         While leitor80.Read
             Contador80 += 1
             Dim Comuna80 As New Comuna(String_de_conexao_local80)
-            Comuna80.NumeroOrdem = 1
+            Comuna80.NumeroOrdem = Contador80
             ' Option Strict is off, so the Object from the reader is converted to String
             ' implicitly. A NULL column throws InvalidCastException here.
             Comuna80.CodigoComuna = leitor80(0)
@@ -168,7 +168,7 @@ Public Class Comuna
         While leitor80.Read
             Contador80 += 1
             Dim Comuna80 As New Comuna(String_de_conexao_local80)
-            Comuna80.NumeroOrdem = 1
+            Comuna80.NumeroOrdem = Contador80
             Comuna80.CodigoComuna = leitor80(0)
             Comuna80.CodigoMunicipio = leitor80(1)
             Comuna80.Designacao = leitor80(2)
@@ -203,14 +203,17 @@ Public Class Comuna
 
         ' Read's result is not checked. If no commune has this code, reading column 0 throws
         ' InvalidOperationException.
-        leitor50.Read()
         Dim Comuna80 As New Comuna(String_de_conexao_local80)
-        Comuna80.NumeroOrdem = 1
-        Comuna80.CodigoComuna = leitor50(0)
-        Comuna80.CodigoMunicipio = leitor50(1)
-        Comuna80.Designacao = leitor50(2)
-        Comuna80.NomeMunicipio = leitor50(3)
-        Coneccao_Local80.Close()
+        Try
+            leitor50.Read()
+            Comuna80.NumeroOrdem = 1
+            Comuna80.CodigoComuna = leitor50(0)
+            Comuna80.CodigoMunicipio = leitor50(1)
+            Comuna80.Designacao = leitor50(2)
+            Comuna80.NomeMunicipio = leitor50(3)
+        Finally
+            Coneccao_Local80.Close()
+        End Try
 
         Return Comuna80
     End Function
@@ -269,10 +272,13 @@ Public Class Comuna
         Dim leitor = Comando_Local.ExecuteReader()
         ' With no match, leitor(0) throws. When several communes share the name, the first row
         ' returned wins. Deleted communes are not excluded.
-        leitor.Read()
-        Dim Codigo_Comuna As String = leitor(0)
-
-        Coneccao_local.Close()
+        Dim Codigo_Comuna As String = Nothing
+        Try
+            leitor.Read()
+            Codigo_Comuna = leitor(0)
+        Finally
+            Coneccao_local.Close()
+        End Try
 
         Return Codigo_Comuna
     End Function
@@ -291,10 +297,13 @@ Public Class Comuna
         Comando_Local.Parameters.AddWithValue("@CodigoComuna", If(Codigo_Comuna50, ""))
         Dim leitor = Comando_Local.ExecuteReader()
         ' Throws when the code is unknown. Deleted communes are still found.
-        leitor.Read()
-        Dim Designacao80 As String = leitor(0)
-
-        Coneccao_local.Close()
+        Dim Designacao80 As String = Nothing
+        Try
+            leitor.Read()
+            Designacao80 = leitor(0)
+        Finally
+            Coneccao_local.Close()
+        End Try
 
         Return Designacao80
     End Function
