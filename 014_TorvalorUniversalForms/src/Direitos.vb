@@ -91,7 +91,7 @@ Public Class Direitos
         If (NumerosDeLinhasAfectadas = 1) Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     ''' <summary>
@@ -167,6 +167,7 @@ Public Class Direitos
 
         conTabela.ConnectionString = String_de_Conexao50
         conTabela.Open()
+        Try
 
         Dim cabecalho As String = "D.CodigoDireito, D.Designacao, D.Observacao, D.CodigoModulo, D.Apelido, M.Designacao"
         Dim tabela As String = "Tb00Direitos as D, Tb00Modulos as M"
@@ -193,8 +194,10 @@ Public Class Direitos
         Direito.Apelido = drdReader(4)
         Direito.NomeModulo = drdReader(5)
 
-        conTabela.Close()
         Return Direito
+        Finally
+        conTabela.Close()
+        End Try
 
     End Function
     ''' <summary>
