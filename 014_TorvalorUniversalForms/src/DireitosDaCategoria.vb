@@ -99,6 +99,7 @@ Public Class DireitosDaCategoria
 
         'finalmente abrir conexao
         Abrir_conexao_Firebird22.Open()
+        Try
 
         Dim CamposDasColunas22 As String = "CodigoCategoria, CodigoDireito, CodigoDireitoDaCategoria"
 
@@ -114,18 +115,23 @@ Public Class DireitosDaCategoria
         Criar_comando_Firebird22.Parameters.AddWithValue("@NomeDeUsuario", If(NomeDeUsuario50, ""))
 
         'executar comando
-        Dim Ler22 As OleDbDataReader = Criar_comando_Firebird22.ExecuteReader()
+        Using Ler22 As OleDbDataReader = Criar_comando_Firebird22.ExecuteReader()
 
-        Ler22.Read()
+        If Not Ler22.Read() Then
+            Return Nothing
+        End If
 
         DireitoDoUtilizador22 = New DireitosDaCategoria
         DireitoDoUtilizador22.CodigoCategoria = Ler22(0)
         DireitoDoUtilizador22.CodigoDireito = Ler22(1)
         DireitoDoUtilizador22.CodigoDireitoDaCategoria = Ler22(2)
         DireitoDoUtilizador22.NomeDoDireito = "xxxxxxxxxxxxx"
+        End Using
 
+        Finally
         'fechar conexao
         Abrir_conexao_Firebird22.Close()
+        End Try
 
         Return DireitoDoUtilizador22
     End Function
@@ -146,17 +152,18 @@ Public Class DireitosDaCategoria
         'finalmente abrir conexao
         Abrir_conexao_Firebird22.Open()
 
-        Dim WHERE22 = " where NomeDeUsuario = '" & NomeDeUsuario50 & "'o"
+        Dim WHERE22 = " where NomeDeUsuario = ?"
 
         'definindo qual o comando foi acionado para apresentar todos usuarios da maneira que foi acionado
         Dim Comando22 As String
 
-        Comando22 = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoDaCategoria"
+        Comando22 = "SELECT CodigoDireitoDoUsuario FROM Tb00DireitosDoDaCategoria" & WHERE22
         Comando22 = Comando22
 
         Criar_comando_Firebird22.CommandText = Comando22
         Criar_comando_Firebird22.CommandType = CommandType.Text
         Criar_comando_Firebird22.Connection = Abrir_conexao_Firebird22
+        Criar_comando_Firebird22.Parameters.AddWithValue("@NomeDeUsuario", If(NomeDeUsuario50, ""))
 
         'executar comando
         Dim Ler22 As OleDbDataReader = Criar_comando_Firebird22.ExecuteReader()
