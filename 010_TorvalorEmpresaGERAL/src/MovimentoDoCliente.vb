@@ -130,7 +130,7 @@ Public Class MovimentoDoCliente
         Dim DataRegistoDiario50 As Date = Now.Date
         Dim DataHoraRegisto50 As Date = Now
 
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         Dim CampoDaNumeracao50 As String
         Dim TiposDeParamentros50 As String
@@ -181,6 +181,7 @@ Public Class MovimentoDoCliente
         cw.Close()
 
         Return CodigoMovimento50
+        End Using
     End Function
 
 
@@ -188,7 +189,7 @@ Public Class MovimentoDoCliente
 
         Dim FoiAnulado80 As Boolean = True
 
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim Comando As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -221,6 +222,7 @@ Public Class MovimentoDoCliente
         Else
             Return False
         End If
+        End Using
     End Function
 
     ''' <summary>
@@ -229,7 +231,7 @@ Public Class MovimentoDoCliente
     ''' </summary>
     Function BUSCAR_UM_MOVIMENTO(NomeEntidade50 As String, Codigo_dO_Cliente50 As String) As MovimentoDoCliente
 
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -278,10 +280,11 @@ Public Class MovimentoDoCliente
 
         cw.Close()
         Return MovimentoDoClient50
+        End Using
     End Function
 
     Function LISTAR_MOVIMENTOS(NOME_DA_ENTIDADE As String, cODIGO_DO_cLIENTE50 As String) As List(Of MovimentoDoCliente)
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -334,13 +337,14 @@ Public Class MovimentoDoCliente
 
         cw.Close()
         Return ListaGeral
+        End Using
     End Function
 
     ''' <summary>
     ''' Counts every row for the client, including voided and excluded ones.
     ''' </summary>
     Function EXISTE_ALGUM_MOVIMENTO_DESTE_CLIENTE(Codigo_dO_Cliente50 As String) As Boolean
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -360,6 +364,7 @@ Public Class MovimentoDoCliente
 
         Dim Existe_sim50 As Boolean = Conta50 > 0
         Return Existe_sim50
+        End Using
     End Function
 
 
@@ -367,7 +372,7 @@ Public Class MovimentoDoCliente
     ''' Shared and takes its own connection string, so it can be called without an instance.
     ''' </summary>
     Shared Function ESTE_DOCUMENTO_ESTA_NESTA_TABELA(St50 As String, IdCliente50 As String, IdDocumentoAGT50 As String) As Boolean
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = St50
         cw.Open()
@@ -388,6 +393,7 @@ Public Class MovimentoDoCliente
 
         Dim Existe_sim50 As Boolean = Conta50 > 0
         Return Existe_sim50
+        End Using
     End Function
 
     ''' <summary>
@@ -395,7 +401,7 @@ Public Class MovimentoDoCliente
     ''' type do not count.
     ''' </summary>
     Function EXISTE_ALGUM_MOVIMENTO_DESTE_DOCUMENTO(IdDocAGT50 As String, IdTipoDoc50 As String) As Boolean
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -416,6 +422,7 @@ Public Class MovimentoDoCliente
 
         Dim Existe_sim50 As Boolean = Conta50 > 0
         Return Existe_sim50
+        End Using
     End Function
 
 
@@ -424,7 +431,7 @@ Public Class MovimentoDoCliente
     ''' first, because with no match reading r(0) fails.
     ''' </summary>
     Function BUSCAR_CODIGO_MOVIMENTO_DESTE_DOCUMENTO(IdDocAGT50 As String, IdTipoDoc50 As String) As String
-        Dim cw As New OleDbConnection
+        Using cw As New OleDbConnection
         Dim comm As New OleDbCommand
         cw.ConnectionString = String_de_conexao_local80
         cw.Open()
@@ -444,6 +451,7 @@ Public Class MovimentoDoCliente
         cw.Close()
 
         Return Conta50
+        End Using
     End Function
 
 
