@@ -199,7 +199,7 @@ Public Class ItemDetalhe
 
             'Então vou buscar o ID do produto no item de venda normal
             Dim CodigoProduto As String = OBJ_VendasDetalhes.BUSCAR_CODIGO_PRODUTO_DE_UM_ITEM(IDItemVenda)
-            Dim ActualizacaoBemSucedida As Boolean = ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(IDItemVenda, CodigoProduto)
+            Dim ActualizacaoBemSucedida As Boolean = CodigoProduto <> "" AndAlso ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(IDItemVenda, CodigoProduto)
 
             If ActualizacaoBemSucedida = False Then
                 NumeroDeNaoActualizados = NumeroDeNaoActualizados + 1

@@ -196,7 +196,7 @@ Public Class ItemDetalhe11
             Dim IdItem As String = Leitor.GetString(0)
 
             Dim IdProduto As String = Venda.BUSCAR_CODIGO_PRODUTO_DE_UM_ITEM(IdItem)
-            Dim Actualizado As Boolean = ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(IdItem, IdProduto)
+            Dim Actualizado As Boolean = IdProduto <> "" AndAlso ACTUALIZAR_UM_ITEM_DE_VENDA_LOTEADO(IdItem, IdProduto)
             If Actualizado Then
 
             Else

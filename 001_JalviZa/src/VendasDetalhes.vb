@@ -354,9 +354,9 @@ Public Class VendasDetalhes
         _OleDbCommand.Parameters.AddWithValue("?", If(CodigoItem50, ""))
 
         reader = _OleDbCommand.ExecuteReader()
-        reader.Read()
-
-        Dim RESPOSTA As String = reader.GetString(0)
+        ' An item with no sale line gives "".
+        Dim RESPOSTA As String = ""
+        If reader.Read() Then RESPOSTA = reader.GetString(0)
 
         _OleDbConnection.Close()
         Return RESPOSTA
