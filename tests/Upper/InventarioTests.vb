@@ -15,8 +15,8 @@ Public Class InventarioTests
     ''' <summary>
     ''' Opens a count, then confirms the product's counted quantity as FrmInventarioREAL does.
     ''' </summary>
-    Private Shared Function CONTAR(Contados50 As Integer) As String
-        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto)
+    Private Shared Function CONTAR(Contados50 As Integer, Optional Base50 As String = Produto) As String
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Base50)
         Dim CodigoInventario = New Inventario(St).ADICIONAR23(Now, "Inventário anual", "N", "admin")
         Dim Item = New ProdutosDoInventario(St).BUSCAR_UM_PRODUTO_DO_INTEVETARIO_POR_CODIGO_PRODUTO_E_CODIGO_INVENTARIO(CodigoInventario, "P01")
         Assert.Equal("10", Item.EstoqueAnterior)
@@ -37,6 +37,15 @@ Public Class InventarioTests
         Dim St = CONTAR(13)
         Assert.Equal("Lt01|10|10" & vbLf & "Lt02|3|3", Ecras.LER(St, "SELECT CodigoLote, QuantidadeInicial, Existencia FROM tb03LoteProdutos ORDER BY Numeracao"))
         Assert.Equal(#1/1/2028#, CDate(Ecras.LER(St, "SELECT DataExpiracao FROM tb03LoteProdutos WHERE CodigoLote = 'Lt02'")))
+    End Sub
+
+    ''' <summary>
+    ''' A product with no expiry date nor purchase price is counted like any other.
+    ''' </summary>
+    <Fact>
+    Public Sub UmProdutoSemValidadeTambemEContado()
+        Dim St = CONTAR(7, Produto.Replace("50, '2028-01-01 00:00:00', 0, 0);", "NULL, NULL, 0, 0);"))
+        Assert.Equal("Lt01|7", Ecras.LER(St, "SELECT CodigoLote, Existencia FROM tb03LoteProdutos"))
     End Sub
 
     ''' <summary>
