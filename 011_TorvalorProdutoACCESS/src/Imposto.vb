@@ -182,6 +182,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = St50
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
 
         Dim parte1 As String = "I.CodigoCategoriaImposto, I.CodigoImposto, I.PaisDoImposto, I.CodigoImpostoAGT,"
@@ -212,8 +213,10 @@ Public Class Imposto
         Imposto.Excluido = dr.Item(9)
         Imposto.Estado = dr.Item(10)
         Imposto.Nome_Categoria = dr.Item(11)
-        cn.Close()
         Return Imposto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -225,6 +228,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
 
         Dim parte1 As String = "I.CodigoCategoriaImposto, I.CodigoImposto, I.PaisDoImposto, I.CodigoImpostoAGT,"
@@ -261,8 +265,10 @@ Public Class Imposto
         Imposto.Excluido = dr.Item(9)
         Imposto.Estado = dr.Item(10)
         Imposto.Nome_Categoria = dr.Item(11)
-        cn.Close()
         Return Imposto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -275,6 +281,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
 
         Dim parte1 As String = "I.CodigoCategoriaImposto, I.CodigoImposto, I.PaisDoImposto, I.CodigoImpostoAGT,"
@@ -308,8 +315,10 @@ Public Class Imposto
         Imposto.Excluido = dr.Item(9)
         Imposto.Estado = dr.Item(10)
         Imposto.Nome_Categoria = dr.Item(11)
-        cn.Close()
         Return Imposto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -324,6 +333,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim select_imposto As String = "CodigoImposto"
         Dim select_RESTO As String = ""
@@ -348,8 +358,10 @@ Public Class Imposto
             lista_Imposto.Add(Imposto)
 
         End While
-        cn.Close()
         Return lista_Imposto
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -438,6 +450,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim sql As String = "SELECT DescricaoDoImposto FROM tb100Impostos WHERE CodigoImposto = ?"
         cmd.CommandText = sql
@@ -447,8 +460,10 @@ Public Class Imposto
         dr = cmd.ExecuteReader
         dr.Read()
         Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        cn.Close()
         Return Descicao_centro_de_Custo
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Public Function BUSCAR_NOME_POR_CODIGO_AGT(CodigoDoImpostoAGT50 As String) As String
@@ -456,6 +471,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim sql As String = "SELECT DescricaoDoImposto FROM tb100Impostos WHERE CodigoImpostoAGT = ?"
         cmd.CommandText = sql
@@ -465,8 +481,10 @@ Public Class Imposto
         dr = cmd.ExecuteReader
         dr.Read()
         Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        cn.Close()
         Return Descicao_centro_de_Custo
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -477,6 +495,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim sql As String = "SELECT CodigoImpostoAGT FROM tb100Impostos WHERE DescricaoDoImposto = ?"
         cmd.CommandText = sql
@@ -486,8 +505,10 @@ Public Class Imposto
         dr = cmd.ExecuteReader
         dr.Read()
         Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        cn.Close()
         Return Descicao_centro_de_Custo
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Public Function BASCA_ME_O_CODIGO_DA_CATEGORIA_POR_NOME(Nome_do_Imposto50 As String) As String
@@ -495,6 +516,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = String_de_conexao_local80
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim sql As String = "SELECT CodigoCategoriaImposto FROM tb100Impostos WHERE DescricaoDoImposto = ?"
         cmd.CommandText = sql
@@ -504,8 +526,10 @@ Public Class Imposto
         dr = cmd.ExecuteReader
         dr.Read()
         Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        cn.Close()
         Return Descicao_centro_de_Custo
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -521,6 +545,7 @@ Public Class Imposto
         Dim cmd As New OleDb.OleDbCommand
         cn.ConnectionString = St50
         cn.Open()
+        Try
         Dim dr As OleDbDataReader
         Dim sql As String = "SELECT CodigoImposto, TaxaDoImposto FROM tb100Impostos WHERE DescricaoDoImposto = ?"
         cmd.CommandText = sql
@@ -577,5 +602,8 @@ Public Class Imposto
         RodapeTaxaIVA50.Text = TaxaEncontrada
         LegendaPrecoLiquido50.Text = PreLiquido_formatado
         Return TaxaEncontrada
+        Finally
+            cn.Close()
+        End Try
     End Function
 End Class
