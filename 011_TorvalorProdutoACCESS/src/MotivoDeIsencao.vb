@@ -27,6 +27,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         ' Campos1 ends with a comma so that joining it to Campos2 yields a valid column list.
         ' Dropping that comma would merge two column names.
@@ -67,8 +68,10 @@ Public Class MotivoDeIsencao
             End If
             objecto.Add(Motivo)
         End While
-        Conexao.Close()
         Return objecto
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     Shared Function BUSCAR_UM_MOTIVO_POR_CODIGO(St50 As String, Codigo_do_Motivo50 As String) As MotivoDeIsencao
@@ -76,6 +79,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = St50
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         Dim Campos1 = "M.CodigoCategoriaImposto, M.CodigoMotivo,"
         Dim Campos2 = "M.Designacao, M.DescricaoAGT, M.Lei, M.Activo,"
@@ -108,8 +112,10 @@ Public Class MotivoDeIsencao
         Actividade.LeiConcernente = reader(4)
         Actividade.Esta_Activo = reader(5)
         Actividade.Nome_da_Categoria = reader(6)
-        Conexao.Close()
         Return Actividade
+        Finally
+            Conexao.Close()
+        End Try
     End Function
     Shared Function ADICIONAR(Designacao50 As String, Descricao50 As String, CodigoMotivo50 As String) As String
         MessageBox.Show("Nesta versão não é possível adicionar novo")
@@ -179,6 +185,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         ' Names are not keyed. If several reasons share a Designacao, the first row the
         ' provider returns is used.
@@ -192,8 +199,10 @@ Public Class MotivoDeIsencao
         Dim Codigo_motivo As String
         ' GetString throws if the row is missing or the code is DBNull.
         Codigo_motivo = reader.GetString(0)
-        Conexao.Close()
         Return Codigo_motivo
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     Function BUSCAR_NOME_POR_CODIGO(Id_mOTIVO50 As String) As String
@@ -201,6 +210,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         Dim sql As String = "SELECT Designacao FROM tb100MotivosDeIsencao WHERE CodigoMotivo = ?"
         comando.CommandText = sql
@@ -211,8 +221,10 @@ Public Class MotivoDeIsencao
         reader.Read()
         Dim nome_do_motivo As String
         nome_do_motivo = reader.GetString(0)
-        Conexao.Close()
         Return nome_do_motivo
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     Function BUSCAR_MOTIVO_PADRAO_DA_CATEGORIA(Id_Categoria50 As String) As String
@@ -220,6 +232,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         ' Returns the Designacao of the reason marked EhParanada for the category. If several
         ' are marked, only the first row read is used.
@@ -233,14 +246,17 @@ Public Class MotivoDeIsencao
         reader.Read()
         Dim nome_do_motivo As String
         nome_do_motivo = reader.GetString(0)
-        Conexao.Close()
         Return nome_do_motivo
+        Finally
+            Conexao.Close()
+        End Try
     End Function
     Function BUSCAR_MOTIVO_PADRAO_do_iva() As MotivoDeIsencao
         Dim Conexao As New OleDbConnection
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         Dim todos_os_campos = "M.CodigoCategoriaImposto, M.CodigoMotivo, M.Designacao, M.DescricaoAGT, M.Lei, C.Designacao"
         ' The code 'IVA' is a literal in the SQL, so no parameter is bound.
@@ -257,14 +273,17 @@ Public Class MotivoDeIsencao
         Actividade.DescricaoCompleta = reader(3)
         Actividade.LeiConcernente = reader(4)
         Actividade.Nome_da_Categoria = reader(5)
-        Conexao.Close()
         Return Actividade
+        Finally
+            Conexao.Close()
+        End Try
     End Function
     Function BUSCAR_UM_MOTIVO_POR_NOME(Nome_do_motivo50 As String) As MotivoDeIsencao
         Dim Conexao As New OleDbConnection
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = String_de_conexao_local
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         Dim Campos1 = "CodigoCategoriaImposto, CodigoMotivo,"
         Dim Campos2 = "Designacao, DescricaoAGT, Lei,"
@@ -286,8 +305,10 @@ Public Class MotivoDeIsencao
         Actividade.DescricaoCompleta = reader(3)
         Actividade.LeiConcernente = reader(4)
         Actividade.NomeSigenatico = reader(5)
-        Conexao.Close()
         Return Actividade
+        Finally
+            Conexao.Close()
+        End Try
     End Function
     Public Function LISTAR_TODOS_CODIGOS_AGT() As List(Of String)
         Dim Conexao As New OleDbConnection
@@ -345,6 +366,7 @@ Public Class MotivoDeIsencao
         Dim comando As New OleDbCommand
         Conexao.ConnectionString = St50
         Conexao.Open()
+        Try
         Dim reader As OleDbDataReader
         Dim sql As String = "SELECT CodigoMotivo FROM tb100MotivosDeIsencao WHERE DescricaoAGT = ?"
         comando.CommandText = sql
@@ -359,6 +381,9 @@ Public Class MotivoDeIsencao
         Codigo_motivo = reader.GetString(0)
         Conexao.Close()
         Rodape50.Text = Codigo_motivo
+        Finally
+            Conexao.Close()
+        End Try
     End Sub
 
 
