@@ -279,23 +279,26 @@ Public Class FrmProdutoVDRG
             ' Levels 1 to 3 open the matching category dialog. Any exception, including one from a
             ' non-numeric level, is discarded.
             If CDbl(Nivel50) = 1 Then
-                Dim Tela_ As New F02MicroCategoriaProdutoSoN1
+                Using Tela_ As New F02MicroCategoriaProdutoSoN1
                 Tela_.rodapeCodigoMicroCategoria.Text = "Novo"
                 Tela_.rodapeStringDeConexao.Text = St50
                 Tela_.rodapeEstamosEmTeste.Text = SegundoPlano
                 Tela_.ShowDialog()
+                End Using
             ElseIf CDbl(Nivel50) = 2 Then
-                Dim Tela_ As New F02MicroCategoriaProdutoSoN2
+                Using Tela_ As New F02MicroCategoriaProdutoSoN2
                 Tela_.rodapeCodigoMicroCategoria.Text = "Novo"
                 Tela_.rodapeStringDeConexao.Text = St50
                 Tela_.rodapeEstamosEmTeste.Text = SegundoPlano
                 Tela_.ShowDialog()
+                End Using
             ElseIf CDbl(Nivel50) = 3 Then
-                Dim Tela_ As New F02MicroCategoriaN3
+                Using Tela_ As New F02MicroCategoriaN3
                 Tela_.rodapeCodigoMicroCategoria.Text = "Novo"
                 Tela_.rodapeStringDeConexao.Text = St50
                 Tela_.rodapeEstamosEmTeste.Text = SegundoPlano
                 Tela_.ShowDialog()
+                End Using
             Else
                 MessageBox.Show("Nível de categoria inválido!")
             End If
@@ -456,11 +459,14 @@ Public Class FrmProdutoVDRG
 
     Private Sub comboMotivoDeIsencao_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMotivoDeIsencao.SelectedIndexChanged
         Try
-            ' Writes the selected reason's code to the footer; errors, such as having nothing
-            ' selected, are ignored.
+            ' Writes the selected reason's code to the footer; the error of having nothing
+            ' selected is ignored, any other clears the footer and is shown.
             MotivoDeIsencao27.BUSCAR_E_ESCREVER_CODIGO_MOTIVO(rodapeStringDeConexaoPrincipal.Text, comboMotivoDeIsencao, rodapeCodigoMotivoDeIsencao)
         Catch ex As Exception
-
+            If comboMotivoDeIsencao.SelectedIndex <> -1 Then
+                rodapeCodigoMotivoDeIsencao.Text = String.Empty
+                MessageBox.Show("FALHA AO BUSCAR O MOTIVO DE ISENÇÃO: " & ex.Message, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
 End Class
