@@ -158,23 +158,26 @@ Public Class FrmProdutosPSRG
         Try
             Dim estamosEmTeste As Boolean = False
             If Nivel50 = 1 Then
-                Dim formularioNivel1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1
+                Using formularioNivel1 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN1
                 formularioNivel1.rodapeCodigoMicroCategoria.Text = "Novo"
                 formularioNivel1.rodapeStringDeConexao.Text = St50
                 formularioNivel1.rodapeEstamosEmTeste.Text = estamosEmTeste
                 formularioNivel1.ShowDialog()
+                End Using
             ElseIf Nivel50 = 2 Then
-                Dim formularioNivel2 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2
+                Using formularioNivel2 As New Torvalor.UniversalForms.F02MicroCategoriaProdutoSoN2
                 formularioNivel2.rodapeCodigoMicroCategoria.Text = "Novo"
                 formularioNivel2.rodapeStringDeConexao.Text = St50
                 formularioNivel2.rodapeEstamosEmTeste.Text = estamosEmTeste
                 formularioNivel2.ShowDialog()
+                End Using
             ElseIf Nivel50 = 3 Then
-                Dim Formulario As New Torvalor.UniversalForms.F02MicroCategoriaN3
+                Using Formulario As New Torvalor.UniversalForms.F02MicroCategoriaN3
                 Formulario.rodapeCodigoMicroCategoria.Text = "Novo"
                 Formulario.rodapeStringDeConexao.Text = St50
                 Formulario.rodapeEstamosEmTeste.Text = estamosEmTeste
                 Formulario.ShowDialog()
+                End Using
             Else
                 MessageBox.Show("Nível de categoria inválido!")
             End If
@@ -261,6 +264,10 @@ Public Class FrmProdutosPSRG
         Try
             MotivoDeIsencao27.BUSCAR_E_ESCREVER_CODIGO_MOTIVO(rodapeStringDeConexaoPrincipal.Text, comboMotivoDeIsencao, rodapeCodigoMotivoDeIsencao)
         Catch ex As Exception
+            If comboMotivoDeIsencao.SelectedIndex <> -1 Then
+                rodapeCodigoMotivoDeIsencao.Text = String.Empty
+                MessageBox.Show("FALHA AO BUSCAR O MOTIVO DE ISENÇÃO: " & ex.Message, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
 
     End Sub
