@@ -176,7 +176,10 @@ Public Class FrmProdutosPSRG
         Try
             MotivoDeIsencao.BUSCAR_E_ESCREVER_CODIGO_MOTIVO(rodapeStringDeConexaoPrincipal.Text, comboMotivoDeIsencao, rodapeCodigoMotivoDeIsencao)
         Catch ex As Exception
-
+            If comboMotivoDeIsencao.SelectedIndex <> -1 Then
+                rodapeCodigoMotivoDeIsencao.Text = String.Empty
+                MessageBox.Show("FALHA AO BUSCAR O MOTIVO DE ISENÇÃO: " & ex.Message, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         End Try
     End Sub
     Private Sub comboRetencaoNaFonte_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboRetencaoNaFonte.SelectedIndexChanged
