@@ -23,6 +23,7 @@ Public Class ServicoParaMenu27
         Dim Cm As New OleDbCommand
         Cn.ConnectionString = StPrincipal50
         Cn.Open()
+        Try
         Dim Dr As OleDbDataReader
 
         Dim SQL, comando1, criterio As String
@@ -90,9 +91,10 @@ Public Class ServicoParaMenu27
         Produto.PrecoDeVendaTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Produto.PrecoDeVenda, False, "AOA", 4)
         Produto.PrecoLiquidoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(PrecoLiquidoDeVenda, False, "AOA", 4)
 
-        Cn.Close()
-
         Return Produto
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
     Public Shared Function LISTAR_TODOS_PRODUTOS(StPrincipal50 As String, TipoItem50 As String, Nome50 As TextBox, Categoria50 As ComboBox) As List(Of ServicoParaMenu27)
@@ -111,6 +113,7 @@ Public Class ServicoParaMenu27
         Dim Cm As New OleDbCommand
         Cn.ConnectionString = StPrincipal50
         Cn.Open()
+        Try
 
         SQL = "SELECT CodigoProduto FROM tb03Produtos" & criterio
         Cm.CommandText = SQL
@@ -126,10 +129,13 @@ Public Class ServicoParaMenu27
             ' This reuses the price calculation for each code, and it opens a second connection
             ' while this reader is still open.
             Dim Produto = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, CodigoProduto)
+            If Not EhServico Then Produto.TipoDeItem = "Produto"
             Lista.Add(Produto)
         End While
-        Cn.Close()
         Return Lista
+        Finally
+            Cn.Close()
+        End Try
     End Function
 
 
