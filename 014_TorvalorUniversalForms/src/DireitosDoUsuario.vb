@@ -67,8 +67,11 @@ Public Class DireitosDoUsuario
         Command.Parameters.AddWithValue("?", If(IdDireito50, ""))
         Command.Parameters.AddWithValue("?", If(Username50, ""))
         Command.Parameters.AddWithValue("?", If(Designacao50, ""))
+        Try
         Dim myreader As OleDbDataReader = Command.ExecuteReader
+        Finally
         MyConnection.Close()
+        End Try
 
         Return CodigoDireitoDoUsuario
 
@@ -129,6 +132,7 @@ Public Class DireitosDoUsuario
         Command.Connection = MyConnection
         Command.Parameters.AddWithValue("?", If(CodigoDoreitoDoUsuario50, ""))
         Command.Parameters.AddWithValue("?", If(NomeDeUsuario50, ""))
+        Try
         Dim myreader As OleDbDataReader = Command.ExecuteReader
         myreader.Read()
 
@@ -140,8 +144,10 @@ Public Class DireitosDoUsuario
         ' The Designacao column fills NomeDoDireito.
         DireitoDoUsuario50.NomeDoDireito = myreader(3)
 
-        MyConnection.Close()
         Return DireitoDoUsuario50
+        Finally
+        MyConnection.Close()
+        End Try
 
 
     End Function
@@ -157,7 +163,7 @@ Public Class DireitosDoUsuario
 
         Dim Condicao As String = " WHERE Designacao = ?"
 
-        Dim SQLString As String = "SELECT " & CamposParaRetornar & " FROM Tb00Direitos" &
+        Dim SQLString As String = "SELECT " & CamposParaRetornar & " FROM Tb00DireitosDoUsuario" &
                                                                                       Condicao & ""
 
         SQLString = SQLString
@@ -165,6 +171,7 @@ Public Class DireitosDoUsuario
         Command.CommandType = CommandType.Text
         Command.Connection = MyConnection
         Command.Parameters.AddWithValue("?", If(Designacao50, ""))
+        Try
         Dim myreader As OleDbDataReader = Command.ExecuteReader
         myreader.Read()
 
@@ -175,8 +182,10 @@ Public Class DireitosDoUsuario
         DireitoDoUsuario50.NomeDeUsuario = myreader(2)
         DireitoDoUsuario50.NomeDoDireito = myreader(3)
 
-        MyConnection.Close()
         Return DireitoDoUsuario50
+        Finally
+        MyConnection.Close()
+        End Try
 
     End Function
 
@@ -377,12 +386,15 @@ Public Class DireitosDoUsuario
         Command.CommandType = CommandType.Text
         Command.Connection = MyConnection
         Command.Parameters.AddWithValue("?", If(Designacao50, ""))
+        Try
         Dim myreader As OleDbDataReader = Command.ExecuteReader
         myreader.Read()
         Dim Code As String = myreader(0)
-        MyConnection.Close()
 
         Return Code
+        Finally
+        MyConnection.Close()
+        End Try
 
     End Function
 
@@ -404,12 +416,15 @@ Public Class DireitosDoUsuario
         Command.CommandType = CommandType.Text
         Command.Connection = MyConnection
         Command.Parameters.AddWithValue("?", If(CodigoDireito50, ""))
+        Try
         Dim myreader As OleDbDataReader = Command.ExecuteReader
         myreader.Read()
         Dim Code As String = myreader(0)
-        MyConnection.Close()
 
         Return Code
+        Finally
+        MyConnection.Close()
+        End Try
 
     End Function
 
