@@ -30,6 +30,7 @@ Public Class DadosDaEmpresa
 
         CONEXAO.ConnectionString = StringDeConexao50
         CONEXAO.Open()
+        Try
         Dim CAMPOS_COM_E As String,
             CAMPOS_COM_F As String,
             CAMPOS_COM_P As String,
@@ -89,7 +90,9 @@ Public Class DadosDaEmpresa
 
         Me.InfoCertificado = CRIAR_INFORMACAO_DO_CERTIFICADO()
 
+        Finally
         CONEXAO.Close()
+        End Try
     End Sub
 
 
