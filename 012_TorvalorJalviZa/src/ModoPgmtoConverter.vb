@@ -136,11 +136,10 @@ Public Class ModoPgmtoConverter
                 FORK.CodigoAGT = elemento("Codigo").InnerText
                 FORK.Designacao = elemento("Nome").InnerText
                 Dim eeVal = elemento("Valor").InnerText
-                ' The conversion to Double uses the current culture, so the point becomes a comma
-                ' first. For example, "12.5" becomes "12,5", which reads as 12.5 only where the
-                ' comma is the decimal separator.
-                eeVal = eeVal.Replace(".", ",")
-                FORK.Valor = eeVal
+                ' The amount may be written with a comma or a point; both read as the decimal
+                ' separator whatever the current culture. For example, "12,5" and "12.5" read as 12.5.
+                eeVal = eeVal.Replace(",", ".")
+                FORK.Valor = Double.Parse(eeVal, Globalization.CultureInfo.InvariantCulture)
                 RESULTADOS.Add(FORK)
             Next
         End If
@@ -180,8 +179,8 @@ Public Class ModoPgmtoConverter
             End If
             If Not elemento("PaymentAmount") Is Nothing Then
                 Dim eeVal = elemento("PaymentAmount").InnerText
-                eeVal = eeVal.Replace(".", ",")
-                FORK.Valor = eeVal
+                eeVal = eeVal.Replace(",", ".")
+                FORK.Valor = Double.Parse(eeVal, Globalization.CultureInfo.InvariantCulture)
             End If
             RESULTADOS.Add(FORK)
         Next
