@@ -14,15 +14,15 @@ Public Class FrmCambioDeSenha
         Else : Me.textoSenhaAntiga.Enabled = True
         End If
 
-        ' The new-password fields and the save button stay hidden until
+        ' Outside recovery mode, the new-password fields and the save button stay hidden until
         ' textoSenhaAntiga_TextChanged confirms the current password.
-        Me.textoSenha1.Visible = False
-        Me.textoSenha2.Visible = False
+        Me.textoSenha1.Visible = Not Me.textoSenhaAntiga.Enabled
+        Me.textoSenha2.Visible = Not Me.textoSenhaAntiga.Enabled
 
-        Me.legendaSenha1.Visible = False
-        Me.legendaSenha2.Visible = False
+        Me.legendaSenha1.Visible = Not Me.textoSenhaAntiga.Enabled
+        Me.legendaSenha2.Visible = Not Me.textoSenhaAntiga.Enabled
 
-        Me.botaoGravar.Visible = False
+        Me.botaoGravar.Visible = Not Me.textoSenhaAntiga.Enabled
     End Sub
 
     Private Function FORMULARIO_VALIDO() As Boolean
