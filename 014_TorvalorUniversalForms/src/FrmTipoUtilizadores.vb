@@ -110,10 +110,10 @@ Public Class FrmTipoUtilizadores
         novoDocumento = TipoDeUtilizador.BUSCAR_UMA_CATEGORIA_POR_CODIGO(rodapeStringDeConexao.Text, Codigo50)
 
         'PASSAR DADOS PARA O POINT SUPERIOR
-        textoDesignacao.Text = novoDocumento.NomeCategoria
         ' EDITAR_ESTE_REGISTO overwrites this with the selected code right after, so the code from
-        ' the grid is what GRAVAR uses.
+        ' the grid is what GRAVAR uses. It is set before the name, whose validation reads it.
         rodapeCodigoTipo.Text = novoDocumento.CodigoCategoria
+        textoDesignacao.Text = novoDocumento.NomeCategoria
 
     End Sub
 
