@@ -402,9 +402,10 @@ Public Class FrmUtilizadores
         End If
     End Sub
     Private Sub GERIR_CATEGORIAS()
-        Dim Frm As New FrmTipoUtilizadores
-        Frm.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
-        Frm.ShowDialog()
+        Using Frm As New FrmTipoUtilizadores
+            Frm.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
+            Frm.ShowDialog()
+        End Using
         ' Reloads the categories after the dialog closes, since that dialog may have added or
         ' renamed them.
         LISTAR_CATEGORIAS()
