@@ -237,6 +237,7 @@ Public Class FrmPainelCONTROLO
 
         painel.rodapeStringDeConexao.Text = BUSCAR_STRING_DE_CONEXAO()
         painel.ShowDialog()
+        painel.Dispose()
 
     End Sub
 
