@@ -82,15 +82,14 @@ Public Class ModulosDoSoftware
         CommandX.Parameters.AddWithValue("@CodigoModulo", If(CodigoDireito50, ""))
 
         Dim Leitor = CommandX.ExecuteReader
-        ' Both branches return True, so callers get True whether zero, one or several rows
-        ' matched.
+        ' True only when exactly one row matched.
         Dim ResultadoAoSalvar As Integer = Leitor.RecordsAffected
 
         Conexao_X.Close()
 
         'Se não foi inderido nenhum registro então...
         If ResultadoAoSalvar <> 1 Then
-            Return True
+            Return False
         Else
             Return True
         End If
@@ -195,19 +194,21 @@ Public Class ModulosDoSoftware
         Dim Leitor As OleDbDataReader
         Leitor = Command_X.ExecuteReader
 
-        Leitor.Read()
+        Try
+            Leitor.Read()
 
 
-        Dim objPais As New ModulosDoSoftware()
+            Dim objPais As New ModulosDoSoftware()
 
-        objPais.CodigoPais = Leitor.Item(0)
-        objPais.Designacao = Leitor.Item(1)
-        objPais.CodigoISO = Leitor.Item(2)
-        objPais.Apelido = Leitor.Item(3)
+            objPais.CodigoPais = Leitor.Item(0)
+            objPais.Designacao = Leitor.Item(1)
+            objPais.CodigoISO = Leitor.Item(2)
+            objPais.Apelido = Leitor.Item(3)
 
-        Conexao_X.Close()
-
-        Return objPais
+            Return objPais
+        Finally
+            Conexao_X.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -275,11 +276,14 @@ Public Class ModulosDoSoftware
         Dim Leitor As OleDbDataReader
         Leitor = Command_X.ExecuteReader
 
-        Leitor.Read()
-        Dim ResultadoPesquisa As String = Leitor.Item(0)
+        Try
+            Leitor.Read()
+            Dim ResultadoPesquisa As String = Leitor.Item(0)
 
-        Conexao_X.Close()
-        Return ResultadoPesquisa
+            Return ResultadoPesquisa
+        Finally
+            Conexao_X.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -303,11 +307,14 @@ Public Class ModulosDoSoftware
         Dim Leitor As OleDbDataReader
         Leitor = Command_X.ExecuteReader
 
-        Leitor.Read()
-        Dim ResultadoPesquisa As String = Leitor.Item(0)
+        Try
+            Leitor.Read()
+            Dim ResultadoPesquisa As String = Leitor.Item(0)
 
-        Conexao_X.Close()
-        Return ResultadoPesquisa
+            Return ResultadoPesquisa
+        Finally
+            Conexao_X.Close()
+        End Try
     End Function
 
     Public Shared Function LISTAR_TODOS_CODIGOS_ISO(ByVal String_de_Conexao50 As String) As List(Of String)
