@@ -88,6 +88,21 @@ Public Class GestaoTests
         Assert.Equal(2031, Torvalor.JalviZa.AnoEconomico27.BUSCAR_ANO_PADRAO(St))
     End Sub
 
+    ' A designation that is not a year is refused with a message; nothing is saved.
+    <Fact>
+    Public Sub UmAnoFiscalQueNaoENumeroNaoEGravado()
+        Dim St = EMPRESA_NOVA()
+        Dim Anos = Ecras.LER(St, "SELECT COUNT(*) FROM tb00AnoEconomico")
+        Using Ecra As New Torvalor.JalviZa.FrmAnoFiscal27
+            Ecra.rodapeStringDeConexao.Text = St
+            Ecra.Show()
+            Ecras.CLICAR(Ecra, "botaoNovo")
+            CONTROLO(Ecra, "textoDesignacao").Text = "Ano novo"
+            Ecras.CLICAR(Ecra, "botaoGravar")
+        End Using
+        Assert.Equal(Anos, Ecras.LER(St, "SELECT COUNT(*) FROM tb00AnoEconomico"))
+    End Sub
+
     ' The control panel's "Províncias" (012 FrmProvincias19): a province of Angola is added; a second
     ' capital is refused.
     <Fact>
@@ -105,5 +120,24 @@ Public Class GestaoTests
             Next
         End Using
         Assert.Equal("Bengo|AO|0", Ecras.LER(St, "SELECT Designacao, CodigoPais, EhCapital FROM Tb00Provincias WHERE Designacao <> 'Luanda'"))
+    End Sub
+
+    ' A second new province, saved with the country the combo still shows, is stored in that country.
+    <Fact>
+    Public Sub ANovaProvinciaFicaNoPaisQueOComboMostra()
+        Dim St = EMPRESA_NOVA()
+        Using Ecra As New Torvalor.JalviZa.FrmProvincias19
+            Ecra.rodapeStringDeConexao.Text = St
+            Ecra.Show()
+            Ecras.CLICAR(Ecra, "botaoNovo")
+            CONTROLO(Ecra, "textoDesignacao").Text = "Bengo"
+            CType(CONTROLO(Ecra, "comboPais"), ComboBox).SelectedItem = "Angola"
+            Ecras.CLICAR(Ecra, "botaoGravar")
+            Ecras.CLICAR(Ecra, "botaoNovo")
+            Assert.Equal("Angola", CONTROLO(Ecra, "comboPais").Text)
+            CONTROLO(Ecra, "textoDesignacao").Text = "Huambo"
+            Ecras.CLICAR(Ecra, "botaoGravar")
+        End Using
+        Assert.Equal("AO", Ecras.LER(St, "SELECT CodigoPais FROM Tb00Provincias WHERE Designacao = 'Huambo'"))
     End Sub
 End Class
