@@ -126,12 +126,11 @@ Public Class AnoEconomico27
 
         Dim NumeroDeActualizados As Integer = DR.RecordsAffected
         CN.Close()
-        ' Both branches return True, so the result does not show whether a row matched.
         If NumeroDeActualizados = 1 Then
             Return True
         End If
 
-        Return True
+        Return False
     End Function
 
     ''' <summary>
