@@ -69,7 +69,7 @@ Public Class Utilizador
         If RecodesAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -311,7 +311,7 @@ Public Class Utilizador
         If RecodesAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -347,7 +347,7 @@ Public Class Utilizador
         If RecodesAffected = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -378,7 +378,7 @@ Public Class Utilizador
         If LinhasAfectadas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
