@@ -23,7 +23,7 @@ Public Class Utilizador
 #Region "Metodos"
     Public Shared Function ESTA_SENHA_EH_MESMO_DELE(StCon50 As String, NomeUsuario50 As String, Senha50 As String) As Boolean
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -41,12 +41,13 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno > 0
+        End Using
     End Function
 
 
     Public Shared Function ACTUALIZA_SENHA(StCon50 As String, NomeDeUsuario50 As String, Senha50 As String) As Boolean
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -71,12 +72,13 @@ Public Class Utilizador
         Else
             Return False
         End If
+        End Using
     End Function
 
     Public Shared Function BUSCAR_UM_UTILIZADOR(StCon50 As String, NomeUtiliz50 As String) As Utilizador
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
 
@@ -117,12 +119,13 @@ Public Class Utilizador
         Retorno.NomeCategoria = Reader(13)
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function LISTAR_TODOS_UTILIZADORES(StCon50 As String) As List(Of Utilizador)
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
 
@@ -151,6 +154,7 @@ Public Class Utilizador
 
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function ADICIONAR(StCon50 As String, IdCat50 As String, NomeUtiliz50 As String, Senha50 As String, NomeCompleto50 As String,
@@ -160,7 +164,7 @@ Public Class Utilizador
         Dim Caminho_Foto As String = "Vazio"
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
 
@@ -202,12 +206,13 @@ Public Class Utilizador
         Dim RESPOSTA22 = DireitosDaCategoria.ADICIONAR_TODOS_PRIVILEGIOS_DESTE_UTILIZADOR(StCon50, IdCat50, NomeUtiliz50)
         Return True
 
+        End Using
     End Function
 
     Public Shared Function ADICIONAR_USUARIO_ADJUNTO(StCon50 As String, NomeUtiliz50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
 
@@ -232,6 +237,7 @@ Public Class Utilizador
 
         Return True
 
+        End Using
     End Function
 
     Public Shared Function ADICIONAR_USUARIO_PADRAO1(StCon50 As String) As Boolean
@@ -282,7 +288,7 @@ Public Class Utilizador
     Public Shared Function ACTUALIZA(StCon50 As String, NomeCompleto50 As String, IdCat50 As String, NomeUtiliz50 As String, Genero50 As String, Email50 As String, Telefone50 As String, Apelido50 As String, Titulo50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -313,12 +319,13 @@ Public Class Utilizador
         Else
             Return False
         End If
+        End Using
     End Function
 
     Public Shared Function ACTUALIZA_NOME_E_GENERO(StCon50 As String, NomeCompleto50 As String, NomeUtiliz50 As String, Senha50 As String, Genero50 As String, Email50 As String, Telefone50 As String, Apelido50 As String, Titulo50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -350,12 +357,13 @@ Public Class Utilizador
             Return False
         End If
 
+        End Using
     End Function
 
     Public Shared Function EXCLUIR(String_de_Conexao50 As String, Username50 As String) As Boolean
 
         Dim StCon As String = String_de_Conexao50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = String_de_Conexao50
@@ -380,12 +388,13 @@ Public Class Utilizador
         Else
             Return False
         End If
+        End Using
     End Function
 
 
     Public Shared Function LISTAR_TODOS_USERNAME(String_de_Conexao50 As String) As List(Of String)
 
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = String_de_Conexao50
@@ -404,12 +413,13 @@ Public Class Utilizador
 
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
 
     Public Shared Function LISTAR_TODOS_NOMES(String_de_Conexao50 As String) As List(Of String)
 
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = String_de_Conexao50
@@ -428,12 +438,13 @@ Public Class Utilizador
 
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function BUSCAR_NOME_COMPLETO_POR_USERNAME(StCon50 As String, NomeUsuario50 As String) As String
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -450,12 +461,13 @@ Public Class Utilizador
         Dim Retorno As String = Reader(0)
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function BUSCAR_USERNAME_NOME_POR_COMPLETO(StCon50 As String, NomeCompleto50 As String) As String
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -472,12 +484,13 @@ Public Class Utilizador
         Dim Retorno As String = Reader(0)
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function ESTE_USUARIO_EXISTE(StCon50 As String, NomeUsuario50 As String, Senha50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -498,12 +511,13 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno > 0
+        End Using
     End Function
 
     Public Shared Function JA_EXISTE_USUARIO_ADMIN(StCon50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -522,12 +536,13 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno > 0
+        End Using
     End Function
 
     Public Shared Function EXISTE_UM_USUARIO_COM_ESTE_NOME_ALEM_DESTE(StCon50 As String, Username50 As String, NomeCompleto50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -548,12 +563,13 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno > 0
+        End Using
     End Function
 
     Public Shared Function O_ADMIN_JA_ACTUALIZOU_SEUS_DADOS_INICIAIS(StCon50 As String) As Boolean
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -572,12 +588,13 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno <= 0
+        End Using
     End Function
 
     Public Shared Function BUSCAR_DATA_ULTIMO_LOGIN(StCon50 As String, NomeUsuario50 As String) As Date
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -594,12 +611,13 @@ Public Class Utilizador
         Dim Retorno As Date = Reader(0)
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function BUSCAR_DATA_PROXIMA_ACTUALIZACAO(StCon50 As String, NomeUsuario50 As String) As Date
 
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -616,11 +634,12 @@ Public Class Utilizador
         Dim Retorno As Date = Reader(0)
         Conecta.Close()
         Return Retorno
+        End Using
     End Function
 
     Public Shared Function ESTE_USUARIO_TEM_SENHA_ACTUALIZADA(StCon50 As String, NomeUsuario50 As String) As Boolean
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -638,11 +657,12 @@ Public Class Utilizador
         Dim Actualizada As Boolean = (Retorno > Now)
         Conecta.Close()
         Return Actualizada
+        End Using
     End Function
 
     Public Shared Function ESTE_USUARIO_TEM_ESTA_SENHA(StCon50 As String, NomeUsuario50 As String, sENHA50 As String) As Boolean
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
         Conecta.ConnectionString = StCon50
         Conecta.Open()
@@ -661,11 +681,12 @@ Public Class Utilizador
         Dim Retorno As Integer = Reader(0)
         Conecta.Close()
         Return Retorno = 1
+        End Using
     End Function
 
     Public Shared Function ESTE_USUARIO_NAO_ESTA_BLOQUEADO(StCon50 As String, NomeUsuario50 As String) As Boolean
         Dim StCon As String = StCon50
-        Dim Conecta As New OleDbConnection
+        Using Conecta As New OleDbConnection
         Dim Cmd As New OleDbCommand
 
         Conecta.ConnectionString = StCon50
@@ -683,6 +704,7 @@ Public Class Utilizador
         Dim NaoBloqueado As Boolean = UCase(Retorno) <> "BLOQUEADO"
         Conecta.Close()
         Return NaoBloqueado
+        End Using
     End Function
 #End Region
 
