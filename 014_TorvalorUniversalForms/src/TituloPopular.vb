@@ -34,10 +34,10 @@ Public Class TituloPopular
             NomeCompleto = Utilizador.NomeApelido
 
         End If
-        ' The title is left out when it is NENHUM, NENHUMA, 0 or VAZIO. For example, NomeTitulo
+        ' The title is left out when it is NENHUM, NENHUMA, 0, VAZIO or empty. For example, NomeTitulo
         ' "Dr" gives "Dr " followed by the name.
         ExisteTitulo = UCase(Utilizador.NomeTitulo) <> "NENHUM" And UCase(Utilizador.NomeTitulo) <> "NENHUMA"
-        Dim ExisteTituloDefinido As Boolean = UCase(Utilizador.NomeTitulo) <> "0" And UCase(Utilizador.NomeTitulo) <> "VAZIO"
+        Dim ExisteTituloDefinido As Boolean = UCase(Utilizador.NomeTitulo) <> "0" And UCase(Utilizador.NomeTitulo) <> "VAZIO" And UCase(Utilizador.NomeTitulo) <> ""
         TituloPopular = ""
         If ExisteTitulo = True And ExisteTituloDefinido Then
             TituloPopular = Utilizador.NomeTitulo & " " & NomeCompleto
