@@ -90,7 +90,7 @@ Public Class Utilizador
             Return True
         End If
 
-        Return True
+        Return False
 
     End Function
 
@@ -387,7 +387,7 @@ Public Class Utilizador
         End If
 
 
-        Return True
+        Return False
 
     End Function
 
@@ -438,7 +438,7 @@ Public Class Utilizador
         End If
 
 
-        Return True
+        Return False
 
     End Function
 
@@ -473,7 +473,7 @@ Public Class Utilizador
         End If
 
 
-        Return True
+        Return False
 
     End Function
 
