@@ -249,7 +249,7 @@ Public Class TipoDeUtilizador
         If Linhas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -298,7 +298,7 @@ Public Class TipoDeUtilizador
         If Linhas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
