@@ -101,7 +101,7 @@ Public Class Provincia
         If NumeroDelinhasAfectadas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     ''' <summary>
@@ -134,7 +134,7 @@ Public Class Provincia
         If NumeroDeLinhasAfectadas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
     ''' <summary>
