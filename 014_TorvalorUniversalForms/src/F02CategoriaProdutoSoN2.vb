@@ -52,9 +52,6 @@ Public Class F02CategoriaProdutoSoN2
                         MessageBox.Show("A operação não foi bem sucedida!" & vbCrLf & "Tente novamente.", "Controlo de segurança", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If
-                ' Runs after both branches, so the window closes whether the save succeeded or
-                ' failed.
-                Me.Close()
             Else
                 MessageBox.Show("A categoria " & UCase(Stg_designacao) & " já existe no sistema!" & vbCrLf & vbCrLf & "Por favor, informe uma outra designação.", "Controlo de segurança", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
