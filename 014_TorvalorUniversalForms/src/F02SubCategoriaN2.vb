@@ -26,11 +26,11 @@ Public Class F02SubCategoriaN2
             Dim categ As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
             categ = MC.Busca_uma_Categoria_por_codigo(rodapeCodigoMicroCategoria.Text)
             textoDesignacao.Text = categ.Designacao
-            selectorEspiracao.Checked = categ.Expira
             ComboCategorias.Text = categ.Nome_Categoria
             ' This comes after the combo text because setting ComboCategorias.Text fires
-            ' TextChanged, which rewrites rodapeCodigoCategoria.
+            ' TextChanged, which rewrites rodapeCodigoCategoria and the expiry box.
             rodapeCodigoCategoria.Text = categ.Codigo_Categoria
+            selectorEspiracao.Checked = categ.Expira
             rodapeCodigoMicroCategoria.Text = categ.Codigo_micro_Categoria
         End If
     End Sub
@@ -81,7 +81,6 @@ Public Class F02SubCategoriaN2
                     End If
                 End If
 
-                Me.Close()
             Else
                 Dim Mensagem = "A Sub-categoria " & (UCase(nome_digitado)) & " já existe no sistema!" & vbCrLf & vbCrLf & "Por favor, informe uma outra designação."
                 MessageBox.Show(Mensagem, "Controlo de segurança", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -171,11 +170,13 @@ Public Class F02SubCategoriaN2
         F.rodapeEstamosEmTeste.Text = rodapeEstamosEmTeste.Text
         F.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
         F.ShowDialog()
-        ' "Vazio" means the child dialog produced nothing to select. Otherwise setting the combo
-        ' text triggers the code lookup through TextChanged.
-        Dim codigo_momento = Aplicacao.BUSCAR_CODIGO_DO_MOMENTO
-        If UCase(codigo_momento) <> "VAZIO" Then
-            ComboCategorias.Text = codigo_momento
+        ' A name that the reload adds is the category just saved; setting the combo text to it
+        ' triggers the code lookup through TextChanged.
+        Dim nome_novo = F.textoDesignacao.Text
+        Dim ja_listado = ComboCategorias.Items.Contains(nome_novo)
+        LISTAR_todas_CATEGORIAS()
+        If Not ja_listado And ComboCategorias.Items.Contains(nome_novo) Then
+            ComboCategorias.Text = nome_novo
         End If
 
     End Sub
