@@ -22,10 +22,11 @@ Public Class F02CategoriaProdutoN3
             Classe2 = Classe.Busca_uma_Categoria(Me.rodapeCodigoCategoria.Text)
 
             Me.textoDesignacao.Text = Classe2.Designacao
-            Me.selectorEspiracao.Checked = Classe2.Expira
             Me.comboSuperCategoria.Text = Classe2.Nome_Super_Categoria
             ' Saving sends this footer code, not the combo text, as the parent.
             Me.rodapeCodigoSuperCategoria.Text = Classe2.Codigo_Super_Categoria
+            ' After the combo, whose selection resets the tick to the parent's setting.
+            Me.selectorEspiracao.Checked = Classe2.Expira
         End If
 
     End Sub
@@ -88,7 +89,6 @@ Public Class F02CategoriaProdutoN3
 
                 End If
 
-                Me.Close()
             Else 'Else da tentativa de registar um objeto com uma designação já existente
                 Dim mensagem As String = "A categoria " & UCase(codigo_actual) & " já existe no sistema!" & vbNewLine &
                           vbNewLine & "Por favor, informe uma outra designação."
