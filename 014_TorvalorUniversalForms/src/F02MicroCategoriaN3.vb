@@ -53,14 +53,15 @@ Public Class F02MicroCategoriaN3
             _microcategoriaPARAPROCURAR_ = _microcategoriaPARAESCREVER_.Busca_uma_Categoria_por_codigo(rodapeCodigoMicroCategoria.Text)
 
             textoDesignacao.Text = _microcategoriaPARAPROCURAR_.Designacao
-            selectorEspiracao.Checked = _microcategoriaPARAPROCURAR_.Expira
             ComboCategorias.Text = _microcategoriaPARAPROCURAR_.Nome_Categoria
             comboSuperCategoria.Text = _microcategoriaPARAPROCURAR_.Nome_super_Categoria
 
 
-            ' The stored codes are written after the combo texts. Setting a combo's Text can raise
-            ' its SelectedIndexChanged handler, which rewrites rodapeCodigoCategoria.
+            ' The stored values are written after the combo texts. Setting a combo's Text can raise
+            ' its SelectedIndexChanged handler, which rewrites rodapeCodigoCategoria and the expiry
+            ' box.
             rodapeCodigoCategoria.Text = _microcategoriaPARAPROCURAR_.Codigo_Categoria
+            selectorEspiracao.Checked = _microcategoriaPARAPROCURAR_.Expira
             rodapeCodigoMicroCategoria.Text = _microcategoriaPARAPROCURAR_.Codigo_micro_Categoria
 
 
