@@ -120,9 +120,6 @@ Public Class F02SuperCategoriaProdutoN3
                     End If
                 End If
 
-                'Fechar o formulário
-                Me.Close()
-
 
                 '****************************************************************************
                 'Quando a categoria já existir no sistema
