@@ -183,4 +183,14 @@ Public Class CadastrosTests
             "UPDATE tb03Produtos SET CodigoDoImposto = NULL WHERE CodigoProduto = 'P2';")
         Assert.Equal(1, ProdutosInconsistentes.CORRIGIR_TODO_IMPOSTOS(St))
     End Sub
+
+    <Fact>
+    Public Sub OMapaDeProdutosAExpirarSemGestorQueAssine()
+        ' Frm02MapaDeProdutosEXP: Leite expires within the alert days; the company has no manager (GST) to sign.
+        Base001.INICIAR(Base001.PRODUTO(1, "P1", "Leite", 500, 10) & vbLf &
+            "UPDATE tb03Produtos SET EssaCategoriaExpira = 1, DataExpiracao = '" & Now.Date.AddDays(5).ToString("yyyy-MM-dd") & "', CodigoProdutoExterno = '';")
+        Dim Linha = New MapaProdutosExpRELATORIO().LISTAR_PRODUTOS_QUASE_A_EXPIRAR(30, False).Single
+        Assert.Equal("Leite", Linha.NomeDoProduto)
+        Assert.Equal(5, Linha.Diasrestantes)
+    End Sub
 End Class
