@@ -29,9 +29,9 @@ Public Class F03UnidadeProduto
 
     Private Sub BUSCAR_E_ESCREVER_UMA_CATEGORIA(ByVal Codigo50 As String)
 
-        ' "Novo" in the footer label marks add mode. No record is fetched then, so the cleared
+        ' "Novo" as the requested code marks add mode. No record is fetched then, so the cleared
         ' fields stay empty.
-        If rodapeCodigoCategoria.Text <> "Novo" Then
+        If Codigo50 <> "Novo" Then
 
             Dim Objecto As New UnidadeProduto: Objecto = UnidadeProduto.BUSCAR_UMA_UNIDADE(rodapeStringDeConexao.Text, Codigo50)
             ' The footer label holds the id being edited. CADASTRAR_OU_ACTUALIZAR passes it to
