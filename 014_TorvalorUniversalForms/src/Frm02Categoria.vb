@@ -44,15 +44,21 @@ Public Class Frm02Categoria
                 If TextoDiasPorMes.Text <> "" Then
                     'Salarios e Taxas
                     If textoTempoExperienciaMin.Text <> "" Then
-                        If textoTaxaHoraExtra.Text <> "" Then
+                        If textoTaxaHoraExtra.Text <> "" And IsNumeric(textoTaxaHoraExtra.Text) Then
                             If TextoDiasPorMes.Text <> "" Then
                                 If textoS1.Text <> "" And textoS2.Text <> "" And textoS3.Text <> "" And textoS4.Text <> "" Then
-                                    ' Only the grade amounts are tested as numbers. The other
+                                    ' The grade amounts, the overtime rate and the ages are tested as numbers. The other
                                     ' fields are checked only for being non-empty.
                                     If IsNumeric(textoS1.Text) And IsNumeric(textoS2.Text) And IsNumeric(textoS3.Text) And IsNumeric(textoS4.Text) Then
-                                        rodapeValidacaoDeCampos.Text = sms_Correcto80
-                                        rodapeValidacaoDeCampos.ForeColor = System.Drawing.Color.Green
-                                        Return True
+                                        If IsNumeric(textoIdadeMinima.Text) And IsNumeric(textoIdadeMaxima.Text) Then
+                                            rodapeValidacaoDeCampos.Text = sms_Correcto80
+                                            rodapeValidacaoDeCampos.ForeColor = System.Drawing.Color.Green
+                                            Return True
+                                        Else
+                                            rodapeValidacaoDeCampos.Text = "Por favor, defina a idade mínima e a idade máxima!"
+                                            rodapeValidacaoDeCampos.ForeColor = System.Drawing.Color.Red
+                                            Return False
+                                        End If
                                     Else
                                         rodapeValidacaoDeCampos.Text = "O valor informado para o salário não é um número!"
                                         rodapeValidacaoDeCampos.ForeColor = System.Drawing.Color.Red
