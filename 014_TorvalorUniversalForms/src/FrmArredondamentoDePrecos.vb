@@ -4,8 +4,11 @@ Public Class FrmArredondamentoDePrecos
         Dim stringDeConexao As String
         ' ja gravou 1 vez ? 
         If IsNumeric(rodapeTaxa.Text) Then
-            ' Until a rounding level is picked this still holds "Vazio", so 0 is saved.
             novaTaxa = rodapeTaxa.Text
+        Else
+            ' Until a rounding level is picked this still holds "Vazio", so nothing is saved.
+            MessageBox.Show("Seleccione o arredondamento")
+            Exit Sub
         End If
 
         stringDeConexao = rodapeStringDeConexao.Text
@@ -39,9 +42,13 @@ Public Class FrmArredondamentoDePrecos
         If IsNumeric(textoPrecoDevenda.Text) Then
             precoVenda = textoPrecoDevenda.Text
         End If
+        If precoCusto = 0 Then
+            rodapeTaxa.Text = "Vazio"
+            textoTaxa.Text = ""
+            Exit Sub
+        End If
         dif = precoVenda - precoCusto
-        ' Double division does not throw: a zero cost gives Infinity, or NaN when the sale price
-        ' is also zero. Example: cost 800, sale 1000 gives 200 / 800 = 0.25, shown as 25%.
+        ' Example: cost 800, sale 1000 gives 200 / 800 = 0.25, shown as 25%.
         novaTaxa = dif / precoCusto
         valorFinaldaNovaTaxa = novaTaxa * 100
         ' The raw margin stays in the hidden footer so the save can read it back unformatted.
