@@ -227,6 +227,8 @@ Public Class FrmBairro
         'Limpa o conteudo do formulario
         textoDesignacao.Text = ""
         comboComunas.Text = ""
+        rodapeCodigoProvincia.Text = ""
+        selectorCapital.Checked = False
         legendaDesignacaoObrigacao.Visible = False
         ' Resetting the footer to "Novo" makes the next save insert rather than update.
         rodapeCodigoMunicipio.Text = "Novo"
