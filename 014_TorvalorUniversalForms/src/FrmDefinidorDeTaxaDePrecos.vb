@@ -3,7 +3,11 @@ Public Class FrmDefinidorDeTaxaDePrecos
     Private Sub CONCLUIR_E_GRAVAR()
 
         Dim laTaxa As Double = 0
-        If IsNumeric(rodapeTaxa.Text) Then laTaxa = rodapeTaxa.Text
+        If Not IsNumeric(rodapeTaxa.Text) Then
+            MessageBox.Show("Taxa inválida")
+            Exit Sub
+        End If
+        laTaxa = rodapeTaxa.Text
 
         Dim webStringDeConexao As String = rodapeStringDeConexao.Text
         Dim webValorCorrectoParaGravar As Boolean = Precos1.ACTUALIZAR_DOUBLE_DO_MOMENTO(webStringDeConexao, laTaxa)
@@ -37,6 +41,11 @@ Public Class FrmDefinidorDeTaxaDePrecos
         ' Infinity or NaN, not an exception.
         Dim porCento As Double = diferesa / PrecoDeCusto
         Dim formatoRodape As Double = porCento * 100
+        If Double.IsNaN(formatoRodape) OrElse Double.IsInfinity(formatoRodape) Then
+            rodapeTaxa.Text = ""
+            textoTaxa.Text = ""
+            Exit Sub
+        End If
 
         ' Saving reads this raw number back, so it must stay unformatted; the formatted copy goes
         ' to textoTaxa.
