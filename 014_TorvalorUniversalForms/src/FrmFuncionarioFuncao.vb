@@ -103,6 +103,9 @@ Public Class FrmFuncionarioFuncao
     Private Sub GRAVAR()
 
         Dim Validar As Boolean = True
+        Dim valorTempoMinimo As Double
+        Dim valorSubssidio As Double
+        Validar = Double.TryParse(textoTempoMinimo.Text, valorTempoMinimo) And Double.TryParse(textoSubssidio.Text, valorSubssidio) And IsNumeric(textoIdadeMinima.Text) And IsNumeric(textoIdadeMaxima.Text)
 
         If Validar = True Then
             Dim CAMPO_CODIGO As String
@@ -110,10 +113,10 @@ Public Class FrmFuncionarioFuncao
             Dim CAMPO_DESIGNACAO As String = textoDesignacao.Text
             Dim CAMPO_IDADEMINIMA As String = textoIdadeMinima.Text
             Dim CAMPO_IDADEMAXIMA As String = textoIdadeMaxima.Text
-            ' Implicit conversion of the text; an empty or non-numeric entry throws
-            ' InvalidCastException here, and likewise for the subsidy on the next line.
-            Dim CAMPO_TEMPOMINIMO As Integer = textoTempoMinimo.Text
-            Dim CAMPO_SUBSSIDIO As Double = textoSubssidio.Text
+            ' Minimum time, subsidy and ages were checked above; an empty or non-numeric entry
+            ' leads to the validation message instead.
+            Dim CAMPO_TEMPOMINIMO As Integer = CInt(valorTempoMinimo)
+            Dim CAMPO_SUBSSIDIO As Double = valorSubssidio
             Dim STRING_DE_CONEXAO As String = rodapeStringDeConexao.Text
 
             Dim CAMPO_COMENTARIO As String = "Sem comentário"
@@ -206,11 +209,13 @@ Public Class FrmFuncionarioFuncao
     End Sub
 
     Private Sub PREPARAR_PARA_NOVO_REGISTO()
-        ' Only designation and minimum age are cleared; the other three fields keep whatever was
-        ' last shown.
+        ' All five fields are cleared so nothing from the last shown record is kept.
         MOSTRAR_ESCONDER(True)
         textoDesignacao.Text = ""
         textoIdadeMinima.Text = ""
+        textoIdadeMaxima.Text = ""
+        textoSubssidio.Text = ""
+        textoTempoMinimo.Text = ""
         legendaDesignacaoObrigacao.Visible = False
         ' Switches GRAVAR to insert mode.
         rodapeCodigoFuncao.Text = "Novo"
