@@ -70,6 +70,7 @@ Public Class FrmGerirNovasTabelas
     End Sub
     Private Sub PREPARAR_PARA_NOVO_REGISTO()
         textoCodigo.Text = ""
+        rodapeCodigoFuncao.Text = "Novo"
         ' The table name is taken from the filter, so with "Todas" selected this field holds
         ' "Todas" until changed.
         textoNomeTabela.Text = comboNomeTabela.Text
@@ -120,9 +121,14 @@ Public Class FrmGerirNovasTabelas
         Codigo.LetraTipoDados = textoLetraTipoDados.Text
         Codigo.TipoDeDadosDetalhe = textoDetalheTipoDados.Text
         Codigo.VersaoDoAplicativo = textoVersaoDoAplicativo.Text
-        ' Ordem must be a whole number; empty or non-numeric text makes CInt throw before anything
-        ' is saved.
-        Codigo.NumeroOrdem = CInt(textoNumeroDeOrdem.Text)
+        ' Ordem must be a whole number; empty or non-numeric text stops the save with a message
+        ' before anything is saved.
+        Try
+            Codigo.NumeroOrdem = CInt(textoNumeroDeOrdem.Text)
+        Catch ex As InvalidCastException
+            MessageBox.Show("Por favor, indique um número de ordem válido", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         Codigo.ValorPadrao = textoValorPadrao.Text
         Codigo.JaExiste = True
 
