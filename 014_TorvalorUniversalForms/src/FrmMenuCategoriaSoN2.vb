@@ -68,11 +68,9 @@ Public Class FrmMenuCategoriaSoN2
 
         For Each Produto As CategoriaProdutos22 In consulta
 
-            ' The counter advances before the default filter, so a skipped default still uses up a
-            ' number. If a default comes first, the visible Nº column starts at 02.
-            numero = numero + 1
-
-            Dim sn As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(numero, 2)
+            ' The counter advances only for rows that pass the default filter, so a skipped default
+            ' uses up no number.
+            Dim sn As String
 
             Dim CODIGO_PRODUTO As String = Produto.Codigo_Categoria
             Dim NOME_PRODUTO As String = Produto.Designacao
@@ -87,6 +85,8 @@ Public Class FrmMenuCategoriaSoN2
             ' This hides the two built-in defaults. A record is skipped if its code is "0" or its
             ' name is GERAL in any letter case. EDITAR and EXCLUIR repeat this guard.
             If (UCase(CODIGO_PRODUTO) <> "0") And (UCase(NOME_PRODUTO) <> "GERAL") Then
+                numero = numero + 1
+                sn = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(numero, 2)
                 Tabela.Rows.Add(sn, CODIGO_PRODUTO, NOME_PRODUTO, PODE_TER_DATA_DE_EXPIRACAO, NOME_SUPER_CATEGORIA, ESTADO_REGISTO)
             End If
 
@@ -121,9 +121,7 @@ Public Class FrmMenuCategoriaSoN2
 
         For Each Produto As CategoriaProdutos22 In consulta
 
-            numero = numero + 1
-
-            Dim sn As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(numero, 2)
+            Dim sn As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(numero + 1, 2)
 
             Dim CODIGO_PRODUTO As String = Produto.Codigo_Categoria
             Dim NOME_PRODUTO As String = Produto.Designacao
@@ -136,6 +134,7 @@ Public Class FrmMenuCategoriaSoN2
             If Produto.Expira Then PODE_TER_DATA_DE_EXPIRACAO = "Sim"
 
             If (UCase(CODIGO_PRODUTO) <> "0") And (UCase(NOME_PRODUTO) <> "GERAL") Then
+                numero = numero + 1
                 Tabela.Rows.Add(sn, CODIGO_PRODUTO, NOME_PRODUTO, PODE_TER_DATA_DE_EXPIRACAO, NOME_SUPER_CATEGORIA, ESTADO_REGISTO)
             End If
 
@@ -160,9 +159,9 @@ Public Class FrmMenuCategoriaSoN2
 
                 frm.rodapeEstamosEmTeste.Text = rodapeEstamosEmTeste.Text
                 frm.ShowDialog()
-                ' This reloads without the name filter, so any text still in textoFiltro no longer
-                ' matches the rows shown.
-                CARREGAR_TABELA_GERAL()
+                ' This reloads with the name filter when textoFiltro holds text, so the rows shown
+                ' still match it.
+                If textoFiltro.Text = "" Then CARREGAR_TABELA_GERAL() Else CARREGAR_TABELA_POR_NOME()
             Else
                 Dim Mensagem As String
                 Mensagem = "Esta é uma categoria padrã, não pode ser excluída"
@@ -268,6 +267,8 @@ Public Class FrmMenuCategoriaSoN2
     Private Sub botaoAddNovo_Click(sender As Object, e As EventArgs) Handles botaoAddNovo.Click
         Dim frm As F02CategoriaProdutoSoN2 = New F02CategoriaProdutoSoN2
         frm.rodapeCodigoCategoria.Text = "Novo"
+        frm.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
+        frm.rodapeEstamosEmTeste.Text = rodapeEstamosEmTeste.Text
         frm.ShowDialog()
         CARREGAR_TABELA_GERAL()
     End Sub
