@@ -311,6 +311,7 @@ Public Class FrmPaises
             Provincias.rodapeStringDeConexao.Text = Me.rodapeStringDeConexao.Text
             Provincias.rodapeCodigoPaisEmGestao.Text = CodigoGeral
             Provincias.ShowDialog()
+            Provincias.Dispose()
         Else
             MessageBox.Show("Por favor, seleccione um país, para gerir as suas províncias!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
