@@ -33,12 +33,13 @@ Public Class FrmRecuperarSenha
 
 
         '##MENSAGEM DE CONFIRMAÇÃO
-        ParteUm_Destinatario = "recuperacao@servico.example"
+        ParteUm_Destinatario = rodapeEmail.Text
 
         '##SIMPLIFICAÇÃO DO CODIGO DE CONFIRMAÇÃO
         Dim geradodorDeNumeros As New System.Security.Cryptography.RNGCryptoServiceProvider
         Dim bytesAleatorios(3) As Byte
         geradodorDeNumeros.GetBytes(bytesAleatorios)
+        geradodorDeNumeros.Dispose()
         Dim Geradodor As Integer = Convert.ToInt32(BitConverter.ToUInt32(bytesAleatorios, 0) Mod 10000UI)
         Dim CodigoDeConfirmacao200 As String = Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Geradodor, 6)
 
@@ -50,14 +51,13 @@ Public Class FrmRecuperarSenha
 
         ParteQuatro_Mensagem = ParteUm_Assunto & ParteDois_Mensagem & ParteTres_Mensagem
 
-        Dim emailEnviado As Boolean = Envio.ENVIAR_UM_EMAIL_SEM_ANEXOS(ParteUm_Destinatario, Assunto, ParteQuatro_Mensagem)
+        Dim emailEnviado As Boolean = ParteUm_Destinatario <> "" AndAlso Envio.ENVIAR_UM_EMAIL_SEM_ANEXOS(ParteUm_Destinatario, Assunto, ParteQuatro_Mensagem)
 
         '### MENSAGEM DE NOTIFICAÇÃO
 
         If emailEnviado = True Then
             rodapeCodigoConfirmacao.Text = CodigoDeConfirmacao200
             MessageBox.Show("Um Côdigo de confirmação foi enviado no seu email!")
-            InputBox("Eis o côdigo de confirmação: ", "Notificação", CodigoDeConfirmacao200)
         Else
             MessageBox.Show("Falha: o email não foi enviado!")
         End If
