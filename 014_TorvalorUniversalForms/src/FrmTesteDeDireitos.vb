@@ -38,5 +38,6 @@ Public Class FrmTesteDeDireitos
         ' same one through its own label.
         Formulario.rodapeStringDeConexao.Text = Me.rodapeStringDeConexao.Text
         Formulario.ShowDialog()
+        Formulario.Dispose()
     End Sub
 End Class
