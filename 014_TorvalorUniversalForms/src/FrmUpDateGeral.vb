@@ -191,17 +191,17 @@ Public Class FrmUpDateGeral
     End Sub
     Private Sub PINTAR_TABELA_DE_TABELAS()
         Dim rowStyle As New DataGridViewCellStyle
-        Dim numeroTotal As Integer = TabelaDeColunas.Rows.Count
+        Dim numeroTotal As Integer = grelhaTabelasAdicionais.Rows.Count
         Dim TeveFeedBack As String
         Dim Nome As String
         Dim Tabela As String
         Dim TabelaEquivalente As String
         For I As Integer = 0 To numeroTotal - 1 Step 1
             Dim Cor As Color = Color.Black
-            Nome = TabelaDeColunas.Rows(I).Cells(3).Value
-            Tabela = TabelaDeColunas.Rows(I).Cells(2).Value
-            TabelaEquivalente = TabelaDeColunas.Rows(I).Cells(5).Value
-            TeveFeedBack = CStr(CBool(TabelaDeColunas.Rows(I).Cells(6).Value))
+            Nome = grelhaTabelasAdicionais.Rows(I).Cells(2).Value
+            Tabela = grelhaTabelasAdicionais.Rows(I).Cells(1).Value
+            TabelaEquivalente = grelhaTabelasAdicionais.Rows(I).Cells(3).Value
+            TeveFeedBack = CStr(CBool(grelhaTabelasAdicionais.Rows(I).Cells(4).Value))
 
             If CBool(TeveFeedBack) = True Then
                 Cor = Color.Blue
@@ -209,13 +209,11 @@ Public Class FrmUpDateGeral
                 Cor = Color.Red
             End If
 
-            TabelaDeColunas.Rows(I).Cells(0).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(1).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(2).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(3).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(4).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(5).Style.ForeColor = Cor
-            TabelaDeColunas.Rows(I).Cells(6).Style.ForeColor = Cor
+            grelhaTabelasAdicionais.Rows(I).Cells(0).Style.ForeColor = Cor
+            grelhaTabelasAdicionais.Rows(I).Cells(1).Style.ForeColor = Cor
+            grelhaTabelasAdicionais.Rows(I).Cells(2).Style.ForeColor = Cor
+            grelhaTabelasAdicionais.Rows(I).Cells(3).Style.ForeColor = Cor
+            grelhaTabelasAdicionais.Rows(I).Cells(4).Style.ForeColor = Cor
         Next
     End Sub
     Private Sub LISTAR_TODOS_REGISTO_DE_COLUNAS()
