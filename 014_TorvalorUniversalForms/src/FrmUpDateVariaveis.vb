@@ -57,7 +57,7 @@ Public Class FrmUpDateVariaveis
     Private Sub RESOLVER_PROBLEMA_DE_UM(ByVal Posicao_da_Linha50 As Integer)
 
         Dim dado As New UpDateVariaveis
-        dado = UpDateVariaveis.BUSCAR_REGISTO_POR_NUMERACAO(Posicao_da_Linha50)
+        dado = UpDateVariaveis.BUSCAR_REGISTO_POR_NUMERACAO(CInt(ListBox1.Items(Posicao_da_Linha50)))
 
         Dim Nome As String = dado.Nome
         Dim Valor As String = dado.Valor
@@ -94,7 +94,7 @@ Public Class FrmUpDateVariaveis
             ' The counter has already advanced, so a field that fails is reported but never
             ' retried.
             RESOLVER_PROBLEMA_DE_UM(Posicao_da_Linha50)
-            Label2.Text = Total_actual80 & " de " & rodapeTotalErros.ToString
+            Label2.Text = Total_actual80 & " de " & rodapeTotalErros.Text
             legendaPercentagem.Text = percentagemCirclePessoas
             BunifuProgressBar1.Value = percentagemCirclePessoas
 
