@@ -1,5 +1,6 @@
 Public Class FrmUtilizadores
     Private PodeEdirarEuSouOProgramador80 As Boolean = False
+    Private ApelidoAutomatico80 As String = ""
 #Region "Aparência"
     Private Sub PINTAR_TABELA_INSERCAO()
         Dim CorDeEstilo As New DataGridViewCellStyle
@@ -438,10 +439,11 @@ Public Class FrmUtilizadores
     End Sub
 
     Private Sub textoNomeCompleto_TextChanged(sender As Object, e As EventArgs) Handles textoNomeCompleto.TextChanged
-        ' Fills the nickname from the full name only while it is empty or a single character, so a
-        ' nickname the user typed is not overwritten.
-        If textoApelido.Text.Length <= 1 Then
+        ' Fills the nickname from the full name while it is empty, a single character or still the
+        ' last filled value, so a nickname the user typed is not overwritten.
+        If textoApelido.Text.Length <= 1 OrElse textoApelido.Text = ApelidoAutomatico80 Then
             textoApelido.Text = Textos.Abreviar2(textoNomeCompleto.Text)
+            ApelidoAutomatico80 = textoApelido.Text
         End If
 
         CRIAR_TITULO_HONORIFICO()
@@ -529,6 +531,6 @@ Public Class FrmUtilizadores
 #End Region
 
     Private Sub textoSenha_KeyPress(sender As Object, e As KeyPressEventArgs) Handles textoSenha.KeyPress
-        If Control.ModifierKeys = Keys.Control AndAlso (e.KeyChar = "v" OrElse e.KeyChar = "V") Then e.Handled = True    'Deshabilitar Ctrl+V
+        If e.KeyChar = ChrW(22) Then e.Handled = True    'Deshabilitar Ctrl+V
     End Sub
 End Class
