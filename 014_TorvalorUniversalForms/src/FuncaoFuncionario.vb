@@ -140,7 +140,7 @@ Public Class FuncaoFuncionario
     ''' getters.
     ''' </summary>
     Public Shared Function BUSCAR_UMA_FUNCAO_POR_CODIGO(ByVal StConexao50 As String, ByVal Codigo_Funcao_Funcionario50 As String) As FuncaoFuncionario
-        Dim Conn As Data.OleDb.OleDbConnection = New Data.OleDb.OleDbConnection
+        Using Conn As Data.OleDb.OleDbConnection = New Data.OleDb.OleDbConnection
         Dim Comm As Data.OleDb.OleDbCommand = New Data.OleDb.OleDbCommand
         Conn.ConnectionString = StConexao50
         Conn.Open()
@@ -171,6 +171,7 @@ Public Class FuncaoFuncionario
         Linha.Comentario = Res1.GetString(6)
         Conn.Close()
         Return Linha
+        End Using
     End Function
 
     ''' <summary>
@@ -225,13 +226,16 @@ Public Class FuncaoFuncionario
 
         Dim ValorResposta As String
 
-        Res1 = Comm.ExecuteReader()
+        Try
+            Res1 = Comm.ExecuteReader()
 
-        Res1.Read()
+            Res1.Read()
 
-        ValorResposta = Res1.GetDouble(0)
+            ValorResposta = Res1.GetDouble(0)
 
-        Conn.Close()
+        Finally
+            Conn.Close()
+        End Try
         Return ValorResposta
     End Function
 
@@ -266,7 +270,7 @@ Public Class FuncaoFuncionario
     ''' Name of the role with this code, including soft-deleted roles. A matching row must exist.
     ''' </summary>
     Public Shared Function BUSCAR_NOME_DE_UMA_FUNCAO(ByVal StConexao50 As String, ByVal Codigo_Funcao_Funcionario50 As String) As String
-        Dim Conn As Data.OleDb.OleDbConnection = New Data.OleDb.OleDbConnection
+        Using Conn As Data.OleDb.OleDbConnection = New Data.OleDb.OleDbConnection
         Dim Comm As Data.OleDb.OleDbCommand = New Data.OleDb.OleDbCommand
         Conn.ConnectionString = StConexao50
         Conn.Open()
@@ -285,6 +289,7 @@ Public Class FuncaoFuncionario
         ValorResposta = Res1.GetString(0)
         Conn.Close()
         Return ValorResposta
+        End Using
     End Function
 
     ''' <summary>
