@@ -57,10 +57,9 @@ Public Class Fz02MenuCategoriasN3
         Dim Contador As Integer = 0
         Dim QUANTIDADE As Double = 0
         For Each ELEMENTO As CategoriaProdutos22 In CATEGORIAS_POR_SUPERIOR
-            ' Contador moves on before the default-category check. If the default category comes
-            ' back from the list, the Nº column skips one number.
-            Contador = Contador + 1
-            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
+            ' Contador moves on only when a row is added, so the Nº column has no gaps when the
+            ' default category comes back from the list.
+            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador + 1, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
             Dim CODIGO_NAT As String = ELEMENTO.Codigo_Categoria
             Dim DESIGNACAO As String = ELEMENTO.Designacao
             Dim EXPIRA As String = "Não"
@@ -73,6 +72,7 @@ Public Class Fz02MenuCategoriasN3
             ' case. EDITAR and EXCLUIR test the same two values, so keep all three checks the
             ' same.
             If UCase(CODIGO_NAT) <> "0" And UCase(DESIGNACAO) <> "GERAL" Then
+                Contador = Contador + 1
                 Tabela.Rows.Add(ORDEM, CODIGO_NAT, DESIGNACAO, EXPIRA, SUPER_CATEGORIA, ESTADO)
             End If
         Next
@@ -94,8 +94,7 @@ Public Class Fz02MenuCategoriasN3
         Dim Contador As Integer = 0
         Dim QUANTIDADE As Double = 0
         For Each ELEMENTO As CategoriaProdutos22 In CATEGORIAS_POR_SUPERIOR
-            Contador = Contador + 1
-            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
+            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador + 1, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
             Dim CODIGO_NAT As String = ELEMENTO.Codigo_Categoria
             Dim DESIGNACAO As String = ELEMENTO.Designacao
             Dim EXPIRA As String = "Não"
@@ -105,6 +104,7 @@ Public Class Fz02MenuCategoriasN3
                 EXPIRA = "Sim"
             End If
             If UCase(CODIGO_NAT) <> "0" And UCase(DESIGNACAO) <> "GERAL" Then
+                Contador = Contador + 1
                 Tabela.Rows.Add(ORDEM, CODIGO_NAT, DESIGNACAO, EXPIRA, SUPER_CATEGORIA, ESTADO)
             End If
         Next
@@ -135,8 +135,7 @@ Public Class Fz02MenuCategoriasN3
         Dim Contador As Integer = 0
         Dim QUANTIDADE As Double = 0
         For Each ELEMENTO As CategoriaProdutos22 In CATEGORIAS_POR_SUPERIOR
-            Contador = Contador + 1
-            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
+            Dim ORDEM As String = CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Contador + 1, 2) ' isto na versão 2.0 deste estilo de exibição não ta a funcionar assim, mas na 1.0 ta a funcionar perfeitamente, por isso vou usar a versão 1.0
             Dim CODIGO_NAT As String = ELEMENTO.Codigo_Categoria
             Dim DESIGNACAO As String = ELEMENTO.Designacao
             Dim EXPIRA As String = "Não"
@@ -146,6 +145,7 @@ Public Class Fz02MenuCategoriasN3
                 EXPIRA = "Sim"
             End If
             If UCase(CODIGO_NAT) <> "0" And UCase(DESIGNACAO) <> "GERAL" Then
+                Contador = Contador + 1
                 Tabela.Rows.Add(ORDEM, CODIGO_NAT, DESIGNACAO, EXPIRA, SUPER_CATEGORIA, ESTADO)
             End If
         Next
