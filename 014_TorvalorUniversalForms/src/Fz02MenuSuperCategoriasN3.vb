@@ -171,8 +171,8 @@ Public Class Fz02MenuSuperCategoriasN3
             ' Uses the same protection rule as EDITAR.
             If (codigoCategoria <> "0") And (UCase(Me.Tabela.SelectedRows(0).Cells(2).Value) <> "GERAL") Then
                 If (MessageBox.Show("Tem certeza de que deseja excluir esta categoria?", "Confirmação de eliminação", MessageBoxButtons.YesNo) = DialogResult.Yes) Then
-                    Dim categoria As New ProdutoMicroCategoria22(rodapeStringDeConexao.Text)
-                    ' Deletion goes through ProdutoMicroCategoria22 with the ID from cell 1.
+                    Dim categoria As New ProdutoSuperCategoria22(rodapeStringDeConexao.Text)
+                    ' Deletion goes through ProdutoSuperCategoria22 with the ID from cell 1.
                     Dim i As Boolean = categoria.EXCLUIR(codigoCategoria)
                     If (i = True) Then
                         Dim messagem As String = "A categoria foi excluída com sucesso!"
