@@ -151,10 +151,10 @@ Public Class ModeloDeFacura
 
         Conexao_local80.Close()
 
-        If linhasAfectadas80 = 1 Then
+        If linhasAfectadas80 >= 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -178,7 +178,7 @@ Public Class ModeloDeFacura
         Conexao_local80.ConnectionString = St50
         Conexao_local80.Open()
 
-        Campos_e_valores80 = "CodigoTamanho = ?"
+        Campos_e_valores80 = "CodigoModelo = ?"
         ' A row is matched by nickname, name, size and type together.
         Condicao_para_actualizacao80 = " WHERE " +
                  "Apelido = ? AND " +
@@ -191,9 +191,9 @@ Public Class ModeloDeFacura
         Comando_local80.CommandText = QueryDeActualizacao80
         Comando_local80.CommandType = CommandType.Text
         Comando_local80.Connection = Conexao_local80
-        ' IdTamanho50 is bound twice because it fills two question marks. The first is the new
-        ' value in SET and the fourth is the CodigoTamanho filter in WHERE.
-        Comando_local80.Parameters.AddWithValue("?", If(IdTamanho50, ""))
+        ' The first question mark is the new model code in SET and the fourth is the
+        ' CodigoTamanho filter in WHERE.
+        Comando_local80.Parameters.AddWithValue("?", If(IdModelo50, ""))
         Comando_local80.Parameters.AddWithValue("?", If(Apelido50, ""))
         Comando_local80.Parameters.AddWithValue("?", If(NomeModelo50, ""))
         Comando_local80.Parameters.AddWithValue("?", If(IdTamanho50, ""))
@@ -208,10 +208,10 @@ Public Class ModeloDeFacura
 
         Conexao_local80.Close()
 
-        If linhasAfectadas80 = 1 Then
+        If linhasAfectadas80 >= 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -477,7 +477,7 @@ Public Class ModeloDeFacura
         Conexao_local80.ConnectionString = St50
         Conexao_local80.Open()
 
-        Query_local80 = "SELECT CodigoMunicipio FROM TbModelos WHERE Designacao = ?"
+        Query_local80 = "SELECT CodigoModelo FROM TbModelos WHERE Designacao = ?"
 
 
         Comando_local80.CommandText = Query_local80
@@ -509,7 +509,7 @@ Public Class ModeloDeFacura
         Conexao_local80.ConnectionString = St50
         Conexao_local80.Open()
 
-        Query_local80 = "SELECT Designacao FROM TbModelos WHERE CodigoMunicipio = ?"
+        Query_local80 = "SELECT Designacao FROM TbModelos WHERE CodigoModelo = ?"
 
 
         Comando_local80.CommandText = Query_local80
