@@ -39,6 +39,7 @@ Public Class Municipio
         'Abre a ligação
         Conexao.ConnectionString = Me.String_de_conexao_local80
         Conexao.Open()
+        Try
 
         CamposARegistar = "Numeracao, CodigoMunicipio, CodigoProvincia, Designacao, EhCapital"
         ' The number, the generated code and the capital flag are written into the SQL text; only
@@ -57,8 +58,10 @@ Public Class Municipio
         'Executa o comando e passa o resultado para o leitor
         Leitor = Comando.ExecuteReader()
 
-        'Fecha a ligação
-        Conexao.Close()
+        Finally
+            'Fecha a ligação
+            Conexao.Close()
+        End Try
 
         ' The caller receives the generated code, not a success flag.
         Return (CodigoMunicipio)
@@ -121,11 +124,11 @@ Public Class Municipio
         'Obtem o número de registos afectados
         RegistosAfectados = Leitor.RecordsAffected
         Conexao.Close()
-        ' Both branches return True, so the result does not depend on how many rows changed.
+        ' Only a change to exactly one row counts as success.
         If RegistosAfectados = 1 Then
             Return (True)
         Else
-            Return (True)
+            Return (False)
         End If
 
     End Function
@@ -159,7 +162,7 @@ Public Class Municipio
         If RegistosAfectados = 1 Then
             Return (True)
         Else
-            Return (True)
+            Return (False)
         End If
 
     End Function
@@ -292,6 +295,7 @@ Public Class Municipio
 
         Conexao.ConnectionString = Me.String_de_conexao_local80
         Conexao.Open()
+        Try
 
         'Constrói o comando
         camposAexibir = "M.CodigoMunicipio, M.CodigoProvincia, M.Designacao, M.EhCapital, P.Designacao"
@@ -305,7 +309,9 @@ Public Class Municipio
         Leitor = Comando.ExecuteReader()
 
         'Recebe a primeira linha de resultados
-        Leitor.Read()
+        If Not Leitor.Read() Then
+            Return Nothing
+        End If
 
         'Preenche os dados
         Municipio = New Municipio(String_de_conexao_local80)
@@ -317,7 +323,9 @@ Public Class Municipio
         Municipio.EhCapital = Leitor(3)
         Municipio.NomeProvincia = Leitor(4)
 
-        Conexao.Close()
+        Finally
+            Conexao.Close()
+        End Try
 
         Return (Municipio)
     End Function
@@ -439,7 +447,10 @@ Public Class Municipio
 
         Funcao_Leitor = Funcao_comando.ExecuteReader()
 
-        Funcao_Leitor.Read()
+        If Not Funcao_Leitor.Read() Then
+            Conexao.Close()
+            Return ("")
+        End If
 
         Designacao = Funcao_Leitor(0)
 
