@@ -124,9 +124,9 @@ Public Class NovaTabela
             Dim Tt As New NovaTabela
             Tt.CodigoAributo = If(dr.IsDBNull(0), "", dr(0))
             Tt.NomeTabela = If(dr.IsDBNull(1), "", dr(1))
-            Tt.NomeAtributo = If(dr.IsDBNull(2), 0, dr(2))
-            Tt.TipoDeDados = If(dr.IsDBNull(3), False, dr(3))
-            Tt.LetraTipoDados = If(dr.IsDBNull(4), False, dr(4))
+            Tt.NomeAtributo = If(dr.IsDBNull(2), "", dr(2))
+            Tt.TipoDeDados = If(dr.IsDBNull(3), "", dr(3))
+            Tt.LetraTipoDados = If(dr.IsDBNull(4), "", dr(4))
             Tt.TipoDeDadosDetalhe = If(dr.IsDBNull(5), "", dr(5))
             Tt.VersaoDoAplicativo = If(dr.IsDBNull(6), "", dr(6))
             Tt.JaExiste = If(dr.IsDBNull(7), False, dr(7))
@@ -390,13 +390,16 @@ Public Class NovaTabela
         cmd.Parameters.AddWithValue("@CodigoTipoRetencao", If(IdIPU50, ""))
         Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
-        dr.Read()
-        ' If no row matches, Read returns False and reading dr(0) throws. The text is converted to
-        ' Double on return using the current culture.
-        Dim Tt As String = dr(0)
+        Try
+            dr.Read()
+            ' If no row matches, Read returns False and reading dr(0) throws. The text is converted to
+            ' Double on return using the current culture.
+            Dim Tt As String = dr(0)
 
-        cn.Close()
-        Return Tt
+            Return Tt
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_TAXA_DE_UM_IPU_POR_NOME(ByVal StConexao50 As String, ByVal IdIPU50 As String) As Double
@@ -416,13 +419,16 @@ Public Class NovaTabela
         cmd.Parameters.AddWithValue("@Designacao", If(IdIPU50, ""))
         Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
-        dr.Read()
-        ' When several types share a Designacao, the first row the provider returns is used. Its
-        ' order is not defined by the query. No match throws.
-        Dim Tt As String = dr(0)
+        Try
+            dr.Read()
+            ' When several types share a Designacao, the first row the provider returns is used. Its
+            ' order is not defined by the query. No match throws.
+            Dim Tt As String = dr(0)
 
-        cn.Close()
-        Return Tt
+            Return Tt
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Public Shared Function QUANTOS_PRODUTOS_POSSUEM_ESTE_IMPOSTO(ByVal StConexao50 As String, ByVal Codigo_Funcao50 As String) As Integer
@@ -469,12 +475,15 @@ Public Class NovaTabela
         cmd.Parameters.AddWithValue("@CodigoTipoRetencao", If(IdIPU50, ""))
         Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
-        dr.Read()
-        ' GetString throws when there is no row or when Designacao is NULL.
-        Dim Tt As String = dr.GetString(0)
+        Try
+            dr.Read()
+            ' GetString throws when there is no row or when Designacao is NULL.
+            Dim Tt As String = dr.GetString(0)
 
-        cn.Close()
-        Return Tt
+            Return Tt
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     Public Shared Function BUSCAR_CODIGO_POR_NOMO(ByVal StConexao50 As String, ByVal Designacao50 As String) As String
