@@ -156,8 +156,11 @@ Public Class Pais
         objCmd.Connection = ObjCon
         objCmd.Parameters.AddWithValue("?", CodigoIso50 & "")
         objCmd.Parameters.AddWithValue("?", Designacao50 & "")
-        objCmd.ExecuteNonQuery()
-        ObjCon.Close()
+        Try
+            objCmd.ExecuteNonQuery()
+        Finally
+            ObjCon.Close()
+        End Try
         Return CodigoIso50
     End Function
 
@@ -287,6 +290,7 @@ Public Class Pais
         objCmd.Connection = ObjCon
         objCmd.Parameters.AddWithValue("?", CodigoPais_Ou_ISO50 & "")
         objCmd.Parameters.AddWithValue("?", CodigoPais_Ou_ISO50 & "")
+        Try
         ObjDr = objCmd.ExecuteReader()
         ' Only the first matching row is read. When nothing matches, Read returns False and
         ' reading column 0 throws, so callers must pass an existing code.
@@ -304,8 +308,10 @@ Public Class Pais
             Obj.EstadoMensagem = "Apenas para Clientes"
         End If
 
-        ObjCon.Close()
-        Return Obj
+            Return Obj
+        Finally
+            ObjCon.Close()
+        End Try
     End Function
 
     Public Shared Function LISTAR_POR_NOME(ByVal String_de_Conexao50 As String, ByVal Designacao50 As String) As List(Of Pais)
@@ -362,13 +368,15 @@ Public Class Pais
         objCmd.CommandType = CommandType.Text
         objCmd.Connection = ObjCon
         objCmd.Parameters.AddWithValue("?", Designacao50 & "")
+        Try
         ObjDr = objCmd.ExecuteReader()
         ObjDr.Read()
         ' When several countries share the name, the first row read is used. When none match, this
         ' line throws.
         Codigo = ObjDr(0)
-
-        ObjCon.Close()
+        Finally
+            ObjCon.Close()
+        End Try
         Return Codigo
     End Function
 
@@ -443,12 +451,14 @@ Public Class Pais
         objCmd.Connection = ObjCon
         objCmd.Parameters.AddWithValue("?", IdPaisOuISO50 & "")
         objCmd.Parameters.AddWithValue("?", IdPaisOuISO50 & "")
+        Try
         ObjDr = objCmd.ExecuteReader()
         ObjDr.Read()
         ' This throws when neither column matches.
         Designacao = ObjDr(0)
-
-        ObjCon.Close()
+        Finally
+            ObjCon.Close()
+        End Try
         Return Designacao
     End Function
 
