@@ -5,18 +5,23 @@ Public Class Precos1
         Dim Conexao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = St50
-        Conexao.Open()
-        Dim strSql As String = "UPDATE VeriaveisDoMomento SET DoubleDoMomento = '" & Valor50 & "'"
-        Comando.CommandText = strSql
-        Comando.CommandType = CommandType.Text
-        Comando.Connection = Conexao
-        Dim leitorDeDados As OleDbDataReader = Comando.ExecuteReader
-        Dim NumeroDeRegistosAlterados As Integer = leitorDeDados.RecordsAffected
-        Conexao.Close()
+        Dim NumeroDeRegistosAlterados As Integer
+        Try
+            Conexao.Open()
+            Dim strSql As String = "UPDATE VeriaveisDoMomento SET DoubleDoMomento = '" & Valor50 & "'"
+            Comando.CommandText = strSql
+            Comando.CommandType = CommandType.Text
+            Comando.Connection = Conexao
+            Dim leitorDeDados As OleDbDataReader = Comando.ExecuteReader
+            NumeroDeRegistosAlterados = leitorDeDados.RecordsAffected
+        Finally
+            Conexao.Close()
+            Comando.Dispose()
+        End Try
         If NumeroDeRegistosAlterados = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
