@@ -30,6 +30,7 @@ Public Class ProdutoMicroCategoria22
         'ABRE LIGACAO AO SERVIDOR
         LigacaoComBaseDeDados.ConnectionString() = Me.String_de_conexao_local80
         LigacaoComBaseDeDados.Open()
+        Try
 
         ' MONTA INSTRUCAO SQL
         Dim Filtro50 As String = " WHERE CodigoMicroCategoriaProduto = ?"
@@ -46,7 +47,9 @@ Public Class ProdutoMicroCategoria22
         'EFECTUA LEITURA DE RECORDSET
 
         Dim Super_Categoria58 As String
-        ObterDados.Read()
+        If Not ObterDados.Read() Then
+            Return Nothing
+        End If
 
         Dim NovaCategoriaProdutos22 As ProdutoMicroCategoria22 = New ProdutoMicroCategoria22(Me.String_de_conexao_local80)
         NovaCategoriaProdutos22.Codigo_micro_Categoria = ObterDados.GetString(0)
@@ -76,6 +79,9 @@ Public Class ProdutoMicroCategoria22
 
         ' RETORNA OS DADOS
         Return (NovaCategoriaProdutos22)
+        Finally
+            LigacaoComBaseDeDados.Close()
+        End Try
 
     End Function
 
@@ -107,7 +113,10 @@ Public Class ProdutoMicroCategoria22
         'EFECTUA LEITURA DE RECORDSET
 
         Dim Super_Categoria58 As String
-        ObterDados.Read()
+        If Not ObterDados.Read() Then
+            LigacaoComBaseDeDados.Close()
+            Return Nothing
+        End If
 
         Dim NovaCategoriaProdutos22 As ProdutoMicroCategoria22 = New ProdutoMicroCategoria22(Me.String_de_conexao_local80)
         NovaCategoriaProdutos22.Codigo_micro_Categoria = ObterDados.GetString(0)
@@ -507,7 +516,10 @@ Public Class ProdutoMicroCategoria22
 
         'INICIA BUSCAR A BASE DE DADOS
         Dim ObterDados As OleDb.OleDbDataReader = ObjectoSQL.ExecuteReader
-        ObterDados.Read()
+        If Not ObterDados.Read() Then
+            LigacaoComBaseDeDados.Close()
+            Return String.Empty
+        End If
         Dim DesignacaoDaCategoria55 As String
         DesignacaoDaCategoria55 = ObterDados.GetString(0)
 
@@ -567,7 +579,10 @@ Public Class ProdutoMicroCategoria22
 
         'INICIA BUSCAR A BASE DE DADOS
         Dim ObterDados As OleDb.OleDbDataReader = ObjectoSQL.ExecuteReader
-        ObterDados.Read()
+        If Not ObterDados.Read() Then
+            LigacaoComBaseDeDados.Close()
+            Return String.Empty
+        End If
         Dim CodigoDaCategoriaDesignada55 As String
         CodigoDaCategoriaDesignada55 = ObterDados.GetString(0)
 
@@ -598,7 +613,10 @@ Public Class ProdutoMicroCategoria22
         Dim ObterDados As OleDb.OleDbDataReader = ObjectoSQL.ExecuteReader
 
         'Efectua leitura
-        ObterDados.Read()
+        If Not ObterDados.Read() Then
+            LigacaoComBaseDeDados.Close()
+            Return False
+        End If
         Dim ESTE_TIPO_DE_PRODUTO_EXPIRA59 As Boolean
         ESTE_TIPO_DE_PRODUTO_EXPIRA59 = ObterDados.GetBoolean(0)
 
