@@ -50,8 +50,11 @@ Public Class ProdutoSuperCategoria22
         Cmd.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
         Cmd.Parameters.AddWithValue("@Comentario", If(Comentario50, ""))
         Cmd.Parameters.AddWithValue("@Expira", Expira50)
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader
-        Conn.Close()
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader
+        Finally
+            Conn.Close()
+        End Try
         Return Codigo_Inteiro
     End Function
     Public Function ACTUALIZAR(ByVal CodigoCategoria50 As String, ByVal Designacao50 As String, ByVal Comentario50 As String, ByVal Expira50 As Boolean) As Boolean
@@ -113,19 +116,22 @@ Public Class ProdutoSuperCategoria22
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@CodigoSuperCategoriaProduto", If(CodigoCategoria50, ""))
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader
-        ' The result of Read is not checked, so the code must exist. With no row, or with a null
-        ' column, the Get calls below throw.
-        Reader.Read()
-        ' Numeracao is left at 0 here. It is only filled by the list methods.
-        Dim Linha_de_Valor_De_Lista_De_Grupos_me_Respeita As New ProdutoSuperCategoria22(Me.String_de_conexao_local80)
-        Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Codigo_da_super_Categoria = Reader.GetString(0)
-        Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Designacao = Reader.GetString(1)
-        Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Comentario = Reader.GetString(2)
-        Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Expira = Reader.GetBoolean(3)
-        Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Foi_Excluido = Reader.GetBoolean(4)
-        Conn.Close()
-        Return Linha_de_Valor_De_Lista_De_Grupos_me_Respeita
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader
+            ' The result of Read is not checked, so the code must exist. With no row, or with a null
+            ' column, the Get calls below throw.
+            Reader.Read()
+            ' Numeracao is left at 0 here. It is only filled by the list methods.
+            Dim Linha_de_Valor_De_Lista_De_Grupos_me_Respeita As New ProdutoSuperCategoria22(Me.String_de_conexao_local80)
+            Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Codigo_da_super_Categoria = Reader.GetString(0)
+            Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Designacao = Reader.GetString(1)
+            Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Comentario = Reader.GetString(2)
+            Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Expira = Reader.GetBoolean(3)
+            Linha_de_Valor_De_Lista_De_Grupos_me_Respeita.Foi_Excluido = Reader.GetBoolean(4)
+            Return Linha_de_Valor_De_Lista_De_Grupos_me_Respeita
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     Public Function Listar_Todas_Categorias() As List(Of ProdutoSuperCategoria22)
@@ -199,11 +205,14 @@ Public Class ProdutoSuperCategoria22
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@CodigoSuperCategoriaProduto", If(CodigoCategoria50, ""))
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader
-        Reader.Read()
-        Dim Nome_da_categoria50 As String = Reader.GetString(0)
-        Conn.Close()
-        Return Nome_da_categoria50
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader
+            Reader.Read()
+            Dim Nome_da_categoria50 As String = Reader.GetString(0)
+            Return Nome_da_categoria50
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -261,11 +270,14 @@ Public Class ProdutoSuperCategoria22
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@Designacao", If(DesignacaoCategoria50, ""))
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader
-        Reader.Read()
-        Dim Codigo_da_categoria50 As String = Reader.GetString(0)
-        Conn.Close()
-        Return Codigo_da_categoria50
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader
+            Reader.Read()
+            Dim Codigo_da_categoria50 As String = Reader.GetString(0)
+            Return Codigo_da_categoria50
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     Public Function ESTE_TIPO_DE_PRODUTO_EXPIRA(ByVal Designacao_dacategoria50 As String) As Boolean
@@ -280,11 +292,14 @@ Public Class ProdutoSuperCategoria22
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@Designacao", If(Designacao_dacategoria50, ""))
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader
-        Reader.Read()
-        Dim Expira_50 As Boolean = Reader.GetBoolean(0)
-        Conn.Close()
-        Return Expira_50
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader
+            Reader.Read()
+            Dim Expira_50 As Boolean = Reader.GetBoolean(0)
+            Return Expira_50
+        Finally
+            Conn.Close()
+        End Try
     End Function
     Public Function LISTAR_NOME_DE_SUPER_CATEGORIA() As List(Of String)
         Dim Conn As New OleDbConnection
