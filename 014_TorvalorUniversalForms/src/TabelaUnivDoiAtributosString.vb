@@ -35,8 +35,11 @@ Public Class TabelaUnivDoiAtributosString
         objCmd.CommandType = CommandType.Text
         objCmd.Connection = objConn
         Dim objRS As OleDb.OleDbDataReader
-        objRS = objCmd.ExecuteReader()
-        objConn.Close()
+        Try
+            objRS = objCmd.ExecuteReader()
+        Finally
+            objConn.Close()
+        End Try
         Return Id50
     End Function
 
@@ -64,7 +67,7 @@ Public Class TabelaUnivDoiAtributosString
         If (RecordsAffected = 1) Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -90,7 +93,7 @@ Public Class TabelaUnivDoiAtributosString
         If (RecordsAffected = 1) Then
             Return True
         Else
-            Return True
+            Return False
         End If
     End Function
 
@@ -115,7 +118,7 @@ Public Class TabelaUnivDoiAtributosString
             Contador = Contador + 1
             Dim UNIVERSAL_OBJ As TabelaUnivDoiAtributosString = New TabelaUnivDoiAtributosString()
             With UNIVERSAL_OBJ
-                .NumeroOrdem = 1
+                .NumeroOrdem = Contador
                 .CodigoTabela = objRS(0)
                 .Designacao = objRS(1)
             End With
@@ -336,6 +339,7 @@ Public Class TabelaUnivDoiAtributosString
             ' Items are appended without clearing first, so calling this twice on the same
             ' combo box lists every name twice.
             ComboAlvo50.Items.Add(objRS.GetString(0))
+            uListDesignacao.Add(objRS.GetString(0))
         End While
         objConn.Close()
         Return uListDesignacao
