@@ -78,7 +78,7 @@ Public Class TabelaUniversalmente
         If RegistosAfectados = 1 Then
             ACTUALIZA = True
         Else
-            ACTUALIZA = True
+            ACTUALIZA = False
         End If
     End Function
 
@@ -106,7 +106,7 @@ Public Class TabelaUniversalmente
         If RegistosAfectados = 1 Then
             EXCLUIR = True
         Else
-            EXCLUIR = True
+            EXCLUIR = False
         End If
     End Function
 
@@ -141,9 +141,8 @@ Public Class TabelaUniversalmente
             NumeroRegistos = NumeroRegistos + 1
 
             Tabela = New TabelaUniversalmente
-            ' Here every row gets NumeroOrdem 1, unlike LISTAR_POR_NOME, which numbers rows 1, 2,
-            ' 3.
-            Tabela.NumeroOrdem = 1
+            ' NumeroOrdem counts rows in read order, starting at 1, as in LISTAR_POR_NOME.
+            Tabela.NumeroOrdem = NumeroRegistos
             Tabela.CodigoTabela = Reader.Item(0)
             Tabela.Designacao = Reader.Item(1)
 
@@ -172,18 +171,21 @@ Public Class TabelaUniversalmente
         CMD.CommandType = CommandType.Text
         CMD.Connection = Conn
         CMD.Parameters.AddWithValue("@Codigo", If(CodigoMunicipio50, ""))
-        Dim Reader As OleDbDataReader = CMD.ExecuteReader
-        '======================================================================
-        Reader.Read()
+        Try
+            Dim Reader As OleDbDataReader = CMD.ExecuteReader
+            '======================================================================
+            Reader.Read()
 
-        Dim Tabela As New TabelaUniversalmente
+            Dim Tabela As New TabelaUniversalmente
 
-        Tabela.NumeroOrdem = 1
-        Tabela.CodigoTabela = Reader.Item(0)
-        Tabela.Designacao = Reader.Item(1)
+            Tabela.NumeroOrdem = 1
+            Tabela.CodigoTabela = Reader.Item(0)
+            Tabela.Designacao = Reader.Item(1)
 
-        Conn.Close()
-        Return Tabela
+            Return Tabela
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     '-- LISTAR POR NOME
@@ -244,13 +246,16 @@ Public Class TabelaUniversalmente
         Cmd.CommandType = CommandType.Text
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
-        Dim Reader As OleDbDataReader = Cmd.ExecuteReader()
-        ' If several rows share this Designacao, only the first one the provider returns is used.
-        ' With no match, Reader.Item throws. Rows flagged deleted are included.
-        Reader.Read()
-        Dim Codigo As String = Reader.Item(0)
-        Conn.Close()
-        Return (Codigo)
+        Try
+            Dim Reader As OleDbDataReader = Cmd.ExecuteReader()
+            ' If several rows share this Designacao, only the first one the provider returns is used.
+            ' With no match, Reader.Item throws. Rows flagged deleted are included.
+            Reader.Read()
+            Dim Codigo As String = Reader.Item(0)
+            Return (Codigo)
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
 
@@ -414,6 +419,7 @@ Public Class TabelaUniversalmente
         ComboAlvo50.Items.Clear()
         While (Reader.Read())
             ComboAlvo50.Items.Add(Reader.GetString(0))
+            ListaTodosNomes.Add(Reader.GetString(0))
         End While
         Conn.Close()
         Return ListaTodosNomes
