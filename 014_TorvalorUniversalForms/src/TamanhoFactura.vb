@@ -147,7 +147,7 @@ Public Class TamanhoFactura
         If LinhasAfectadas = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
 
@@ -202,6 +202,7 @@ Public Class TamanhoFactura
         Dim dr50 As OleDbDataReader
         dr50 = cmd50.ExecuteReader
 
+        Try
         dr50.Read()
 
         Dim TamanhoFactura50 As New TamanhoFactura(St50)    '- criar uma instancia da classe
@@ -222,13 +223,14 @@ Public Class TamanhoFactura
         TamanhoFactura50.NomeTipoDocumento = dr50(10)
 
 
-        '*------------------------------------------------------
-        ' * fecha a conexao         
-        '*------------------------------------------------------
-        connection50.Close()
-
-
         Return TamanhoFactura50
+
+        Finally
+            '*------------------------------------------------------
+            ' * fecha a conexao         
+            '*------------------------------------------------------
+            connection50.Close()
+        End Try
 
     End Function
 
@@ -346,12 +348,15 @@ Public Class TamanhoFactura
 
         Dim dr50 As OleDbDataReader
         dr50 = cmd50.ExecuteReader
-        dr50.Read()
+        Try
+            dr50.Read()
 
-        Dim Retorno50 As String = dr50.Item(0)
-        connection50.Close()
+            Dim Retorno50 As String = dr50.Item(0)
 
-        Return Retorno50
+            Return Retorno50
+        Finally
+            connection50.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -375,12 +380,15 @@ Public Class TamanhoFactura
 
         Dim dr50 As OleDbDataReader
         dr50 = cmd50.ExecuteReader
-        dr50.Read()
+        Try
+            dr50.Read()
 
-        Dim Retorno50 As String = dr50.Item(0)
-        connection50.Close()
+            Dim Retorno50 As String = dr50.Item(0)
 
-        Return Retorno50
+            Return Retorno50
+        Finally
+            connection50.Close()
+        End Try
 
     End Function
     Public Shared Sub LISTAR_NO_COMBO_BOX(St50 As String, comboDesignacao50 As ComboBox)
