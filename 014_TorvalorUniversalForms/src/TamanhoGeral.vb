@@ -56,6 +56,7 @@ Public Class TamanhoGeral
 
 
         Dim dr50 As OleDbDataReader
+        Try
         dr50 = cmd50.ExecuteReader
 
         dr50.Read()
@@ -70,18 +71,18 @@ Public Class TamanhoGeral
         TamanhoGeral50.Excluido = dr50(4)
 
 
+            Return TamanhoGeral50
+        Finally
         '*------------------------------------------------------
         ' * fecha a conexao         
         '*------------------------------------------------------
-        connection50.Close()
-
-
-        Return TamanhoGeral50
+            connection50.Close()
+        End Try
 
     End Function
 
     ''' <summary>
-    ''' Reads one M.CodigoModelo per active model whose size and document type both exist. The same
+    ''' Reads one M.CodigoTipoDocumento per active model whose size and document type both exist. The same
     ''' code can therefore be read more than once.
     ''' </summary>
     Public Shared Function LISTAR_TODOS_TAMANHOS_DE_DOCUMENTOS(St50) As List(Of TamanhoGeral)
@@ -109,7 +110,7 @@ Public Class TamanhoGeral
 
         Tabela50 = "TbModelos as M, TbTamanhos as T, TbTiposDocumentos as C"
 
-        Campos50 = "M.CodigoModelo"
+        Campos50 = "M.CodigoTipoDocumento"
 
 
         Dim complemento50 As String
@@ -123,10 +124,10 @@ Public Class TamanhoGeral
         cmd50.Connection = connection50
 
         Dim dr50 As OleDbDataReader
+        Dim ListaTamanhoGeral50 As New List(Of TamanhoGeral)
+        Try
         dr50 = cmd50.ExecuteReader
 
-
-        Dim ListaTamanhoGeral50 As New List(Of TamanhoGeral)
 
         Dim Contador50 As Integer
         ' Each code read here is passed as the document-type code of
@@ -150,7 +151,9 @@ Public Class TamanhoGeral
         '*------------------------------------------------------
         ' * fecha a conexao         
         '*------------------------------------------------------
-        connection50.Close()
+        Finally
+            connection50.Close()
+        End Try
 
         Return ListaTamanhoGeral50
 
@@ -175,13 +178,15 @@ Public Class TamanhoGeral
         cmd50.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
 
         Dim dr50 As OleDbDataReader
-        dr50 = cmd50.ExecuteReader
-        dr50.Read()
+        Try
+            dr50 = cmd50.ExecuteReader
+            dr50.Read()
 
-        Dim Retorno50 As String = dr50.Item(0)
-        connection50.Close()
-
-        Return Retorno50
+            Dim Retorno50 As String = dr50.Item(0)
+            Return Retorno50
+        Finally
+            connection50.Close()
+        End Try
 
     End Function
 
@@ -204,13 +209,15 @@ Public Class TamanhoGeral
         cmd50.Parameters.AddWithValue("@CodigoTamanhoGeral", If(CodigoTipoDoc50, ""))
 
         Dim dr50 As OleDbDataReader
-        dr50 = cmd50.ExecuteReader
-        dr50.Read()
+        Try
+            dr50 = cmd50.ExecuteReader
+            dr50.Read()
 
-        Dim Retorno50 As String = dr50.Item(0)
-        connection50.Close()
-
-        Return Retorno50
+            Dim Retorno50 As String = dr50.Item(0)
+            Return Retorno50
+        Finally
+            connection50.Close()
+        End Try
 
     End Function
     Public Shared Sub LISTAR_NO_COMBO_BOX(St50 As String, comboDesignacao50 As ComboBox)
@@ -263,11 +270,13 @@ Public Class TamanhoGeral
 
         Dim lista As New List(Of String)
 
+        Try
         Do While dr50.Read
             lista.Add(dr50.GetString(0))
         Loop
-
-        connection50.Close()
+        Finally
+            connection50.Close()
+        End Try
 
         Return lista
 
