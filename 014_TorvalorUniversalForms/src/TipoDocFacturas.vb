@@ -40,7 +40,10 @@ Public Class TipoDocFacturas
         readerF = comm_F.ExecuteReader
 
         ''retrieving the collection of documents
-        readerF.Read()
+        If Not readerF.Read() Then
+            conn_F.Close()
+            Return Nothing
+        End If
         T = New TipoDocFacturas
         ' Every object built here gets NumeroOrdem 1, including each item returned by
         ' LISTAR_TODOS_TIPOS; it is not the row's position.
@@ -75,6 +78,7 @@ Public Class TipoDocFacturas
         conn_F.Open()
 
         ''Declaring the query string
+        Try
         comm_F.CommandText = "SELECT CodigoTipoDocumento FROM TbTiposDocumentos where Excluido = False ORDER BY Designacao"
 
         ' Only rows with Excluido = False are read, ordered by Designacao.
@@ -91,9 +95,11 @@ Public Class TipoDocFacturas
             T = BUSCAR_UM_TIPO_DE_DOCUMENTO(St50, Design)
             ListaOfTipos.Add(T)
         End While
+        Return ListaOfTipos
+        Finally
         ''closing the connection
         conn_F.Close()
-        Return ListaOfTipos
+        End Try
     End Function
 
     ''' <summary>
@@ -116,7 +122,10 @@ Public Class TipoDocFacturas
         comm_F.Connection = conn_F
         comm_F.Parameters.AddWithValue("?", If(Designacao50, String.Empty))
         Dim reader As System.Data.OleDb.OleDbDataReader = comm_F.ExecuteReader
-        reader.Read()
+        If Not reader.Read() Then
+            conn_F.Close()
+            Return Nothing
+        End If
         ' If several rows share this Designacao, the first row read is returned.
         Dim Design As String = reader(0)
         ''closing the connection
@@ -144,7 +153,10 @@ Public Class TipoDocFacturas
         comm_F.Connection = conn_F
         comm_F.Parameters.AddWithValue("?", If(CodigoTipoDoc50, String.Empty))
         Dim reader As System.Data.OleDb.OleDbDataReader = comm_F.ExecuteReader
-        reader.Read()
+        If Not reader.Read() Then
+            conn_F.Close()
+            Return Nothing
+        End If
         Dim Design As String = reader(0)
         ''closing the connection
         conn_F.Close()
