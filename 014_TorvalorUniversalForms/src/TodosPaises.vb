@@ -23,10 +23,14 @@ Public Class TodosPaises
         comando.CommandType = CommandType.Text
         comando.Connection = maquinaDeConexao
         Dim LeitorDaBaseDeDados As OleDbDataReader
-        LeitorDaBaseDeDados = comando.ExecuteReader
-        LeitorDaBaseDeDados.Read()
-        Dim Codigo As String = LeitorDaBaseDeDados.Item(0)
-        maquinaDeConexao.Close()
+        Dim Codigo As String = Nothing
+        Try
+            LeitorDaBaseDeDados = comando.ExecuteReader
+            LeitorDaBaseDeDados.Read()
+            Codigo = LeitorDaBaseDeDados.Item(0)
+        Finally
+            maquinaDeConexao.Close()
+        End Try
         Return Codigo
     End Function
     ''' <summary>
@@ -43,10 +47,14 @@ Public Class TodosPaises
         comando.CommandType = CommandType.Text
         comando.Connection = maquinaDeConexao
         Dim LeitorDaBaseDeDados As OleDbDataReader
-        LeitorDaBaseDeDados = comando.ExecuteReader
-        LeitorDaBaseDeDados.Read()
-        Dim Designacao As String = LeitorDaBaseDeDados.Item(0)
-        maquinaDeConexao.Close()
+        Dim Designacao As String = Nothing
+        Try
+            LeitorDaBaseDeDados = comando.ExecuteReader
+            LeitorDaBaseDeDados.Read()
+            Designacao = LeitorDaBaseDeDados.Item(0)
+        Finally
+            maquinaDeConexao.Close()
+        End Try
         Return Designacao
     End Function
     ''' <summary>
@@ -86,11 +94,15 @@ Public Class TodosPaises
         comando.CommandType = CommandType.Text
         comando.Connection = maquinaDeConexao
         Dim LeitorDaBaseDeDados As OleDbDataReader
-        LeitorDaBaseDeDados = comando.ExecuteReader
-        LeitorDaBaseDeDados.Read()
-        ' A null Excluido cannot convert to Boolean and throws here.
-        Dim Excluido As Boolean = LeitorDaBaseDeDados.Item(0)
-        maquinaDeConexao.Close()
+        Dim Excluido As Boolean
+        Try
+            LeitorDaBaseDeDados = comando.ExecuteReader
+            LeitorDaBaseDeDados.Read()
+            ' A null Excluido cannot convert to Boolean and throws here.
+            Excluido = LeitorDaBaseDeDados.Item(0)
+        Finally
+            maquinaDeConexao.Close()
+        End Try
         Return Excluido
     End Function
     ''' <summary>
