@@ -100,6 +100,7 @@ Public Class UnidadeProduto
         Dim Leitor As OleDbDataReader
         Leitor = Comando_OLE.ExecuteReader()
         Dim Linhas = Leitor.RecordsAffected
+        Ligacao_OLE.Close()
 
         ' True only when exactly one unit with this code was changed. Units marked Excluido are
         ' updated as well.
@@ -170,16 +171,18 @@ Public Class UnidadeProduto
 
         ' The result of Read is not checked. When no row matches, the GetString calls below throw
         ' instead of returning Nothing. A NULL column also throws.
-        Leitor.Read()
         ' Numeracao is not read here and stays 0.
         Dim Categoria = New UnidadeProduto
-        Categoria.Codigo_Unidade = Leitor.GetString(0)
-        Categoria.Designacao = Leitor.GetString(1)
-        Categoria.Comentario = Leitor.GetString(2)
-        Categoria.Foi_excluido = Leitor.GetBoolean(3)
-        Categoria.Abreviatura = Leitor.GetString(4)
-
-        Ligacao_OLE.Close()
+        Try
+            Leitor.Read()
+            Categoria.Codigo_Unidade = Leitor.GetString(0)
+            Categoria.Designacao = Leitor.GetString(1)
+            Categoria.Comentario = Leitor.GetString(2)
+            Categoria.Foi_excluido = Leitor.GetBoolean(3)
+            Categoria.Abreviatura = Leitor.GetString(4)
+        Finally
+            Ligacao_OLE.Close()
+        End Try
         Return Categoria
     End Function
 
@@ -291,7 +294,10 @@ Public Class UnidadeProduto
         Dim Leitor As OleDbDataReader
         Leitor = Comando_OLE.ExecuteReader()
 
-        Leitor.Read()
+        If Not Leitor.Read() Then
+            Ligacao_OLE.Close()
+            Return Nothing
+        End If
         Dim Codigo_Unidade = Leitor.GetString(0)
 
 
@@ -354,7 +360,10 @@ Public Class UnidadeProduto
         Dim Leitor As OleDbDataReader
         Leitor = Comando_OLE.ExecuteReader()
 
-        Leitor.Read()
+        If Not Leitor.Read() Then
+            Ligacao_OLE.Close()
+            Return Nothing
+        End If
         Dim Nome_Completo = Leitor.GetString(0)
         Dim Nome_Abreviado = Leitor.GetString(1)
         Dim Forma_Final = Nome_Completo
