@@ -43,6 +43,7 @@ Public Class UpDateAGT
 
         Conn.ConnectionString = St50
         Conn.Open()
+        Try
 
         TextoSeleccionar1 = "NumeracaoDoGrupo, CodigoCategoriaImposto, CodigoMotivo, Designacao, DescricaoAGT, RegimeDoIVA,"
         TextoSeleccionar2 = "DescricaoSigenatica, EhParanada, Lei, Numeracao, Excluido, Activo"
@@ -82,8 +83,10 @@ Public Class UpDateAGT
         Its.Excluido = dR(10)
         Its.Activo = dR(11)
 
-        Conn.Close()
         Return Its
+        Finally
+            Conn.Close()
+        End Try
     End Function
 
     Shared Function LISTAR_TODOS_MOTIVOS_DE_ISENCAO_EXCLUIDOS(ByVal StringDeConexao50 As String) As List(Of UpDateAGT)
@@ -519,9 +522,9 @@ Public Class UpDateAGT
 
     Shared Function ACTUALIZAR_TUDO_SOBRE_MOTIVOS_DE_ISENCAO(ByVal ConexaoRemota50 As String, ByVal ConexaoLocal50 As String) As Integer
 
-        ' Every remote row is first marked Excluido = True and Activo = False. Only rows rewritten
+        ' Every local row is first marked Excluido = True and Activo = False. Only rows rewritten
         ' in the loop below take their values from the fetched record.
-        Dim DesactivaTodosOk As Boolean = DESACTIVAR_TODOS_MOTIVOS_DE_ISENCAO(ConexaoRemota50)
+        Dim DesactivaTodosOk As Boolean = DESACTIVAR_TODOS_MOTIVOS_DE_ISENCAO(ConexaoLocal50)
 
         Dim ListaRemoto As List(Of String) = New List(Of String)
         ListaRemoto = LISTAR_TODOS_CODIGOS_DE_MOTIVOS_DE_ISENCAO(ConexaoRemota50)
@@ -535,11 +538,11 @@ Public Class UpDateAGT
         For Each IdMotivo50 In ListaRemoto
             ElementoTocado = New UpDateAGT
             ElementoTocado = BUSCAR_REGISTO_POR_NUMERACAO(ConexaoRemota50, IdMotivo50)
-            ExistoCom50Anos = ESTE_MOTIVO_EXISTE(ConexaoRemota50, IdMotivo50)
+            ExistoCom50Anos = ESTE_MOTIVO_EXISTE(ConexaoLocal50, IdMotivo50)
             If ExistoCom50Anos = False Then
                 AcrescentaNovoOK = ADICIONAR(ConexaoRemota50, ElementoTocado)
             Else
-                ACTUALIZAR(ConexaoRemota50, ElementoTocado)
+                ACTUALIZAR(ConexaoLocal50, ElementoTocado)
 
             End If
 
@@ -575,9 +578,8 @@ Public Class UpDateAGT
 
         Conn.Close()
 
-        ' True only when the table held exactly one row. With more rows, all are still deactivated
-        ' but the result is False.
-        If NumRegRecebeRemovidos = 1 Then
+        ' True when at least one row was deactivated.
+        If NumRegRecebeRemovidos >= 1 Then
             Return True
         Else
             Return False
@@ -664,9 +666,8 @@ Public Class UpDateAGT
 
         Conn.Close()
 
-        ' True only when exactly one row moved. If several rows moved, they are already updated
-        ' but the result is False.
-        If NumRegRecebeRemovidos = 1 Then
+        ' True when at least one row moved.
+        If NumRegRecebeRemovidos >= 1 Then
             Return True
         Else
             Return False
@@ -708,6 +709,7 @@ Public Class UpDateAGT
 
         Conn.ConnectionString = StConecaoREMOTA50
         Conn.Open()
+        Try
 
         St = "SELECT CodigoMotivo FROM tb100MotivosDeIsencao WHERE DescricaoAGT = ?"
         Comando.CommandText = St
@@ -721,7 +723,9 @@ Public Class UpDateAGT
         rr.Read()
 
         IdMotivoASerBuscado = rr(0)
-        Conn.Close()
+        Finally
+            Conn.Close()
+        End Try
         Return IdMotivoASerBuscado
 
     End Function
