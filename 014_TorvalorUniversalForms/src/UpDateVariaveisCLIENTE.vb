@@ -7,7 +7,7 @@ Public Class UpDateVariaveisCLIENTE
     '         - Se contiverem nomes em vez de códigos => converte para os códigos corretos
     '-----------------------------------------------------------------------------------------------------------
     Public Shared Sub CORRIGIR_ERRO_DE_TERRITORIO_DO_CLIENTE(StringRemota50 As String)
-        Dim Conexao As New OleDbConnection(StringRemota50)
+        Using Conexao As New OleDbConnection(StringRemota50)
         Conexao.Open()
 
         ' Caso existam campos null ou incorrectos => lê e corrige linha a linha:
@@ -17,6 +17,7 @@ Public Class UpDateVariaveisCLIENTE
             Conexao
         )
         leitorClientes = ComandoClientes.ExecuteReader()
+        Using leitorClientes
 
         While leitorClientes.Read()
             Dim CodigoCliente As String = leitorClientes("CodigoCliente").ToString().Trim()
@@ -82,7 +83,9 @@ Public Class UpDateVariaveisCLIENTE
         End While
 
         leitorClientes.Close()
+        End Using
         Conexao.Close()
+        End Using
     End Sub
 
     ' Métodos auxiliares
