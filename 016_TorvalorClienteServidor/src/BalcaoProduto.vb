@@ -48,7 +48,7 @@ Public Class BalcaoProduto
     Public Shared Function SOLICITAR_LISTA_TESTE(Lista50 As List(Of BalcaoProduto)) As String
         Dim Lista As List(Of BalcaoProduto) = CRIAR_LISTA()
         Try
-            Return Newtonsoft.Json.JsonConvert.SerializeObject(Lista50, Formatting.Indented)
+            Return Newtonsoft.Json.JsonConvert.SerializeObject(Lista, Formatting.Indented)
         Catch ex As Exception
             Return "{""erro"":""" & ex.Message.Replace("""", "'") & """}"
         End Try
