@@ -42,8 +42,8 @@ Partial Public Class SalesScreen
 
         ObjConcluirVenda.EstadoDoDocumento = "N"   ' estado do documento: 'N'ormal ou 'A'
         ObjConcluirVenda.MotivoDaAlteracaoDoEstado = "Emissão do documento"
-        ObjConcluirVenda.UsernameUltimoModificador = "admin" ' USERNAME QUE MODIFICOU O DOCUMENTO POR ULTIMO
-        ObjConcluirVenda.UsernameEmissorDaFactura = "admin"
+        ObjConcluirVenda.UsernameUltimoModificador = rodapeUsername.Text ' USERNAME QUE MODIFICOU O DOCUMENTO POR ULTIMO
+        ObjConcluirVenda.UsernameEmissorDaFactura = rodapeUsername.Text
 
 
         ' DADOS DO CLIENTE
@@ -118,9 +118,9 @@ Partial Public Class SalesScreen
 
         ObjConcluirVenda.CaeAGT = rodapeCodigoActividadeEconomicaAGT.Text  ' codigo actividade economica
         ObjConcluirVenda.NomeCliente = legendaNomeCliente2.Text ' nome do cliente
-        ' The taxable value is set to the total after discount with tax included, not the
-        ' amount before tax.
-        ObjConcluirVenda.ValorTributavel = ObjConcluirVenda.ValorTotalComDescontoComImposto
+        ' The taxable value is set to the total after discount without tax, the amount
+        ' before tax.
+        ObjConcluirVenda.ValorTributavel = ObjConcluirVenda.ValorTotalComDescontoSemImposto
 
         ' DINHEIRO QUE ENTROU NOS COFRES
         ObjConcluirVenda.ValorCaixa = rodapeValorCaixa.Text
@@ -258,6 +258,7 @@ Partial Public Class SalesScreen
         tela.rodapeCodigoVenda.Text = rodapeCodigoVenda.Text
         tela.rodapeConexao.Text = rodapeConexao.Text
         tela.ShowDialog()
+        tela.Dispose()
 
         ' Runs after the dialog closes so the customer it left in place is shown.
         BUSCAR_E_ESCREVER_UM_CLIENTE1()
