@@ -97,7 +97,7 @@ Public Class Utilizador
     '3. Buscar um utilizador, dado o seu UserName
     Public Shared Function BUSCAR_UM_UTILIZADOR(StCon50 As String, NomeUtiliz50 As String) As Utilizador
 
-        Dim WKPrincipal2 As New OleDbConnection
+        Using WKPrincipal2 As New OleDbConnection
         Dim objCommand2 As New OleDbCommand
         Dim Position50, Filtro50, Tabelas50, SqlLinha50 As String
 
@@ -122,7 +122,7 @@ Public Class Utilizador
         objCommand2.Parameters.AddWithValue("?", If(NomeUtiliz50, ""))
 
         Dim objReader As OleDbDataReader = objCommand2.ExecuteReader
-        objReader.Read()
+        If Not objReader.Read() Then Return Nothing
 
         Dim utili50 As New Utilizador
 
@@ -144,7 +144,7 @@ Public Class Utilizador
         WKPrincipal2.Close()
 
         Return utili50
-
+        End Using
     End Function
 
     '4. Listar todos utilizadores
@@ -245,7 +245,7 @@ Public Class Utilizador
                                                                                                      IdCat50,
                                                                                                      NomeUtiliz50)
 
-        Return True
+        Return OperacaoBemSucedida50
 
     End Function
 
@@ -594,7 +594,7 @@ Public Class Utilizador
         WKPrincipal2.ConnectionString = StCon50
         WKPrincipal2.Open()
 
-        Dim Filtro As String = " WHERE NomeDeUsuario = ? and PalavraPasse = ?"
+        Dim Filtro As String = " WHERE NomeDeUsuario = ? and PalavraPasse = ? and Excluido = False"
         SQL50 = "SELECT COUNT(NomeDeUsuario) FROM Tb00Utilizadores" + Filtro + ""
 
         objCommand2.CommandText = SQL50
