@@ -99,7 +99,7 @@ Public Class Utilizador
         Cmd.Connection = Conecta
         Cmd.Parameters.AddWithValue("@NomeDeUsuario", If(NomeUtiliz50, ""))
         Reader = Cmd.ExecuteReader
-        Reader.Read()
+        If Not Reader.Read() Then Return Nothing
 
         Dim Retorno As New Utilizador
         Retorno.CodigoCategoria = Reader(0)
@@ -204,7 +204,7 @@ Public Class Utilizador
 
         'Adicionar privilégios a este utilizador recem criado
         Dim RESPOSTA22 = DireitosDaCategoria.ADICIONAR_TODOS_PRIVILEGIOS_DESTE_UTILIZADOR(StCon50, IdCat50, NomeUtiliz50)
-        Return True
+        Return RESPOSTA22
 
         End Using
     End Function
@@ -496,7 +496,7 @@ Public Class Utilizador
         Conecta.Open()
         Dim Sql As String
         Dim Reader As OleDbDataReader
-        Dim Condicao = " WHERE NomeDeUsuario = ? and PalavraPasse = ?"
+        Dim Condicao = " WHERE NomeDeUsuario = ? and PalavraPasse = ? and Excluido = False"
 
         Sql = "SELECT COUNT(NomeDeUsuario) FROM Tb00Utilizadores" & Condicao & ""
 
