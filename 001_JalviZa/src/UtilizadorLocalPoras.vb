@@ -137,7 +137,7 @@ Public Class UtilizadorLocalPoras
         Connect.ConnectionString = Navegacao.BUSCAR_STRING_DE_CONEXAO
         Connect.Open()
 
-        Dim sWHERE As String = " WHERE NomeDeUsuario = ? and PalavraPasse = ?"
+        Dim sWHERE As String = " WHERE NomeDeUsuario = ? and PalavraPasse = ? and Excluido = False"
         Dim sqlText As String = "SELECT COUNT(NomeDeUsuario) FROM Tb00Utilizadores" + sWHERE
         If sqlText Is Nothing Then sqlText = ""
         DbCommand.CommandText = sqlText
