@@ -159,6 +159,7 @@ Public Class FrmTipoUtilizadores
                     novoFormulario.rodapeCodigoCategoria.Text = resultado
                     novoFormulario.rodapeEmTeste.Text = rodapeEmTeste.Text
                     novoFormulario.ShowDialog()
+                    novoFormulario.Dispose()
 
                     MOSTRAR_ESCONDER(False)
                     LISTAR_TODOS_REGISTO()
@@ -414,6 +415,7 @@ Public Class FrmTipoUtilizadores
                 FrmDireitos.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
                 FrmDireitos.rodapeCodigoCategoria.Text = codigo
                 FrmDireitos.ShowDialog()
+                FrmDireitos.Dispose()
 
             Else
                 Dim mem(0) As String
@@ -440,6 +442,7 @@ Public Class FrmTipoUtilizadores
             FrmDireitos.rodapeStringDeConexao.Text = rodapeStringDeConexao.Text
             FrmDireitos.rodapeCodigoCategoria.Text = codigo
             FrmDireitos.ShowDialog()
+            FrmDireitos.Dispose()
         Else
 
             MessageBox.Show("Por favor, seleccione um registo", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
