@@ -69,7 +69,7 @@ Public Class TituloPopular
     Public Shared Function CRIAR_TITULO_POPULAT_TESTE(ByVal Nome50 As String, ByVal Titulo50 As String, ByVal Genero50 As String) As String
         Dim TituloPopular As String
 
-        Dim ExisteTitulo As Boolean = UCase(Titulo50) <> "NENHUM" And UCase(Titulo50) <> "NENHUMA"
+        Dim ExisteTitulo As Boolean = UCase(Titulo50) <> "NENHUM" And UCase(Titulo50) <> "NENHUMA" And Titulo50 <> ""
 
         TituloPopular = ""
         If ExisteTitulo = True Then
