@@ -49,7 +49,7 @@ Public Class TituloPopular
     Public Shared Function CRIAR_TITULO_POPULAT_TESTE(ByVal Nome50 As String, ByVal Titulo50 As String, ByVal Genero50 As String) As String
 
         ' UNLIKE THE MAIN FUNCTION, "0" AND "VAZIO" COUNT AS TITLES HERE.
-        Dim temTitulo As Boolean = Not UCase(Titulo50) = "NENHUM" And Not UCase(Titulo50) = "NENHUMA"
+        Dim temTitulo As Boolean = Not UCase(Titulo50) = "NENHUM" And Not UCase(Titulo50) = "NENHUMA" And Not Titulo50 = ""
 
         Dim Pronome As String = ""
         If temTitulo Then
