@@ -6,6 +6,7 @@
 Public Class FrmUtilizadores
 #Region "VARIAVEIS GLOBAIS"
     ' Propriedades de APOIO|
+    Private ApelidoAutomatico80 As String = ""
     Private PodeEdirarEuSouOProgramador80 As Boolean = False 'Esta propriedade sómente activa a edição de parâmetros do sistema para o PROGRAMADOR, coisa que um cliente normal em hipótese alguma pode editar.
 #End Region
 
@@ -514,11 +515,12 @@ Public Class FrmUtilizadores
     End Sub
 
     Private Sub textoNomeCompleto_TextChanged(sender As Object, e As EventArgs) Handles textoNomeCompleto.TextChanged
-        ' The nickname is auto-filled only while it holds at most one character. A longer
-        ' nickname, whether typed or generated, is left alone.
-        If textoApelido.Text.Length <= 1 Then 'substituir
+        ' The nickname is auto-filled while it holds at most one character or the last generated
+        ' value. A nickname the user typed is left alone.
+        If textoApelido.Text.Length <= 1 Or textoApelido.Text = ApelidoAutomatico80 Then 'substituir
             'autosubstituir
             textoApelido.Text = Textos.Abreviar2(textoNomeCompleto.Text)
+            ApelidoAutomatico80 = textoApelido.Text
         End If
         CRIAR_TITULO_HONORIFICO()
         '
