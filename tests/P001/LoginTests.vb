@@ -35,6 +35,13 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub UtilizadorExcluidoERecusado()
+        ' "Excluir" on the users' screen (014 Utilizador.EXCLUIR) marks the user deleted; his password no longer logs him in.
+        Assert.True(Torvalor.UniversalForms.Utilizador.EXCLUIR(BaseDaEmpresa.ABRIR_EMPRESA(), "admin"))
+        Assert.False(UtilizadorLocalPoras.ESTE_UTILIZADOR_EH_AUTENTICO("admin", "123"))
+    End Sub
+
+    <Fact>
     Public Sub ARecuperacaoDaSenhaLeUmUtilizadorSemEmail()
         ' FrmRecuperacaoSenha shows the user's email and name; "rui" was saved with no email or phone.
         Base001.INICIAR(BaseDaEmpresa.DADOS & vbLf &

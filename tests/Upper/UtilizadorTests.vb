@@ -3,6 +3,7 @@ Imports Xunit
 
 ' 014: saving a new user (FrmUtilizadores "Gravar") stores the user under the chosen profile and
 ' gives the user every right of that profile.
+<Collection("Ecras")>
 Public Class UtilizadorTests
     Private Const Perfil As String =
         "INSERT INTO Tb00TiposDeUtilizadores (CodigoTipoUtilizador, Designacao, Numeracao) VALUES ('02', 'Caixa', 2);" & vbLf &
@@ -16,5 +17,16 @@ Public Class UtilizadorTests
 
         Assert.Equal("02|Ana Silva|Segredo1", Ecras.LER(St, "SELECT CodigoTipoUtilizador, NomeCompleto, PalavraPasse FROM Tb00Utilizadores WHERE NomeDeUsuario = 'ana'"))
         Assert.Equal("D1|Vender" & vbLf & "D2|Anular venda", Ecras.LER(St, "SELECT CodigoDireito, Designacao FROM Tb00DireitosDoUsuario WHERE NomeDeUsuario = 'ana' ORDER BY CodigoDireito"))
+    End Sub
+
+    <Fact>
+    Public Sub OApelidoSegueONomeEscrito()
+        ' The full name of a new user typed one key at a time: the nickname it fills is the whole name.
+        Using Ecra As New FrmUtilizadores
+            For i = 1 To "Ana Silva".Length
+                Ecra.Controls.Find("textoNomeCompleto", True).Single().Text = "Ana Silva".Substring(0, i)
+            Next
+            Assert.Equal("Ana Silva", Ecra.Controls.Find("textoApelido", True).Single().Text)
+        End Using
     End Sub
 End Class
