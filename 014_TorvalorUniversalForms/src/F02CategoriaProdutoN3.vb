@@ -164,10 +164,13 @@ Public Class F02CategoriaProdutoN3
         Dim forma As New F02SuperCategoriaProdutoN3
         ' Same "Novo" marker this form uses for a new record.
         forma.rodapeCodigoSuperCategoria.Text = "Novo"
+        forma.rodapeStringDeConexao.Text = Me.rodapeStringDeConexao.Text
         forma.ShowDialog()
-        If Aplicacao.BUSCAR_CODIGO_DO_MOMENTO() <> "" Then
-            Me.comboSuperCategoria.Text = Aplicacao.BUSCAR_CODIGO_DO_MOMENTO()
-            Me.LISTAR_SUPER_CATEGORIAS()
+        ' A name that the reload adds is the parent just saved; choosing it sets its code.
+        Dim ja_listado = Me.comboSuperCategoria.Items.Contains(forma.textoDesignacao.Text)
+        Me.LISTAR_SUPER_CATEGORIAS()
+        If Not ja_listado And Me.comboSuperCategoria.Items.Contains(forma.textoDesignacao.Text) Then
+            Me.comboSuperCategoria.Text = forma.textoDesignacao.Text
         End If
 
     End Sub
