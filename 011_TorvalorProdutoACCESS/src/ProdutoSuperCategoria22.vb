@@ -55,8 +55,11 @@ Public Class ProdutoSuperCategoria22
         Sql_CMDOLEDB.Connection = Sql_CONNectionOLEDB
         Sql_CMDOLEDB.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
         Sql_CMDOLEDB.Parameters.AddWithValue("@Comentario", If(Comentario50, ""))
-        CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
-        Sql_CONNectionOLEDB.Close()
+        Try
+            CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
+        Finally
+            Sql_CONNectionOLEDB.Close()
+        End Try
 
         ' The generated code is returned so the caller can refer to the new row without querying
         ' it again.
@@ -387,15 +390,17 @@ Public Class ProdutoSuperCategoria22
         Sql_CMDOLEDB.CommandType = CommandType.Text
         Sql_CMDOLEDB.Connection = Sql_CONNectionOLEDB
         Sql_CMDOLEDB.Parameters.AddWithValue("@Designacao", If(Designacao_dacategoria50, ""))
-        CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
+        Try
+            CliendeDadosBD = Sql_CMDOLEDB.ExecuteReader()
 
-        CliendeDadosBD.Read()
+            CliendeDadosBD.Read()
 
-        Dim Expira As Boolean = CliendeDadosBD.GetBoolean(0)
+            Dim Expira As Boolean = CliendeDadosBD.GetBoolean(0)
 
-        Sql_CONNectionOLEDB.Close()
-
-        Return Expira
+            Return Expira
+        Finally
+            Sql_CONNectionOLEDB.Close()
+        End Try
     End Function
 
     Public Function LISTAR_NOME_DE_SUPER_CATEGORIA() As List(Of String)
