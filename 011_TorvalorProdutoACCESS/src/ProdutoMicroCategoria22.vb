@@ -44,6 +44,7 @@ Public Class ProdutoMicroCategoria22
         Consulta55.CommandType = CommandType.Text
         Consulta55.Connection = Conexao55
 
+        Try
         Registos55 = Consulta55.ExecuteReader
 
         If Not Registos55.Read() Then
@@ -76,6 +77,9 @@ Public Class ProdutoMicroCategoria22
         Conexao55.Close()
 
         Return CategoriasProduto_temp77
+        Finally
+            Conexao55.Close()
+        End Try
 
     End Function
 
