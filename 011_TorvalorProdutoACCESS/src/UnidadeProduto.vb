@@ -261,7 +261,7 @@ Public Class UnidadeProduto
 
 
         ' Designacao is matched exactly and only the first row read is returned. There is no
-        ' Excluido filter, and if no row matches, GetString(0) throws.
+        ' Excluido filter, and if no row matches, Nothing is returned.
         Dim str = "SELECT CodigoUnidadeProduto FROM tb03UnidadeProdutos WHERE Designacao = ?"
         Cmd1.CommandText = str
         Cmd1.Parameters.AddWithValue("@Designacao", If(DesignacaoUnidadeProduto50, ""))
@@ -269,7 +269,7 @@ Public Class UnidadeProduto
         Cmd1.Connection = Cn1
         Try
         reader = Cmd1.ExecuteReader
-        reader.Read()
+        If Not reader.Read() Then Return Nothing
 
         Dim Resultado = reader.GetString(0)
 
@@ -321,7 +321,10 @@ Public Class UnidadeProduto
         Cmd1.CommandType = CommandType.Text
         Cmd1.Connection = Cn1
         reader = Cmd1.ExecuteReader
-        reader.Read()
+        If Not reader.Read() Then
+            Cn1.Close()
+            Return Nothing
+        End If
         Dim Design = reader.GetString(0)
         Dim Abrev = reader.GetString(1)
 
