@@ -46,8 +46,11 @@ Public Class ProdutoSuperCategoria27
         OleDbCommand1.Parameters.AddWithValue("@Comentario", If(Comentario50, ""))
         OleDbCommand1.CommandType = CommandType.Text
         OleDbCommand1.Connection = OleDbConnection1
-        OleDbDataReader1 = OleDbCommand1.ExecuteReader()
-        OleDbConnection1.Close()
+        Try
+            OleDbDataReader1 = OleDbCommand1.ExecuteReader()
+        Finally
+            OleDbConnection1.Close()
+        End Try
 
         '#################################################
         Return Nova_numeracao
