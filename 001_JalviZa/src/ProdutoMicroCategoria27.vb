@@ -98,7 +98,10 @@ Public Class ProdutoMicroCategoria27
         comando.CommandType = CommandType.Text
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
-        leitor.Read()
+        If Not leitor.Read() Then
+            Conexão.Close()
+            Return Nothing
+        End If
 
         Dim InstanciaMinicategoria_27New1 As New ProdutoMicroCategoria27(St50)
         InstanciaMinicategoria_27New1.Codigo_micro_Categoria = leitor.GetString(0)
@@ -473,8 +476,7 @@ Public Class ProdutoMicroCategoria27
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
 
-        leitor.Read()
-        Dim Codigo_de_Categoria50 As String = leitor.GetString(0)
+        Dim Codigo_de_Categoria50 As String = If(leitor.Read(), leitor.GetString(0), "")
         Conexão.Close()
         Return Codigo_de_Categoria50
     End Function
@@ -494,8 +496,7 @@ Public Class ProdutoMicroCategoria27
         comando.Connection = Conexão
         leitor = comando.ExecuteReader
 
-        leitor.Read()
-        Dim Expira50 As Boolean = leitor.GetBoolean(0)
+        Dim Expira50 As Boolean = If(leitor.Read(), leitor.GetBoolean(0), False)
         Conexão.Close()
         Return Expira50
     End Function
