@@ -489,7 +489,7 @@ Public Class NovaTabela
     Public Shared Function BUSCAR_CODIGO_POR_NOMO(ByVal StConexao50 As String, ByVal Designacao50 As String) As String
         Dim St90 As String
 
-        Dim cn As New OleDb.OleDbConnection
+        Using cn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
 
         cn.ConnectionString = StConexao50
@@ -510,6 +510,7 @@ Public Class NovaTabela
 
         cn.Close()
         Return Tt
+        End Using
     End Function
 
 End Class
