@@ -293,7 +293,7 @@ Public Class RetencaoNaFonte
     'BUSCAR TAXA IPU
     Public Shared Function BUSCAR_TAXA_DE_UM_IPU_POR_CODIGO(ByVal StConexao50 As String, ByVal IdIPU50 As String) As Double
         ' Looks up TaxaRetencao by code. No matching row makes Item(0) throw.
-        Dim Conexao As New OleDb.OleDbConnection
+        Using Conexao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StConexao50
         Conexao.Open()
@@ -309,6 +309,7 @@ Public Class RetencaoNaFonte
         Dim objFu As String = LeitorDeDados.Item(0)
         Conexao.Close()
         Return objFu
+        End Using
     End Function
 
     ''' <summary>
@@ -316,7 +317,7 @@ Public Class RetencaoNaFonte
     ''' duplicate names the first row returned wins.
     ''' </summary>
     Public Shared Function BUSCAR_TAXA_DE_UM_IPU_POR_NOME(ByVal StConexao50 As String, ByVal IdIPU50 As String) As Double
-        Dim Conexao As New OleDb.OleDbConnection
+        Using Conexao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StConexao50
         Conexao.Open()
@@ -332,6 +333,7 @@ Public Class RetencaoNaFonte
         Dim objFu As String = LeitorDeDados.Item(0)
         Conexao.Close()
         Return objFu
+        End Using
     End Function
 
     Public Shared Function QUANTOS_PRODUTOS_POSSUEM_ESTE_IMPOSTO(ByVal StConexao50 As String, ByVal Codigo_Funcao50 As String) As Integer
@@ -361,7 +363,7 @@ Public Class RetencaoNaFonte
     ''' Returns the Designacao for a code. GetString throws if no row matches or the value is Null.
     ''' </summary>
     Public Shared Function BUSCAR_NOMO_POR_CODIGO(ByVal StConexao50 As String, ByVal IdIPU50 As String) As String
-        Dim Conexao As New OleDb.OleDbConnection
+        Using Conexao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StConexao50
         Conexao.Open()
@@ -377,6 +379,7 @@ Public Class RetencaoNaFonte
         Dim objFu As String = LeitorDeDados.GetString(0)
         Conexao.Close()
         Return objFu
+        End Using
     End Function
 
     ''' <summary>
@@ -384,7 +387,7 @@ Public Class RetencaoNaFonte
     ''' match throws.
     ''' </summary>
     Public Shared Function BUSCAR_CODIGO_POR_NOMO(ByVal StConexao50 As String, ByVal Designacao50 As String) As String
-        Dim Conexao As New OleDb.OleDbConnection
+        Using Conexao As New OleDb.OleDbConnection
         Dim Comando As New OleDb.OleDbCommand
         Conexao.ConnectionString = StConexao50
         Conexao.Open()
@@ -400,6 +403,7 @@ Public Class RetencaoNaFonte
         Dim objFu As String = LeitorDeDados.GetString(0)
         Conexao.Close()
         Return objFu
+        End Using
     End Function
 
     ''' <summary>
