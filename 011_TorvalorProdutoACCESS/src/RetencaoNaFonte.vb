@@ -339,7 +339,7 @@ Public Class RetencaoNaFonte
         Dim st As String
 
         'INICIAR A LEITURA
-        Dim cn As New OleDb.OleDbConnection
+        Using cn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -360,6 +360,7 @@ Public Class RetencaoNaFonte
         cn.Close()
 
         Return Taxa
+        End Using
     End Function
 
     Public Shared Function BUSCAR_TAXA_DE_UM_IPU_POR_NOME(StConexao50 As String, IdIPU50 As String) As Double
@@ -367,7 +368,7 @@ Public Class RetencaoNaFonte
         Dim st As String
 
         'INICIAR A LEITURA
-        Dim cn As New OleDb.OleDbConnection
+        Using cn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -387,6 +388,7 @@ Public Class RetencaoNaFonte
         cn.Close()
 
         Return Taxa
+        End Using
     End Function
 
     Public Shared Function QUANTOS_PRODUTOS_POSSUEM_ESTE_IMPOSTO(StConexao50 As String, Codigo_Funcao50 As String) As Integer
@@ -430,7 +432,7 @@ Public Class RetencaoNaFonte
         Dim st As String
 
         'INICIAR A LEITURA
-        Dim cn As New OleDb.OleDbConnection
+        Using cn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -451,6 +453,7 @@ Public Class RetencaoNaFonte
         cn.Close()
 
         Return Taxa
+        End Using
     End Function
 
     Public Shared Function BUSCAR_CODIGO_POR_NOMO(StConexao50 As String, Designacao50 As String) As String
@@ -459,7 +462,7 @@ Public Class RetencaoNaFonte
         Dim st As String
 
         'INICIAR A LEITURA
-        Dim cn As New OleDb.OleDbConnection
+        Using cn As New OleDb.OleDbConnection
         Dim cmd As New OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
 
@@ -480,6 +483,7 @@ Public Class RetencaoNaFonte
         cn.Close()
 
         Return Taxa
+        End Using
     End Function
 
     Public Shared Function LISTAR_NOMES_TODAS_FUNCOES(StConexao50 As String, HomitirInactivos50 As Boolean) As List(Of String)
