@@ -160,27 +160,29 @@ Public Class Provincia
         comando.CommandType = CommandType.Text
         comando.Connection = maquinaDeConexao
         Dim LeitorDaBaseDeDados As OleDbDataReader
-        LeitorDaBaseDeDados = comando.ExecuteReader
-        ' When no row matches, Read returns False and the Item(0) below throws instead of
-        ' returning Nothing.
-        LeitorDaBaseDeDados.Read()
-        Dim Obj As New Provincia(String_de_conexao_local80)
-        ' NumeroOrdem is fixed at 1 here. Callers that need a position must set it themselves.
-        Obj.NumeroOrdem = 1
-        Obj.CodigoProvincia = LeitorDaBaseDeDados.Item(0)
-        Obj.Designacao = LeitorDaBaseDeDados.Item(1)
-        Obj.EhCapitalEN = LeitorDaBaseDeDados.Item(2)
-        Obj.CodigoPais = LeitorDaBaseDeDados.Item(3)
+        Try
+            LeitorDaBaseDeDados = comando.ExecuteReader
+            ' When no row matches, Read returns False and the Item(0) below throws instead of
+            ' returning Nothing.
+            LeitorDaBaseDeDados.Read()
+            Dim Obj As New Provincia(String_de_conexao_local80)
+            ' NumeroOrdem is fixed at 1 here. Callers that need a position must set it themselves.
+            Obj.NumeroOrdem = 1
+            Obj.CodigoProvincia = LeitorDaBaseDeDados.Item(0)
+            Obj.Designacao = LeitorDaBaseDeDados.Item(1)
+            Obj.EhCapitalEN = LeitorDaBaseDeDados.Item(2)
+            Obj.CodigoPais = LeitorDaBaseDeDados.Item(3)
 
-        ' CodigoIsoDoPais is a copy of CodigoPais, because the insert and update store the ISO
-        ' argument in that column.
-        Obj.CodigoIsoDoPais = Obj.CodigoPais
-        Obj.EhCapitalPT = Converter.BOLEANO_para_PORTUGUES(CStr(Obj.EhCapitalEN))
-        Obj.NomePais = Pais.BUSCAR_DESIGNACAO_POR_CODIGO_OU_ISO(String_de_conexao_local80, Obj.CodigoPais)
+            ' CodigoIsoDoPais is a copy of CodigoPais, because the insert and update store the ISO
+            ' argument in that column.
+            Obj.CodigoIsoDoPais = Obj.CodigoPais
+            Obj.EhCapitalPT = Converter.BOLEANO_para_PORTUGUES(CStr(Obj.EhCapitalEN))
+            Obj.NomePais = Pais.BUSCAR_DESIGNACAO_POR_CODIGO_OU_ISO(String_de_conexao_local80, Obj.CodigoPais)
 
-        maquinaDeConexao.Close()
-
-        Return Obj
+            Return Obj
+        Finally
+            maquinaDeConexao.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -286,11 +288,13 @@ Public Class Provincia
         comando.CommandType = CommandType.Text
         comando.Connection = maquinaDeConexao
         Dim LeitorDaBaseDeDados As OleDbDataReader
-        LeitorDaBaseDeDados = comando.ExecuteReader
-        LeitorDaBaseDeDados.Read()
-        Dim Codigo As String = LeitorDaBaseDeDados.Item(0)
-        maquinaDeConexao.Close()
-        Return Codigo
+        Try
+            LeitorDaBaseDeDados = comando.ExecuteReader
+            LeitorDaBaseDeDados.Read()
+            Return LeitorDaBaseDeDados.Item(0)
+        Finally
+            maquinaDeConexao.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Returns the name for a code, excluded rows included. It throws when the code is not found.
