@@ -45,9 +45,11 @@ Public Class ModulosDoSoftware
         CommandX.Parameters.AddWithValue("@Designacao", If(Designacao50, ""))
         CommandX.Parameters.AddWithValue("@Observacao", If(Observacao50, ""))
         CommandX.Parameters.AddWithValue("@Apelido", If(Apelido50, ""))
-        Leitor = CommandX.ExecuteReader
-
-        Conexao_X.Close()
+        Try
+            Leitor = CommandX.ExecuteReader
+        Finally
+            Conexao_X.Close()
+        End Try
         Return True
 
     End Function
