@@ -331,18 +331,19 @@ Public Class TipoDeUtilizador
 
         ' CRIA READER
 
-        Dim cust As OleDbDataReader = comm.ExecuteReader
+        Try
+            Dim cust As OleDbDataReader = comm.ExecuteReader
 
-        ' LE CADA LINHA
-        cust.Read()
+            ' LE CADA LINHA
+            cust.Read()
 
 
-        Dim CodigoCategoria As String = cust(0)
-
-        ' FECHA CONEXAO
-
-        conn.Close()
-        Return CodigoCategoria
+            Dim CodigoCategoria As String = cust(0)
+            Return CodigoCategoria
+        Finally
+            ' FECHA CONEXAO
+            conn.Close()
+        End Try
 
     End Function
     ''' <summary>
