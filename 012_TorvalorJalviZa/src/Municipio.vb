@@ -55,8 +55,11 @@ Public Class Municipio
         Comando.Parameters.AddWithValue("?", If(CodigoProvincia50, ""))
         Comando.Parameters.AddWithValue("?", If(Designacao50, ""))
 
-        Leitor = Comando.ExecuteReader
-        Conexao.Close()
+        Try
+            Leitor = Comando.ExecuteReader
+        Finally
+            Conexao.Close()
+        End Try
         Return CodigoMunicipio
     End Function
     ''' <summary>
@@ -122,7 +125,7 @@ Public Class Municipio
         If VeSeExecutou = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -157,7 +160,7 @@ Public Class Municipio
         If VeSeExecutou = 1 Then
             Return True
         Else
-            Return True
+            Return False
         End If
 
     End Function
@@ -214,8 +217,8 @@ Public Class Municipio
         Return Lista
     End Function
     ''' <summary>
-    ''' This has no Excluido filter, so deleted rows are found too. If no row matches, Read returns
-    ''' False and Item raises an exception.
+    ''' This has no Excluido filter, so deleted rows are found too. If no row matches, it returns
+    ''' Nothing.
     ''' </summary>
     Public Function BUSCAR(ByVal CodigoMunicipio50 As String) As Municipio
 
@@ -238,19 +241,21 @@ Public Class Municipio
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(CodigoMunicipio50, ""))
-        Leitor = Comando.ExecuteReader
-        Leitor.Read()
+        Try
+            Leitor = Comando.ExecuteReader
+            If Not Leitor.Read() Then Return Nothing
 
-        Dim this As New Municipio(String_de_conexao_local80)
-        this.NumeroOrdem = 1
-        this.CodigoMunicipio = Leitor.Item(0)
-        this.CodigoProvincia = Leitor.Item(1)
-        this.Designacao = Leitor.Item(2)
-        this.EhCapital = Leitor.Item(3)
-        this.NomeProvincia = Leitor.Item(4)
-
-        Conexao.Close()
-        Return this
+            Dim this As New Municipio(String_de_conexao_local80)
+            this.NumeroOrdem = 1
+            this.CodigoMunicipio = Leitor.Item(0)
+            this.CodigoProvincia = Leitor.Item(1)
+            this.Designacao = Leitor.Item(2)
+            this.EhCapital = Leitor.Item(3)
+            this.NomeProvincia = Leitor.Item(4)
+            Return this
+        Finally
+            Conexao.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -337,7 +342,7 @@ Public Class Municipio
         Return Resultado
     End Function
     ''' <summary>
-    ''' Deleted rows are included. An unknown code raises an exception on Item.
+    ''' Deleted rows are included. An unknown code gives "".
     ''' </summary>
     Public Function BUSCAR_DESIGNACAO_POR_CODIGO(Codigo_Municipio50 As String) As String
 
@@ -359,7 +364,10 @@ Public Class Municipio
         Comando.Parameters.AddWithValue("?", If(Codigo_Municipio50, ""))
 
         Leitor = Comando.ExecuteReader
-        Leitor.Read()
+        If Not Leitor.Read() Then
+            Conexao.Close()
+            Return ""
+        End If
 
         Dim Resultado As String = Leitor.Item(0)
         Conexao.Close()
