@@ -65,20 +65,21 @@ Public Class DadosDaEmpresa
         READER = QUERY.ExecuteReader
         ' Only the first row is used, and the column indexes below follow the order of
         ' CAMPOS_COM_E.
-        READER.Read()
-        ' Each field must be non-null, as a DBNull value cannot be converted to String.
+        ' With no row the fields stay empty. A NULL optional field (6 to 11) reads as "".
+        If READER.Read() Then
         Me.NomeEmpresa = READER(0)
         Me.NifEmpresa = READER(1)
         Me.Sede = (READER(2))
         Me.Gerente = (READER(3))
         Me.Endereco = (READER(4))
         Me.Email = (READER(5))
-        Me.Site = (READER(6))
-        Me.Telefone1 = (READER(7))
-        Me.Telefone2 = (READER(8))
-        Me.Provincia = (READER(9))
-        Me.NumeroINSS = (READER(10))
-        Me.EnderecoDoFacebook = (READER(11))
+        Me.Site = READER(6).ToString()
+        Me.Telefone1 = READER(7).ToString()
+        Me.Telefone2 = READER(8).ToString()
+        Me.Provincia = READER(9).ToString()
+        Me.NumeroINSS = READER(10).ToString()
+        Me.EnderecoDoFacebook = READER(11).ToString()
+        End If
 
         Dim DadosDoUtilizador As New DadosDoUtilizadorLogado(StringDeConexao50, Username50)
 
