@@ -62,23 +62,24 @@ Public Class DadosDaEmpresa
 
 
         'ACTIVAR O LEITOR
-        Leitor.Read()
         ' Indexes follow StringDeDados: 0 Designacao, 1 Contribuinte, 2 Sede, 3 Gerente, 4
         ' Endereco, 5 Email, 6 Site, 7 Telefone1, 8 Telefone2, 9 Provincia, 10 NumeroINSS, 11
-        ' EnderecoDoFacebook.
+        ' EnderecoDoFacebook. With no row the fields stay empty; a NULL field 6 to 11 reads as "".
+        If Leitor.Read() Then
         Me.NomeEmpresa = Leitor(0)
         Me.NifEmpresa = Leitor(1)
         Me.Sede = Leitor(2)
         Me.Gerente = Leitor(3)
         Me.Endereco = Leitor(4)
         Me.Email = Leitor(5)
-        Me.Site = Leitor(6)
+        Me.Site = Leitor(6).ToString()
 
-        Me.Telefone1 = Leitor(7)
-        Me.Telefone2 = Leitor(8)
-        Me.Provincia = Leitor(9)
-        Me.NumeroINSS = Leitor(10)
-        Me.EnderecoDoFacebook = Leitor(11)
+        Me.Telefone1 = Leitor(7).ToString()
+        Me.Telefone2 = Leitor(8).ToString()
+        Me.Provincia = Leitor(9).ToString()
+        Me.NumeroINSS = Leitor(10).ToString()
+        Me.EnderecoDoFacebook = Leitor(11).ToString()
+        End If
 
         'Preencher as Infos do Utilizador que está Logado
         Dim DadosDoUtilizadorLogado As New DadosDoUtilizadorLogado(StringDeConexao50, Username50)
