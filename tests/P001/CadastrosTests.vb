@@ -85,8 +85,8 @@ Public Class CadastrosTests
         Dim Codigo = ProdutoCadastro27.GRAVAR_DADOS(St50, Dados, Particular)
         Assert.NotEqual("VAZIO", UCase(Codigo))
         Dim Lote = New CustosAdicionaisDoLote27(St50).INICIALIZAR_ESTOQUE(Codigo, "admin", "admin")
-        Assert.True(CBool(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St50, Codigo, Lote, "1000", New Date(2026, 1, 10), New Date(2027, 6, 30),
-                                                                                        Quantidade50, "Sem comentário", "0", 1000 * Quantidade50, 0, 0, "000000", 0, 0)))
+        Assert.True(Torvalor.EmpresaGERAL.LoteEstoque27.ACTUALIZAR_DADOS_DO_LOTE11(St50, Codigo, Lote, "1000", New Date(2026, 1, 10), New Date(2027, 6, 30),
+                                                                                  Quantidade50, "Sem comentário", "0", 1000 * Quantidade50, 0, 0, "000000", 0, 0))
         Return Codigo
     End Function
 
