@@ -13,8 +13,6 @@ Public Class FormsTests
         "TorvalorAGT", "ValteRix", "WeltaFen", "TorvalorRenletecRelatorios", "TorvalorClienteServidor", "TorvalorSoftwareEMPRESARIAL",
         "TorvalorEmpresaGERAL", "TorvalorUniversalForms", "TorvalorProdutoACCESS", "JalviZa", "RenletecFactura"}
 
-    ' The producer's key pair that FrmConfigChavePRODUTOR's resources hold (not in this tree); it stores
-    ' the pair for the company as it loads, and FrmSerieDocsAgtOnline signs with it.
     ' ModuloImprimirFactura's footer labels for the sale FR1 that the payment screen has just confirmed.
     Private Shared ReadOnly Impressao As String() = {"rodapeCodigoVendaJalnevan", "FR1", "rodapeCodigoVendaAGT", "FR FR7026S44427N/1", "rodapeCodigoTipoDocumento", "FR",
         "rodapeModelo", "A4-01", "rodapeCodigoTamanho", "A4", "rodapeCodigoCliente", "0", "rodapecaminhoPastaDados", "C:\Wimdows\System32\Dados", "rodapeUsername", "ana"}
