@@ -1,8 +1,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Helpers of the tests of parts 010, 014 and 011: a screen driven as a user drives it, and reads of
-' the test database.
+' Helpers of the screen tests: a screen driven as a user drives it, and reads of the test database.
 Public Module Ecras
     ''' <summary>
     ''' Clicks the named control of the screen; the message boxes that the click opens are closed
