@@ -209,9 +209,9 @@ Public Class TempoLocal
         ' Fixed positions: the hour is read from characters 12 and 13, the minute from 15 and 16,
         ' and the seconds from the last two. This needs a 10-character date, a space and two-digit
         ' fields. Text that is not numeric throws when assigned to Integer.
-        If UCase(Unidade_Hora_Minuto_Segundo50) = "HORA" Then tempoRestante = CStr(Mid(tempoCompleto50, 11 + 1, 2))
-        If UCase(Unidade_Hora_Minuto_Segundo50) = "MINUTO" Then tempoRestante = CStr(Mid(tempoCompleto50, 11 + 3 + 1, 2))
-        If UCase(Unidade_Hora_Minuto_Segundo50) = "SEGUNDO" Then tempoRestante = CStr(Microsoft.VisualBasic.Right(tempoCompleto50, 2))
+        If UCase(Unidade_Hora_Minuto_Segundo50) = "HORA" Then tempoRestante = Mid(tempoCompleto50, 11 + 1, 2)
+        If UCase(Unidade_Hora_Minuto_Segundo50) = "MINUTO" Then tempoRestante = Mid(tempoCompleto50, 11 + 3 + 1, 2)
+        If UCase(Unidade_Hora_Minuto_Segundo50) = "SEGUNDO" Then tempoRestante = Microsoft.VisualBasic.Right(tempoCompleto50, 2)
         If Not (UCase(Unidade_Hora_Minuto_Segundo50) = "HORA" Or UCase(Unidade_Hora_Minuto_Segundo50) = "MINUTO" Or UCase(Unidade_Hora_Minuto_Segundo50) = "SEGUNDO") Then tempoRestante = 0
         Return tempoRestante
 

@@ -90,7 +90,7 @@ Public Class FrmDarBaixa
 
     Private Sub textoQuantidade_KeyPress(sender As Object, e As KeyPressEventArgs) Handles textoQuantidade.KeyPress
         ' Enter moves to the reason box instead of confirming.
-        If e.KeyChar = CType(ChrW(Keys.Enter), Char) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Me.textoMotivo.Focus()
         End If
     End Sub
