@@ -37,7 +37,7 @@ Public Class FrmReciboAjustador
         ' legend text would not convert.
         Me.rodapeValorActual.Text = ValorResidual
         Me.legendaValorResidual.Text = CalculoValorResidual
-        ' Must come after 458: this assignment raises TextChanged, which reads rodapeValorActual
+        ' Must come after rodapeValorActual is set: this assignment raises TextChanged, which reads it
         ' and fills rodapeValorEmPagamento for saving.
         Me.textoValorPorPagar.Text = ValorPagoDestaVez
     End Sub
