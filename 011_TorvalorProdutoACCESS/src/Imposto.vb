@@ -459,8 +459,7 @@ Public Class Imposto
         cmd.Connection = cn
         dr = cmd.ExecuteReader
         dr.Read()
-        Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        Return Descicao_centro_de_Custo
+        Return dr.GetString(0)
         Finally
             cn.Close()
         End Try
@@ -480,8 +479,7 @@ Public Class Imposto
         cmd.Connection = cn
         dr = cmd.ExecuteReader
         dr.Read()
-        Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        Return Descicao_centro_de_Custo
+        Return dr.GetString(0)
         Finally
             cn.Close()
         End Try
@@ -504,8 +502,7 @@ Public Class Imposto
         cmd.Connection = cn
         dr = cmd.ExecuteReader
         dr.Read()
-        Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        Return Descicao_centro_de_Custo
+        Return dr.GetString(0)
         Finally
             cn.Close()
         End Try
@@ -525,8 +522,7 @@ Public Class Imposto
         cmd.Connection = cn
         dr = cmd.ExecuteReader
         dr.Read()
-        Dim Descicao_centro_de_Custo As String = dr.GetString(0)
-        Return Descicao_centro_de_Custo
+        Return dr.GetString(0)
         Finally
             cn.Close()
         End Try
