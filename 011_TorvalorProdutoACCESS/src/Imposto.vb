@@ -552,7 +552,7 @@ Public Class Imposto
         ' If no tax has this description, Read returns False and the following Item read throws.
         ' With duplicate descriptions the first row returned wins.
         dr.Read()
-        Dim Descicao_centro_de_Custo As String = dr.Item(0)
+        Dim CodigoDoImposto As String = dr.Item(0)
         Dim TaxaEncontrada As Double = dr.Item(1)
         ' Code and rate are copied out before closing, so the UI updates below need no open
         ' connection.
@@ -591,7 +591,7 @@ Public Class Imposto
         Dim PreLiquidoComIva As Double = PreLiquido + MontanteIVa
         Dim PreLiquido_formatado As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(PreLiquidoComIva, True, "AOA", 4)
 
-        RodapeCodigoImposto50.Text = Descicao_centro_de_Custo
+        RodapeCodigoImposto50.Text = CodigoDoImposto
         LegendaTaxaImposto50.Text = Legenda_da_taxa
         ' The raw Double is turned into text with the current culture, unlike the formatted legend
         ' above.
