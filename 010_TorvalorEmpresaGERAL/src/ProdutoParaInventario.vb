@@ -87,16 +87,16 @@ Public Class ProdutoParaInventario
         Comando.CommandType = CommandType.Text
         Comando.Connection = Caixa
         Linha = Comando.ExecuteReader()
-        Dim ListaDeClientes As New List(Of ProdutoParaInventario)
+        Dim ListaDeProdutos As New List(Of ProdutoParaInventario)
         Do While Linha.Read()
             Dim Produto As New ProdutoParaInventario(String_de_conexao_local80)
             Produto.CodigoProduto = Linha.Item(0)
             Produto.Designacao = Linha.Item(1)
             Produto.PrecoCompra = If(IsDBNull(Linha.Item(2)), 0.0, CDbl(Linha.Item(2)))
             Produto.DataExpiracao = If(IsDBNull(Linha.Item(3)), Nothing, CStr(Linha.Item(3)))
-            ListaDeClientes.Add(Produto)
+            ListaDeProdutos.Add(Produto)
         Loop
-        Return ListaDeClientes
+        Return ListaDeProdutos
         Finally
             Caixa.Close()
         End Try
