@@ -18,7 +18,7 @@ Public Class ProdutoParaInventario
     ''' <summary>
     ''' Codes of products that are neither deleted nor services, in name order.
     ''' </summary>
-    Public Function LISTA_DE_CODIGOS_DE_TODOS_FUNCIONARIOS() As List(Of String)
+    Public Function LISTA_DE_CODIGOS_DE_TODOS_PRODUTOS() As List(Of String)
         Dim Caixa As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Linha As OleDbDataReader
@@ -126,7 +126,7 @@ Public Class ProdutoParaInventario
     ''' Names of non-deleted products including services. The codes list leaves services out, so the
     ''' two lists cannot be matched by position.
     ''' </summary>
-    Public Function LISTA_DE_NOMES_DE_TODOS_FUNCIONARIOS() As List(Of String)
+    Public Function LISTA_DE_NOMES_DE_TODOS_PRODUTOS() As List(Of String)
         Dim Caixa As New OleDbConnection
         Dim Comando As New OleDbCommand
         Dim Linha As OleDbDataReader

@@ -79,7 +79,7 @@ Public Class ProdutosDoInventario
         Dim IdItemProduto As Integer = 0
         Dim CodigoCompletoItemProduto As Integer = 0
         Dim ListaDidasHeadCode As New List(Of String)
-        ListaDidasHeadCode = ProdutoParaInventario.LISTA_DE_CODIGOS_DE_TODOS_FUNCIONARIOS()
+        ListaDidasHeadCode = ProdutoParaInventario.LISTA_DE_CODIGOS_DE_TODOS_PRODUTOS()
         Dim Nova_Operacao As Integer = 0
         ' An exception on one product stops the loop, and the products already inserted stay in
         ' the table.
