@@ -31,12 +31,12 @@ Public Class ProdutoParaInventario
         Comando.Connection = Caixa
         Linha = Comando.ExecuteReader()
 
-        Dim ListaDeCodigosDeFuncionarios As New List(Of String)
+        Dim ListaDeCodigosDeProdutos As New List(Of String)
         Do While Linha.Read()
-            ListaDeCodigosDeFuncionarios.Add(Linha.GetString(0))
+            ListaDeCodigosDeProdutos.Add(Linha.GetString(0))
         Loop
         Caixa.Close()
-        Return ListaDeCodigosDeFuncionarios
+        Return ListaDeCodigosDeProdutos
     End Function
     ''' <summary>
     ''' The code must exist, because the result of Read is not checked and reading fields with no
@@ -118,9 +118,9 @@ Public Class ProdutoParaInventario
         Comando.Connection = Caixa
         Linha = Comando.ExecuteReader()
         Linha.Read()
-        Dim QuantidadeDeClientes As Integer = Linha.Item(0)
+        Dim QuantidadeDeProdutos As Integer = Linha.Item(0)
         Caixa.Close()
-        Return QuantidadeDeClientes
+        Return QuantidadeDeProdutos
     End Function
     ''' <summary>
     ''' Names of non-deleted products including services. The codes list leaves services out, so the
@@ -138,11 +138,11 @@ Public Class ProdutoParaInventario
         Comando.CommandType = CommandType.Text
         Comando.Connection = Caixa
         Linha = Comando.ExecuteReader()
-        Dim ListaDeCodigosDeFuncionarios As New List(Of String)
+        Dim ListaDeNomesDeProdutos As New List(Of String)
         Do While Linha.Read()
-            ListaDeCodigosDeFuncionarios.Add(Linha.GetString(0))
+            ListaDeNomesDeProdutos.Add(Linha.GetString(0))
         Loop
         Caixa.Close()
-        Return ListaDeCodigosDeFuncionarios
+        Return ListaDeNomesDeProdutos
     End Function
 End Class

@@ -78,13 +78,13 @@ Public Class ProdutosDoInventario
         Dim i As Integer = 0
         Dim IdItemProduto As Integer = 0
         Dim CodigoCompletoItemProduto As Integer = 0
-        Dim ListaDidasHeadCode As New List(Of String)
-        ListaDidasHeadCode = ProdutoParaInventario.LISTA_DE_CODIGOS_DE_TODOS_PRODUTOS()
+        Dim ListaDeCodigosDeProdutos As New List(Of String)
+        ListaDeCodigosDeProdutos = ProdutoParaInventario.LISTA_DE_CODIGOS_DE_TODOS_PRODUTOS()
         Dim Nova_Operacao As Integer = 0
         ' An exception on one product stops the loop, and the products already inserted stay in
         ' the table.
-        For Each ListaDidasHeadCode50 As String In ListaDidasHeadCode
-            Dim Resulta As String = Me.ADICIONAR_UM_PRODUTO(IdInventario50, ListaDidasHeadCode50, Username50)
+        For Each CodigoProduto50 As String In ListaDeCodigosDeProdutos
+            Dim Resulta As String = Me.ADICIONAR_UM_PRODUTO(IdInventario50, CodigoProduto50, Username50)
             ' The returned code always contains "/", so every product added without an exception
             ' is counted.
             If Resulta.Length > 0 Then
