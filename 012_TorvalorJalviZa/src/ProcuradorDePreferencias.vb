@@ -575,7 +575,7 @@ Public Class ProcuradorDePreferencias
         ' Concatenating with "" turns Nothing into an empty string and any other value into its
         ' text form. Numbers and dates take the current culture's format, so 1.5 may be stored as
         ' "1,5".
-        ComandF.Parameters.AddWithValue("@Valor", CStr("" & Novo_Valor50))
+        ComandF.Parameters.AddWithValue("@Valor", "" & Novo_Valor50)
         ComandF.Parameters.AddWithValue("@Nome", If(Nome_da_Constante50, String.Empty))
 
         LeitorF = ComandF.ExecuteReader
@@ -615,7 +615,7 @@ Public Class ProcuradorDePreferencias
         ComandF.CommandText = St_F
         ComandF.CommandType = CommandType.Text
         ComandF.Connection = ConexF
-        ComandF.Parameters.AddWithValue("@Valor", CStr("" & Novo_Valor50))
+        ComandF.Parameters.AddWithValue("@Valor", "" & Novo_Valor50)
         ComandF.Parameters.AddWithValue("@Grupo", If(Nome_grupo50, String.Empty))
 
         LeitorF = ComandF.ExecuteReader

@@ -125,7 +125,7 @@ Public Class Aplicacao
         cmd.CommandText = Cmd1
         ' Concatenating with an empty string turns Nothing into an empty string and any other
         ' object into its text.
-        cmd.Parameters.AddWithValue("@Valor", CStr("" & Valor50))
+        cmd.Parameters.AddWithValue("@Valor", "" & Valor50)
         cmd.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, ""))
         cmd.CommandType = CommandType.Text
         cmd.Connection = conn
