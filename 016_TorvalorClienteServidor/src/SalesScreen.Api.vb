@@ -242,7 +242,7 @@ Partial Public Class SalesScreen
         Dim preco As Double = CType(Me.tabelaPRODUTOS.SelectedRows(0).Cells(6).Value, Integer)
 
         Dim retido As Boolean = CType(Me.tabelaPRODUTOS.SelectedRows(0).Cells(7).Value, Boolean)
-        Dim quantidade As Integer = CType(1, Integer)
+        Dim quantidade As Integer = 1
 
         Dim produtoAGuardar As New BalcaoDetalheVenda With
                 {
