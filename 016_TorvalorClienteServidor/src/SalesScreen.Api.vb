@@ -93,12 +93,9 @@ Partial Public Class SalesScreen
             Dim codigoProduto As String = produto.CodigoProduto
             Dim NomeProduto As String = produto.NomeProduto
             Dim Precovenda As String = produto.EstoqueActual
-            Dim precovenda1 As String = Precovenda
             Dim estoque1 As String = produto.PrecoVenda
-            Dim estoque11 As String = estoque1
-            Dim servico As String = produto.EhServico
 
-            Me.tabelaPRODUTOS.Rows.Add(1, codigoProduto, NomeProduto, estoque11, precovenda1)
+            Me.tabelaPRODUTOS.Rows.Add(1, codigoProduto, NomeProduto, estoque1, Precovenda)
         Next
 
 
@@ -125,8 +122,6 @@ Partial Public Class SalesScreen
             cliente = DadosDoCliente.CONVERTER_DE_JSON_PARA_CLASSE(json)
             Dim codigo As String = cliente.CodigoCliente
             Dim nome As String = cliente.NomeCliente
-            Dim telefone As String = cliente.TelefoneCliente
-            Dim nif As String = cliente.NifCliente
 
             Me.rodapeCodigoCliente.Text = codigo
             Me.legendaNomeCliente2.Text = nome
@@ -154,8 +149,6 @@ Partial Public Class SalesScreen
             End If
             Dim dadosForma As New FormaDados
             dadosForma = FormaDados.CONVERTER_DE_JSON_PARA_CLASSE(json)
-            Dim codigo As String = dadosForma.CodigoForma
-            Dim conta As String = dadosForma.Conta
 
 
             Me.rodapeIdForma.Text = dadosForma.CodigoForma
@@ -192,13 +185,10 @@ Partial Public Class SalesScreen
             Dim codigoProduto As String = produto.CodigoProduto
             Dim nomeProduto As String = produto.NomeProduto
             Dim quantidade As String = produto.Quantidade
-            Dim quantidade1 As String = quantidade
             Dim preco As String = produto.PrecoUnitario
-            Dim preco1 As String = preco
-            Dim retido As String = False
 
 
-            Me.tabelaPRODUTOSDOCEXTO.Rows.Add(contagem, codigoProduto, nomeProduto, preco, quantidade1, codigoItem)
+            Me.tabelaPRODUTOSDOCEXTO.Rows.Add(contagem, codigoProduto, nomeProduto, preco, quantidade, codigoItem)
         Next
         ' The totals that IR_PARA_CONCLUIR_A_VENDA reads and the panel shows, in kwanza, from these lines and their unit commercial discount.
         Dim Bruto As Double = PRODUTOSLISTACOMPLETA.Sum(Function(P) P.Quantidade * P.PrecoUnitario)
