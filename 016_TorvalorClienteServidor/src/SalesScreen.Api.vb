@@ -92,10 +92,10 @@ Partial Public Class SalesScreen
 
             Dim codigoProduto As String = produto.CodigoProduto
             Dim NomeProduto As String = produto.NomeProduto
-            Dim Precovenda As String = produto.EstoqueActual
-            Dim estoque1 As String = produto.PrecoVenda
+            Dim Estoque As String = produto.EstoqueActual
+            Dim PrecoVenda As String = produto.PrecoVenda
 
-            Me.tabelaPRODUTOS.Rows.Add(1, codigoProduto, NomeProduto, estoque1, Precovenda)
+            Me.tabelaPRODUTOS.Rows.Add(1, codigoProduto, NomeProduto, PrecoVenda, Estoque)
         Next
 
 
