@@ -99,7 +99,7 @@ Public Class ConstantesDaEmpresaParte2DLL
     Public Function zerrar_dados_da_empresa() As Boolean
 
         Dim Sting As String = ""
-        Dim dfkde As String = "0"
+        Dim CaeZero As String = "0"
 
         Dim procurador As New ProcuradorDePreferenciasDLL(String_de_conexao_local80)
 
@@ -114,7 +114,7 @@ Public Class ConstantesDaEmpresaParte2DLL
         Dim v5 As Boolean = procurador.ACTUALIZAR_PREFERENCIA_STRING("EMPRESA_CodigoPostal", Sting)
         ' The CAE code is set to "0", not to an empty string, so BUSCAR_TODAS_CONSTANTES
         ' afterwards looks up code "0" in the catalogue.
-        Dim v8 As Boolean = procurador.ACTUALIZAR_PREFERENCIA_STRING("EMPRESA_CAE", dfkde)
+        Dim v8 As Boolean = procurador.ACTUALIZAR_PREFERENCIA_STRING("EMPRESA_CAE", CaeZero)
         Dim v16 As Boolean = procurador.ACTUALIZAR_PREFERENCIA_STRING("EMPRESA_RegimeDoIVA", Sting)
 
 
