@@ -1,7 +1,7 @@
 Imports FacturacaoElectronica
 
 ''' <summary>
-''' The events of the company form, joined to the methods of F00Empresa1.2.vb.
+''' The events of the company form, joined to the methods of F00Empresa1.Metodos.vb.
 ''' </summary>
 Partial Public Class F00Empresa1
 

@@ -59,8 +59,8 @@ Public Class FrmSeleccionaCliVenda
                 End If
 
 
-                ' The calling screen gets the choice through agora, which is set only when the
-                ' save succeeded.
+                ' The calling screen gets the choice through Navegacao.Codigo_do_momento (and the
+                ' name through agora), which are set only when the save succeeded.
                 If JaActualizouCliente = True Then
                     Navegacao.Codigo_do_momento = CODIGO_DE_CLIENTE
                     agora.Nome_do_momento = NOME_DE_CLIENTE
