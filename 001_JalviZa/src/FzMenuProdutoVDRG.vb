@@ -351,11 +351,11 @@ Public Class FzMenuProdutoVDRG
                     IdDoProduto = linha.Cells(1).Value.ToString()
                 End If
 
-                Dim NumeroAleatorio As Integer = ItemDeEstoque.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(IdDoProduto)
+                Dim QuantidadeEmEstoque As Integer = ItemDeEstoque.BUSCAR_QUANTIDADE_EXISTENTE_NO_ESTOQUE_DESTE_PRODUTO_AGORA(IdDoProduto)
 
-                Dim NumeroParaEnviar As Integer = NumeroAleatorio
+                Dim NumeroParaEnviar As Integer = QuantidadeEmEstoque
 
-                If NumeroAleatorio < 0 Then
+                If QuantidadeEmEstoque < 0 Then
                     NumeroParaEnviar = 0
                 End If
 
