@@ -29,9 +29,9 @@ Public Class FacturaBancos
             listaNumeros.Add(i.ToString)
             ' Each element must be an object with Apelido, ContaBancaria and Iban. A missing key
             ' yields Nothing, and ToString then throws.
-            listaCodigosEmpresa.Add(CStr(properties("Apelido").ToString))
-            listaNomesContas.Add(CStr(properties("ContaBancaria").ToString))
-            listaComentariosIbans.Add(CStr(properties("Iban").ToString))
+            listaCodigosEmpresa.Add(properties("Apelido").ToString)
+            listaNomesContas.Add(properties("ContaBancaria").ToString)
+            listaComentariosIbans.Add(properties("Iban").ToString)
 
         Next
 
