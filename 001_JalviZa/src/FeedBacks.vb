@@ -126,8 +126,7 @@ Public Class BalcaoBuscaVenda
 
             ' The JSON text "null" returns Nothing here, not an empty list, so callers must
             ' still check for Nothing.
-            Dim Resposta = JsonConvert.DeserializeObject(Of List(Of String))(Json50)
-            Return Resposta
+            Return JsonConvert.DeserializeObject(Of List(Of String))(Json50)
 
         Catch ex As Exception
             ' The message box needs the UI thread. The method still returns an empty list so

@@ -234,9 +234,7 @@ Public Class FormasDePagamentoBD
         Try
             ComandoOleDB.Read()
 
-            Dim resultado As String = ComandoOleDB(0)
-
-            Return resultado
+            Return ComandoOleDB(0)
         Finally
             local50.Close()
         End Try
@@ -295,9 +293,7 @@ Public Class FormasDePagamentoBD
         Try
             ComandoOleDB.Read()
 
-            Dim resultado As String = ComandoOleDB(0)
-
-            Return resultado
+            Return ComandoOleDB(0)
         Finally
             local50.Close()
         End Try
@@ -324,9 +320,7 @@ Public Class FormasDePagamentoBD
         Try
             ComandoOleDB.Read()
 
-            Dim resultado As String = ComandoOleDB(0)
-
-            Return resultado
+            Return ComandoOleDB(0)
         Finally
             local50.Close()
         End Try

@@ -158,8 +158,7 @@ Public Class FormasDepagamentoLocal
         Cmd.Parameters.AddWithValue("@Designacao", If(Nome50, ""))
         Rder = Cmd.ExecuteReader
         Rder.Read()
-        Dim Resultado As String = Rder(0)
-        Return Resultado
+        Return Rder(0)
         Finally
             Db.Close()
         End Try
@@ -179,8 +178,7 @@ Public Class FormasDepagamentoLocal
         Cmd.Parameters.AddWithValue("@Designacao", If(Nome50, ""))
         Rder = Cmd.ExecuteReader
         Rder.Read()
-        Dim Resultado As String = Rder(0)
-        Return Resultado
+        Return Rder(0)
         Finally
             Db.Close()
         End Try

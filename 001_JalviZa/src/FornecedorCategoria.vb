@@ -176,8 +176,7 @@ Public Class FornecedorCategoria
         Try
         MeuResultado.Read()
         ' ------------------------------------------- 02 - Vou-me a transportadora buscar os dados do meu interessese ------------------------------------------------------------
-        Dim Codigo20 As String = MeuResultado.GetString(0)
-        Return Codigo20
+        Return MeuResultado.GetString(0)
         Finally
         MeuCon.Close()
         End Try
@@ -202,8 +201,7 @@ Public Class FornecedorCategoria
         Try
         MeuResultado.Read()
         ' ------------------------------------------- 02 - Vou-me a transportadora buscar os dados do meu interessese ------------------------------------------------------------
-        Dim Codigo20 As String = MeuResultado.GetString(0)
-        Return Codigo20
+        Return MeuResultado.GetString(0)
         Finally
         MeuCon.Close()
         End Try
