@@ -209,9 +209,7 @@ Public Class FormasDepagamento27
            ' As in the lookups above, no matching row makes DR.Item throw.
            DR.Read()
 
-           Dim novo As String = DR.Item(0)
-
-           Return novo
+           Return DR.Item(0)
            Finally
            CON.Close()
            End Try
@@ -237,9 +235,7 @@ Public Class FormasDepagamento27
 
 		DR.Read()
 
-		Dim novo As String = DR.Item(0)
-
-		Return novo
+		Return DR.Item(0)
 		Finally
 		CON.Close()
 		End Try
