@@ -287,9 +287,8 @@ Public Class FrmAfterUpDATE
     ''' Raised on the UI thread, so the controls can be updated directly.
     ''' </summary>
     Private Sub trabalhadorEscondido_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles trabalhadorEscondido.RunWorkerCompleted
-        ' Style 0 is Blocks. Marquee ignores Value, so the style must change before Value is set
-        ' to 100.
-        ProgressBar1.Style = 0
+        ' Marquee ignores Value, so the style must change before Value is set to 100.
+        ProgressBar1.Style = ProgressBarStyle.Blocks
         If e.Error Is Nothing AndAlso CBool(e.Result) Then
             ProgressBar1.Value = 100
             Me.Label4.ForeColor = Color.Green
