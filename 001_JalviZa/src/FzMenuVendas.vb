@@ -341,15 +341,15 @@ Public Class FzMenuVendas
 
             ' The annul form receives the sale id, portal id, document type, connection string and
             ' the user who annuls through its footer labels, so they must be set before ShowDialog.
-            Dim objEnvioDeEmail As FrmAnularDOCUMENTO
-            objEnvioDeEmail = New FrmAnularDOCUMENTO
-            objEnvioDeEmail.rodapeIdVenda.Text = idVenda
-            objEnvioDeEmail.rodaeIdDocAGT.Text = codigoDocAGT
-            objEnvioDeEmail.rodapeCodigoTipoDocumento.Text = TipoSaftDoDoumentoSige
-            objEnvioDeEmail.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
-            objEnvioDeEmail.rodapeUsername.Text = Navegacao.UsernameLogado
-            objEnvioDeEmail.ShowDialog()
-            objEnvioDeEmail.Dispose()
+            Dim objAnulacao As FrmAnularDOCUMENTO
+            objAnulacao = New FrmAnularDOCUMENTO
+            objAnulacao.rodapeIdVenda.Text = idVenda
+            objAnulacao.rodaeIdDocAGT.Text = codigoDocAGT
+            objAnulacao.rodapeCodigoTipoDocumento.Text = TipoSaftDoDoumentoSige
+            objAnulacao.rodapeConexao.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
+            objAnulacao.rodapeUsername.Text = Navegacao.UsernameLogado
+            objAnulacao.ShowDialog()
+            objAnulacao.Dispose()
             ' The list is reloaded whenever the dialog closes; the dialog result is not checked.
             LISTAR_TODAS_VENDAS()
         Else
