@@ -125,14 +125,14 @@ Public Class FrmMenuFacturacaoVD
     Private Sub IR_PARA_GERIR_FORNECEDORES()
 
         LIMPAR_SALA_CENTRAL()
-        Dim menuGeralProduto As New FzMenuFornecedores()
+        Dim menuGeralFornecedores As New FzMenuFornecedores()
 
-        menuGeralProduto.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
-        menuGeralProduto.rodapeaPInif.Text = Navegacao.cyvatix.Caminho_ConsultaDeNIF
-        menuGeralProduto.rodapeSenha.Text = Navegacao.cyvatix.Senha80
+        menuGeralFornecedores.rodapeConexaoPrincipal.Text = Navegacao.BUSCAR_STRING_DE_CONEXAO
+        menuGeralFornecedores.rodapeaPInif.Text = Navegacao.cyvatix.Caminho_ConsultaDeNIF
+        menuGeralFornecedores.rodapeSenha.Text = Navegacao.cyvatix.Senha80
 
-        menuGeralProduto.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(menuGeralProduto)
+        menuGeralFornecedores.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(menuGeralFornecedores)
 
     End Sub
     Private Sub IR_PARA_MENU_RECIBOS2()
@@ -164,10 +164,10 @@ Public Class FrmMenuFacturacaoVD
 
         LIMPAR_SALA_CENTRAL()
 
-        Dim listaEnFR As New FzMenuProformas
-        listaEnFR.rodapeTipoItem.Text = "P"
-        listaEnFR.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(listaEnFR)
+        Dim listaDeProformas As New FzMenuProformas
+        listaDeProformas.rodapeTipoItem.Text = "P"
+        listaDeProformas.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(listaDeProformas)
 
     End Sub
 
