@@ -365,7 +365,7 @@ Public Class ClienteDaqui
         Cnn.Close()
         Return LISTA
     End Function
-    Public Shared Function ACTUALIZAESTATISTICA_e_REGISTAR_MOVIMENTO_DEPOIS_DA_VENDA8888888(ByVal IdCliente50 As String, ByVal ValorDaFactura80 As Double, ByVal ValorAdiantamento50 As Double, Data50 As Date, ByVal EhPrimeiraCompra50 As Boolean, ByVal Tipo_S_Servico_ou_V_Venda50 As String, ByVal Usuario50 As String, ByVal IdTipoDoc50 As String, ByVal IdVendaAGT50 As String, ByVal TipoMovimento50 As String) As Boolean
+    Public Shared Function ACTUALIZAESTATISTICA_e_REGISTAR_MOVIMENTO_DEPOIS_DA_VENDA(ByVal IdCliente50 As String, ByVal ValorDaFactura80 As Double, ByVal ValorAdiantamento50 As Double, Data50 As Date, ByVal EhPrimeiraCompra50 As Boolean, ByVal Tipo_S_Servico_ou_V_Venda50 As String, ByVal Usuario50 As String, ByVal IdTipoDoc50 As String, ByVal IdVendaAGT50 As String, ByVal TipoMovimento50 As String) As Boolean
         Dim Cnn = New OleDb.OleDbConnection
         Dim Cmd = New OleDb.OleDbCommand
         'ABRIR CONEXAO

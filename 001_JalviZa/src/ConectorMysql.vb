@@ -4,7 +4,7 @@ Module ConectorMysql
     ''' <summary>
     ''' The body is empty, so the flag has no effect.
     ''' </summary>
-    Public Sub Inicializar_MYSQL1111(ByVal EstamosEmDebug50 As Boolean)
+    Public Sub Inicializar_MYSQL(ByVal EstamosEmDebug50 As Boolean)
     End Sub
 
 End Module

@@ -348,7 +348,7 @@ Public Class FrmPainelCONTROLO
     Private Sub AcertoDeSériesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AcertoDeSériesToolStripMenuItem.Click
 
         ' The result is shown through CStr, whatever type the call returns.
-        Dim resultado = UrgenteSerie.ALTERAR_TAMANHO_SERIE_APLICACAO_PERSONALIZADO11222222222(BUSCAR_STRING_DE_CONEXAO())
+        Dim resultado = UrgenteSerie.ALTERAR_TAMANHO_SERIE_APLICACAO_PERSONALIZADO(BUSCAR_STRING_DE_CONEXAO())
 
         MessageBox.Show(CStr(resultado))
 

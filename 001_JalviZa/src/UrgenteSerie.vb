@@ -7,7 +7,7 @@ Public Class UrgenteSerie
     ''' CodigoSerieAplicacao to TEXT(200), then recreates the key. Shows a message and returns False
     ''' if the widening or the re-add fails.
     ''' </summary>
-    Public Shared Function ALTERAR_TAMANHO_SERIE_APLICACAO_PERSONALIZADO11222222222(ByVal St50 As String) As Boolean
+    Public Shared Function ALTERAR_TAMANHO_SERIE_APLICACAO_PERSONALIZADO(ByVal St50 As String) As Boolean
 
         Try
             Using cn As OleDbConnection = New OleDbConnection(St50)

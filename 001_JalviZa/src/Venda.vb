@@ -236,7 +236,7 @@ Public Class Venda
             Dim Operacao As String = "V"
             Dim DescricaoDoMovimento As String = "Compra de mercadoria Serviços/Bens"
             'actulizar e registar o movimento
-            Dim af As Boolean = ClienteDaqui.ACTUALIZAESTATISTICA_e_REGISTAR_MOVIMENTO_DEPOIS_DA_VENDA8888888(Servico.CodigoCliente, Rc, Rb, Data_da_Venda, Ra, Operacao, Navegacao.UsernameLogado, Rd, CodigoDoDocumentoNoSaft,
+            Dim af As Boolean = ClienteDaqui.ACTUALIZAESTATISTICA_e_REGISTAR_MOVIMENTO_DEPOIS_DA_VENDA(Servico.CodigoCliente, Rc, Rb, Data_da_Venda, Ra, Operacao, Navegacao.UsernameLogado, Rd, CodigoDoDocumentoNoSaft,
                                                                                                    DescricaoDoMovimento)
 
             ' Only FT sales create a debt. Every other emission type returns here with Sucesso
