@@ -256,9 +256,9 @@ Public Class Lote
         Dim OBJ_LoteSaiente As New LoteSainte(String_de_conexao_local80)
         Dim OBJ_Lote As New Lote(String_de_conexao_local80)
 
-        Dim Qtd_que_entrou As Integer = OBJ_LoteSaiente.BUSCAR_QUANTIDADE_QUE_SAIU_DESTE_LOTE_DESDE_QUE_ENTROU_NO_ARMAZEM(Data_Alvo50, Codigo_Lote50)
+        Dim Qtd_que_saiu As Integer = OBJ_LoteSaiente.BUSCAR_QUANTIDADE_QUE_SAIU_DESTE_LOTE_DESDE_QUE_ENTROU_NO_ARMAZEM(Data_Alvo50, Codigo_Lote50)
         Dim Qtd_dela_inicial As Integer = OBJ_Lote.BUSCA_QUANTIDADE_INICIAL_DO_LOTE(Codigo_Lote50)
-        Dim ReturnableQty As Integer = Qtd_dela_inicial - Qtd_que_entrou
+        Dim ReturnableQty As Integer = Qtd_dela_inicial - Qtd_que_saiu
 
         Return ReturnableQty
     End Function
