@@ -40,8 +40,7 @@ Public Class AjudaRelatorio
         Dim Getver = "Vencimento: " & venc & vbCrLf
         Dim Moed = "Moeda: " & Moeda50 & vbCrLf
         Dim Func = "Operador: " & NomeFuncionario50 & vbCrLf
-        Dim StrQr = Reque & StrDat & Getver & Moed & Func
-        Return StrQr
+        Return Reque & StrDat & Getver & Moed & Func
     End Function
 
     ''' <summary>
@@ -127,8 +126,7 @@ Public Class AjudaRelatorio
         Dim StrArtigo = Num & " | " & Nome50 & vbCrLf
         Dim BaixoApelido = Qtd50 & " X " & Pu50 & " | " & TaxaIva50 & " | " & PT50
 
-        Dim StrQr = StrArtigo & BaixoApelido
-        Return StrQr
+        Return StrArtigo & BaixoApelido
     End Function
     ''' <summary>
     ''' This certification text is repeated as a literal in the internal-document and

@@ -30,9 +30,8 @@ Public Class AjudaRelatorioDepreciado
         Dim TelefoneText As String = Provincia & " - " & Pais & ControlChars.NewLine
         Dim EmailText As String = "TELEFONE: " & Contacto & ControlChars.NewLine & "EMAIL: " & Email
 
-        Dim CABECALHO As String = NIFText & MoradaText & TelefoneText & EmailText
 
-        Return CABECALHO
+        Return NIFText & MoradaText & TelefoneText & EmailText
     End Function
 
     ''' <summary>
@@ -54,9 +53,8 @@ Public Class AjudaRelatorioDepreciado
         Dim TelefoneText As String = Provincia & " - " & Pais & ControlChars.NewLine
         Dim EmailText As String = "TELEFONE: " & Contacto & ControlChars.NewLine & "EMAIL: " & Email
 
-        Dim CABECALHO As String = NIFText & MoradaText & TelefoneText & EmailText
 
-        Return CABECALHO
+        Return NIFText & MoradaText & TelefoneText & EmailText
     End Function
 
     ''' <summary>
@@ -79,9 +77,8 @@ Public Class AjudaRelatorioDepreciado
         Dim RodapeDoCabecalho As String = ControlChars.NewLine & Provincia & " - " & Pais
 
 
-        Dim CABECALHO As String = NomeCliente & CorpoCabecalho & RodapeDoCabecalho
 
-        Return CABECALHO
+        Return NomeCliente & CorpoCabecalho & RodapeDoCabecalho
     End Function
         ''' <summary>
         ''' The due date is always today plus 15 days. Both dates come from Now.Date, so no time of
@@ -102,9 +99,8 @@ Public Class AjudaRelatorioDepreciado
         Dim MoedaDocumentoArmazem As String = "Moeda: " & Moeda & ControlChars.NewLine & "Tipo de documento: " & TipoDocumento & ControlChars.NewLine
         Dim OperadorText As String = "Operador: " & Operador
 
-        Dim InfoDavenda As String = DataEmissaoVencimento & MoedaDocumentoArmazem & OperadorText
 
-        Return InfoDavenda
+        Return DataEmissaoVencimento & MoedaDocumentoArmazem & OperadorText
     End Function
     ''' <summary>
     ''' The three footer methods each hold their own literal text, so editing one leaves the others
@@ -113,29 +109,25 @@ Public Class AjudaRelatorioDepreciado
     Public Shared Function CRIAR_INFORMACAO_DO_CERTIFICADO() As String
         Dim CERTIFICADO As String = "Processado por programa validado nº FE/96/AGT/2025 ANGOGESTÃO [vERSÃO 8.5]"
         Dim ValidacaoAGT As String = ""
-        Dim INFORMACAO As String = CERTIFICADO + ValidacaoAGT
-        Return INFORMACAO
+        Return CERTIFICADO + ValidacaoAGT
     End Function
 
     Public Shared Function CRIAR_DATA_ASSINATURA() As String
         Dim LOCAL As String = "UÍGE, AOS XX-XX-XXX"
         Dim DATA As String = ""
-        Dim INFORMACAO As String = LOCAL + DATA
-        Return INFORMACAO
+        Return LOCAL + DATA
     End Function
 
     Public Shared Function CRIAR_INFORMACAO_RODAPE_DOCUMENTO_INTERNO() As String
         Dim CERTIFICADO As String = "Processado por programa validado nº FE/96/AGT/2025 ANGOGESTÃO [Versão 8.5]"
         Dim ValidacaoAGT As String = ""
-        Dim INFORMACAO As String = CERTIFICADO + ValidacaoAGT
-        Return INFORMACAO
+        Return CERTIFICADO + ValidacaoAGT
     End Function
 
     Public Shared Function CRIAR_INFORMACAO_RODAPE_PUBLICIDADE() As String
         Dim CERTIFICADO As String = "Processado por programa validado nº FE/96/AGT/2025 ANGOGESTÃO [Versão 8.5]"
         Dim ValidacaoAGT As String = ""
-        Dim INFORMACAO As String = CERTIFICADO + ValidacaoAGT
-        Return INFORMACAO
+        Return CERTIFICADO + ValidacaoAGT
     End Function
 
     ''' <summary>
@@ -147,9 +139,8 @@ Public Class AjudaRelatorioDepreciado
         Dim VENCIMENTO As String = "Vencimento: " & Torvalor.Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Now.Date.AddDays(15)) & ControlChars.NewLine
         Dim MOEDA As String = "Moeda: " & "AOA" & ControlChars.NewLine
         Dim ORIGEM As String = "" & "" & ControlChars.NewLine
-        Dim INFORMACAO As String = DATA & VENCIMENTO & MOEDA & ORIGEM
 
-        Return INFORMACAO
+        Return DATA & VENCIMENTO & MOEDA & ORIGEM
     End Function
 
     ''' <summary>
@@ -158,8 +149,7 @@ Public Class AjudaRelatorioDepreciado
     ''' </summary>
     Public Shared Function BUSCAR_CAMINHO_DO_CODIGO_QR(TipoDoc50 As String, IdDocumentoJalnevan50 As String) As String
         Dim Caminho1 As String = Navegacao.CaminhoPastaDeFotosQR80
-        Dim Caminho2 As String = Caminho1 & "/" & "AAM" & TipoDoc50 & IdDocumentoJalnevan50 & ".png"
-        Return Caminho2
+        Return Caminho1 & "/" & "AAM" & TipoDoc50 & IdDocumentoJalnevan50 & ".png"
     End Function
     ''' <summary>
     ''' Builds a JSON array with one object per bank account, in the order the database returns

@@ -26,8 +26,7 @@ Public Class AssinaturaDIgital
         'Passo 2
         Dim BytAssinado As Byte() = ProvedorCripto.SignHash(Segredo, CryptoConfig.MapNameToOID("SHA1"))
         'Passo 3
-        Dim TextoAssinado As String = Convert.ToBase64String(BytAssinado)
-        Return TextoAssinado
+        Return Convert.ToBase64String(BytAssinado)
         End Using
         End Using
     End Function
@@ -42,9 +41,8 @@ Public Class AssinaturaDIgital
 
         ' VerifyData computes the SHA-1 hash itself, which matches the SignHash over SHA-1 used in
         ' ASSINAT_ESTE_TEXTO11.
-        Dim resultado As Boolean = provedor.VerifyData(BytOriginais, "sha1", BytAssinados)
 
-        Return resultado
+        Return provedor.VerifyData(BytOriginais, "sha1", BytAssinados)
     End Function
     Public Shared Function ENCRIPTAR_COM_CHAVE_PUBLICA(ByVal Texto50 As String, ChavePublicaXML50 As String) As String
         Using rsaProvedorCripto = New RSACryptoServiceProvider()

@@ -42,9 +42,8 @@ Public Class BuscaRapida
         CD1.Close()
 
         Dim Novo_Numero_STRING As String = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(Novo_Numero, CInt(Comprimento50))
-        Dim CODIGO_PADRAO_PRODUTO As String = Prefixo50 & Novo_Numero_STRING
 
-        Return CODIGO_PADRAO_PRODUTO
+        Return Prefixo50 & Novo_Numero_STRING
     End Function
 
     Shared Function BUSCAR_NOVA_NUMERACAO_PADRAO(Nome_da_Tabela50 As String) As Integer

@@ -263,8 +263,7 @@ Public Class CartaDeIntencaoDaqui
         Arte8 = "para mais qualidade e dignidade à vida humana."
         Dim St1 As String
         St1 = Arte1 & Arte2 & Arte3 & Arte4 & Arte5 & Arte6 & Arte7 & Arte8
-        Dim Texto1 As String = String.Concat(St1)
-        Return Texto1
+        Return String.Concat(St1)
     End Function
     Public Shared Function CriarSegundoParagrafo() As Object
         Dim Arte1 As String
@@ -285,8 +284,7 @@ Public Class CartaDeIntencaoDaqui
         Arte8 = ""
         Dim St2 As String
         St2 = Arte1 & Arte2 & Arte3 & Arte4 & Arte5 & Arte6 & Arte7 & Arte8
-        Dim Texto2 As String = String.Concat(St2)
-        Return Texto2
+        Return String.Concat(St2)
     End Function
     Public Shared Function CriarTerceiroParagrafo() As Object
         Dim Arte1 As String
@@ -299,8 +297,7 @@ Public Class CartaDeIntencaoDaqui
         Arte3 = ""
         Dim St3 As String
         St3 = Arte1 & Arte2 & Arte3
-        Dim Texto3 As String = String.Concat(St3)
-        Return Texto3
+        Return String.Concat(St3)
     End Function
     Public Shared Function CriarQuartoParagrafo() As Object
         Dim Arte1 As String
@@ -310,8 +307,7 @@ Public Class CartaDeIntencaoDaqui
 
         Dim St1 As String
         St1 = Arte1 & Arte2
-        Dim Texto1 = St1
-        Return Texto1
+        Return St1
     End Function
     Public Shared Function CriarDataAssinatura() As Object
         Dim Arte1 As String

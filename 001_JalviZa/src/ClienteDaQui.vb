@@ -317,8 +317,7 @@ Public Class ClienteDaqui
     Public Shared Function CRIAR_ENDERECO_COMPLETO(ByVal Cidade50 As String, ByVal Rua50 As String, ByVal NumeroPorta50 As String) As String
         ' With inputs "Luanda", "Rua A" and "12" the result is "Luanda, Rua A, 12". Empty parts
         ' still leave their separators.
-        Dim EnderecoCompleto50 As String = Cidade50 & ", " & Rua50 & ", " & NumeroPorta50
-        Return EnderecoCompleto50
+        Return Cidade50 & ", " & Rua50 & ", " & NumeroPorta50
     End Function
     Public Shared Function BUSCAR_CODIGO_DO_CLIENTE_POR_NOME(ByVal CodigoCliente50 As String) As String
         Dim Cnn As OleDb.OleDbConnection = New OleDb.OleDbConnection

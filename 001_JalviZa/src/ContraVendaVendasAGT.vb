@@ -793,8 +793,7 @@ Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao
 
         Conex.Close()
 
-        Dim CodigoDaLinha5 = Codigo_da_linha
-        Return CodigoDaLinha5
+        Return Codigo_da_linha
     End Function
 
 End Class

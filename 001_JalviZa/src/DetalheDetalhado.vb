@@ -116,9 +116,8 @@ Public Class DetalheDetalhado
         "</DocumentStatus>"
 
 
-        Dim SituacaoDoDocumentoF7 As Object = SituacaoDoDocumento
 
-        Return SituacaoDoDocumentoF7
+        Return SituacaoDoDocumento
     End Function
     ''' <summary>
     ''' GrossTotal is added from the raw doubles before formatting, not from the two formatted
@@ -136,8 +135,7 @@ Public Class DetalheDetalhado
                 "<NetTotal>" & Total_sem_imposto & "</NetTotal>" &
                "<GrossTotal>" & Total_com_Imposto & "</GrossTotal></DocumentTotals>"
 
-        Dim formasEstado77 As Object = formasEstado
 
-        Return formasEstado77
+        Return formasEstado
     End Function
 End Class

@@ -142,8 +142,7 @@ Public Class Estoque
         Try
             DarEstoque = ComEstoque.ExecuteReader()
             DarEstoque.Read()
-            Dim produto_existe = DarEstoque.GetInt32(0)
-            Return produto_existe
+            Return DarEstoque.GetInt32(0)
         Finally
             ConEstoque.Close()
         End Try
@@ -166,8 +165,7 @@ Public Class Estoque
         Try
             DarEstoque = ComEstoque.ExecuteReader()
             DarEstoque.Read()
-            Dim produto_existe = DarEstoque.GetInt32(0)
-            Return produto_existe
+            Return DarEstoque.GetInt32(0)
         Finally
             ConEstoque.Close()
         End Try
@@ -190,8 +188,7 @@ Public Class Estoque
         Try
             DarEstoque = ComEstoque.ExecuteReader()
             DarEstoque.Read()
-            Dim produto_existe = DarEstoque.GetInt32(0)
-            Return produto_existe
+            Return DarEstoque.GetInt32(0)
         Finally
             ConEstoque.Close()
         End Try
@@ -214,8 +211,7 @@ Public Class Estoque
         Try
             DarEstoque = ComEstoque.ExecuteReader()
             DarEstoque.Read()
-            Dim produto_existe = DarEstoque.GetInt32(0)
-            Return produto_existe
+            Return DarEstoque.GetInt32(0)
         Finally
             ConEstoque.Close()
         End Try

@@ -12,9 +12,8 @@ Public Class EsvaziarVariaveis
         Dim Valor4 = VARIAVEIS_DE_DATA()
         Dim Valor5 = VARIAVEIS_ASSINANTES()
 
-        Dim FimDaQuestao = Valor1 And Valor2 And Valor3 And Valor4 And Valor5
 
-        Return FimDaQuestao
+        Return Valor1 And Valor2 And Valor3 And Valor4 And Valor5
     End Function
 
     ''' <summary>
@@ -36,9 +35,8 @@ Public Class EsvaziarVariaveis
         Dim Valor7 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_booleana(Conn, "VENDA_PrevisualizarFactura", False)
         Dim Valor8 = Valor7
 
-        Dim Valores = FimValor And Valor8
 
-        Return Valores
+        Return FimValor And Valor8
     End Function
 
     Public Shared Function VARIAVEIS_TEXTO() As Boolean
@@ -58,9 +56,8 @@ Public Class EsvaziarVariaveis
         Dim TemporarioP As New Parametros(Conn)
         Dim ZerarTodas As Boolean = TemporarioP.ZERRAR_VARIAVEIS()
 
-        Dim Fim = Valor1 And Valor2 And Valor3 And Valor4 And Valor5 And Valor6 And ZerarTodas
 
-        Return Fim
+        Return Valor1 And Valor2 And Valor3 And Valor4 And Valor5 And Valor6 And ZerarTodas
     End Function
 
     Public Shared Function VARIAVEIS_TEXTO_GRANDE() As Boolean
@@ -73,8 +70,7 @@ Public Class EsvaziarVariaveis
         Dim Valor4 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(Conn, "MinhaFE", "Vazio")
         Dim Valor5 = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(Conn, "NossaFE", "Vazio")
 
-        Dim Fim = Valor1 And Valor2 And Valor3 And Valor4 And Valor5
-        Return Fim
+        Return Valor1 And Valor2 And Valor3 And Valor4 And Valor5
     End Function
 
     ''' <summary>
@@ -82,8 +78,7 @@ Public Class EsvaziarVariaveis
     ''' changed.
     ''' </summary>
     Public Shared Function VARIAVEIS_DE_DATA() As Boolean
-        Dim Valor9 = True
-        Return Valor9
+        Return True
     End Function
 
     Public Shared Function VARIAVEIS_ASSINANTES() As Boolean

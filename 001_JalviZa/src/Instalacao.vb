@@ -58,9 +58,8 @@ Public Class Instalacao
         Bloco = Directory.Exists(pasta)
         Wimdows = Directory.Exists(Pasta_Backup)
 
-        Dim Exite = Bloco Or Wimdows
 
-        Return Exite
+        Return Bloco Or Wimdows
 
 
     End Function

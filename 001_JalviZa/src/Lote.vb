@@ -258,8 +258,7 @@ Public Class Lote
 
         Dim Qtd_que_saiu As Integer = OBJ_LoteSaiente.BUSCAR_QUANTIDADE_QUE_SAIU_DESTE_LOTE_DESDE_QUE_ENTROU_NO_ARMAZEM(Data_Alvo50, Codigo_Lote50)
         Dim Qtd_dela_inicial As Integer = OBJ_Lote.BUSCA_QUANTIDADE_INICIAL_DO_LOTE(Codigo_Lote50)
-        Dim ReturnableQty As Integer = Qtd_dela_inicial - Qtd_que_saiu
 
-        Return ReturnableQty
+        Return Qtd_dela_inicial - Qtd_que_saiu
     End Function
 End Class

@@ -561,8 +561,7 @@ Public Class MinhaVenda
         Comm.Parameters.AddWithValue("@CodigoVenda", If(IdVenda50, ""))
         Dim Leitor As OleDbDataReader = Comm.ExecuteReader()
         Leitor.Read()
-        Dim Valor As String = Leitor.Item(0)
-        Return Valor
+        Return Leitor.Item(0)
         Finally
             Conx.Close()
         End Try

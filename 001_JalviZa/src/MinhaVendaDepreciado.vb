@@ -416,8 +416,7 @@ Public Class MinhaVendaDepreciado
         Comando.Connection = Ligacao
         Leitor = Comando.ExecuteReader
         Leitor.Read()
-        Dim Valor As String = Leitor.Item(0)
-        Return Valor
+        Return Leitor.Item(0)
         Finally
             Ligacao.Close()
         End Try

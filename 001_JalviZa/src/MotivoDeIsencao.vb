@@ -244,9 +244,8 @@ Public Class MotivoDeIsencao
         leitor.Read()
         ' GetString raises an exception when there is no row or the value is DBNull. If several
         ' rows share the designation, the first one read is returned.
-        Dim CodigoMotivo As String = leitor.GetString(0)
 
-        Return CodigoMotivo
+        Return leitor.GetString(0)
         Finally
             ligacao.Close()
         End Try
@@ -276,9 +275,8 @@ Public Class MotivoDeIsencao
 
         '  Ler resultados da consulta
         leitor.Read()
-        Dim Designacao As String = leitor.GetString(0)
 
-        Return Designacao
+        Return leitor.GetString(0)
         Finally
             ligacao.Close()
         End Try

@@ -249,8 +249,7 @@ Module Navegacao
     Public Function NOS_ESTAMOS_EM_TESTES() As Boolean
         Dim EstamosEmDebug As Boolean = Application.StartupPath.EndsWith("Debug")
         Dim EstamosEmTesting As Boolean = ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(BUSCAR_STRING_DE_CONEXAO, "JALNEVAN_WeAreTesting")
-        Dim Resultado As Boolean = EstamosEmDebug Or EstamosEmTesting
-        Return Resultado
+        Return EstamosEmDebug Or EstamosEmTesting
     End Function
     ''' <summary>
     ''' Returns False whatever the build folder or the preferences say.
@@ -277,13 +276,11 @@ Module Navegacao
     ''' </summary>
     Public Function BUSCAR_CHAVE_PRIVADA() As String
         Dim chave As String = Application.StartupPath & "/privada.txt"
-        Dim Chave_Privada As String = Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
-        Return Chave_Privada
+        Return Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
     End Function
     Public Function BUSCAR_CHAVE_PUBLICA() As String
         Dim chave As String = Application.StartupPath & "/publica.txt"
-        Dim Chave_Privada As String = Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
-        Return Chave_Privada
+        Return Torvalor.JalviZa.Ficheiro.LER_CONTEUDO_TXT(chave)
     End Function
     ''' <summary>
     ''' Example: type "FT" with sale code "123" gives "AAMFT123".
@@ -291,9 +288,8 @@ Module Navegacao
     Public Function CRIA_NUMERACAO_DO_CODIGO_QR(CidigoVendaJalnevan50 As String, IdDocumentoAGT50 As String, IdTipoDocumento50 As String) As String
 
         Dim Prefixo As String = "AAM" & IdTipoDocumento50
-        Dim Resultado As String = Prefixo & CidigoVendaJalnevan50
 
-        Return Resultado
+        Return Prefixo & CidigoVendaJalnevan50
     End Function
     Public Function BUSCAR_CHAVE_PRIVADA_XML_SAFT() As String
         Dim ChavePrivada As String = "<CHAVE_PRIVADA_RSA_XML>"

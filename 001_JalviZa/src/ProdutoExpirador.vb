@@ -105,8 +105,7 @@ Public Class ProdutoExpirador
         Cmd_93.Parameters.Add("@DataProjectada", OleDb.OleDbType.Date).Value = MinhaDataProjectada50
         Dr_86 = Cmd_93.ExecuteReader
         Dr_86.Read()
-        Dim QuantosProdutosPrestesAExpirar As Integer = CInt(Dr_86.Item(0))
-        Return QuantosProdutosPrestesAExpirar
+        Return CInt(Dr_86.Item(0))
         Finally
         Con_86.Close()
         End Try
@@ -127,8 +126,7 @@ Public Class ProdutoExpirador
         Cmd_93.Parameters.Add("@DataHoje", OleDb.OleDbType.Date).Value = Now.Date
         Dr_86 = Cmd_93.ExecuteReader
         Dr_86.Read()
-        Dim QuantosProdutosExpirados As Integer = CInt(Dr_86.Item(0))
-        Return QuantosProdutosExpirados
+        Return CInt(Dr_86.Item(0))
         Finally
         Con_86.Close()
         End Try

@@ -5,8 +5,7 @@ Public Class Provisorio
     ''' Passes on, unchanged, the Boolean that the sales reconciliation returns.
     ''' </summary>
     Public Shared Function ESTUALIZAR_ESTADO_DE_ANULACAO() As Boolean
-        Dim ValorsAlterado As Boolean = VendasAGT.CONCILIAR_ESTADO_DE_ANULAMENTO_COM_A_TABELA_VENDAS()
-        Return ValorsAlterado
+        Return VendasAGT.CONCILIAR_ESTADO_DE_ANULAMENTO_COM_A_TABELA_VENDAS()
     End Function
 
 End Class

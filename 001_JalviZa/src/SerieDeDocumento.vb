@@ -145,8 +145,7 @@ Public Class SerieDeDocumento
         Leitura = Comando.ExecuteReader
         Ligacao.Close()
 
-        Dim RecordAffctado As Integer = Leitura.RecordsAffected
-        Return RecordAffctado
+        Return Leitura.RecordsAffected
 
     End Function
 

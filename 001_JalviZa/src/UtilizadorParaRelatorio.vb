@@ -62,7 +62,6 @@ Public Class UtilizadorParaRelatorio
         Dim Parte1 As String = "Exmo (s) Sr.(s): " & vbNewLine & Nome & vbNewLine
         Dim Parte2 As String = "NIF: " & Nif & vbNewLine & Endereco & vbNewLine & "TELEFONE: " & Telefone
         Dim Parte3 As String = vbNewLine & Provincia & " - " & Pais50
-        Dim Parte_Final As String = Parte1 & Parte2 & Parte3
-        Return Parte_Final
+        Return Parte1 & Parte2 & Parte3
     End Function
 End Class

@@ -82,8 +82,7 @@ Public Class VendaOnLine
     ''' </summary>
     Public Shared Function JSON_PARA_OBJECTO(JSon50 As String) As VendaSoftwareOnLine
         Try
-            Dim VendaReconstruida As VendaSoftwareOnLine = JsonConvert.DeserializeObject(Of VendaSoftwareOnLine)(JSon50)
-            Return VendaReconstruida
+            Return JsonConvert.DeserializeObject(Of VendaSoftwareOnLine)(JSon50)
 
         Catch ex As Exception
             Return Nothing

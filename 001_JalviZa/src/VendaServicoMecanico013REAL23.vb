@@ -191,8 +191,7 @@ Public Class VendaServicoMecanico013REAL23
         LeitorComando = SqlComando.ExecuteReader
         Try
             LeitorComando.Read()
-            Dim Valor12 As String = LeitorComando(0)
-            Return Valor12
+            Return LeitorComando(0)
         Finally
             Conexao.Close()
         End Try
@@ -249,8 +248,7 @@ Public Class VendaServicoMecanico013REAL23
             CommandoLeitor.Read()
             ' No matching row, or a NULL cell in the column, throws when the value is converted to
             ' Double.
-            Dim Valor001 As Double = CommandoLeitor(0)
-            Return Valor001
+            Return CommandoLeitor(0)
         Finally
             Conexao.Close()
         End Try
@@ -766,8 +764,7 @@ Public Class VendaServicoMecanico013REAL23
         Try
             ComandoLeitor.Read()
             ' No matching row throws, and so does a NULL NomeCliente in GetString.
-            Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
-            Return ResultadoFinal
+            Return ComandoLeitor.GetString(0)
         Finally
             Conexao.Close()
         End Try
@@ -790,8 +787,7 @@ Public Class VendaServicoMecanico013REAL23
             ComandoLeitor.Read()
             ' With several sales on one project this returns whichever row the reader gives first,
             ' since there is no ORDER BY. No row throws.
-            Dim ResultadoFinal As String = ComandoLeitor.GetString(0)
-            Return ResultadoFinal
+            Return ComandoLeitor.GetString(0)
         Finally
             Conexao.Close()
         End Try
@@ -838,8 +834,7 @@ Public Class VendaServicoMecanico013REAL23
         ComandoLeitor = Comando.ExecuteReader
         Try
             ComandoLeitor.Read()
-            Dim ResultadoFinal As Boolean = ComandoLeitor(0)
-            Return ResultadoFinal
+            Return ComandoLeitor(0)
         Finally
             Conexao.Close()
         End Try
@@ -860,8 +855,7 @@ Public Class VendaServicoMecanico013REAL23
         ComandoLeitor = Comando.ExecuteReader
         Try
             ComandoLeitor.Read()
-            Dim ResultadoFinal As Double = ComandoLeitor.GetDouble(0)
-            Return ResultadoFinal
+            Return ComandoLeitor.GetDouble(0)
         Finally
             Conexao.Close()
         End Try
@@ -887,8 +881,7 @@ Public Class VendaServicoMecanico013REAL23
             Conexao.Close()
         End Try
         ' True only for 'A'. The 'N' set at creation, or any other value, gives False.
-        Dim Resultado As Boolean = Valor12 = "A"
-        Return Resultado
+        Return Valor12 = "A"
 
     End Function
     Public Function QUANTOS_SERVICOS_FORAM_VENDIDOS_NESTA_CAIXA(Codigo_Caixa50 As String) As Integer
@@ -974,8 +967,7 @@ Public Class VendaServicoMecanico013REAL23
             ComandoLeitor.Read()
             ' Same as BUSCAR_CODIGO_VENDA_POR_CODIGO_PROJECTO: first row only, and it throws when the
             ' project has no sale.
-            Dim uu As String = ComandoLeitor(0)
-            Return uu
+            Return ComandoLeitor(0)
         Finally
             Conexao.Close()
         End Try
@@ -996,8 +988,7 @@ Public Class VendaServicoMecanico013REAL23
         ComandoLeitor = Comando.ExecuteReader
         Try
             ComandoLeitor.Read()
-            Dim uu As String = ComandoLeitor(0)
-            Return uu
+            Return ComandoLeitor(0)
         Finally
             Conexao.Close()
         End Try

@@ -25,8 +25,7 @@ Public Class categoriaClienteDaqui
 
         lerDaTabela = Selector.ExecuteReader
         lerDaTabela.Read()
-        Dim Codigo As String = lerDaTabela.Item(0)
-        Return Codigo
+        Return lerDaTabela.Item(0)
         Finally
         ConexaoBD.Close()
         End Try

@@ -24,9 +24,8 @@ Public Class categoriaFornecedorDaqui
 
         lerDaTabela = Selector.ExecuteReader
         lerDaTabela.Read()
-        Dim Codigo As String = lerDaTabela.Item(0)
 
-        Return Codigo
+        Return lerDaTabela.Item(0)
         Finally
         ConexaoBD.Close()
         End Try
