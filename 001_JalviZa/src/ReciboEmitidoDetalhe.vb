@@ -169,8 +169,8 @@ Public Class ReciboEmitidoDetalhe
         Dim Valores01 = "" + CStr(Numera) + ", '" + Codigo_Detalhe_Recibo + "', ?, ?,"
         ' Dates go into the SQL as text in the current culture's format.
         Dim Valores1 = "?, '" & DataDoRecibo & "', '" + DescricaoLinha + "', '" & CStr(DescontoFinanceiro) & "',"
-        Dim Valores2 = "'" & CStr(ValorPAGO_PELO_CLIENTE) & "', '" & CStr(ValorResidual) & "', '" & CStr(DEBITO50) & "', '" & CStr(CREDITO50) & "', '" & CStr(vrImposto) & "',"
-        Dim Valores3 = "'" & CStr(TipoImposto) & "', '" & IdPais & "', '" & CodigoTaxaImposto & "', '" & CStr(vrImposto) & "',"
+        Dim Valores2 = "'" & ValorPAGO_PELO_CLIENTE & "', '" & ValorResidual & "', '" & CStr(DEBITO50) & "', '" & CStr(CREDITO50) & "', '" & CStr(vrImposto) & "',"
+        Dim Valores3 = "'" & TipoImposto & "', '" & IdPais & "', '" & CodigoTaxaImposto & "', '" & CStr(vrImposto) & "',"
         Dim Valores4 = "'" + CStr(MontanteImposto) + "', '" + clienteExoigeNIF + "', '" + MotivoIsencao + "', '" & CStr(Data_de_hoje) & "',"
         Dim Valores5 = "?, '" + CodigoTipoDoc + "', " + CStr(NumeroDaPrestacao) + ", ?"
         Dim Valores = Valores01 + Valores1 + Valores2 + Valores3 + Valores4 + Valores5
