@@ -206,7 +206,7 @@ Public Class ContraVenda
             ' Left(..., 10) takes the date as text in the current culture's short format. The
             ' string handed to the SAF-T converter therefore depends on the machine's regional
             ' settings.
-            Dim DataDocOrigem As String = Left(CDate(Now.Date), 10)
+            Dim DataDocOrigem As String = Left(Now.Date, 10)
             HoravendaXML = Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_SAFT(DataDocOrigem, Now.Hour,
                                                                                    Now.Minute,
                                                                                    Now.Second

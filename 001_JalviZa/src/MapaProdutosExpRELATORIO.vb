@@ -144,7 +144,7 @@ Public Class MapaProdutosExpRELATORIO
         ' With 30 days, the limit is today plus 30. The query uses strict <, so a product expiring
         ' exactly on the limit is left out. There is no lower bound, so already expired products
         ' are included too.
-        Dim DataLimite = CDate(Now.Date).AddDays(DisadePreVencimento50)
+        Dim DataLimite = Now.Date.AddDays(DisadePreVencimento50)
         Dim Criterios As String = " ORDER BY Designacao ASC"
         Dim AccessConnection As New System.Data.OleDb.OleDbConnection
         Dim AccessCommand As New System.Data.OleDb.OleDbCommand
