@@ -13,7 +13,7 @@ Public Class ClienteParaMenu
     '---------------------------------------------------------------------------------------------------
     '--                            BUSCAR UM CLIENTE POR CODIGO                                      --
     '---------------------------------------------------------------------------------------------------
-    Public Shared Function BUSCAR_UM_PRODUTO_POR_CODIGO(ByVal StPrincipal50 As String, ByVal IdCliente50 As String) As ClienteParaMenu
+    Public Shared Function BUSCAR_UM_CLIENTE_POR_CODIGO(ByVal StPrincipal50 As String, ByVal IdCliente50 As String) As ClienteParaMenu
 
         '// DECLARAR AS VARIAVEIS        
         Dim Cn0 As New OleDb.OleDbConnection
@@ -79,7 +79,7 @@ Public Class ClienteParaMenu
     '---------------------------------------------------------------------------------------------------
     '--                            LISTAR TODOS CLIENTES                                      --
     '---------------------------------------------------------------------------------------------------
-    Public Shared Function LISTAR_TODOS_PRODUTOS(ByVal StPrincipal50 As String, ByVal Nome50 As Windows.Forms.TextBox, ByVal Categoria50 As Windows.Forms.ComboBox) As List(Of ClienteParaMenu)
+    Public Shared Function LISTAR_TODOS_CLIENTES(ByVal StPrincipal50 As String, ByVal Nome50 As Windows.Forms.TextBox, ByVal Categoria50 As Windows.Forms.ComboBox) As List(Of ClienteParaMenu)
 
         '// DECLARAR AS VARIAVEIS        
         Dim ParteCondicao As String
@@ -134,7 +134,7 @@ Public Class ClienteParaMenu
 
             ' Each row is reloaded in full on its own connection while this reader stays open, so
             ' N clients take N+1 queries.
-            Dim ResultadoCliente As ClienteParaMenu = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, IdCliente50)
+            Dim ResultadoCliente As ClienteParaMenu = BUSCAR_UM_CLIENTE_POR_CODIGO(StPrincipal50, IdCliente50)
             ResultadoLista.Add(ResultadoCliente)
 
         Loop

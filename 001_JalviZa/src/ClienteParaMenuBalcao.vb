@@ -24,7 +24,7 @@ Public Class ClienteParaMenuBalcao
     ''' Loads one client and its category name by client code. Estado is always set to "Normal"
     ''' here.
     ''' </summary>
-    Public Shared Function BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50 As String, IdCliente50 As String) As ClienteParaMenuBalcao
+    Public Shared Function BUSCAR_UM_CLIENTE_POR_CODIGO(StPrincipal50 As String, IdCliente50 As String) As ClienteParaMenuBalcao
         Dim Mysql3 As String
         Dim cn As New OleDbConnection
         Dim cm As New OleDbCommand
@@ -80,9 +80,9 @@ Public Class ClienteParaMenuBalcao
     ''' <summary>
     ''' Lists active clients other than code '0', optionally filtered by a name fragment and a
     ''' category. A blank category or "Todas" means every category. Each code is then reloaded
-    ''' through BUSCAR_UM_PRODUTO_POR_CODIGO on its own connection while this reader stays open.
+    ''' through BUSCAR_UM_CLIENTE_POR_CODIGO on its own connection while this reader stays open.
     ''' </summary>
-    Public Shared Function LISTAR_TODOS_PRODUTOS(StPrincipal50 As String, Nome50 As String, NomeCategoria50 As String) As List(Of ClienteParaMenuBalcao)
+    Public Shared Function LISTAR_TODOS_CLIENTES(StPrincipal50 As String, Nome50 As String, NomeCategoria50 As String) As List(Of ClienteParaMenuBalcao)
         Dim Mysql5 As String
         Dim cn As New OleDbConnection
         Dim cm As New OleDbCommand
@@ -114,11 +114,11 @@ Public Class ClienteParaMenuBalcao
 
         Dim Lista As New List(Of ClienteParaMenuBalcao)
         Dim Objecto As ClienteParaMenuBalcao
-        Dim CodProduto As String
+        Dim CodCliente As String
 
         While reader.Read()
-            CodProduto = reader(0).ToString
-            Objecto = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, CodProduto)
+            CodCliente = reader(0).ToString
+            Objecto = BUSCAR_UM_CLIENTE_POR_CODIGO(StPrincipal50, CodCliente)
             Lista.Add(Objecto)
         End While
 
@@ -133,7 +133,7 @@ Public Class ClienteParaMenuBalcao
 
         Objecto = BalcaoPadraoComunicacao.JSON_PARA_OBJECTO(JsonFiltro80)
         Dim Lista As New List(Of ClienteParaMenuBalcao)
-        Lista = LISTAR_TODOS_PRODUTOS("", "", "")
+        Lista = LISTAR_TODOS_CLIENTES("", "", "")
 
         ' A serialization error yields "[]".
         Try

@@ -29,7 +29,7 @@ Public Class FzMenuClientes
         If EhFornecedor Then
             Lista = FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
         Else
-            Lista = ClienteParaMenu.LISTAR_TODOS_PRODUTOS(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
+            Lista = ClienteParaMenu.LISTAR_TODOS_CLIENTES(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
         End If
         tabelaClientes.Rows.Clear()
         Dim Contador As Integer = 0

@@ -30,10 +30,10 @@ Public Class CadastrosTests
         Assert.Equal(Codigo, ClienteDaqui.ADICIONAR(St, Cliente))
 
         ' FzMenuClientes: filtered by name; the consumer "0" stays out of the list.
-        Dim Lista = ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Ana"}, New ComboBox)
+        Dim Lista = ClienteParaMenu.LISTAR_TODOS_CLIENTES(St, New TextBox With {.Text = "Ana"}, New ComboBox)
         Assert.Equal("5000123456", Lista.Single.NIF)
         Assert.Equal("924000000", Lista.Single.Telefone)
-        Assert.Equal(1, ClienteParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox, New ComboBox).Count)
+        Assert.Equal(1, ClienteParaMenu.LISTAR_TODOS_CLIENTES(St, New TextBox, New ComboBox).Count)
         Assert.True(cLIENTErESUMOsELECCAODaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(Codigo).TemRetencao)
         ' FrmCategoriaCLIENTE: a new category may not take the name of the existing "Geral".
         Assert.True(ClienteCategoria.EXISTE_JA_UMA_CATEGORIA_ALEM_DESTA(St, "Novo", "Geral"))
