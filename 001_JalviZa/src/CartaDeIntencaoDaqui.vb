@@ -46,7 +46,7 @@ Public Class CartaDeIntencaoDaqui
             PdfWriter = PdfWriter.GetInstance(Pagina, FileStream)
 
             ' Adicionar evento de paginação
-            PdfWriter.PageEvent = New PaginacaoEvent.c
+            PdfWriter.PageEvent = New PaginacaoEvent.RodapeComPaginacao
 
 
             ' Abrir o documento
@@ -330,7 +330,7 @@ Public Class PaginacaoEvent
     ''' <summary>
     ''' Draws a two-column footer on each page: fixed text on the left, page numbering on the right.
     ''' </summary>
-    Public Class c
+    Public Class RodapeComPaginacao
         Inherits PdfPageEventHelper
 
         Private fonteRodape As New Font(Font.HELVETICA, 9, Font.ITALIC, BaseColor.GRAY)
