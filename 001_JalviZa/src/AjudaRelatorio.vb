@@ -111,9 +111,7 @@ Public Class AjudaRelatorio
         Parte2 = "Moeda: " & Moeda & vbCrLf & "Tipo de documento: " & Natuker & vbCrLf
         Dim Parte3 As String
         Parte3 = "Operador: " & Operador50
-        Dim DadosDavenda As String
-        DadosDavenda = Parte1 + Parte2 + Parte3
-        Return DadosDavenda
+        Return Parte1 + Parte2 + Parte3
     End Function
     ''' <summary>
     ''' Two-line entry for a small receipt: the item number as a three-character string and the
@@ -181,16 +179,12 @@ Public Class AjudaRelatorio
     ''' ".../Fotos/Facturas/AAMFT123.png".
     ''' </summary>
     Public Shared Function BUSCAR_CAMINHO_DO_CODIGO_QR(PastaDados50 As String, TipoDoc50 As String, IdDocumentoJalnevan50 As String) As String
-        Dim CaminhoCompleto As String
-        CaminhoCompleto = PastaDados50 & "/Fotos/Facturas/" & "AAM" & TipoDoc50 & IdDocumentoJalnevan50 & ".png"
-        Return CaminhoCompleto
+        Return PastaDados50 & "/Fotos/Facturas/" & "AAM" & TipoDoc50 & IdDocumentoJalnevan50 & ".png"
     End Function
 
     Public Shared Function BUSCAR_CAMINHO_DA_LOGO_DA_EMPRESA(PastaDados50 As String) As String
 
-        Dim CaminhoCompleto As String
-        CaminhoCompleto = PastaDados50 & "/Fotos/Empresa/Logo.png"
-        Return CaminhoCompleto
+        Return PastaDados50 & "/Fotos/Empresa/Logo.png"
 
 
     End Function
@@ -199,9 +193,7 @@ Public Class AjudaRelatorio
     ''' </summary>
     Public Shared Function BUSCAR_CAMINHO_DA_LOGO_DO_FORNECEDOR(PastaDados50 As String, NifFornecedor50 As String) As String
 
-        Dim CaminhoCompleto As String
-        CaminhoCompleto = PastaDados50 & "/Fotos/Fornecedores/" & NifFornecedor50 & ".png"
-        Return CaminhoCompleto
+        Return PastaDados50 & "/Fotos/Fornecedores/" & NifFornecedor50 & ".png"
 
 
     End Function

@@ -305,9 +305,7 @@ Public Class CartaDeIntencaoDaqui
         Dim Arte2 As String
         Arte2 = ""
 
-        Dim St1 As String
-        St1 = Arte1 & Arte2
-        Return St1
+        Return Arte1 & Arte2
     End Function
     Public Shared Function CriarDataAssinatura() As Object
         Dim Arte1 As String

@@ -317,10 +317,8 @@ Public Class MotivoDeIsencao27
         Try
         Leitor.Read()
 
-        Dim NOME_O_MOTIVO_DE_ISENCAO As String
-        NOME_O_MOTIVO_DE_ISENCAO = Leitor.GetString(0)
 
-        Return NOME_O_MOTIVO_DE_ISENCAO
+        Return Leitor.GetString(0)
         Finally
             C.Close()
         End Try

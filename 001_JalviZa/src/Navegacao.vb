@@ -140,9 +140,7 @@ Module Navegacao
         Dim db As String = CaminhoLocal80
         Dim caminho1 As String = db
         Dim nome_do_banco As String = "jalnevan"
-        Dim STRING_DE_CONEXAO As String
-        STRING_DE_CONEXAO = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & caminho1 & "/" & nome_do_banco & ".accdb'"
-        Return STRING_DE_CONEXAO
+        Return "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & caminho1 & "/" & nome_do_banco & ".accdb'"
     End Function
     ''' <summary>
     ''' Always points at agconfig.accdb in the fixed C:\Wimdows folder, whatever folder name the
@@ -152,9 +150,7 @@ Module Navegacao
         Dim db As String = "C:\Wimdows"
         Dim caminho1 As String = db
         Dim nome_do_banco As String = "agconfig"
-        Dim STRING_DE_CONEXAO As String
-        STRING_DE_CONEXAO = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & caminho1 & "/" & nome_do_banco & ".accdb'"
-        Return STRING_DE_CONEXAO
+        Return "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & caminho1 & "/" & nome_do_banco & ".accdb'"
     End Function
     ''' <summary>
     ''' Needs DEFINIR_CAMINHO_DO_SERVIDOR to have run first, because DEFINIR_CHAVES and

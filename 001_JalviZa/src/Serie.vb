@@ -323,11 +323,9 @@ Public Class Serie
 
         _3_string_de_numeros = Torvalor.Numeros.CONVERTER_NUMERO_INTEIRO_EM_STRING_E_DEFINIR_O_COMPRIMENTO(QuantoTemDeste, 3)
 
-        Dim Serie_Manual As String
 
-        Serie_Manual = iDtIPO50 & DoisUltimosDigitosNif & DoisUltimosDigitosANO_ACTUAL & "S" & DoisUltimosDigitosANO_ANTERIOR & _3_string_de_numeros & "N"
 
-        Return Serie_Manual
+        Return iDtIPO50 & DoisUltimosDigitosNif & DoisUltimosDigitosANO_ACTUAL & "S" & DoisUltimosDigitosANO_ANTERIOR & _3_string_de_numeros & "N"
 
     End Function
 
