@@ -11,7 +11,7 @@ Public Class FornecedorParaMenu
     Public Property Estado As String
     Public Property IdAutoFacturacao As String
 
-    Public Shared Function BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50 As String, IdCliente50 As String) As FornecedorParaMenu
+    Public Shared Function BUSCAR_UM_FORNECEDOR_POR_CODIGO(StPrincipal50 As String, IdCliente50 As String) As FornecedorParaMenu
         Dim Str_Principal As New OleDbConnection
         Dim Cmd_SQL As New OleDbCommand
         Str_Principal.ConnectionString = StPrincipal50
@@ -57,7 +57,7 @@ Public Class FornecedorParaMenu
         End Try
     End Function
 
-    Public Shared Function LISTAR_TODOS_PRODUTOS(StPrincipal50 As String, ByVal Nome50 As TextBox, ByVal Categoria50 As ComboBox) As List(Of FornecedorParaMenu)
+    Public Shared Function LISTAR_TODOS_FORNECEDORES(StPrincipal50 As String, ByVal Nome50 As TextBox, ByVal Categoria50 As ComboBox) As List(Of FornecedorParaMenu)
         Dim CONDICAO As String = " WHERE C.CodigoCategoriaFornecedor = T.CodigoCategoriaFornecedor AND C.Excluido = False and C.CodigoFornecedor <>'0'"
         Dim NOME1 As String = ""
         Dim CATEGORIA1 As String = ""
@@ -87,7 +87,7 @@ Public Class FornecedorParaMenu
             Dim Codigo50 As String = Reader(0).ToString()
             ' Each code opens its own connection and query while the outer reader is still open,
             ' so listing N suppliers runs N+1 queries.
-            Dim ClienteEncontrado As FornecedorParaMenu = BUSCAR_UM_PRODUTO_POR_CODIGO(StPrincipal50, Codigo50)
+            Dim ClienteEncontrado As FornecedorParaMenu = BUSCAR_UM_FORNECEDOR_POR_CODIGO(StPrincipal50, Codigo50)
             TODOS_CLIENTES.Add(ClienteEncontrado)
         End While
         Return TODOS_CLIENTES

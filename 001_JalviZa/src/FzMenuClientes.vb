@@ -27,7 +27,7 @@ Public Class FzMenuClientes
     Private Sub LISTAR_TODOS()
         Dim Lista As IEnumerable(Of Object)
         If EhFornecedor Then
-            Lista = FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
+            Lista = FornecedorParaMenu.LISTAR_TODOS_FORNECEDORES(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
         Else
             Lista = ClienteParaMenu.LISTAR_TODOS_CLIENTES(rodapeConexaoPrincipal.Text, textoNomeOuNif, comboCategoria)
         End If

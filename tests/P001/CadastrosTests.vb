@@ -47,7 +47,7 @@ Public Class CadastrosTests
             .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
         Dim CodigoFornecedor = FornecedorDaqui.ADICIONAR(St, Fornecedor)
         Assert.NotEqual("Vazio", CodigoFornecedor)
-        Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_PRODUTOS(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
+        Assert.Equal("Grossista SA", FornecedorParaMenu.LISTAR_TODOS_FORNECEDORES(St, New TextBox With {.Text = "Gross"}, New ComboBox).Single.NomeCliente)
     End Sub
 
     <Fact>
