@@ -151,19 +151,23 @@ Public Class TabelaDoBanco
                 ' A Nothing value becomes an empty string, so the parameter never holds null.
                 cmd.Parameters.AddWithValue("?", If(ValorPadrao50, ""))
             Case "D"
-                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = '" & ValorPadrao50 & "'")
+                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = ?")
+                cmd.Parameters.AddWithValue("?", If(ValorPadrao50, ""))
             Case "T"
                 Dim DATA11 As DateTime = DateTime.Now
                 ' The date is turned into text with the current culture's format before CDATE
                 ' reads it.
                 StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = CDATE('" & DATA11 & "')")
             Case "I"
-                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = " & ValorPadrao50 & "")
+                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = ?")
+                cmd.Parameters.AddWithValue("?", If(ValorPadrao50, ""))
             Case "B"
-                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = " & ValorPadrao50 & "")
+                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = ?")
+                cmd.Parameters.AddWithValue("?", If(ValorPadrao50, ""))
             Case Else
-                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = " & ValorPadrao50 & "")
-                ' After this message the update still runs with the value inserted as written.
+                StTexto = ("UPDATE " & Tabela50 & " SET " & Atributo50 & " = ?")
+                cmd.Parameters.AddWithValue("?", If(ValorPadrao50, ""))
+                ' After this message the update still runs with the value as written.
                 MessageBox.Show("Informou um tipo de dados incorrecto:  " & UCase(Letra_Tipo_S_D_I_B50))
         End Select
 
