@@ -20,7 +20,7 @@ Module AGORAMEMOLocal
     Public Property Imagem_actual As Drawing.Image
 
 
-    Public Property SenhaZip As String = "paranada"
+    Public Property SenhaZip As String = My.Settings.SenhaZip
 
     Public Property Sufixo_para_proforma As String = "ProF"
 

@@ -209,7 +209,7 @@ Public Class FrmPainelCONTROLO
 
         Dim SENHA_DIGITADA = InputBox("Digite a senha do desenvolvedor:", "Entrando do painel de detalhes")
 
-        If SENHA_DIGITADA = "EU" Or SENHA_DIGITADA = "eu" Then
+        If SENHA_DIGITADA = My.Settings.SenhaDoDesenvolvedor Or SENHA_DIGITADA = LCase(My.Settings.SenhaDoDesenvolvedor) Then
 
             Dim painel As New FrmParametrosDaFe
             painel.ShowDialog()

@@ -85,5 +85,29 @@ Namespace My
                 Me("PortaServidorEmail") = value
             End Set
         End Property
+
+        ' The password of the backup archives (AGORAMEMOLocal.SenhaZip) and the developer's password of
+        ' the e-invoicing details (FrmPainelCONTROLO); their values are in JalviZa.exe.config.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("<SENHA_ZIP>")>
+        Public Property SenhaZip() As String
+            Get
+                Return CType(Me("SenhaZip"), String)
+            End Get
+            Set(value As String)
+                Me("SenhaZip") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("<SENHA_DO_DESENVOLVEDOR>")>
+        Public Property SenhaDoDesenvolvedor() As String
+            Get
+                Return CType(Me("SenhaDoDesenvolvedor"), String)
+            End Get
+            Set(value As String)
+                Me("SenhaDoDesenvolvedor") = value
+            End Set
+        End Property
     End Class
 End Namespace
