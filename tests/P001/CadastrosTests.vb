@@ -193,4 +193,11 @@ Public Class CadastrosTests
         Assert.Equal("Leite", Linha.NomeDoProduto)
         Assert.Equal(5, Linha.Diasrestantes)
     End Sub
+
+    <Fact>
+    Public Sub OsLotesAExpirarGuardamOPrecoComCentimos()
+        ' F03ProdutosExpirados, opened from FrmMenuExpiracao: Arroz's batch cost 250,5 plus 0,25 of added cost.
+        Dim St = Base001.INICIAR(Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & "UPDATE tb03LoteProdutos SET PrecoCompraUnitario = 250.5, CustoAdicionalUnitario = 0.25;")
+        Assert.Equal(250.75, New LoteExpiracao(St).LISTAR("P1").Single.Preco_Compra)
+    End Sub
 End Class
