@@ -512,7 +512,9 @@ Public Class Venda
         Cmd.Parameters.AddWithValue("@NomeCliente", If(Cliente50.NomeCliente, ""))
         Cmd.Parameters.AddWithValue("@NifDoCliente", If(Cliente50.NIF, ""))
         Cmd.Parameters.AddWithValue("@TelefoneDoCliente", If(Cliente50.Telefone, ""))
-        Cmd.Parameters.AddWithValue("@MoradaDoCliente", If(Cliente50.CodigoCliente, ""))
+        Dim Morada As New OleDb.OleDbCommand("SELECT Endereco FROM tb01Clientes WHERE CodigoCliente = ?", OledbConnection)
+        Morada.Parameters.AddWithValue("?", If(Cliente50.CodigoCliente, ""))
+        Cmd.Parameters.AddWithValue("@MoradaDoCliente", If(Morada.ExecuteScalar(), "").ToString)
         Cmd.Parameters.AddWithValue("@CodigoVenda", If(IdVenda50, ""))
         Cmd.CommandText = St1
         Cmd.CommandType = CommandType.Text

@@ -482,4 +482,20 @@ Public Class VendasTests
         Dim Lista = VendaServicosAntigos.LISTAR_VENDAS(#1/1/2026#, #1/31/2026#, "TODOS", "", False, 100)
         Assert.Equal("PS1", Assert.Single(Lista).CodigoVendaSige)
     End Sub
+
+    <Fact>
+    Public Sub OClienteTrocadoNaVendaLevaASuaMorada()
+        ' FrmTelaVenda "Trocar Cliente" (FrmSeleccionaCliVenda) on the open sale FR1: "Seleccionar" on Cliente Um.
+        Base001.INICIAR("INSERT INTO tb01Clientes (CodigoCliente, Designacao, Endereco, Contribuinte, Telefone1, SaldoContacorrente, LimiteDeCredito, Excluido) " &
+                        "VALUES ('C01', 'Cliente Um', 'Rua 1', '5417000001', '923000000', 0, 0, 0);" & vbLf &
+                        "INSERT INTO tb03VendasMercadoria (CodigoVenda, TipoDeEmissao, CodigoCliente) VALUES ('FR1', 'FR', '0');")
+        Using Tela As New FrmSeleccionaCliVenda
+            Tela.rodapeCodigovenda.Text = "FR1"
+            Tela.rodapeCodigoTipoDocumento.Text = "FR"
+            Tela.Show()
+            Dim Linha = Tela.tabelaClientes.Rows.Cast(Of DataGridViewRow).Single(Function(L) CStr(L.Cells(1).Value) = "C01")
+            GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.tabelaClientes, {New DataGridViewCellEventArgs(5, Linha.Index)})
+        End Using
+        Assert.Equal("C01|Rua 1", Base001.CONSULTAR("SELECT CodigoCliente || '|' || MoradaDoCliente FROM tb03VendasMercadoria WHERE CodigoVenda = 'FR1'"))
+    End Sub
 End Class
