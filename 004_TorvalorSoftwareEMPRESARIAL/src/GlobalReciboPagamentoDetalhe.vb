@@ -57,7 +57,7 @@ Public Class GlobalReciboPagamentoDetalhe
         CMD50.Parameters.AddWithValue("?", If(CodigoItem80, ""))
 
         DR50 = CMD50.ExecuteReader
-        DR50.Read()
+        If Not DR50.Read() Then Return Nothing
 
         Dim GRD As New GlobalReciboPagamentoDetalhe
         ' Reader indexes 0 to 23 follow the SELECT column order, so reordering either list shifts
