@@ -40,7 +40,10 @@ Public Class UtilizadorParaRelatorio
         Comando9.Connection = Conexao9
 
         Leitor9 = Comando9.ExecuteReader()
-        Leitor9.Read()
+        If Not Leitor9.Read() Then
+            Conexao9.Close()
+            Return Nothing
+        End If
 
         Dim RegistoActual As New UtilizadorParaRelatorio
 
