@@ -16,7 +16,7 @@ Public Class CategoriaProdutos27
     End Sub
 
     Public Shared Function ADICIONAR(St50 As String, Designacao50 As String, Comentario50 As String, Expira50 As Boolean, Codigo_categoria50 As String) As String
-        Dim Novo_Codigo_de_Categoria As Int32 = Torvalor.JalviZa.Buscar.BUSCAR_NOVA_NUMERACAO(St50, "tb03MicroCategoriaProdutos", "Numeracao")
+        Dim Novo_Codigo_de_Categoria As Int32 = Torvalor.JalviZa.Buscar.BUSCAR_NOVA_NUMERACAO(St50, "tb03CategoriaProdutos", "Numeracao")
         Dim CODIGO_DA_CATEGORIA As String = "0" & Novo_Codigo_de_Categoria
 
         Dim conl As New OleDbConnection
@@ -27,14 +27,14 @@ Public Class CategoriaProdutos27
         conl.ConnectionString = St50
         conl.Open()
 
-        Dim Campos As String = "Numeracao, CodigoMicroCategoriaProduto, Designacao, Comentario, Expira, CodigoCategoriaProduto"
+        Dim Campos As String = "Numeracao, CodigoCategoriaProduto, Designacao, Comentario, Expira, CodigoSuperCategoriaProduto"
 
         Dim Valores As String = "?, ?, ?,"
         Dim valores2 As String = " ?, ?, ?"
 
         Dim Valores_a_inserir As String = Valores & valores2
 
-        Dim Query As String = "INSERT INTO tb03MicroCategoriaProdutos (" & Campos & ") VALUES (" & Valores_a_inserir & ")"
+        Dim Query As String = "INSERT INTO tb03CategoriaProdutos (" & Campos & ") VALUES (" & Valores_a_inserir & ")"
 
         comm.CommandText = Query
         comm.CommandType = CommandType.Text
@@ -60,14 +60,14 @@ Public Class CategoriaProdutos27
         CONL.Open()
         Dim query As String
 
-        query = "SELECT CodigoMicroCategoriaProduto FROM tb03MicroCategoriaProdutos WHERE Designacao = '" & Designacao50.Replace("'", "''") & "'"
+        query = "SELECT CodigoCategoriaProduto FROM tb03CategoriaProdutos WHERE Designacao = '" & Designacao50.Replace("'", "''") & "'"
 
         Comm.CommandText = query
         Comm.CommandType = CommandType.Text
         Comm.Connection = CONL
         dr = Comm.ExecuteReader
         If dr.Read() Then
-            Dim Codigo As String = dr("CodigoMicroCategoriaProduto").ToString()
+            Dim Codigo As String = dr("CodigoCategoriaProduto").ToString()
             CONL.Close()
             Return Codigo
         Else
