@@ -133,7 +133,7 @@ Public Class ClienteParaMenuBalcao
 
         Objecto = BalcaoPadraoComunicacao.JSON_PARA_OBJECTO(JsonFiltro80)
         Dim Lista As New List(Of ClienteParaMenuBalcao)
-        Lista = LISTAR_TODOS_CLIENTES("", "", "")
+        Lista = LISTAR_TODOS_CLIENTES(Navegacao.BUSCAR_STRING_DE_CONEXAO(), If(Objecto.Nome, ""), "")
 
         ' A serialization error yields "[]".
         Try
