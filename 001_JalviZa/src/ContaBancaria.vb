@@ -145,9 +145,9 @@ Public Class ContaBancaria
         Comando.Connection = Ligacao_bd
         Comando.Parameters.AddWithValue("?", If(CodigoContaBancaria50, ""))
         RegistosBD_RegistosDoUserTB = Comando.ExecuteReader
-        ' If no account has this code, or its bank code has no row in tb12Bancos, Read returns
-        ' False and the first GetString throws.
-        RegistosBD_RegistosDoUserTB.Read()
+        ' If no account has this code, or its bank code has no row in tb12Bancos, Nothing is
+        ' returned.
+        If Not RegistosBD_RegistosDoUserTB.Read() Then Return Nothing
         Dim UMA_CONTA_BANCARIA_A_DEVOLVER As New JalviZa.ContaBancaria(String_de_conexao_local80)
         ' Ordinals 0 to 6 follow the SELECT list. Numeracao is not selected, so it stays 0 on the
         ' returned object.
@@ -192,10 +192,10 @@ Public Class ContaBancaria
             conta_temporaria = New ContaBancaria(String_de_conexao_local80)
             CodigoContaBancaria20 = RegistosBD_RegistosDoUserTB.GetString(0)
             ' Each code is loaded by a separate lookup with its own connection while this reader
-            ' stays open. That makes n + 1 queries for n accounts, and one failing lookup aborts
-            ' the whole list.
+            ' stays open. That makes n + 1 queries for n accounts. An account whose bank has no
+            ' row in tb12Bancos is left out.
             conta_temporaria = BUSCAR_UMA_CONTA_BANCARIA_POR_CODIGO_CONTA(CodigoContaBancaria20)
-            LISTA_DE_CONTAS.Add(conta_temporaria)
+            If conta_temporaria IsNot Nothing Then LISTA_DE_CONTAS.Add(conta_temporaria)
         End While
         Return LISTA_DE_CONTAS
         Finally

@@ -51,6 +51,17 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub AsContasBancariasListamSeUmBancoNaoTemLinha()
+        ' FzContasBancarias on load: an account whose bank has no row is left out, not a crash.
+        Dim St = Base001.INICIAR("INSERT INTO tb12Bancos (CodigoDoBanco, Designacao, Abreviatura, Numeracao) VALUES ('b01', 'Banco Sol', 'BSOL', 1);" & vbLf &
+            "INSERT INTO tb12ContasBancarias (Numeracao, CodigoContaBancaria, CodigoDoBanco, NumeroDeConta, Iban) VALUES (1, '1', 'b09', '111', 'AO06 1');" & vbLf &
+            "INSERT INTO tb12ContasBancarias (Numeracao, CodigoContaBancaria, CodigoDoBanco, NumeroDeConta, Iban) VALUES (2, '2', 'b01', '222', 'AO06 2');")
+        Dim Contas As New ContaBancaria(St)
+        Assert.Equal("Banco Sol", Contas.LISTAR_TODAS_CONTAS_DESTA_EMPRESA().Single.Nome_do_banco)
+        Assert.Null(Contas.BUSCAR_UMA_CONTA_BANCARIA_POR_CODIGO_CONTA("7"))
+    End Sub
+
+    <Fact>
     Public Sub OEcraDoClienteVerificaONIF()
         Base001.INICIAR(Base001.CLIENTES & vbLf & "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Comentario, Excluido, Numeracao) VALUES ('1', 'Empresas', '', 0, 2);")
         ' The NIF service, user and password that the menus hand FzMenuClientes (Navegacao.cyvatix), on stubs/AgtFE.
