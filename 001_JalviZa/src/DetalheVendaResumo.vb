@@ -53,7 +53,8 @@ Public Class DetalheVendaResumo
         Comando.Connection = Conecta
 
         Leitor = Comando.ExecuteReader
-        Leitor.Read()
+        ' A code that matches no row gives Nothing.
+        If Not Leitor.Read() Then Return Nothing
 
         ' Item(5), the consumption tax, is stored as an amount per unit and is not converted from
         ' a rate.
