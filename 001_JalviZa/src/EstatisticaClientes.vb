@@ -9,7 +9,7 @@ Public Class EstatisticaClientes
         Conecxao_local50.Open()
         Try
         Dim Reader_local50 As OleDbDataReader
-        Dim Criterio_local50 As String = ""
+        Dim Criterio_local50 As String = " WHERE DataRegisto >= ? AND DataRegisto <= ?"
 
         Dim Campos_local50 As String = "CodigoProvincia, COUNT(CodigoCliente)"
         ' TOP limits how many province groups come back; ORDER BY the count keeps the provinces
@@ -17,6 +17,8 @@ Public Class EstatisticaClientes
         Dim CriteriaSQL_local50 As String = "SELECT TOP " & TopBairros50 & " " & Campos_local50 & " FROM tb01Clientes" & Criterio_local50 & " Group BY CodigoProvincia ORDER BY COUNT(CodigoCliente) DESC"
 
         Comando_local50.CommandText = CriteriaSQL_local50
+        Comando_local50.Parameters.AddWithValue("?", Data_Inicio50.Date)
+        Comando_local50.Parameters.AddWithValue("?", DataFim50.Date)
         Comando_local50.CommandType = CommandType.Text
         Comando_local50.Connection = Conecxao_local50
         Reader_local50 = Comando_local50.ExecuteReader
