@@ -13,7 +13,7 @@ Public Class LoteNaoVazio
     Public Property Id_Lote As String
     Public Property Existencia_Inicial As Integer
     Public Property Existencia As Integer
-    Public Property Preco_Compra As Integer
+    Public Property Preco_Compra As Double
     Public Property Total As Double
     Public Property Data_Expiracao As Date
     Public Property Data_Compra As Date
@@ -59,12 +59,11 @@ Public Class LoteNaoVazio
                 LOTE_UNICO_INSTANCIA.Id_Lote = String_CodigoLote
                 LOTE_UNICO_INSTANCIA.Existencia_Inicial = Quantidade_Inicial_Num
                 LOTE_UNICO_INSTANCIA.Data_Expiracao = Dta_Reader.GetDateTime(2)
-                ' The price is unit purchase price plus unit additional cost, rounded to a whole
-                ' number by CInt, which rounds half to even (12.5 becomes 12). GetDouble needs the
+                ' The price is unit purchase price plus unit additional cost. GetDouble needs the
                 ' sum to come back as a Double.
-                LOTE_UNICO_INSTANCIA.Preco_Compra = CInt(Dta_Reader.GetDouble(1))
+                LOTE_UNICO_INSTANCIA.Preco_Compra = Dta_Reader.GetDouble(1)
                 LOTE_UNICO_INSTANCIA.Existencia = Quantidade_que_Existia_Neste_Lote
-                ' Total uses the rounded price, so price 13 with 4 remaining gives 52. Data_Compra
+                ' Total is price times what remains, so price 13 with 4 remaining gives 52. Data_Compra
                 ' is not set by this method.
                 LOTE_UNICO_INSTANCIA.Total = LOTE_UNICO_INSTANCIA.Preco_Compra * LOTE_UNICO_INSTANCIA.Existencia
                 Lista_de_Lotes.Add(LOTE_UNICO_INSTANCIA)
@@ -109,7 +108,7 @@ Public Class LoteNaoVazio
             Contador = Contador + 1
             Dim LOTE_UNICO_INSTANCIA As New LoteNaoVazio(String_de_conexao_local)
             LOTE_UNICO_INSTANCIA.Id_Lote = Dta_Reader.GetString(0)
-            LOTE_UNICO_INSTANCIA.Preco_Compra = CInt(Dta_Reader.GetDouble(1))
+            LOTE_UNICO_INSTANCIA.Preco_Compra = Dta_Reader.GetDouble(1)
             LOTE_UNICO_INSTANCIA.Data_Expiracao = Dta_Reader.GetDateTime(2)
             LOTE_UNICO_INSTANCIA.Existencia_Inicial = Dta_Reader.GetInt32(3)
             LOTE_UNICO_INSTANCIA.Existencia = Dta_Reader.GetInt32(4)

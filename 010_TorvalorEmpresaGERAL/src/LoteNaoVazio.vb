@@ -4,7 +4,7 @@ Public Class LoteNaoVazio
     Public Property Id_Lote As String
     Public Property Existencia_Inicial As Integer
     Public Property Existencia As Integer
-    Public Property Preco_Compra As Integer
+    Public Property Preco_Compra As Double
     Public Property Total As Double
     Public Property Data_Expiracao As Date
     Public Property Data_Compra As Date
@@ -55,8 +55,7 @@ Public Class LoteNaoVazio
                 Lote_Original_nao_vazio.Existencia_Inicial = Qtd_Inicial_do_loteProd
                 Lote_Original_nao_vazio.Data_Expiracao = leitor.GetDateTime(2)
                 ' In Access the sum of unit price and extra cost is Null when either is Null, and
-                ' GetDouble then throws. Preco_Compra is Integer, so the value is rounded to a
-                ' whole number and Total uses the rounded price.
+                ' GetDouble then throws.
                 Lote_Original_nao_vazio.Preco_Compra = leitor.GetDouble(1)
                 Lote_Original_nao_vazio.Existencia = Quantidade_que_sobrou
                 Lote_Original_nao_vazio.Total = Lote_Original_nao_vazio.Preco_Compra * Lote_Original_nao_vazio.Existencia

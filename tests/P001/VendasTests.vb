@@ -180,6 +180,15 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub OCustoDoLoteVendidoGuardaOsCentimos()
+        ' FrmTelaVenda takes one Arroz from its batch, bought at 250,75 a unit: the cost the line records keeps the cents.
+        INICIAR_VENDAS("UPDATE tb03LoteProdutos SET PrecoCompraUnitario = 250.75 WHERE CodigoProduto = 'P1';")
+        Dim St = Navegacao_St()
+        Dim Lotes = New Torvalor.EmpresaGERAL.Estoque(St).REDUZIR_PRODUTOS_NO_STOCK(St, "P", "FR", "P1", 1, "admin", "Durante a venda", True, True)
+        Assert.Equal(250.75, New Torvalor.EmpresaGERAL.LoteamentoCALC(Lotes).CMV)
+    End Sub
+
+    <Fact>
     Public Sub UmaLinhaExcluidaDoCextoDevolveSoOQueTirou()
         ' The rest of Arroz's record, as FrmProdutoVDRG saves it, that FrmEditaQuantidade reads.
         INICIAR_VENDAS("INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1);" & vbLf &
