@@ -393,8 +393,8 @@ Public Class FrmTelaVenda
         Dim PrecoNaoComIva As Double = produtoComLeitor.PrecoDeVendaSemDesconto
 
 
-        Dim EstoqueAtual As Double = CInt(tabelaPRODUTOS.SelectedRows(0).Cells(6).Value)
-        Dim EhServico As Boolean = tabelaPRODUTOS.SelectedRows(0).Cells(7).Value
+        Dim EstoqueAtual As Double = CInt(produtoComLeitor.EstoqueActual)
+        Dim EhServico As Boolean = produtoComLeitor.EhServico
 
         'AGORA VAMOS FAZER UMA CONDIÇÃO SE PODE ADICONAR OU NÃO 
         If PrecoNaoComIva > 0 Then

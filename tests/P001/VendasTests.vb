@@ -218,6 +218,28 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub OLeitorDeBarrasVendeOProdutoLidoEOSeuEstoque()
+        ' Arroz (barcode 5601) and Feijao (5602), with the rest of their records as FrmProdutoVDRG saves them; Feijao has no stock.
+        INICIAR_VENDAS("INSERT INTO tb03MicroCategoriaProdutos (CodigoMicroCategoriaProduto, CodigoCategoriaProduto, Designacao, Comentario, Expira, Numeracao) VALUES ('0', '0', 'Geral', '', 0, 1);" & vbLf &
+            "UPDATE tb03Produtos SET CodigoDeBarras = '560' || Numeracao, DataRegisto = '2026-01-01', CodigoProdutoExterno = CodigoProduto, NomeDaCategoria = 'Geral';" & vbLf &
+            "UPDATE tb03Produtos SET EstoqueActual = 0 WHERE CodigoProduto = 'P2'; DELETE FROM tb03LoteProdutos WHERE CodigoProduto = 'P2';")
+        Using Tela As New FrmTelaVenda
+            Tela.rodapeCodigoVenda.Text = "Novo" : Tela.rodapeCodigoVendaAberta.Text = "Novo" : Tela.rodapeCodigoCliente.Text = "0"
+            Tela.rodapeCodigoTipoDocumento.Text = "FR" : Tela.rodapeTipoItem.Text = "P"
+            Tela.Show()
+            ' Feijao read while Arroz's row is selected in the list; then Arroz read while a search leaves the list empty.
+            For Each Leitura In {"", "Massa"}
+                Tela.textoNomeProdutoPesquisa.Text = Leitura
+                If Leitura = "" Then Tela.tabelaPRODUTOS.Rows(0).Selected = True
+                Tela.textoPesquisaLeitor.Text = If(Leitura = "", "5602", "5601")
+                Ecras.FECHAR_DIALOGOS(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tela.textoPesquisaLeitor, {New KeyPressEventArgs(ChrW(13))}))
+            Next
+        End Using
+        Assert.Equal("P1", Base001.CONSULTAR("SELECT group_concat(CodigoProduto) FROM tb03DetalheVendaMercadorias"))
+        Assert.Equal(9.0, Base001.NUMERO("SELECT EstoqueActual FROM tb03Produtos WHERE CodigoProduto = 'P1'"))
+    End Sub
+
+    <Fact>
     Public Sub ConverteUmaProformaEmFacturaRecibo()
         ' Feijao is a service, with no batch.
         INICIAR_VENDAS("UPDATE tb100TiposDocAGT SET CodigoSerieAplicacao = 'PP7026S44427N' WHERE CodigoTipoDocumento = 'PP';" & vbLf &
