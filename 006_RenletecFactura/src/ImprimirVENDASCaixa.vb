@@ -199,7 +199,7 @@ Public Class ImprimirVENDASCaixa
             Ficha.DataAssinatura = ""
             Ficha.TituloRelatorio = "Listagem de Documentos Emitidos"
             Ficha.NomeResponsavel = ""
-            Ficha.NomeOperador = Empresa50.GeneroFuncionario
+            Ficha.NomeOperador = Empresa50.NomeFuncionario
             Lista.Add(Ficha)
         End While
 
