@@ -233,17 +233,17 @@ Public Class FrmInstalacaoMulti
             Dim Codigo51 As Boolean = False
 
 
-            Dim Teste As Boolean = MultiEmpresa.ACTIVAR_OU_DESACTIVAR_EMPRESA(rodapeConexao.Text, Codigo50, Codigo51)
+            Dim Teste As Boolean = MultiEmpresa.PADRONIZAR_UMA_EMPRESA(rodapeConexao.Text, Codigo50)
 
             If Teste Then
 
-                MessageBox.Show("O registo foi excluído com sucesso!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("A empresa foi definida como padrão com sucesso!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 LISTAR_TODOS_REGISTO()
 
             Else
 
-                MessageBox.Show("Falha ao tentar excluir o registo!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Falha ao tentar definir a empresa como padrão!", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 LISTAR_TODOS_REGISTO()
 

@@ -41,6 +41,30 @@ Public Class InstalacaoTests
         End Try
     End Sub
 
+    ' Gestor Multi-Empresas (FrmInstalacaoMulti): a second company picked and "Tornar Padrão" makes it the
+    ' default in place of the first, and leaves it active.
+    <Fact>
+    Public Sub TornarPadraoDefineAEmpresaPadrao()
+        Dim Lista = CRIAR_BASE_DE_DADOS("INSERT INTO tbEmpresas VALUES (2, 'AAM02', 'Loja do Bairro', '5417000123', '5417000123', " &
+                                        "date('now', 'localtime') || ' 00:00:00', datetime('now', 'localtime'), 0, 1);", "agconfig.sql").Split("'"c)(3)
+        Dim PastaAnterior = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Path.GetDirectoryName(Lista)
+        Directory.CreateDirectory("C:\Wimdows")
+        File.Move(Lista, "C:\Wimdows/agconfig.accdb")
+        Dim St = JalviZa.Navegacao.BUSCAR_STRING_DE_CONEXAO_multi_empresas()
+        Try
+            Using Ecra As New JalviZa.FrmInstalacaoMulti
+                Ecra.rodapeConexao.Text = St
+                Ecra.Show()
+                Ecra.Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "AAM02").Selected = True
+                Ecras.FECHAR_DIALOGOS(AddressOf Ecra.botaoTornarPadrao2.PerformClick)
+            End Using
+            Assert.Equal("AAM01|0|1" & vbLf & "AAM02|1|1", Ecras.LER(St, "SELECT CodigoEmpresa, EhPadrao, EstaActivada FROM tbEmpresas ORDER BY CodigoEmpresa"))
+        Finally
+            Environment.CurrentDirectory = PastaAnterior
+        End Try
+    End Sub
+
     Private Shared Function ECRA_CONTROLOS(Pai As Control) As IEnumerable(Of Control)
         Return Pai.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(ECRA_CONTROLOS(c)))
     End Function
