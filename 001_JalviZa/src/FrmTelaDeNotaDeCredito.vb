@@ -191,11 +191,9 @@ Public Class FrmTelaDeNotaDeCredito
         Dim DatadEsistema52 As Date = Now
 
         Dim Lista As New List(Of DetalheVendaResumo)
-        ' Both this call and the rectification update run before the document is built and
-        ' confirmed from codigo2.
+        ' The marked lines are copied onto codigo2 before the document is built and confirmed
+        ' from it, because the confirmation reads them.
         Lista = DetalheDevenda.ADICIONAR_TODOS_DETALHES_DA_VENDA_PARA_NC(codigo1, codigo2)
-
-        Dim respo As Boolean = ACTUALIZAR_QUE_FOI_RECTIFICADA(codigo1, codigo2, observacao50, rectificacao58)
 
         Dim AcabarDeconcluir As New ConcluirVenda
 
@@ -236,9 +234,11 @@ Public Class FrmTelaDeNotaDeCredito
         CodigoDaVendaQuandoConfirmadoComSucesso = CONFIRMAR_VENDA_ACTUALIZANDO_A(AcabarDeconcluir, DescontoMestre90, False)
         Dim codigoGerado As String = CodigoDaVendaQuandoConfirmadoComSucesso.CodigoVendaAGT
 
-        ' A code of "VAZIO", in any case, means confirmation failed. Printing and closing happen
-        ' only on success.
-        If UCase(codigoGerado) <> "VAZIO" Then
+        ' Sucesso False or a code of "VAZIO", in any case, means confirmation failed. The sale is
+        ' marked rectified, and printing and closing happen, only on success.
+        If CodigoDaVendaQuandoConfirmadoComSucesso.Sucesso And UCase(codigoGerado) <> "VAZIO" Then
+            Dim respo As Boolean = ACTUALIZAR_QUE_FOI_RECTIFICADA(codigo1, codigo2, observacao50, rectificacao58)
+
             Dim PastaDeMemoria As String = PastaDeDados80
             Dim BaixarParapdf As Boolean = False
 
