@@ -518,6 +518,10 @@ Public Class FrmInstalacaoMulti
         TORNAR_PADRAO()
     End Sub
 
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        TORNAR_PADRAO()
+    End Sub
+
     Private Sub Tabela_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Tabela.CellDoubleClick
 
         EDITAR_ESTE_REGISTO()

@@ -41,8 +41,9 @@ Public Class InstalacaoTests
         End Try
     End Sub
 
-    ' Gestor Multi-Empresas (FrmInstalacaoMulti): a second company picked and "Tornar Padrão" makes it the
-    ' default in place of the first, and leaves it active.
+    ' Gestor Multi-Empresas (FrmInstalacaoMulti): a second company picked and "Tornar esta Empresa Padrão"
+    ' (the table's menu) makes it the default in place of the first, and leaves it active; the first picked
+    ' and the toolbar's "Tornar Padrão" makes it the default again.
     <Fact>
     Public Sub TornarPadraoDefineAEmpresaPadrao()
         Dim Lista = CRIAR_BASE_DE_DADOS("INSERT INTO tbEmpresas VALUES (2, 'AAM02', 'Loja do Bairro', '5417000123', '5417000123', " &
@@ -58,8 +59,11 @@ Public Class InstalacaoTests
                 Ecra.Show()
                 Ecra.Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "AAM02").Selected = True
                 Ecras.FECHAR_DIALOGOS(AddressOf Ecra.botaoTornarPadrao2.PerformClick)
+                Assert.Equal("AAM01|0|1" & vbLf & "AAM02|1|1", Ecras.LER(St, "SELECT CodigoEmpresa, EhPadrao, EstaActivada FROM tbEmpresas ORDER BY CodigoEmpresa"))
+                Ecra.Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "AAM01").Selected = True
+                Ecras.CLICAR(Ecra, "Button2")
             End Using
-            Assert.Equal("AAM01|0|1" & vbLf & "AAM02|1|1", Ecras.LER(St, "SELECT CodigoEmpresa, EhPadrao, EstaActivada FROM tbEmpresas ORDER BY CodigoEmpresa"))
+            Assert.Equal("AAM01|1|1" & vbLf & "AAM02|0|1", Ecras.LER(St, "SELECT CodigoEmpresa, EhPadrao, EstaActivada FROM tbEmpresas ORDER BY CodigoEmpresa"))
         Finally
             Environment.CurrentDirectory = PastaAnterior
         End Try
