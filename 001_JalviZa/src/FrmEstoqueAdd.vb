@@ -100,7 +100,7 @@ Public Class FrmEstoqueAdd
         ''dados obrigatorio
         Dim codigo_do_lote As String = rodapeCodigoLote.Text
         Dim codigo_do_produto As String = rodapeCodigoProduto.Text
-        Dim codigo_do_fornecedor As String = "0"
+        Dim codigo_do_fornecedor As String = FornecedorDaqui.BUSCAR_CODIGO_POR_DESIGNACAO(Navegacao.BUSCAR_STRING_DE_CONEXAO(), comboFornecedor.Text)
         Dim data_de_expiracao As Date = textoDataExpiracao.Text
         Dim comentario As String = "Sem comentário"
         ' The quantity text must convert to an Integer. botaoGravar only checks that it is not
@@ -156,6 +156,10 @@ Public Class FrmEstoqueAdd
     End Sub
 
     Private Sub LISTAR_FORNECEDORES()
+        comboFornecedor.Items.Clear()
+        For Each item As String In FornecedorDaqui.LISTAR_NOME_DE_CATEGORIA(Navegacao.BUSCAR_STRING_DE_CONEXAO())
+            comboFornecedor.Items.Add(item)
+        Next
     End Sub
     Private Sub INICIALIZAR_LOTE()
         Dim ClasseCustosAdicionais As New Torvalor.EmpresaGERAL.CustosAdicionaisDoLote(Navegacao.BUSCAR_STRING_DE_CONEXAO())

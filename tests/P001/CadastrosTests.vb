@@ -181,6 +181,25 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub AEntradaDeEstoqueGuardaOFornecedorEscolhido()
+        ' FrmEstoqueAdd "Gravar": the new batch keeps the supplier picked in its list.
+        Dim St = Base001.INICIAR(TABELAS_DO_PRODUTO & vbLf & "INSERT INTO tb01Fornecedores (CodigoFornecedor, Designacao, Excluido, Numeracao) VALUES ('F1', 'Grossista SA', 0, 1);")
+        Dim Codigo = GRAVAR_PRODUTO_COM_ESTOQUE(St, 12)
+        Using Ecra As New FrmEstoqueAdd
+            Ecra.rodapeCodigoProduto.Text = Codigo
+            Ecra.Show()
+            Dim Campo = Function(Nome As String) Ecra.Controls.Find(Nome, True).Single()
+            Campo("comboFornecedor").Text = "Grossista SA"
+            Campo("textoQuantidade").Text = "5"
+            Campo("textoPrecoCompra").Text = "400"
+            CType(Campo("textoDataExpiracao"), DateTimePicker).Value = Now.Date.AddYears(1)
+            Ecras.CLICAR(Ecra, "botaoGravar")
+            Assert.True(Ecra.IsDisposed)
+        End Using
+        Assert.Equal("0|F1", Base001.CONSULTAR("SELECT group_concat(CodigoFornecedor, '|') FROM (SELECT CodigoFornecedor FROM tb03LoteProdutos ORDER BY Numeracao)"))
+    End Sub
+
+    <Fact>
     Public Sub OEcraDeVendaDeProdutosSoListaProdutosEmEstoque()
         ' FrmTelaVenda of a sale of goods ("P"): Feijao, out of stock, stays out of its list.
         Base001.INICIAR(Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 0))
