@@ -35,8 +35,8 @@ Public Class Diario
     End Function
     ''' <summary>
     ''' Steps run in order: the tb05Diario row, then the tb05DiarioAdjunto row, then turn 1 of the
-    ''' cash box. Each step uses its own connection, and nothing is rolled back if a later step
-    ''' fails.
+    ''' cash box. Each step uses its own connection. If a later step throws, the tb05Diario row is
+    ''' deleted again before the exception goes on, so that a new try can open the day.
     ''' </summary>
     Private Shared Function ADICIONAR_PRINCIPAL1(Username50 As String,
                                                 Data50 As Date) As Boolean
@@ -76,48 +76,53 @@ Public Class Diario
                 con.Close()
             End Try
 
-            ' ADICIONAR_ADJUNTO returns True or throws, so this value never makes the result
-            ' False.
-            Dim Sucesso_diarioAdjunto = ADICIONAR_ADJUNTO(Data50)
+            Try
+                ' ADICIONAR_ADJUNTO returns True or throws, so this value never makes the result
+                ' False.
+                Dim Sucesso_diarioAdjunto = ADICIONAR_ADJUNTO(Data50)
 
-            '_________________________________________________________________
-            '-----Adicionando o Saldo do dia anterior na nova caixa__________
-            Dim SaldoFinalNaCaixaEX As Double = 0
-            Dim SaldoFinalNoBancoEX As Double = 0
-            Dim SaldoFinalTotalEX As Double = 0
-            ' Carry-over: the cash and bank closing balances of the previous cash box open turn 1.
-            ' "Vazio" means there is no earlier cash box, and both balances then start at 0.
-            Dim CodigoDaCaixaAnterio = Caixa.BUSCAR_CODIGO_DA_CAIXA_DE_ONTEM(Data50)
+                '_________________________________________________________________
+                '-----Adicionando o Saldo do dia anterior na nova caixa__________
+                Dim SaldoFinalNaCaixaEX As Double = 0
+                Dim SaldoFinalNoBancoEX As Double = 0
+                Dim SaldoFinalTotalEX As Double = 0
+                ' Carry-over: the cash and bank closing balances of the previous cash box open turn 1.
+                ' "Vazio" means there is no earlier cash box, and both balances then start at 0.
+                Dim CodigoDaCaixaAnterio = Caixa.BUSCAR_CODIGO_DA_CAIXA_DE_ONTEM(Data50)
 
-            If CodigoDaCaixaAnterio <> "Vazio" Then
-                Dim CaixaAnterior As New Caixa
-                CaixaAnterior = Caixa.BUSCAR_CAIXA_POR_CODIGO(CodigoDaCaixaAnterio)
-                SaldoFinalNaCaixaEX = CaixaAnterior.Saldo_Final_na_Caixa
-                SaldoFinalNoBancoEX = CaixaAnterior.Saldo_Final_no_Banco
-                SaldoFinalTotalEX = CaixaAnterior.Saldo_Final_Total
-            End If
-
-
-            Dim Hora As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Hour, 2)
-            Dim minuto As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Minute, 2)
-            Dim segundo As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Second, 2)
-            ' Parts are joined with a colon plus a space. The same text is passed as both time
-            ' arguments below.
-            Dim HoraAbertura As String = Hora + ": " + minuto + ": " + segundo
-            ' A newly opened journal always starts at turn 1.
-            Dim turnoNumero As String = "1"
-            Dim SUCESSO_caixa = Caixa.ADICIONAR(Data50, turnoNumero, HoraAbertura, HoraAbertura,
-                                                SaldoFinalNaCaixaEX, SaldoFinalNoBancoEX, Username50, Username50)
+                If CodigoDaCaixaAnterio <> "Vazio" Then
+                    Dim CaixaAnterior As New Caixa
+                    CaixaAnterior = Caixa.BUSCAR_CAIXA_POR_CODIGO(CodigoDaCaixaAnterio)
+                    SaldoFinalNaCaixaEX = CaixaAnterior.Saldo_Final_na_Caixa
+                    SaldoFinalNoBancoEX = CaixaAnterior.Saldo_Final_no_Banco
+                    SaldoFinalTotalEX = CaixaAnterior.Saldo_Final_Total
+                End If
 
 
-            ' Success also requires Caixa.ADICIONAR to return a non-empty result.
-            Dim Txt = CStr(SUCESSO_caixa.Length > 0)
+                Dim Hora As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Hour, 2)
+                Dim minuto As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Minute, 2)
+                Dim segundo As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Now().Second, 2)
+                ' Parts are joined with a colon plus a space. The same text is passed as both time
+                ' arguments below.
+                Dim HoraAbertura As String = Hora + ": " + minuto + ": " + segundo
+                ' A newly opened journal always starts at turn 1.
+                Dim turnoNumero As String = "1"
+                Dim SUCESSO_caixa = Caixa.ADICIONAR(Data50, turnoNumero, HoraAbertura, HoraAbertura,
+                                                    SaldoFinalNaCaixaEX, SaldoFinalNoBancoEX, Username50, Username50)
 
-            If Sucesso_diarioAdjunto And Txt Then
-                Return True
-            Else
-                Return False
-            End If
+
+                ' Success also requires Caixa.ADICIONAR to return a non-empty result.
+                Dim Txt = CStr(SUCESSO_caixa.Length > 0)
+
+                If Sucesso_diarioAdjunto And Txt Then
+                    Return True
+                Else
+                    Return False
+                End If
+            Catch
+                BaseDaCaixa.EXECUTAR("DELETE FROM tb05Diario WHERE DataRegistoDiario = ?", Data50)
+                Throw
+            End Try
 
         Else
             ' An existing journal for the date is reported as failure, not as already open.
