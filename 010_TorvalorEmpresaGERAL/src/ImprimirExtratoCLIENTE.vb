@@ -100,12 +100,12 @@ Public Class ImprimirExtratoCLIENTE
         Sql_P10 = SELECIONAR_COLUNAS + SELECIONAR_COLUNAS2 + SELECIONAR_COLUNAS3 + SELECIONAR_COLUNAS4
 
         ' The query selects rows by customer code and the fiscal flag; the period is applied in the
-        ' loop by registration date. With no ORDER BY, rows come
-        ' in whatever order the provider returns, and the order numbers, the opening balance and
+        ' loop by registration date. Rows come in the order the movements were posted (Numeracao,
+        ' as SaldoCliente1 reads the last one), and the order numbers, the opening balance and
         ' the running totals all follow that order.
         CONDICAO_WHERE = " WHERE CodigoCliente = ? and EsteRegistoEhFiscal = True" + ""
 
-        sql10 = "SELECT " + Sql_P10 + " FROM tb01MovimentosDoCliente" + CONDICAO_WHERE
+        sql10 = "SELECT " + Sql_P10 + " FROM tb01MovimentosDoCliente" + CONDICAO_WHERE + " ORDER BY Numeracao"
         cmd10.CommandText = sql10
         cmd10.CommandType = CommandType.Text
         cmd10.Connection = con10

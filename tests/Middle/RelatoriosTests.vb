@@ -51,19 +51,33 @@ Public Class RelatoriosTests
         Assert.Equal("001", Lista(0).NumeroOrdem)
     End Sub
 
+    Private Const Movimento As String = "INSERT INTO tb01MovimentosDoCliente (CodigoMovimento, CodigoCliente, TipoEntidade, TipoMovimento, CodigoTipoDocumento, ValorMovimento, DataRegistoDiario, DataHoraRegisto, " &
+        "NomeDeUsuario, SaldoInicial, SaldoFinal, CodigoDoDocumento, ValorDebito, ValorCredito, SaldoDoMovimento, EsteRegistoEhFiscal, Numeracao) VALUES "
+
     <Fact>
     Public Sub ExtratoDoClienteSoDoPeriodo()
         ' 010: FrtContaCorrenteCliente's statement of the default customer for March: an invoice in February, a receipt in March.
-        Dim Movimento = "INSERT INTO tb01MovimentosDoCliente (CodigoMovimento, CodigoCliente, TipoEntidade, TipoMovimento, CodigoTipoDocumento, ValorMovimento, DataRegistoDiario, DataHoraRegisto, " &
-            "NomeDeUsuario, SaldoInicial, SaldoFinal, CodigoDoDocumento, ValorDebito, ValorCredito, SaldoDoMovimento, EsteRegistoEhFiscal) VALUES "
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Empresa & Movimento &
-            "('M1', '0', 'C', 'Factura', 'FT', 1140, '2026-02-10 00:00:00', '2026-02-10 10:00:00', 'admin', 0, -1140, 'FT 1', 1140, 0, -1140, 1), " &
-            "('M2', '0', 'C', 'Recibo', 'RC', 1000, '2026-03-05 00:00:00', '2026-03-05 10:00:00', 'admin', -1140, -140, 'RC 1', 0, 1000, 1000, 1);")
+            "('M1', '0', 'C', 'Factura', 'FT', 1140, '2026-02-10 00:00:00', '2026-02-10 10:00:00', 'admin', 0, -1140, 'FT 1', 1140, 0, -1140, 1, 1), " &
+            "('M2', '0', 'C', 'Recibo', 'RC', 1000, '2026-03-05 00:00:00', '2026-03-05 10:00:00', 'admin', -1140, -140, 'RC 1', 0, 1000, 1000, 1, 2);")
 
         Dim Lista = Torvalor.EmpresaGERAL.ImprimirExtratoCLIENTE.LISTAR(St, "0", New Date(2026, 3, 1), New Date(2026, 3, 31), "admin", "Administrador", "logo.png", True)
         Assert.Equal({"M2"}, Lista.Select(Function(L) L.CodigoMovimento))
         Assert.Equal(-1140.0, Lista(0).GlobalSaldoAnterior)
         Assert.Equal(-140.0, Lista(0).GlobalSaldoFinal)
+    End Sub
+
+    <Fact>
+    Public Sub ExtratoDoClienteNaOrdemDosMovimentos()
+        ' The receipt (movement 2) lies in the table before the invoice (movement 1): the statement starts from the invoice.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Empresa & Movimento &
+            "('M2', '0', 'C', 'Recibo', 'RC', 1000, '2026-03-05 00:00:00', '2026-03-05 10:00:00', 'admin', -1140, -140, 'RC 1', 0, 1000, 1000, 1, 2), " &
+            "('M1', '0', 'C', 'Factura', 'FT', 1140, '2026-03-02 00:00:00', '2026-03-02 10:00:00', 'admin', 0, -1140, 'FT 1', 1140, 0, -1140, 1, 1);")
+
+        Dim Lista = Torvalor.EmpresaGERAL.ImprimirExtratoCLIENTE.LISTAR(St, "0", New Date(2026, 3, 1), New Date(2026, 3, 31), "admin", "Administrador", "logo.png", True)
+        Assert.Equal({"M1", "M2"}, Lista.Select(Function(L) L.CodigoMovimento))
+        Assert.Equal(0.0, Lista(1).GlobalSaldoAnterior)
+        Assert.Equal(-140.0, Lista(1).GlobalSaldoFinal)
     End Sub
 
     ''' <summary>The rows that the report screen hands its viewer.</summary>
