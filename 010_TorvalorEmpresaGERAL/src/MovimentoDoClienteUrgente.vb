@@ -130,9 +130,9 @@ Public Class MovimentoDoClienteUrgente
 
             MovimentoDoClienteUrgente.TipoMovimento = "Compra de Serviço"
             ' Unlike goods sales, which read a stored net value, services derive it as value minus
-            ' discount minus tax. For example, 1000 - 50 - 140 = 810. The Double is stored in a
-            ' String property as "810".
-            MovimentoDoClienteUrgente.GlobalValorLiquidoComImposto = CDbl(MovimentoDoClienteUrgente.ValorVenda) - DescontoNestaVenda - CDbl(MovimentoDoClienteUrgente.ImpostoDeConsumo)
+            ' discount plus tax. For example, 1000 - 50 + 140 = 1090. The Double is stored in a
+            ' String property as "1090".
+            MovimentoDoClienteUrgente.GlobalValorLiquidoComImposto = CDbl(MovimentoDoClienteUrgente.ValorVenda) - DescontoNestaVenda + CDbl(MovimentoDoClienteUrgente.ImpostoDeConsumo)
             MovimentoDoClienteUrgente.EhRegistoFiscal = True
 
             ListaTdMovimentoDoCliente.Add(MovimentoDoClienteUrgente)

@@ -80,6 +80,15 @@ Public Class RelatoriosTests
         Assert.Equal(-140.0, Lista(1).GlobalSaldoFinal)
     End Sub
 
+    <Fact>
+    Public Sub ServicoRecriadoNoExtratoLevaOImposto()
+        ' FrtContaCorrenteCliente's "Revisar movimentos": a service invoice of 1000, discount 50, IVA 140, missing from the statement.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Empresa & "INSERT INTO tb011VendasServicos (CodigoVendaServico, CodigoCliente, ValorVenda, DataRegistoDiario, ImpostoDeConsumo, EstadoDoDocumento, ValorAdiantado, TipoDeEmissao, CodigoDoDocumentoNoSaft, DescontoComercial) " &
+            "VALUES ('S1', '0', 1000, '2026-03-05 00:00:00', 140, 'N', 0, 'FT', 'FT S1', 50);")
+        Ecras.FECHAR_DIALOGOS(Sub() Torvalor.EmpresaGERAL.MovimentoDoClienteUrgente.RECRIAR_MOVIMENTOS(St, "0", "admin"))
+        Assert.Equal("1090", Ecras.LER(St, "SELECT CAST(ValorMovimento AS INT) FROM tb01MovimentosDoCliente"))
+    End Sub
+
     ''' <summary>The rows that the report screen hands its viewer.</summary>
     Private Shared Function LINHAS(Of T)(Ecra As Form) As List(Of T)
         Return CType(CType(Ecra.Controls.Find("ReportViewer1", True)(0), ReportViewer).LocalReport.DataSources(0).Value, List(Of T))
