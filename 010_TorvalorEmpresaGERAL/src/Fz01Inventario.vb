@@ -233,8 +233,12 @@ Public Class Fz01Inventario
 
                 Dim retorno As Boolean
                 retorno = ClasseInventario.EXCLUIRDEFINITIVAMENTE(CodigoInventario)
-                Dim Msg As String = "O Inventário foi anulado!"
-                MessageBox.Show(Msg, "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                If retorno Then
+                    Dim Msg As String = "O Inventário foi anulado!"
+                    MessageBox.Show(Msg, "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    MessageBox.Show("Não foi possível anular o inventário!", "Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
                 CARREGAR_TABELA()
             End If
         Else

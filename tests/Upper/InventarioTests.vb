@@ -80,4 +80,34 @@ Public Class InventarioTests
         Assert.Contains("Total processados: 2" & vbNewLine & "Total Actualizados: 1" & vbNewLine & "Total não actualizados: 1", Resumo)
         Assert.Equal("1|admin", Ecras.LER(St, "SELECT COUNT(*), Username FROM tb03LoteHistorico"))
     End Sub
+
+    ''' <summary>
+    ''' Fz01Inventario lists a count that another workstation has cancelled meanwhile; the user
+    ''' cancels it too and confirms: the screen does not say it was cancelled.
+    ''' </summary>
+    <Fact>
+    Public Sub AnularUmInventarioQueJaNaoExisteNaoDizQueFoiAnulado()
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto)
+        Dim CodigoInventario = New Inventario(St).ADICIONAR23(Now, "Inventário anual", "N", "admin")
+        Dim Pergunta As Form = Nothing, Aviso = ""
+        Using Janela As New Form, Painel As New Fz01Inventario
+            Painel.rodapeCaminho.Text = St
+            Janela.Controls.Add(Painel)
+            Janela.Show()
+            CType(Painel.Controls.Find("Tabela_Funcionario", True).Single(), DataGridView).Rows(0).Selected = True
+            Assert.True(New Inventario(St).EXCLUIRDEFINITIVAMENTE(CodigoInventario))
+            Ecras.FECHAR_DIALOGOS(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Painel.Controls.Find("botaoExcluir", True).Single(), {EventArgs.Empty}),
+                Function(Dialogo)
+                    If Dialogo Is Pergunta Then Return True
+                    If Pergunta IsNot Nothing Then
+                        Aviso = CStr(Dialogo.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(Dialogo))
+                        Return False
+                    End If
+                    Pergunta = Dialogo
+                    Dialogo.DialogResult = DialogResult.Yes
+                    Return True
+                End Function)
+        End Using
+        Assert.Equal("Não foi possível anular o inventário!", Aviso)
+    End Sub
 End Class
