@@ -50,9 +50,9 @@ Public Class ConverterFE
 
                 res.Append("{")
                 res.Append(vbCrLf)
-                res.Append("""withholdingTaxType"":""" & EscaparJson(T1.withholdingTaxAmount) & """,")
+                res.Append("""withholdingTaxType"":""" & EscaparJson(T1.withholdingTaxType) & """,")
                 res.Append(vbCrLf)
-                res.Append("""withholdingTaxDescription"":""" & EscaparJson(T1.withholdingTaxAmount) & """,")
+                res.Append("""withholdingTaxDescription"":""" & EscaparJson(T1.withholdingTaxDescription) & """,")
                 res.Append(vbCrLf)
                 res.Append("""withholdingTaxAmount"":""" & EscaparJson(T1.withholdingTaxAmount) & """")
                 res.Append(vbCrLf)

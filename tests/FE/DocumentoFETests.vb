@@ -50,4 +50,14 @@ Public Class DocumentoFETests
         CType(Doc, JObject).Remove("jwsDocumentSignature")
         Assert.True(JToken.DeepEquals(Doc, Assinado))
     End Sub
+
+    <Fact>
+    Public Sub RetencoesComOSeuTipoEDescricao()
+        ' A document's withholding list in the submission file: an IRT of 65.
+        Dim Retencao As New FacturacaoElectronica.RetencoesNaFonteDoDocumento With {.withholdingTaxType = "IRT", .withholdingTaxDescription = "Imposto sobre o Rendimento do Trabalho", .withholdingTaxAmount = "65.00"}
+        Dim Lista = JObject.Parse("{" & FacturacaoElectronica.ConverterFE.DE_LISTA_DE_RETENCOES_PARA_JSON({Retencao}.ToList(), False) & "}")("withholdingTaxList")(0)
+        Assert.Equal("IRT", Lista("withholdingTaxType").ToString)
+        Assert.Equal("Imposto sobre o Rendimento do Trabalho", Lista("withholdingTaxDescription").ToString)
+        Assert.Equal("65.00", Lista("withholdingTaxAmount").ToString)
+    End Sub
 End Class
