@@ -70,7 +70,8 @@ Public Class ImpostoAGT
     End Function
     ''' <summary>
     ''' Returns the CodigoCategoriaImposto of the tb100Impostos row whose CodigoImposto equals
-    ''' IdImpostoSige50. A null argument is searched as an empty string.
+    ''' IdImpostoSige50, or Nothing when no row has that code. A null argument is searched as an
+    ''' empty string.
     ''' </summary>
     Public Shared Function BUSCAR_CODIGO_CATEGORIA_IMPOSTO_POR_CODIGO_IMPOSTO_SIGE(StConexao50 As String, IdImpostoSige50 As String) As String
         Dim ComExec_18 As New OleDb.OleDbConnection
@@ -91,7 +92,7 @@ Public Class ImpostoAGT
         CmdExec18.Connection = ComExec_18
         CmdExec18.Parameters.AddWithValue("@CodigoImposto", If(IdImpostoSige50, ""))
         Drexec = CmdExec18.ExecuteReader
-        Drexec.Read()
+        If Not Drexec.Read() Then Return Nothing
 
         ' GetString requires a text value in the column and throws on a database null.
         Dim RetornoCodigoCategoria As String = CStr(Drexec.GetString(0))

@@ -210,6 +210,8 @@ Public Class ProdutosInconsistentes
             ' The category is looked up from the product's own tax code, so a product whose tax
             ' code is wrong still receives the matching wrong category.
             Dim CodigoCategoriaIVA50 = ImpostoAGT.BUSCAR_CODIGO_CATEGORIA_IMPOSTO_POR_CODIGO_IMPOSTO_SIGE(StConexao50, CodigoImposto)
+            ' A product whose tax code has no row in the taxes table is left as it is too.
+            If CodigoCategoriaIVA50 Is Nothing Then Continue While
             Dim actulizouIMPOSTO As Boolean
             ' The product row is updated before its sale lines, and each update runs on a new
             ' connection while the outer reader is still open.

@@ -215,6 +215,15 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub ACorreccaoDosImpostosPassaPorUmImpostoSemLinha()
+        ' The same maintenance: Feijao's tax code OLD has no row in the taxes, so its category stays, and Arroz is still corrected.
+        Dim St = Base001.INICIAR(Base001.PRODUTO(1, "P1", "Arroz", 1000, 10) & vbLf & Base001.PRODUTO(2, "P2", "Feijao", 1000, 10) & vbLf &
+            "UPDATE tb03Produtos SET CodigoDoImposto = 'OLD' WHERE CodigoProduto = 'P2';")
+        Assert.Equal(1, ProdutosInconsistentes.CORRIGIR_TODO_IMPOSTOS(St))
+        Assert.Equal("IVA", Base001.CONSULTAR("SELECT CodigoCategoriaImpostoAGT FROM tb03Produtos WHERE CodigoProduto = 'P2'"))
+    End Sub
+
+    <Fact>
     Public Sub OMapaDeProdutosAExpirarSemGestorQueAssine()
         ' Frm02MapaDeProdutosEXP: Leite expires within the alert days; the company has no manager (GST) to sign.
         Base001.INICIAR(Base001.PRODUTO(1, "P1", "Leite", 500, 10) & vbLf &
