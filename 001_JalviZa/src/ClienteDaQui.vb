@@ -192,10 +192,9 @@ Public Class ClienteDaqui
         Cmd.Parameters.AddWithValue("?", If(CodigoCliente50, ""))
         'Ler os dados que vem da tabela
         Rd1 = Cmd.ExecuteReader()
-        ' The result of Read is not checked. If no row is found, GetString(0) throws. The lookup
-        ' also returns no row when the customer's category, province, municipality or country code
-        ' has no match, because all four joins must hold.
-        Rd1.Read()
+        ' A code with no row gives Nothing. So does a customer whose category, province,
+        ' municipality or country code has no match, because all four joins must hold.
+        If Not Rd1.Read() Then Return Nothing
         Dim Cliente50 As New ClienteDaqui
         ' GetString throws on a null column, so these text columns must be filled for the customer
         ' to load.
@@ -278,9 +277,10 @@ Public Class ClienteDaqui
         While Rd1.Read
             Dim Cliente50 As New ClienteDaqui
             ' Each customer is loaded through a separate query on its own connection while this
-            ' reader stays open. A single customer that fails to load aborts the whole list.
+            ' reader stays open. A customer whose category or territory has no match is left out;
+            ' one that fails to load aborts the whole list.
             Cliente50 = BUSCAR_UM_CLIENTE_POR_CODIGO(StringDeConexao50, Rd1(0))
-            Lista.Add(Cliente50)
+            If Cliente50 IsNot Nothing Then Lista.Add(Cliente50)
         End While
         'Fechar Ligação
         Return Lista

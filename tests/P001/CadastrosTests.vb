@@ -62,6 +62,18 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub UmClienteSemCategoriaNaoEhEncontrado()
+        ' Rui Lda's category 9 has no row: the look-up finds nothing, and the list of clients leaves him out.
+        Dim St = Base001.INICIAR(Base001.CLIENTES)
+        Dim Cliente As New ClienteDaqui With {.Codigo_Cliente = "Novo", .Nome_Cliente = "Ana Lda", .Codigo_Categoria = "0", .NIF = "5000123456",
+            .Telefone1 = "923000000", .CodigoPais = "AO", .CodigoProvincia = "LDA", .CodigoMunicipio = "01", .NomeCidade = "Luanda", .LimiteDeCredito = "0", .TipoContabilidade = "O"}
+        ClienteDaqui.ADICIONAR(St, Cliente)
+        Cliente.Codigo_Cliente = "Novo" : Cliente.Nome_Cliente = "Rui Lda" : Cliente.Codigo_Categoria = "9"
+        Assert.Null(ClienteDaqui.BUSCAR_UM_CLIENTE_POR_CODIGO(St, ClienteDaqui.ADICIONAR(St, Cliente)))
+        Assert.Equal("Ana Lda", ClienteDaqui.LISTAR_CLINTES(St).Single.Nome_Cliente)
+    End Sub
+
+    <Fact>
     Public Sub OEcraDoClienteVerificaONIF()
         Base001.INICIAR(Base001.CLIENTES & vbLf & "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Comentario, Excluido, Numeracao) VALUES ('1', 'Empresas', '', 0, 2);")
         ' The NIF service, user and password that the menus hand FzMenuClientes (Navegacao.cyvatix), on stubs/AgtFE.
