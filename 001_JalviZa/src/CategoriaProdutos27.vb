@@ -164,7 +164,11 @@ Public Class CategoriaProdutos27
         dr = comm.ExecuteReader
 
 
-        dr.Read() 'Quando é uma categoria so é lido uma vez.
+        ' A code with no row, or whose super category has no row, gives Nothing.
+        If Not dr.Read() Then 'Quando é uma categoria so é lido uma vez.
+            conl.Close()
+            Return Nothing
+        End If
         Dim a_uma_categoria As New CategoriaProdutos27(String_de_conexao_local80) 'Criar instancia das categorias
 
         'Ir preenchendo o objeto com os dados

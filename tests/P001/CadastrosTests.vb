@@ -74,6 +74,15 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub UmaCategoriaSemSuperCategoriaNaoEhEncontrada()
+        ' The product category look-up: Bebidas's super category 9 has no row, and code 8 has none at all.
+        Dim St = Base001.INICIAR("INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('7', '9', 'Bebidas', '', 0, 0, 2);")
+        Dim Categorias As New CategoriaProdutos27(St)
+        Assert.Null(Categorias.Busca_uma_Categoria("7"))
+        Assert.Null(Categorias.Busca_uma_Categoria("8"))
+    End Sub
+
+    <Fact>
     Public Sub OEcraDoClienteVerificaONIF()
         Base001.INICIAR(Base001.CLIENTES & vbLf & "INSERT INTO tb01CategoriaClientes (CodigoCategoriaCliente, Designacao, Comentario, Excluido, Numeracao) VALUES ('1', 'Empresas', '', 0, 2);")
         ' The NIF service, user and password that the menus hand FzMenuClientes (Navegacao.cyvatix), on stubs/AgtFE.
