@@ -458,9 +458,8 @@ Public Class VendasDetalhes
         reader = _OleDbCommand.ExecuteReader()
         Dim RecordsAffected As Integer = reader.RecordsAffected
         _OleDbConnection.Close()
-        ' True only when exactly one row was changed. A sale with several items returns False even
-        ' though every row was reset.
-        If RecordsAffected = 1 Then
+        ' True when at least one of the sale's rows was reset.
+        If RecordsAffected >= 1 Then
             Return True
         Else
             Return False

@@ -327,6 +327,14 @@ Public Class VendasTests
     End Sub
 
     <Fact>
+    Public Sub CancelarANotaDeCreditoDesmarcaAsDuasLinhas()
+        ' FrmTelaDeNotaDeCredito "Cancelar": both lines of FT1 marked for the note are unmarked, and that is a success.
+        Dim St = Base001.INICIAR("INSERT INTO tb03DetalheVendaMercadorias (CodigoItemVenda, CodigoVenda, MarcadoParaNc, UsadoNaNc, CodigoContraVenda) VALUES ('I1', 'FT1', 1, 1, 'NC1'), ('I2', 'FT1', 1, 1, 'NC1');")
+        Assert.True(New VendasDetalhes(St).DESMARCAR_TODOS_ITENS("FT1"))
+        Assert.Equal("0", Base001.CONSULTAR("SELECT COUNT(*) FROM tb03DetalheVendaMercadorias WHERE MarcadoParaNc <> 0"))
+    End Sub
+
+    <Fact>
     Public Sub AMoedaTrocadaNaoPoeAFacturaReciboEmDivida()
         INICIAR_VENDAS("UPDATE tb100Moedas SET Activo = 1, TaxaDeCambio = 900 WHERE CodigoMoeda = 'USD';")
         Dim St = Navegacao_St()
