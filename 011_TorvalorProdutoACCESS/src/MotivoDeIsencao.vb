@@ -101,9 +101,8 @@ Public Class MotivoDeIsencao
         comando.CommandType = CommandType.Text
         comando.Connection = Conexao
         reader = comando.ExecuteReader()
-        ' The result of Read is not checked. With no matching row, the indexer below throws
-        ' InvalidOperationException.
-        reader.Read()
+        ' With no matching row, Nothing is returned.
+        If Not reader.Read() Then Return Nothing
         Dim Actividade As New MotivoDeIsencao(St50)
         Actividade.CodigoCategoriaImposto = reader(0)
         Actividade.Codigo_motivo = reader(1)

@@ -31,4 +31,11 @@ Public Class ProdutoTests
         Assert.Equal(Codigo, ProdutoCadastro.GRAVAR_DADOS(St, Editado, Particular))
         Assert.Equal("1|650|6.5", Ecras.LER(St, "SELECT COUNT(*), CAST(MAX(PrecoDeVenda) AS INT), MAX(TaxaRetencaoNaFonte) FROM tb03Produtos"))
     End Sub
+
+    <Fact>
+    Public Sub UmCodigoSemLinhaNaoEhEncontrado()
+        ' The look-up of an exemption reason by a code with no row.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
+        Assert.Null(MotivoDeIsencao.BUSCAR_UM_MOTIVO_POR_CODIGO(St, "M99"))
+    End Sub
 End Class
