@@ -63,7 +63,8 @@ Public Class ServicoParaMenu
         DtCmd50.Parameters.AddWithValue("@CodigoProduto", If(CodigoProduto50, ""))
 
         Reader = DtCmd50.ExecuteReader()
-        Reader.Read()
+        ' A code with no row gives Nothing.
+        If Not Reader.Read() Then Return Nothing
 
         Dim algo As New ServicoParaMenu
 
