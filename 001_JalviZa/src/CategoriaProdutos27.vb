@@ -252,7 +252,10 @@ Public Class CategoriaProdutos27
         Comm.Parameters.AddWithValue("?", If(CodigoCategoria50, ""))
         Comm.Connection = CONL
         dr = Comm.ExecuteReader
-        dr.Read()
+        If Not dr.Read() Then
+            CONL.Close()
+            Return Nothing
+        End If
         Dim objeto As String = dr.GetString(0)
         CONL.Close()
         Return objeto

@@ -80,6 +80,7 @@ Public Class CadastrosTests
         Dim Categorias As New CategoriaProdutos27(St)
         Assert.Null(Categorias.Busca_uma_Categoria("7"))
         Assert.Null(Categorias.Busca_uma_Categoria("8"))
+        Assert.Null(Categorias.BUSCAR_NOME_DE_CATEGORIA("8"))
     End Sub
 
     <Fact>
