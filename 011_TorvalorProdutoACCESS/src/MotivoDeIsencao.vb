@@ -217,7 +217,7 @@ Public Class MotivoDeIsencao
         comando.CommandType = CommandType.Text
         comando.Connection = Conexao
         reader = comando.ExecuteReader()
-        reader.Read()
+        If Not reader.Read() Then Return Nothing
         Dim nome_do_motivo As String
         nome_do_motivo = reader.GetString(0)
         Return nome_do_motivo
