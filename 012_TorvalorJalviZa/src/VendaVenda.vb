@@ -117,7 +117,11 @@ Public Class VendaVenda
         Comml11Read.Connection = Conl11Read
         Readerl11 = Comml11Read.ExecuteReader
         ' Only the first matching row is used; CodigoVenda is expected to identify a single sale.
-        Readerl11.Read()
+        ' A code that matches no row gives Nothing.
+        If Not Readerl11.Read() Then
+            Conl11Read.Close()
+            Return Nothing
+        End If
         Dim ItemRetornado_l11 = New VendaVenda()
 
 
