@@ -67,7 +67,7 @@ Public Class TiposDeDocumentos19
         End Try
     End Function
     ''' <summary>
-    ''' True when at least one row in the table has a series other than '', 'Vazio' or 'VAZIO'.
+    ''' True when the given document type has a series other than '', 'Vazio' or 'VAZIO'.
     ''' </summary>
     Public Function ESTE_TIPO_DE_DOCUMENTO_TEM_SERIE_EM_DIA(St50 As String, CodigoTipoDOc50 As String) As Boolean
 
@@ -77,9 +77,10 @@ Public Class TiposDeDocumentos19
         Conexao.Open()
         Dim Leitor As OleDbDataReader = Nothing
         Try
-        Dim WHERE As String = " WHERE CodigoSerieAplicacao <> 'Vazio' AND CodigoSerieAplicacao <> '' AND CodigoSerieAplicacao <> 'VAZIO'"
+        Dim WHERE As String = " WHERE CodigoSerieAplicacao <> 'Vazio' AND CodigoSerieAplicacao <> '' AND CodigoSerieAplicacao <> 'VAZIO' AND CodigoTipoDocumento = ?"
         Dim CMD_TXT As String = "SELECT COUNT(CodigoSerieAplicacao) FROM tb100TiposDocAGT" & WHERE & ""
         Comando.CommandText = CMD_TXT
+        Comando.Parameters.AddWithValue("@IdTipoDoc", If(CodigoTipoDOc50, ""))
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conexao
         Leitor = Comando.ExecuteReader
