@@ -83,14 +83,15 @@ Public Class FrmAdrirFE
         Dim Rs2 = GestorDepreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(idEmpresa, "ClientePubFE", ChavePublica)
         Dim Rs3 = GestorDepreferencias.ACTUALIZAR_PREFERENCIA_booleana(idEmpresa, "AderiuNaFE", AderiuNaFE)
 
+        Dim RsActulizarTipos = False
         If Rs1 And Rs2 And Rs3 Then
             Dim RsDepreciarSeries = CStr(SerieDeDocumentos19.DEPRECIAR_TODAS_SERIES(idEmpresa))
-            Dim RsActulizarTipos = CStr(TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(idEmpresa, NovoNomeSerie))
+            RsActulizarTipos = TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(idEmpresa, NovoNomeSerie)
         End If
 
-        ' The message depends only on the three preference writes, not on the series and document
-        ' type updates.
-        Dim resp = Rs1 And Rs2 And Rs3
+        ' The join succeeds when the three preference writes did and the document types took the new
+        ' series. Retiring the other series may retire none (a company with no other series).
+        Dim resp = Rs1 And Rs2 And Rs3 And RsActulizarTipos
         If resp = True Then
 
             Dim Pergunta = "A ADESÃO À FACTURAÇÃO ELECTRÓNICA FOI REALIZADA COM SUCESSO!"

@@ -34,4 +34,18 @@ Public Class AderirFETests
         Assert.Equal(Privada, CStr(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_OBJECTO(St, "ClientePrivFE")))
         Assert.True(ProcuradorDePreferencias.BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana11(St, "AderiuNaFE"))
     End Sub
+
+    <Fact>
+    Public Sub SemTiposDeDocumentoAAdesaoNaoSeDaPorFeita()
+        ' No document type takes the new series, so the save is not reported done and the screen stays.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("DELETE FROM tb100TiposDocAGT;")
+        Dim Tela As New Torvalor.AGT.FrmAdrirFE
+        Tela.rodapeConexao.Text = St
+        Tela.Show()
+        Tela.Controls.Find("textoChavePrivada", True)(0).Text = BaseDeTeste.EM_PEM(BaseDeTeste.NOVO_PAR_DE_CHAVES().Private)
+        Ecras.CLICAR(Tela, "botaoGravar")
+
+        Assert.False(Tela.IsDisposed)
+        Tela.Close()
+    End Sub
 End Class
