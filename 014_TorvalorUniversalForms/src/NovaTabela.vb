@@ -440,8 +440,8 @@ Public Class NovaTabela
         cn.Open()
 
         '===================================================================================
-        St01 = "COUNT(CodigoFuncaoFuncionario)"
-        St90 = "SELECT " & St01 & " FROM tb100TiposDeRetencoes WHERE CodigoTipoRetencao = ?"
+        St01 = "COUNT(CodigoProduto)"
+        St90 = "SELECT " & St01 & " FROM tb03Produtos WHERE CodigoTipoRetencao = ?"
 
         cmd.CommandText = St90
         cmd.CommandType = CommandType.Text

@@ -343,8 +343,8 @@ Public Class RetencaoNaFonte
         Conexao.Open()
         Dim StrSql, strSqlCampos As String
         'DEFINIR QUAIS SERAO OS CAMPOS A SEREM LIDOS
-        strSqlCampos = "COUNT(CodigoFuncaoFuncionario)"
-        StrSql = "SELECT " & strSqlCampos & " FROM tb100TiposDeRetencoes WHERE CodigoTipoRetencao = ?"
+        strSqlCampos = "COUNT(CodigoProduto)"
+        StrSql = "SELECT " & strSqlCampos & " FROM tb03Produtos WHERE CodigoTipoRetencao = ?"
         StrSql = StrSql
         Comando.CommandText = StrSql
         Comando.Parameters.AddWithValue("@Codigo", If(Codigo_Funcao50, ""))
