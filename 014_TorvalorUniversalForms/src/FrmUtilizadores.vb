@@ -83,6 +83,7 @@ Public Class FrmUtilizadores
         rodapeCodigoTipo.Text = REGISTO.CodigoCategoria
         comboCategoria.Text = REGISTO.NomeCategoria
         comboGenero.Text = REGISTO.Genero
+        comboTituloApelido.Text = REGISTO.NomeTitulo
         ' A super administrator's category is locked, by code "SA" or by name, so editing that
         ' user cannot demote them.
         If UCase(REGISTO.CodigoCategoria) = UCase("SA") Or UCase(REGISTO.NomeCategoria) = UCase("SUPER ADMINISTRADOR") Then

@@ -29,4 +29,26 @@ Public Class UtilizadorTests
             Assert.Equal("Ana Silva", Ecra.Controls.Find("textoApelido", True).Single().Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EditarUmUtilizadorGuardaOSeuTitulo()
+        ' A user saved with a title, opened with Editar and saved as it is, keeps the title.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Perfil)
+        Utilizador.ADICIONAR(St, "02", "ana", "Segredo1", "Ana Silva", "F", "ana@empresa.example", "923000000", "Ana", "Dra.")
+        ' The titles come from the program's catalogue beside the running program.
+        Dim Catalogo = IO.Path.Combine(Application.StartupPath, "TorvalorSystem.accdb")
+        IO.File.Copy(BaseDeTeste.CRIAR_BASE_DE_DADOS("", "TorvalorSystem.sql").Split("'"c)(3), Catalogo, True)
+        Using Ecra As New FrmUtilizadores
+            Ecra.rodapeStringDeConexao.Text = St
+            Ecra.rodapeEstamosEmTeste.Text = "False"
+            Ecra.Show()
+            Dim Tabela = CType(Ecra.Controls.Find("Tabela", True).Single(), DataGridView)
+            Tabela.Rows.Cast(Of DataGridViewRow).Single(Function(Linha) CStr(Linha.Cells(1).Value) = "ana").Selected = True
+            Ecras.CLICAR(Ecra, "botaoEditar")
+            Ecras.CLICAR(Ecra, "botaoGravar")
+        End Using
+        IO.File.Delete(Catalogo)
+
+        Assert.Equal("Dra.", Ecras.LER(St, "SELECT Titulo FROM Tb00Utilizadores WHERE NomeDeUsuario = 'ana'"))
+    End Sub
 End Class
