@@ -406,8 +406,8 @@ Public Class RetencaoNaFonte
 
         '   SELECIONAR OS CAMPOS QUE INTERESSAM 
         '
-        Dim CONECX_10 As String = "COUNT(CodigoFuncaoFuncionario)"
-        Dim CONECX_11 As String = "SELECT " & CONECX_10 & " FROM tb100TiposDeRetencoes WHERE CodigoTipoRetencao = ?"
+        Dim CONECX_10 As String = "COUNT(CodigoProduto)"
+        Dim CONECX_11 As String = "SELECT " & CONECX_10 & " FROM tb03Produtos WHERE CodigoTipoRetencao = ?"
         st = CONECX_11
 
         '
