@@ -81,14 +81,15 @@ Public Class FrmAdrirFE
         Dim PrivGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BDados, "ClientePrivFE", ChavePrivada)
         Dim PubliGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_STRING_BIG(BDados, "ClientePubFE", ChavePublica)
         Dim AderiuGrav = ProcuradorDePreferencias.ACTUALIZAR_PREFERENCIA_booleana(BDados, "AderiuNaFE", AderiuNaFE)
+        Dim RefsEHT As Boolean = Not Ehnovaadesao
         If Ehnovaadesao And PrivGrav And PubliGrav And AderiuGrav Then
             '=============DEPRECIAR TODAS AS SERIES EXISTENTES E CRIAR UMA NOVA
             Dim Depreciar As String = CStr(SerieDeDocumentos19.DEPRECIAR_TODAS_SERIES(BDados))
-            Dim RefsEHT As Boolean = TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(BDados, NovaSerieTaxaZero)
+            RefsEHT = TiposDeDocumentos19.ACTUALIZAR_SERIE_DE_TODOS_TIPO(BDados, NovaSerieTaxaZero)
         End If
-        ' Success depends only on the three preference writes. The results of the series steps are
-        ' not part of it.
-        Feito = PrivGrav And PubliGrav And AderiuGrav
+        ' Success needs the three preference writes and, on a new enrolment, the document types
+        ' taking the new series. Retiring the other series may retire none.
+        Feito = PrivGrav And PubliGrav And AderiuGrav And RefsEHT
         If Feito Then
             Dim Texto As String = "A ADESÃO À FACTURAÇÃO ELECTRÓNICA FOI REALIZADA COM SUCESSO!"
             Dim CAption As String = "ANGOGESTÃO/Notificação"
