@@ -119,6 +119,7 @@ Public Class FrmUtilizadores
         rodapeCodigoTipo.Text = ABRIR.CodigoCategoria
         comboCategoria.Text = ABRIR.NomeCategoria
         comboGenero.Text = ABRIR.Genero
+        comboTituloApelido.Text = ABRIR.NomeTitulo
         '
         If UCase(ABRIR.CodigoCategoria) = "SA" Or UCase(ABRIR.NomeCategoria) = "SUPER ADMINISTRADOR" Then
             comboCategoria.Enabled = False
