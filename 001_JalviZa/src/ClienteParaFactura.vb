@@ -63,7 +63,10 @@ Public Class ClienteParaFactura
         Dim dr As OleDbDataReader
         dr = cmm.ExecuteReader
         ' Only the first row is read.
-        dr.Read()
+        If Not dr.Read() Then
+            cn.Close()
+            Return Nothing
+        End If
 
         Dim Cliente As New ClienteParaFactura
 

@@ -95,7 +95,7 @@ Public Class Factura
         Dim Cliente As New ClienteParaFactura
         ' Replaces the instance created on the line above.
         Cliente = ClienteParaFactura.BUSCAR_UM_CLIENTE1(St50, IdCliente50)
-        Factura.CabecalhoDoCliente = Cliente.Cabecalho
+        If Cliente IsNot Nothing Then Factura.CabecalhoDoCliente = Cliente.Cabecalho
 
         Dim User As New UtilizadorParaRelatorio
         User = UtilizadorParaRelatorio.BUSCAR_UM_CLIENTE(St50, Username50)

@@ -56,7 +56,7 @@ Public Class ClienteParaFactura
         Comando3.Connection = Conexao3
 
         Leitor3 = Comando3.ExecuteReader()
-        Leitor3.Read()
+        If Not Leitor3.Read() Then Return Nothing
 
         Dim RegistoActual As New ClienteParaFactura
 

@@ -98,7 +98,7 @@ Public Class Factura
 
         MeuCliente = ClienteParaFactura.BUSCAR_UM_CLIENTE(St50, IdCliente50)
 
-        MinhaEmpresa.CabecalhoDoCliente = MeuCliente.Cabecalho
+        If MeuCliente IsNot Nothing Then MinhaEmpresa.CabecalhoDoCliente = MeuCliente.Cabecalho
 
         Dim MeuUtilizador = New UtilizadorParaRelatorio
 

@@ -68,6 +68,14 @@ Public Class EmpresaTests
         Assert.Contains("ENDEREÇO: Rua 1" & vbNewLine, Empresa.CabecalhoDaEmpresa)
     End Sub
 
+    ' A sale's client that is not in the clients table prints with no client header.
+    <Fact>
+    Public Sub CabecalhoDaFacturaDeUmClienteQueNaoEstaNaTabela()
+        Dim St = BaseDaEmpresa.ABRIR_EMPRESA()
+        Assert.Null(JalviZa.Factura.BUSCAR_A_MINHA_EMPRESA11(St, "", "C404", "admin").CabecalhoDoCliente)
+        Assert.Null(RenletecFactura.Factura.BUSCAR_A_MINHA_EMPRESA(St, "", "C404", "admin").CabecalhoDoCliente)
+    End Sub
+
     ' "Validar NIF" of a company in e-invoicing asks the portal (stubs/AgtFE), which does not know this NIF.
     <Fact>
     Public Sub ValidarNifNaFERecusaUmNifDesconhecido()
