@@ -226,9 +226,9 @@ Public Class MeuReciboDepreciado
             ND.CodigoTipoDocumento = leitor(11)
             ND.NumeroDaPrestacao = leitor(12)
 
-            ' The residual is the debt minus the payment net of discount. For example, debt 1000,
-            ' paid 600, discount 50 gives net 550 and residual 450.
-            Dim Liquido As Double = ND.ValorPagoDestaVez - ND.DescontoFinanceiro
+            ' The residual is the debt minus the payment and the discount. For example, debt 1000,
+            ' paid 600, discount 50 gives 650 settled and residual 350.
+            Dim Liquido As Double = ND.ValorPagoDestaVez + ND.DescontoFinanceiro
             ND.ValorResidual = ND.ValorDaDivida - Liquido
 
             ND.ValorDaDividaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(ND.ValorDaDivida, False, "AOA", 4)

@@ -208,11 +208,11 @@ Public Class MeuRecibo
 
                 ' Calculos.
 
-                Dim ValorPago As Double =  Item.ValorPagoDestaVez  -  Item.DescontoFinanceiro
+                Dim ValorPago As Double =  Item.ValorPagoDestaVez  +  Item.DescontoFinanceiro
 
-                ' The residual is the debt minus the payment net of discount. For example, a debt
-                ' of 10000 with 6000 paid and a discount of 500 gives ValorPago 5500 and a
-                ' residual of 4500.
+                ' The residual is the debt minus the payment and the discount. For example, a debt
+                ' of 10000 with 6000 paid and a discount of 500 gives ValorPago 6500 and a
+                ' residual of 3500.
                 Item.ValorResidual = Item.ValorDaDivida - ValorPago
 
                 Item.ValorDaDividaTexto      = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Item.ValorDaDivida, False, "AOA", 4)

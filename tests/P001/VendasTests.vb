@@ -478,20 +478,30 @@ Public Class VendasTests
         Assert.Equal("Mil duzentos e cinquenta dólares e cinquenta cêntimos", Extenso.CONVERTER_PARA_EXTENSO_AOA_USD_EUR("1.250,50 USD", "USD"))
     End Sub
 
+    ' Receipt R1 of 300, and the head of a row of its lines.
+    Private Const RECIBO_R1 As String = "INSERT INTO tb100RecibosDePagamento (CodigoCliente, CodigoRecibo, CodigoTipoDocumento, ValorRecibo, ValorCaixa, ValorBanco, DataRegistoDiario, Username, AnoFiscal, " &
+                        "EstadoDoDocumento, DataHoraEstadoDoc, FormasDePagamento, EmitidoMesmo, CodigoDocAGT, CodigoVendaOuPs, NomeDoCliente, NifDoCliente, TelefoneCliente, CodigoMoeda, TaxaDeCambio, " &
+                        "DescontoFinanceiro, QuadroDePagamentosJSON) VALUES ('0', 'R1', 'RC', 300, 300, 0, '2026-03-04 10:00:00', 'admin', 2026, 'N', '2026-03-04 10:00:00', '', 1, 'RC 2026A/1', " &
+                        "'FT1', 'Consumidor final', '999999999', '', 'AOA', 1, 0, '[{""Numeracao"":""1"",""CodigoFormaPagamento"":""NU"",""NomeForma"":""Numerário"",""Valor"":""300""}]');" & vbLf
+    Private Const LINHAS_R1 As String = "INSERT INTO tb100RecibosDePagamentoDetalhes (CodigoReciboDetalhe, CodigoRecibo, CodigoCaeNata, IdInvoiceDeOrigemAGT, DataDocOrigem, DescricaoDaLinha, DescontoFinanceiro, " &
+                      "ValorDaDivida, ValorPagoDestaVez, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, NumeroDaPrestacao) VALUES "
+
     <Fact>
     Public Sub OReciboDeDuasFacturasContaDuasEmCadaLinha()
         ' FzMenuRecibos prints receipt R1, which settles FT1 and FT2 (FrmFacturaA4, type RC).
-        Dim Detalhe = "INSERT INTO tb100RecibosDePagamentoDetalhes (CodigoReciboDetalhe, CodigoRecibo, CodigoCaeNata, IdInvoiceDeOrigemAGT, DataDocOrigem, DescricaoDaLinha, DescontoFinanceiro, " &
-                      "ValorDaDivida, ValorPagoDestaVez, DataRegistoDiario, CodigoDaVendaOuPS, CodigoTipoDocumento, NumeroDaPrestacao) VALUES "
-        Base001.INICIAR("INSERT INTO tb100RecibosDePagamento (CodigoCliente, CodigoRecibo, CodigoTipoDocumento, ValorRecibo, ValorCaixa, ValorBanco, DataRegistoDiario, Username, AnoFiscal, " &
-                        "EstadoDoDocumento, DataHoraEstadoDoc, FormasDePagamento, EmitidoMesmo, CodigoDocAGT, CodigoVendaOuPs, NomeDoCliente, NifDoCliente, TelefoneCliente, CodigoMoeda, TaxaDeCambio, " &
-                        "DescontoFinanceiro, QuadroDePagamentosJSON) VALUES ('0', 'R1', 'RC', 300, 300, 0, '2026-03-04 10:00:00', 'admin', 2026, 'N', '2026-03-04 10:00:00', '', 1, 'RC 2026A/1', " &
-                        "'FT1', 'Consumidor final', '999999999', '', 'AOA', 1, 0, '[{""Numeracao"":""1"",""CodigoFormaPagamento"":""NU"",""NomeForma"":""Numerário"",""Valor"":""300""}]');" & vbLf &
-                        Detalhe & "('D1', 'R1', '', 'FT 2026A/1', '2026-03-01', 'FT1', 0, 100, 100, '2026-03-04', 'FT1', 'FT', 1);" & vbLf &
-                        Detalhe & "('D2', 'R1', '', 'FT 2026A/2', '2026-03-02', 'FT2', 0, 200, 200, '2026-03-04', 'FT2', 'FT', 1);")
+        Base001.INICIAR(RECIBO_R1 & LINHAS_R1 & "('D1', 'R1', '', 'FT 2026A/1', '2026-03-01', 'FT1', 0, 100, 100, '2026-03-04', 'FT1', 'FT', 1);" & vbLf &
+                        LINHAS_R1 & "('D2', 'R1', '', 'FT 2026A/2', '2026-03-02', 'FT2', 0, 200, 200, '2026-03-04', 'FT2', 'FT', 1);")
         Dim Linhas = New ImprimirReciboDepreciado().LISTAR_TODOS_PRODUTOS_DE_UMA_VENDA("R1", "1", 1)
         Assert.Equal(2, Linhas.Count)
         Assert.All(Linhas, Sub(Linha) Assert.EndsWith("Liquidados: 2", Linha.ReciboInfoGeralTudo))
+    End Sub
+
+    <Fact>
+    Public Sub UmDescontoFinanceiroNoReciboBaixaOQueFicaPorPagar()
+        ' R1 pays 600 of FT1's 1000 with a financial discount of 50: 350 is left to pay.
+        Dim St = Base001.INICIAR(RECIBO_R1 & LINHAS_R1 & "('D1', 'R1', '', 'FT 2026A/1', '2026-03-01', 'FT1', 50, 1000, 600, '2026-03-04', 'FT1', 'FT', 1);")
+        Assert.Equal(350, New MeuReciboDepreciado("R1").Lista_de_Itens(0).ValorResidual)
+        Assert.Equal(350, New RenletecFactura.MeuRecibo(St, New RenletecFactura.Factura, "R1").Lista_de_Itens(0).ValorResidual)
     End Sub
 
     <Fact>
