@@ -502,7 +502,10 @@ Public Class Moeda
 
         VIEW_DATA = comando.ExecuteReader()
 
-        VIEW_DATA.Read()
+        If Not VIEW_DATA.Read() Then
+            conexao.Close()
+            Return Nothing
+        End If
         ' The column value is converted implicitly to Double on assignment.
         Dim TAXA_DE_MOEDA As Double = VIEW_DATA.Item(0)
 

@@ -22,6 +22,11 @@ Public Class MoedaTests
     End Sub
 
     <Fact>
+    Public Sub UmCodigoSemMoedaNaoTemTaxa()
+        Assert.Equal(0, New ValteRix.Moeda(BaseDeTeste.CRIAR_BASE_DE_DADOS("")).BUSCAR_TAXA_POR_CODIGO("EUR"))
+    End Sub
+
+    <Fact>
     Public Sub OEcraPintaAsActivasDeVerdeEAsOutrasDeVermelho()
         ' The model's AOA is active, its USD not.
         Using Ecra As New ValteRix.FrmMoedas
