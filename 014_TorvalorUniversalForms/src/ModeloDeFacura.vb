@@ -571,7 +571,7 @@ Public Class ModeloDeFacura
         Conexao_local40.ConnectionString = St50
         Conexao_local40.Open()
 
-        Comando_local40.CommandText = "SELECT Designacao FROM TbModelos where CodigoProvincia = ? and Excluido = False ORDER BY Designacao"
+        Comando_local40.CommandText = "SELECT Designacao FROM Tb00Municipios where CodigoProvincia = ? and Excluido = False ORDER BY Designacao"
         Comando_local40.CommandType = CommandType.Text
         Comando_local40.Connection = Conexao_local40
         Comando_local40.Parameters.AddWithValue("?", If(IdProvincia50, ""))

@@ -140,4 +140,12 @@ Public Class GestaoTests
         End Using
         Assert.Equal("AO", Ecras.LER(St, "SELECT CodigoPais FROM Tb00Provincias WHERE Designacao = 'Huambo'"))
     End Sub
+
+    ' 014 ModeloDeFacura lists a province's municipalities by the province's code.
+    <Fact>
+    Public Sub OsMunicipiosDeUmaProvinciaSaoListados()
+        Dim St = EMPRESA_NOVA()
+        Dim Modelo As New Torvalor.UniversalForms.ModeloDeFacura(St)
+        Assert.Contains("Talatona", Modelo.LISTAR_NOMES_DE_MUNICIPIOS_DESTA_PROVINCIA_POR_CODIGO_PROVINCIA(St, "LDA"))
+    End Sub
 End Class
