@@ -603,7 +603,7 @@ Public Class ModeloDeFacura
 
         ' Access rejects the query when more than one province has this name, since the subquery
         ' must return at most one row. When no province has it, no names are returned.
-        Comando_local40.CommandText = "SELECT Designacao FROM TbModelos where " & _
+        Comando_local40.CommandText = "SELECT Designacao FROM Tb00Municipios where " & _
                                             "CodigoProvincia = (SELECT CodigoProvincia FROM Tb00Provincias WHERE " & _
                                             "Designacao = ?) and Excluido = False ORDER BY Designacao"
 

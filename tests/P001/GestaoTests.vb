@@ -141,11 +141,12 @@ Public Class GestaoTests
         Assert.Equal("AO", Ecras.LER(St, "SELECT CodigoPais FROM Tb00Provincias WHERE Designacao = 'Huambo'"))
     End Sub
 
-    ' 014 ModeloDeFacura lists a province's municipalities by the province's code.
+    ' 014 ModeloDeFacura lists a province's municipalities by the province's code and by its name.
     <Fact>
     Public Sub OsMunicipiosDeUmaProvinciaSaoListados()
         Dim St = EMPRESA_NOVA()
         Dim Modelo As New Torvalor.UniversalForms.ModeloDeFacura(St)
         Assert.Contains("Talatona", Modelo.LISTAR_NOMES_DE_MUNICIPIOS_DESTA_PROVINCIA_POR_CODIGO_PROVINCIA(St, "LDA"))
+        Assert.Contains("Talatona", Modelo.LISTAR_NOMES_DE_MUNICIPIOS_DESTA_PROVINCIA_POR_NOME_PROVINCIA(St, "Luanda"))
     End Sub
 End Class
