@@ -174,7 +174,8 @@ Public Class TabelaUniversalmente
         Try
             Dim Reader As OleDbDataReader = CMD.ExecuteReader
             '======================================================================
-            Reader.Read()
+            ' A code with no row gives Nothing.
+            If Not Reader.Read() Then Return Nothing
 
             Dim Tabela As New TabelaUniversalmente
 
