@@ -302,7 +302,11 @@ Public Class TabelaUniversalmente
         Cmd.Connection = Conn
         Cmd.Parameters.AddWithValue("@Codigo", If(Codigo50, ""))
         Dim Reader As OleDbDataReader = Cmd.ExecuteReader()
-        Reader.Read()
+        ' A code with no row gives Nothing.
+        If Not Reader.Read() Then
+            Conn.Close()
+            Return Nothing
+        End If
         Dim Designacao As String = Reader.Item(0)
         Conn.Close()
         Return (Designacao)
