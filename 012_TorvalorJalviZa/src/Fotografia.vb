@@ -7,6 +7,7 @@ Public Class Fotografia
     Public Shared Sub CARREGAR_UMA_IMAGEM_DO_COMPUTADOR_no_PICTURE02(ByVal Caminho_Completo_Sem_Extensao50 As String, ByVal Quadro50 As PictureBox)
         'Define o caminho completo da imagem
         Dim CaminhoComExt As String = Caminho_Completo_Sem_Extensao50 & ".png"
+        Dim ImagemAnterior As Image = Quadro50.Image
 
         'Verifica se o ficheiro existe antes de tentar carregar a imagem
         If My.Computer.FileSystem.FileExists(CaminhoComExt) Then
@@ -22,6 +23,8 @@ Public Class Fotografia
                 Quadro50.Image = Nothing
             End If
         End If
+        ' The image shown before is released, so its file is no longer locked.
+        If ImagemAnterior IsNot Nothing Then ImagemAnterior.Dispose()
 
     End Sub
 
