@@ -61,8 +61,11 @@ Public Class Fotografia
             Dim Path = procurar.FileName
             'Manda este endereço a função que converte para uma imagem bitmat
             Dim imagemSaved As New Bitmap(Path)
+            Dim ImagemAnterior As Image = Quadro.Image
             'Coloca a imagem bitmap no quadro ou no picturebox
             Quadro.Image = imagemSaved
+            ' The image shown before is released, so its file is no longer locked.
+            If ImagemAnterior IsNot Nothing Then ImagemAnterior.Dispose()
         Else
             MessageBox.Show("A operação foi cancelada!", "Relato: Operação cancelada pelo usuário")
         End If
