@@ -344,10 +344,14 @@ Public Class FrmMonitorFACTURACAO
             .LocalEntrega_Aqui_Ali = "Vazio"
             .Data_Envio = DATA_ENVIO50
             Dim totalEmMercadoria As Double = 0
-            .ValorCaixa = 0
-            .ValorBanco = 0
-            .ValorPrazo = 0
-            .ValorPagoAgoraDuranteAvenda = 0
+            ' As the sales screen's CALCULAR_VALORES_PAGO: an FR is paid now, the amount handed over
+            ' going to its payment form's account; any other type leaves it all for later.
+            Dim ValorEntregue As Double = CDbl(ResposTasObj.ValorEntregue)
+            Dim Conta As String = If(.CodigoTipoDocumento = "FR", UCase(FormasDepagamentoLocal.BUSCAR_UMA_FORMA_POR_NOME(_NomeDaFORMAdepag).Conta), "")
+            .ValorCaixa = If(Conta = "CAIXA", ValorEntregue, 0)
+            .ValorBanco = If(Conta = "BANCO", ValorEntregue, 0)
+            .ValorPrazo = If(.CodigoTipoDocumento = "FR", 0, ValorEntregue)
+            .ValorPagoAgoraDuranteAvenda = .ValorCaixa + .ValorBanco
 
             .GlobalValorLiquidadoNaFactura = .ValorCaixa + .ValorBanco
             .ValorEntreGueParaAferirtroco = .ValorCaixa + .ValorBanco

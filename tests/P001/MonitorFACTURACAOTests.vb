@@ -116,6 +116,8 @@ Public Class MonitorFACTURACAOTests
             Assert.Contains("""IncidenciaIpu"":""18000"",""ValorIpu"":""1170""", Base001.CONSULTAR("SELECT QuadroDeRetencoesJSON FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
             Assert.NotEqual("", Base001.CONSULTAR("SELECT AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoDocumento = '" & Documento & "' AND GrossTotalNoHash = '21660.00'"))
             Assert.Equal("21660.0", Base001.CONSULTAR("SELECT ValorMovimento FROM tb01MovimentosDoCliente WHERE CodigoDoDocumento = '" & Documento & "'"))
+            ' The 20490 handed over in cash is what the FR was paid.
+            Assert.Equal("20490|20490", Base001.CONSULTAR("SELECT CAST(ValorCaixa AS INT) || '|' || CAST(GlobalValorLiquidadoNaFactura AS INT) FROM tb03VendasMercadoria WHERE CodigoVenda = '" & CodigoVenda & "'"))
         Finally
             ' The screen's "Parar" button stops the server; closing the screen leaves it running.
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Monitor.botaoPararServidor1, {EventArgs.Empty})
