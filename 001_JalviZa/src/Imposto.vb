@@ -169,9 +169,9 @@ Public Class Imposto
 
         Leitor_De_Dados60 = Comando60.ExecuteReader
 
-        ' The result of Read is not checked. When no row matches, the first column access throws.
-        ' When several rows match, only the first one read is used.
-        Leitor_De_Dados60.Read()
+        ' When no row matches, Nothing is returned. When several rows match, only the first one
+        ' read is used.
+        If Not Leitor_De_Dados60.Read() Then Return Nothing
 
         Dim CategoriaImposto60 As New Imposto(Me.String_de_conexao_local80)
         ' Reader values are converted implicitly to the property types, so a DBNull in any
@@ -200,8 +200,8 @@ Public Class Imposto
 
 
     ''' <summary>
-    ''' Same as the lookup by name, but keyed on CodigoImposto. The same rules apply for no match,
-    ''' duplicates and null columns.
+    ''' Same as the lookup by name, but keyed on CodigoImposto, and with no match the first column
+    ''' access throws. The same rules apply for duplicates and null columns.
     ''' </summary>
     Public Function BUSCAR_UM_IMPOSTO_POR_CODIGO(Codigo_do_Imposto50 As String) As Imposto
         Dim Conexao60 As New OleDbConnection

@@ -157,9 +157,8 @@ Public Class Imposto27
         CmD.Parameters.AddWithValue("?", If(nOME_do_Imposto50, ""))
         Try
             Rd = CmD.ExecuteReader()
-            ' The result of Read is not checked. With no match, Rd(0) throws, and with several matches
-            ' only the first row is used.
-            Rd.Read()
+            ' With no match, Nothing is returned, and with several matches only the first row is used.
+            If Not Rd.Read() Then Return Nothing
 
             'crio um Imposto
             Dim Imposto As New Imposto27(String_de_conexao_local80)

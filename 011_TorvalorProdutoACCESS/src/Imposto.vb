@@ -123,8 +123,8 @@ Public Class Imposto
 
     ''' <summary>
     ''' The comma join with the WHERE condition is an inner join, so a tax without a matching
-    ''' category row is not found. With no row, reading after the failed Read throws; with several
-    ''' rows, the first one is used.
+    ''' category row is not found. With no row, Nothing is returned; with several rows, the first
+    ''' one is used.
     ''' </summary>
     Public Function BUSCAR_UM_IMPOSTO_POR_NOME(nOME_do_Imposto50 As String) As Imposto
 
@@ -149,7 +149,7 @@ Public Class Imposto
         cmd.CommandType = CommandType.Text
         cmd.Connection = cn
         dr = cmd.ExecuteReader
-        dr.Read()
+        If Not dr.Read() Then Return Nothing
         Dim Imposto As New Imposto(String_de_conexao_local80)
         ' Item indices follow the order of Colunas, so any change to the column list means
         ' renumbering these lines. Column 1, CodigoImposto, goes into CodigoDoImpostoJalnevan1. A

@@ -246,6 +246,14 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub UmImpostoDeNomeSemLinhaNaoEhEncontrado()
+        ' The look-up of a tax by a name that no row carries.
+        Dim St = Base001.INICIAR("")
+        Assert.Null(New Imposto(St).BUSCAR_UM_IMPOSTO_POR_NOME("IVA 7%"))
+        Assert.Null(New Imposto27(St).BUSCAR_UM_IMPOSTO_POR_NOME("IVA 7%"))
+    End Sub
+
+    <Fact>
     Public Sub OMapaDeProdutosAExpirarSemGestorQueAssine()
         ' Frm02MapaDeProdutosEXP: Leite expires within the alert days; the company has no manager (GST) to sign.
         Base001.INICIAR(Base001.PRODUTO(1, "P1", "Leite", 500, 10) & vbLf &

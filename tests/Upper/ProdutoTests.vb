@@ -34,10 +34,11 @@ Public Class ProdutoTests
 
     <Fact>
     Public Sub UmCodigoSemLinhaNaoEhEncontrado()
-        ' The look-ups of an exemption reason (and its name) and of a menu product by a code with no row.
+        ' The look-ups of an exemption reason (and its name) and of a menu product by a code with no row, and of a tax by a name with none.
         Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS("")
         Assert.Null(MotivoDeIsencao.BUSCAR_UM_MOTIVO_POR_CODIGO(St, "M99"))
         Assert.Null(New MotivoDeIsencao(St).BUSCAR_NOME_POR_CODIGO("M99"))
+        Assert.Null(New Imposto(St).BUSCAR_UM_IMPOSTO_POR_NOME("IVA 7%"))
         Assert.Null(ServicoParaMenu.BUSCAR_UM_PRODUTO_POR_CODIGO(St, "P9"))
     End Sub
 End Class
