@@ -301,7 +301,10 @@ Public Class CategoriaProdutos27
         Comm.Parameters.AddWithValue("?", If(Designacao_dacategoria50, ""))
         Comm.Connection = CONL
         dr = Comm.ExecuteReader
-        dr.Read()
+        If Not dr.Read() Then
+            CONL.Close()
+            Return False
+        End If
         Dim Expira As Boolean = dr.GetBoolean(0)
         CONL.Close()
         Return Expira

@@ -75,12 +75,13 @@ Public Class CadastrosTests
 
     <Fact>
     Public Sub UmaCategoriaSemSuperCategoriaNaoEhEncontrada()
-        ' The product category look-up: Bebidas's super category 9 has no row, and code 8 has none at all.
+        ' The product category look-up: Bebidas's super category 9 has no row, and code 8 has none at all; nor has a category named Doces, which so does not expire.
         Dim St = Base001.INICIAR("INSERT INTO tb03CategoriaProdutos (CodigoCategoriaProduto, CodigoSuperCategoriaProduto, Designacao, Comentario, Excluido, Expira, Numeracao) VALUES ('7', '9', 'Bebidas', '', 0, 0, 2);")
         Dim Categorias As New CategoriaProdutos27(St)
         Assert.Null(Categorias.Busca_uma_Categoria("7"))
         Assert.Null(Categorias.Busca_uma_Categoria("8"))
         Assert.Null(Categorias.BUSCAR_NOME_DE_CATEGORIA("8"))
+        Assert.False(Categorias.ESTE_TIPO_DE_PRODUTO_EXPIRA("Doces"))
     End Sub
 
     <Fact>
