@@ -37,11 +37,14 @@ Public Class SerieDeDocumento
         Comando.CommandType = CommandType.Text
         Comando.Connection = Ligacao
         ' Nothing is sent as an empty string, so the parameter always has a value. If no row is
-        ' both default and of this origin, Read returns False and GetString throws. Each origin
-        ' keeps the default set for it by PADRONIZAR_UMA_SERIE, so an origin with none finds no row.
+        ' both default and of this origin, Nothing is returned. Each origin keeps the default set
+        ' for it by PADRONIZAR_UMA_SERIE, so an origin with none finds no row.
         Comando.Parameters.AddWithValue("?", If(Origem_P_ou_I_ou_M, ""))
         Leitura = Comando.ExecuteReader
-        Leitura.Read()
+        If Not Leitura.Read() Then
+            Ligacao.Close()
+            Return Nothing
+        End If
         Dim Serie As String
         Serie = Leitura.GetString(0)
         Ligacao.Close()

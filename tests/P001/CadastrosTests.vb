@@ -255,6 +255,12 @@ Public Class CadastrosTests
     End Sub
 
     <Fact>
+    Public Sub UmaOrigemSemSeriePadraoNaoTemNomeDeSerie()
+        ' Origin M (manual documents) has no default series in a new company.
+        Assert.Null(New SerieDeDocumento(Base001.INICIAR("")).BUSCAR_NOME_DASERIE_PADRAO23("M"))
+    End Sub
+
+    <Fact>
     Public Sub OMapaDeProdutosAExpirarSemGestorQueAssine()
         ' Frm02MapaDeProdutosEXP: Leite expires within the alert days; the company has no manager (GST) to sign.
         Base001.INICIAR(Base001.PRODUTO(1, "P1", "Leite", 500, 10) & vbLf &
