@@ -68,6 +68,12 @@ Public Class ContraVendaVendasAGT
     Public Property ValorMoedaExtrangeira As Double
     Private Property String_de_conexao_local80 As String
     ''' <summary>
+    ''' Held from the read of a type and series' last number and signature until the next document
+    ''' is inserted, so that two documents issued at once (one through the sales server, one on a
+    ''' screen) do not take the same number and previous signature.
+    ''' </summary>
+    Friend Shared ReadOnly NumeracaoEmCurso As New Object
+    ''' <summary>
     ''' The connection string given here is used only to update the last-document date after a sale
     ''' is added.
     ''' </summary>
@@ -88,6 +94,7 @@ DataVenda50 As Date, DataHoraVenda50 As Date, Codigo_do_Cliente50 As String, End
 Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao_de_Manualidade50 As String, DataHoraManual50 As Date, Username50 As String, Estamos_em_Teste50 As Boolean, MoedaXML50 As Object, AcordosXML50 As Object, Usar_Assinatura_digital50 As Boolean, OrderReferencesXML50 As Object, ReferencesXML50 As Object, Dalbenia_NasbiYetos50 As String) As PreAssinatura
         ' Read before the new row is inserted, so it returns the signature of the current last
         ' document in this type and series. An empty string starts a new chain.
+        SyncLock NumeracaoEmCurso
         Dim Assinatura_Anterior As String = BUSCAR_ASSINATURA_ANTERIOR(Id_Tipo_Doc50, Serie_Automatica50)
         Dim IsentoDeFactura As String = "N"
         Dim EstadoDoDocumento5 As String = "Estado Inicial"
@@ -268,6 +275,7 @@ Formas_de_pagamento50 As String, OrigeDoDocumento_P_ou_M50 As String, Informacao
 
 
         Return Chave_de_hach_da_assinatura
+        End SyncLock
     End Function
     ''' <summary>
     ''' In an empty series, MAX returns NULL, GetInt32 throws, and the result is 1. Any other read
