@@ -124,6 +124,7 @@ Public Class VendasAGT
                                                    Imposto50 As Double, Debito50 As Double, Credito50 As Double, FormasDePagamento50 As String, Username50 As String,
                                                    ChavePrivada50 As String) As PreAssinatura
         Dim Serie As String = TipoDeDocumento.BUSCAR_SERIE_APLICACAO(TipoDocumento50)
+        SyncLock ContraVendaVendasAGT.NumeracaoEmCurso
         Dim Conexao As New OleDbConnection(Navegacao.BUSCAR_STRING_DE_CONEXAO())
         Conexao.Open()
         Dim Ultimo As New OleDbCommand("SELECT Numeracao, AssinaturaDigital FROM tb100DocumentosSaft WHERE CodigoTipoDocumento = ? AND CodigoSerie = ? ORDER BY Numeracao DESC", Conexao)
@@ -153,6 +154,7 @@ Public Class VendasAGT
                  DataHora, CodigoCliente50, TotalBruto50, Desconto50, Imposto50, Debito50, Credito50, Now.Year, CStr(Now.Month), Serie, FormasDePagamento50, TotalGeral,
                  Converter.COLOCAR_NO_FORMATO_AGT(Liquido), Username50)
         Return Assinatura
+        End SyncLock
     End Function
 
     ''' <summary>

@@ -112,6 +112,16 @@ Public Class VendasTests
         Assert.Equal("Vazio", VendaAberta.BUSCAR_CODIGO_VENDA_ABERTA())
     End Sub
 
+    <Fact>
+    Public Sub QuatroVendasAoMesmoTempoTomamNumerosDiferentes()
+        ' FR sales signed at the same time (the counter's, on the sales server's thread, and the screen's).
+        INICIAR_VENDAS()
+        Dim Chave = File.ReadAllText(Path.Combine(Application.StartupPath, "privada.txt"))
+        Dim Emitir As Action = Sub() VendasAGT.REGISTAR_DOCUMENTO_SAFT("FR", "47420", "0", 1000, 0, 140, 0, 0, "Vazio", "admin", Chave)
+        Threading.Tasks.Parallel.Invoke(Emitir, Emitir, Emitir, Emitir)
+        Assert.Equal("4|4", Base001.CONSULTAR("SELECT COUNT(DISTINCT CodigoDocumento) || '|' || COUNT(DISTINCT AssinaturaDigital) FROM tb100DocumentosSaft"))
+    End Sub
+
     ' A sale confirmed while the company is in e-invoicing (AderiuNaFE) goes at once to the portal
     ' (stubs/AgtFE), signed with the keys the program keeps, and keeps the request it answers with.
     <Fact>
