@@ -248,8 +248,8 @@ Public Class ProdutoCadastro
             End If
 
             ' An update never writes Numeracao, CodigoProduto, DataRegisto, Excluido,
-            ' EstoqueActual or DataExpiracao. It also leaves the copied names and AGT codes (tax,
-            ' reason, category, unit) as they were stored on insert.
+            ' EstoqueActual or DataExpiracao. It also leaves the copied names of the category and
+            ' unit, and the tax category's AGT code, as they were stored on insert.
             Dim Col1 As String = "CodigoMicroCategoriaProduto = ?, Designacao = ?, CodigoUnidadeProduto = ?,"
             Dim Col2 As String = "QuantidadeGrossista = ?, StockMinimo = ?, StockMaximo = ?,"
             Dim Col3 As String = "Comentario = ?, PrecoDeVenda = ?, LimitePreventivo = ?,"
@@ -257,8 +257,8 @@ Public Class ProdutoCadastro
             Dim Col5 As String = "CodigoCriterioDoPreco = ?, ValeIVA = ?, AutoActualizarPrecoCoEstoque = ?,"
             Dim Col6 As String = "TaxaDeLucro = ?, CaracterizacaoAduaneira = ?, NumeroOnu = ?,"
             Dim Col7 As String = "PrecoFixoDeCompra = ?, EmPromocao = ?, DescontoDePromocao = ?,"
-            Dim Col8 As String = "DescontoDePromocaoUnidade = ?, CodigoDoImposto = ?, CodigoMotivo = ?,"
-            Dim Col9 As String = "TaxaDoImposto = ?, TempoDeGarantia = ?, CodigoProdutoExterno = ?,"
+            Dim Col8 As String = "DescontoDePromocaoUnidade = ?, CodigoDoImposto = ?, CodigoDoImpostoAGT = ?, CodigoMotivo = ?,"
+            Dim Col9 As String = "TaxaDoImposto = ?, DesignacaoDoMotivo = ?, TempoDeGarantia = ?, NomeDoImposto = ?, CodigoProdutoExterno = ?,"
             Dim Col10 As String = "EhServico = ?, CodigoModulo = ?, CodigoTipoRetencao = ?,"
             Dim Col11 As String = "PossuiRetencaoNaFonte = ?, TaxaRetencaoNaFonte = ?, NomeRetencaoNaFonte = ?,"
             Dim Col12 As String = "CodigoTipoRetencaoAGT = ?, DescricaoRetencaoAGT = ?"
@@ -270,7 +270,7 @@ Public Class ProdutoCadastro
             Cmd.CommandType = CommandType.Text
             Cmd.Connection = Cn
 
-            ' The 35 SET values must follow the order of Col1 to Col12, and the code for the WHERE
+            ' The 38 SET values must follow the order of Col1 to Col12, and the code for the WHERE
             ' clause must stay last.
             AdicionarParametro(Cmd, Produto50.Codigocategoria)
             AdicionarParametro(Cmd, Produto50.Designacao)
@@ -295,9 +295,12 @@ Public Class ProdutoCadastro
             AdicionarParametro(Cmd, Produto50.DescontoDePromocao)
             AdicionarParametro(Cmd, Produto50.DescontoDePromocaoUnidade)
             AdicionarParametro(Cmd, Produto50.CodigoDoImposto)
+            AdicionarParametro(Cmd, CodigoDoImpostoAGT)
             AdicionarParametro(Cmd, Produto50.CodigoMotivo)
             AdicionarParametro(Cmd, CStr(TaxaDoImposto))
+            AdicionarParametro(Cmd, DesignacaoDoMotivo)
             AdicionarParametro(Cmd, Produto50.TempoDeGarantia)
+            AdicionarParametro(Cmd, NomeDoImposto)
             AdicionarParametro(Cmd, CodigoProdutoExterno)
             AdicionarParametro(Cmd, EhServico)
             AdicionarParametro(Cmd, CodigoModulo)

@@ -28,8 +28,12 @@ Public Class ProdutoTests
         Dim Editado = CADERNO(Codigo, 650)
         Editado.TipoDeItem = "S"
         Editado.CodigoTipoRetencao = Torvalor.UniversalForms.RetencaoNaFonte.ADICIONAR(St, "Retencao 6,5%", 6.5)
+        Editado.CodigoDoImposto = "ISE"
+        Editado.CodigoMotivo = "M02"
         Assert.Equal(Codigo, ProdutoCadastro.GRAVAR_DADOS(St, Editado, Particular))
         Assert.Equal("1|650|6.5", Ecras.LER(St, "SELECT COUNT(*), CAST(MAX(PrecoDeVenda) AS INT), MAX(TaxaRetencaoNaFonte) FROM tb03Produtos"))
+        ' The tax's and the reason's names and AGT code follow the new codes.
+        Assert.Equal("ISE|IVA Isento|1", Ecras.LER(St, "SELECT P.CodigoDoImpostoAGT, P.NomeDoImposto, P.DesignacaoDoMotivo = M.DescricaoAGT FROM tb03Produtos P, tb100MotivosDeIsencao M WHERE M.CodigoMotivo = 'M02'"))
     End Sub
 
     <Fact>
