@@ -321,10 +321,9 @@ Public Class LoteEstoque
 
 
     ''' <summary>
-    ''' Returns the unit purchase price plus the unit additional cost, rounded by CInt with banker's
-    ''' rounding. 12.5 gives 12, 13.5 gives 14, and 12.7 gives 13.
+    ''' Returns the unit purchase price plus the unit additional cost.
     ''' </summary>
-    Function BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE(Codigo_LOTE50 As String) As Integer
+    Function BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE(Codigo_LOTE50 As String) As Double
         Dim Conexao_local As OleDbConnection = New OleDbConnection()
         Dim cmd As OleDbCommand = New OleDbCommand
         Conexao_local.ConnectionString = String_de_conexao_local80
@@ -346,7 +345,7 @@ Public Class LoteEstoque
         mydreader.Read()
         ' GetDouble needs a non-null Double, so a null in either cost column, or an unknown lot
         ' code, throws here.
-        Dim preco_de_compra As Integer = CInt(mydreader.GetDouble(0))
+        Dim preco_de_compra As Double = mydreader.GetDouble(0)
 
         Conexao_local.Close()
         Return preco_de_compra

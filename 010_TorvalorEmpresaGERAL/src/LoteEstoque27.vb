@@ -326,7 +326,7 @@ Public Class LoteEstoque27
     ''' <summary>
     ''' Returns the unit cost of one lot, which is the purchase price plus the additional unit cost.
     ''' </summary>
-    Public Function BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE(Codigo_LOTE50 As String) As Integer
+    Public Function BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE(Codigo_LOTE50 As String) As Double
         '=========================
         'Função que busca o preço de compra unitário do lote, com custos adicionais
         '======================
@@ -348,9 +348,7 @@ Public Class LoteEstoque27
         Comando.Connection = Conexao
         Resultado = Comando.ExecuteReader
         Resultado.Read()
-        ' The Double becomes an Integer by rounding to the nearest whole number, with halves going
-        ' to the even number: 12.7 gives 13, 12.5 gives 12 and 13.5 gives 14.
-        Dim Preco_compra As Integer = Resultado.GetDouble(0)
+        Dim Preco_compra As Double = Resultado.GetDouble(0)
         Conexao.Close()
         Return Preco_compra
     End Function

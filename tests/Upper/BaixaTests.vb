@@ -54,4 +54,12 @@ Public Class BaixaTests
         Assert.Equal("12", Ecras.LER(St, "SELECT CAST(EstoqueActual AS INT) FROM tb03Produtos"))
     End Sub
 
+    <Fact>
+    Public Sub OPrecoDeCompraDeUmLoteGuardaOsCentimos()
+        ' The stock card prices a batch's exits at its unit cost plus its additional unit cost.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto.Replace("60, 0, 8", "60.25, 0.5, 8"))
+        Assert.Equal(60.75, New LoteEstoque(St).BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE("Lt02"))
+        Assert.Equal(60.75, New LoteEstoque27(St).BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE("Lt02"))
+    End Sub
+
 End Class
