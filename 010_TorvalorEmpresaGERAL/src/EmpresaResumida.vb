@@ -52,12 +52,10 @@ Public Class EmpresaResumida
         comandooleDb.CommandType = CommandType.Text
         comandooleDb.Connection = connectadb
         oledbreader = comandooleDb.ExecuteReader
-        ' If the table is empty, Read returns False and the first field access below throws
-        ' instead of yielding defaults.
-        oledbreader.Read()
+        ' If the table is empty, Read returns False and every property is left as Nothing.
+        If Not oledbreader.Read() Then Exit Sub
 
-        ' A NULL column becomes the text "Vazio" rather than Nothing, so none of these properties
-        ' is left as Nothing.
+        ' A NULL column becomes the text "Vazio" rather than Nothing.
         Designacao = If(IsDBNull(oledbreader("Designacao")), "Vazio", oledbreader("Designacao").ToString)
         Contribuinte = If(IsDBNull(oledbreader("Contribuinte")), "Vazio", oledbreader("Contribuinte").ToString)
         Sede = If(IsDBNull(oledbreader("Sede")), "Vazio", oledbreader("Sede").ToString)

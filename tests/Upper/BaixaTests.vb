@@ -62,4 +62,11 @@ Public Class BaixaTests
         Assert.Equal(60.75, New LoteEstoque27(St).BUSCAR_PRECO_DE_COMPRA_DO_PRODUTO_DE_UM_LOTE("Lt02"))
     End Sub
 
+    <Fact>
+    Public Sub OHistoricoDaBaixaSaiSemParametrosDaEmpresa()
+        ' A company whose parameters have no row yet still lists its write-offs.
+        Dim St = BaseDeTeste.CRIAR_BASE_DE_DADOS(Produto & vbLf & "DELETE FROM tb00ParametrosEmpresa;")
+        Assert.Empty(ImprimirBaixaPRODUTO.LISTAR(St, "admin", "P01", Now.Date, Now.Date, False, ""))
+    End Sub
+
 End Class
