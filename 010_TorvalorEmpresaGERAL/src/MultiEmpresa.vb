@@ -115,7 +115,11 @@ Public Class MultiEmpresa
         Cmd.Connection = Cn
         Cmd.Parameters.AddWithValue("@CodigoEmpresa", If(IdEmpresa50, ""))
         Dr = Cmd.ExecuteReader
-        Dr.Read()
+        ' A code with no row gives Nothing.
+        If Not Dr.Read() Then
+            Cn.Close()
+            Return Nothing
+        End If
         Dim Empr As New MultiEmpresa
         ' A NULL text column becomes "Vazio", a NULL date becomes the current date or time, and a
         ' NULL flag becomes False.

@@ -140,8 +140,7 @@ Public Class MultiEmpresa
         Return BUSCAR_STRING_DE_CONEXAO_da_empresa_x
     End Function
     ''' <summary>
-    ''' The result of Read is not checked, so an unknown code leaves no current row and reading the
-    ''' first column throws. Null columns become "Vazio", the current date or time, or False.
+    ''' An unknown code gives Nothing. Null columns become "Vazio", the current date or time, or False.
     ''' </summary>
     Public Shared Function BUSCAR_UMA_EMPRESA(St50 As String, IdEmpresa50 As String) As MultiEmpresa
         Dim Conexao As New OleDb.OleDbConnection
@@ -159,7 +158,11 @@ Public Class MultiEmpresa
         Comando.Connection = Conexao
         Comando.Parameters.AddWithValue("?", If(IdEmpresa50, ""))
         Reader = Comando.ExecuteReader
-        Reader.Read()
+        ' A code with no row gives Nothing.
+        If Not Reader.Read() Then
+            Conexao.Close()
+            Return Nothing
+        End If
         Dim RESULTADO1 = New MultiEmpresa
 
         RESULTADO1.CodigoEmpresa = If(IsDBNull(Reader("CodigoEmpresa")), "Vazio", Reader("CodigoEmpresa").ToString)

@@ -69,6 +69,14 @@ Public Class InstalacaoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UmaEmpresaSemLinhaNaoEhEncontrada()
+        ' The multi-company manager's look-up of a company by a code with no row (012's, and 010's copy).
+        Dim St = CRIAR_BASE_DE_DADOS("", "agconfig.sql")
+        Assert.Null(Torvalor.JalviZa.MultiEmpresa.BUSCAR_UMA_EMPRESA(St, "AAM99"))
+        Assert.Null(Torvalor.EmpresaGERAL.MultiEmpresa.BUSCAR_UMA_EMPRESA(St, "AAM99"))
+    End Sub
+
     Private Shared Function ECRA_CONTROLOS(Pai As Control) As IEnumerable(Of Control)
         Return Pai.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(ECRA_CONTROLOS(c)))
     End Function
